@@ -1,0 +1,489 @@
+namespace AxTListProLibCtl {
+    #pragma warning disable 1591
+    
+    public partial class AxTList : System.Windows.Forms.AxHost {
+        /// <summary>
+        /// Throws InvalidActiveXStateException while no control is attached, as every pass-through
+        /// here does. pRect goes by ref, so whatever the control writes into it reaches the
+        /// caller's variable.
+        /// </summary>
+        public virtual int GetItemRect(int index, TListProLibCtl.EItemRectStyle nOpts, ref int pRect) {
+            if ((this.ocx == null)) {
+                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetItemRect", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            else {
+                // The control's return value is handed back unchanged, with no check or conversion
+                // here.
+                int returnValue = this.ocx.GetItemRect(index, nOpts, ref pRect);
+                return returnValue;
+            }
+        }
+        
+        /// <summary>convierte el Hitem de un diseño TList a su índice</summary>
+        public virtual int IndexByBM(int hTreeBookmark) {
+            if ((this.ocx == null)) {
+                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IndexByBM", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            else {
+                // The bookmark is passed straight through; what an unknown bookmark returns is
+                // left to the control.
+                int returnValue = this.ocx.IndexByBM(hTreeBookmark);
+                return returnValue;
+            }
+        }
+
+        /// <summary>
+        /// With no control attached this throws instead of silently ignoring the removal.
+        /// </summary>
+        public virtual void RemoveItem(int index) {
+            if ((this.ocx == null)) {
+                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("RemoveItem", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            else {
+                // The index is passed to the control unchecked; its range is enforced there, if
+                // anywhere.
+                this.ocx.RemoveItem(index);
+            }
+        }
+        
+        /// <summary>traduce un índice a otro método</summary>
+        public virtual int TranslateIndex(short nFromIndexMethod, short nToIndexMethod, int nFromIndex) {
+            if ((this.ocx == null)) {
+                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("TranslateIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            else {
+                // The translated index comes back exactly as the control returns it.
+                int returnValue = this.ocx.TranslateIndex(nFromIndexMethod, nToIndexMethod, nFromIndex);
+                return returnValue;
+            }
+        }
+        
+        /// <summary>
+        /// Throws InvalidActiveXStateException when no control is attached; otherwise it returns
+        /// the control's result unchanged.
+        /// </summary>
+        public virtual int DropTarget() {
+            if ((this.ocx == null)) {
+                throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DropTarget", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
+            }
+            else {
+                int returnValue = this.ocx.DropTarget();
+                return returnValue;
+            }
+        }
+
+        /// <summary>crea los eventos del control se llama a este procedimiento al crear el control</summary>
+        protected override void CreateSink() {
+            // The multicaster must exist before the cookie is made, because the connection point
+            // binds to that object as the receiver of _DTList7Events calls.
+            try {
+                this.eventMulticaster = new AxTListEventMulticaster(this);
+                // Any failure here is swallowed, so the form still loads but no notifications
+                // arrive, and cookie can stay null.
+                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(TListProLibCtl._DTList7Events));
+            }
+            catch (System.Exception ) {
+            }
+        }
+
+        /// <summary>destruye los  eventos del control se llama a este procedimiento al destruir el control</summary>
+        protected override void DetachSink() {
+            // Exceptions are swallowed so teardown of the host goes on even if the connection
+            // cannot be closed.
+            try {
+                this.cookie.Disconnect();
+            }
+            catch (System.Exception ) {
+            }
+        }
+
+        /// <summary>obtiene el control</summary>
+        protected override void AttachInterfaces() {
+            // If the cast fails, the exception is swallowed and ocx stays null, so later
+            // pass-through calls throw InvalidActiveXStateException.
+            try {
+                this.ocx = ((TListProLibCtl._DTList7)(this.GetOcx()));
+            }
+            catch (System.Exception ) {
+            }
+        }
+
+        /// <summary>
+        /// Every Raise method below follows one rule: with no handler attached the notification is
+        /// dropped, and otherwise the handlers get the same data object the caller passed in.
+        /// </summary>
+        internal void RaiseOnPreparePage(object sender, _DTList7Events_PreparePageEvent e) {
+            if ((this.OnPreparePageEvent != null)) {
+                this.OnPreparePageEvent(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Handlers can change the public fields of e, such as cancel; whether the control reads
+        /// them back depends on the code that raised the event.
+        /// </summary>
+        internal void RaiseOnAutoDragRequest(object sender, _DTList7Events_AutoDragRequestEvent e) {
+            if ((this.OnAutoDragRequestEvent != null)) {
+                this.OnAutoDragRequestEvent(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Same null check as the others; a drag completion with no subscriber is simply lost.
+        /// </summary>
+        internal void RaiseOnAutoDragComplete(object sender, _DTList7Events_AutoDragCompleteEvent e) {
+            if ((this.OnAutoDragCompleteEvent != null)) {
+                this.OnAutoDragCompleteEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnTitlesResize(object sender, _DTList7Events_TitlesResizeEvent e) {
+            if ((this.OnTitlesResizeEvent != null)) {
+                this.OnTitlesResizeEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnMouseWheelEvent(object sender, _DTList7Events_MouseWheelEvent e) {
+            if ((this.OnMouseWheelEvent != null)) {
+                this.OnMouseWheelEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellRequestEditing(object sender, _DTList7Events_GridCellRequestEditingEvent e) {
+            if ((this.OnGridCellRequestEditingEvent != null)) {
+                this.OnGridCellRequestEditingEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellAfterEditing(object sender, _DTList7Events_GridCellAfterEditingEvent e) {
+            if ((this.OnGridCellAfterEditingEvent != null)) {
+                this.OnGridCellAfterEditingEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellEditingKeyDown(object sender, _DTList7Events_GridCellEditingKeyDownEvent e) {
+            if ((this.OnGridCellEditingKeyDownEvent != null)) {
+                this.OnGridCellEditingKeyDownEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellEditingKeyPress(object sender, _DTList7Events_GridCellEditingKeyPressEvent e) {
+            if ((this.OnGridCellEditingKeyPressEvent != null)) {
+                this.OnGridCellEditingKeyPressEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellEditingKeyUp(object sender, _DTList7Events_GridCellEditingKeyUpEvent e) {
+            if ((this.OnGridCellEditingKeyUpEvent != null)) {
+                this.OnGridCellEditingKeyUpEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellEditingChange(object sender, _DTList7Events_GridCellEditingChangeEvent e) {
+            if ((this.OnGridCellEditingChangeEvent != null)) {
+                this.OnGridCellEditingChangeEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnItemEditingChange(object sender, _DTList7Events_ItemEditingChangeEvent e) {
+            if ((this.OnItemEditingChangeEvent != null)) {
+                this.OnItemEditingChangeEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnOLEStartDrag(object sender, _DTList7Events_OLEStartDragEvent e) {
+            if ((this.OnOLEStartDragEvent != null)) {
+                this.OnOLEStartDragEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnOLECompleteDrag(object sender, _DTList7Events_OLECompleteDragEvent e) {
+            if ((this.OnOLECompleteDragEvent != null)) {
+                this.OnOLECompleteDragEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnOLEGiveFeedback(object sender, _DTList7Events_OLEGiveFeedbackEvent e) {
+            if ((this.OnOLEGiveFeedbackEvent != null)) {
+                this.OnOLEGiveFeedbackEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnOLESetData(object sender, _DTList7Events_OLESetDataEvent e) {
+            if ((this.OnOLESetDataEvent != null)) {
+                this.OnOLESetDataEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnItemActivate(object sender, _DTList7Events_ItemActivateEvent e) {
+            if ((this.OnItemActivateEvent != null)) {
+                this.OnItemActivateEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnItemDeactivate(object sender, _DTList7Events_ItemDeactivateEvent e) {
+            if ((this.OnItemDeactivateEvent != null)) {
+                this.OnItemDeactivateEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellActivate(object sender, _DTList7Events_GridCellActivateEvent e) {
+            if ((this.OnGridCellActivateEvent != null)) {
+                this.OnGridCellActivateEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellDeactivate(object sender, _DTList7Events_GridCellDeactivateEvent e) {
+            if ((this.OnGridCellDeactivateEvent != null)) {
+                this.OnGridCellDeactivateEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridRowActivate(object sender, _DTList7Events_GridRowActivateEvent e) {
+            if ((this.OnGridRowActivateEvent != null)) {
+                this.OnGridRowActivateEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridRowDeactivate(object sender, _DTList7Events_GridRowDeactivateEvent e) {
+            if ((this.OnGridRowDeactivateEvent != null)) {
+                this.OnGridRowDeactivateEvent(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// The Ex drag events carry a TList source and coordinates as doubles, unlike the integer
+        /// coordinates of the mouse events.
+        /// </summary>
+        internal void RaiseOnDragOverEx(object sender, _DTList7Events_DragOverExEvent e) {
+            if ((this.OnDragOverExEvent != null)) {
+                this.OnDragOverExEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnDragDropEx(object sender, _DTList7Events_DragDropExEvent e) {
+            if ((this.OnDragDropExEvent != null)) {
+                this.OnDragDropExEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridColumnTitleClick(object sender, _DTList7Events_GridColumnTitleClickEvent e) {
+            if ((this.OnGridColumnTitleClickEvent != null)) {
+                this.OnGridColumnTitleClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridRowTitleClick(object sender, _DTList7Events_GridRowTitleClickEvent e) {
+            if ((this.OnGridRowTitleClickEvent != null)) {
+                this.OnGridRowTitleClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCornerTitleClick(object sender, _DTList7Events_GridCornerTitleClickEvent e) {
+            if ((this.OnGridCornerTitleClickEvent != null)) {
+                this.OnGridCornerTitleClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnMouseDownEvent(object sender, _DTList7Events_MouseDownEvent e) {
+            if ((this.OnMouseDownEvent != null)) {
+                this.OnMouseDownEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnMouseMoveEvent(object sender, _DTList7Events_MouseMoveEvent e) {
+            if ((this.OnMouseMoveEvent != null)) {
+                this.OnMouseMoveEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnMouseUpEvent(object sender, _DTList7Events_MouseUpEvent e) {
+            if ((this.OnMouseUpEvent != null)) {
+                this.OnMouseUpEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnKeyDownEvent(object sender, _DTList7Events_KeyDownEvent e) {
+            if ((this.OnKeyDownEvent != null)) {
+                this.OnKeyDownEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnKeyPressEvent(object sender, _DTList7Events_KeyPressEvent e) {
+            if ((this.OnKeyPressEvent != null)) {
+                this.OnKeyPressEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnKeyUpEvent(object sender, _DTList7Events_KeyUpEvent e) {
+            if ((this.OnKeyUpEvent != null)) {
+                this.OnKeyUpEvent(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// The picture and click notifications pass EventArgs, because they carry no details of
+        /// their own.
+        /// </summary>
+        internal void RaiseOnPictureClick(object sender, System.EventArgs e) {
+            if ((this.OnPictureClickEvent != null)) {
+                this.OnPictureClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnPictureDblClick(object sender, System.EventArgs e) {
+            if ((this.OnPictureDblClickEvent != null)) {
+                this.OnPictureDblClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnClickEvent(object sender, System.EventArgs e) {
+            if ((this.OnClickEvent != null)) {
+                this.OnClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnDblClick(object sender, System.EventArgs e) {
+            if ((this.OnDblClickEvent != null)) {
+                this.OnDblClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnHScroll(object sender, _DTList7Events_HScrollEvent e) {
+            if ((this.OnHScrollEvent != null)) {
+                this.OnHScrollEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnVScroll(object sender, _DTList7Events_VScrollEvent e) {
+            if ((this.OnVScrollEvent != null)) {
+                this.OnVScrollEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnAfterEditing(object sender, _DTList7Events_AfterEditingEvent e) {
+            if ((this.OnAfterEditingEvent != null)) {
+                this.OnAfterEditingEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnEditingKeyDown(object sender, _DTList7Events_EditingKeyDownEvent e) {
+            if ((this.OnEditingKeyDownEvent != null)) {
+                this.OnEditingKeyDownEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnEditingKeyPress(object sender, _DTList7Events_EditingKeyPressEvent e) {
+            if ((this.OnEditingKeyPressEvent != null)) {
+                this.OnEditingKeyPressEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnEditingKeyUp(object sender, _DTList7Events_EditingKeyUpEvent e) {
+            if ((this.OnEditingKeyUpEvent != null)) {
+                this.OnEditingKeyUpEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnCollapse(object sender, _DTList7Events_CollapseEvent e) {
+            if ((this.OnCollapseEvent != null)) {
+                this.OnCollapseEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnExpandEvent(object sender, _DTList7Events_ExpandEvent e) {
+            if ((this.OnExpandEvent != null)) {
+                this.OnExpandEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnMarkClick(object sender, _DTList7Events_MarkClickEvent e) {
+            if ((this.OnMarkClickEvent != null)) {
+                this.OnMarkClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnMarkDblClick(object sender, _DTList7Events_MarkDblClickEvent e) {
+            if ((this.OnMarkDblClickEvent != null)) {
+                this.OnMarkDblClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnPlusMinusClick(object sender, _DTList7Events_PlusMinusClickEvent e) {
+            if ((this.OnPlusMinusClickEvent != null)) {
+                this.OnPlusMinusClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnPlusMinusDblClick(object sender, _DTList7Events_PlusMinusDblClickEvent e) {
+            if ((this.OnPlusMinusDblClickEvent != null)) {
+                this.OnPlusMinusDblClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnRequestEditing(object sender, _DTList7Events_RequestEditingEvent e) {
+            if ((this.OnRequestEditingEvent != null)) {
+                this.OnRequestEditingEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellClick(object sender, _DTList7Events_GridCellClickEvent e) {
+            if ((this.OnGridCellClickEvent != null)) {
+                this.OnGridCellClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnItemClick(object sender, _DTList7Events_ItemClickEvent e) {
+            if ((this.OnItemClickEvent != null)) {
+                this.OnItemClickEvent(sender, e);
+            }
+        }
+        
+        /// <summary>
+        /// Handlers receive the caller's object, so any data they set on it stays visible to the
+        /// caller after the call.
+        /// </summary>
+        internal void RaiseOnItemQueryData(object sender, _DTList7Events_ItemQueryDataEvent e) {
+            if ((this.OnItemQueryDataEvent != null)) {
+                this.OnItemQueryDataEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnOLEDragDrop(object sender, _DTList7Events_OLEDragDropEvent e) {
+            if ((this.OnOLEDragDropEvent != null)) {
+                this.OnOLEDragDropEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnOLEDragOver(object sender, _DTList7Events_OLEDragOverEvent e) {
+            if ((this.OnOLEDragOverEvent != null)) {
+                this.OnOLEDragOverEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnGridCellDblClick(object sender, _DTList7Events_GridCellDblClickEvent e) {
+            if ((this.OnGridCellDblClickEvent != null)) {
+                this.OnGridCellDblClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnItemDblClick(object sender, _DTList7Events_ItemDblClickEvent e) {
+            if ((this.OnItemDblClickEvent != null)) {
+                this.OnItemDblClickEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnBeginPage(object sender, _DTList7Events_BeginPageEvent e) {
+            if ((this.OnBeginPageEvent != null)) {
+                this.OnBeginPageEvent(sender, e);
+            }
+        }
+        
+        internal void RaiseOnEndPage(object sender, _DTList7Events_EndPageEvent e) {
+            if ((this.OnEndPageEvent != null)) {
+                this.OnEndPageEvent(sender, e);
+            }
+        }
+    }
+    #pragma warning restore 1591
+}

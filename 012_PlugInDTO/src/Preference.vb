@@ -1,0 +1,91 @@
+Option Strict On
+Imports System.ComponentModel
+Imports System.Xml.Serialization
+
+
+''' <summary>
+''' Root element of the preference XML. IsNullable False means the root is never written as an
+''' xsi:nil element.
+''' </summary>
+<Serializable(), System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "2.0.50727.3038"), XmlRoot([Namespace]:="", IsNullable:=False), XmlType(AnonymousType:=True), DesignerCategory("code")> _
+Public Class Preference
+    Implements IPreference
+
+    Private UnitSettingsField As UnitSettings
+
+    Private VentilatorTestSettingsField As VentilatorTestSettings
+
+    Private GasSettingsField As GasSettings
+
+    Private AdvanceGasSettingsField As AdvanceGasSettings
+
+    Private GasCalculatorField As GasCalculator
+#Region "Interface IPreference"
+
+    ''' <summary>
+    ''' This and the other field properties are Private, so they can be reached only through an
+    ''' IPreference reference, not through a Preference variable.
+    ''' </summary>
+    Private Property IPreference_UnitSettingsField() As UnitSettings Implements IPreference.UnitSettingsField
+        Get
+            Return UnitSettingsField
+        End Get
+        Set(ByVal value As UnitSettings)
+            UnitSettingsField = value
+        End Set
+    End Property
+
+    Private Property IPreference_AdvanceGasSettingsField() As AdvanceGasSettings Implements IPreference.AdvanceGasSettingsField
+        Get
+            Return AdvanceGasSettingsField
+        End Get
+        Set(ByVal value As AdvanceGasSettings)
+            AdvanceGasSettingsField = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' GasCalculator is the one IPreference member that Preference also exposes as Public.
+    ''' </summary>
+    Public Property GasCalculator() As GasCalculator Implements IPreference.GasCalculator
+        Get
+            Return Me.GasCalculatorField
+        End Get
+        Set(ByVal value As GasCalculator)
+            Me.GasCalculatorField = value
+        End Set
+    End Property
+
+    Private Property IPreference_GasSettingsField() As GasSettings Implements IPreference.GasSettingsField
+        Get
+            Return GasSettingsField
+        End Get
+        Set(ByVal value As GasSettings)
+            GasSettingsField = value
+        End Set
+    End Property
+
+    Private Property IPreference_VentilatorTestSettingsField() As VentilatorTestSettings Implements IPreference.VentilatorTestSettingsField
+        Get
+            Return VentilatorTestSettingsField
+        End Get
+        Set(ByVal value As VentilatorTestSettings)
+            VentilatorTestSettingsField = value
+        End Set
+    End Property
+#End Region
+
+    ''' <summary>
+    ''' AdvanceGasSettings and GasCalculator are copied through their own Clone, called on the
+    ''' current values. Both must be set before cloning.
+    ''' </summary>
+    Public Function Clone() As IPreference Implements IPreference.Clone
+        Dim ret As Preference = New Preference
+        ret.AdvanceGasSettingsField = Me.AdvanceGasSettingsField.Clone
+        ret.GasCalculator = Me.GasCalculator.Clone
+        ret.GasSettingsField = Me.GasSettingsField
+        ret.UnitSettingsField = Me.UnitSettingsField
+        ret.VentilatorTestSettingsField = Me.VentilatorTestSettingsField
+        Return ret
+    End Function
+End Class

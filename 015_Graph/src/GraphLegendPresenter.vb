@@ -1,0 +1,6 @@
+''' <summary>
+''' Declares no members, so an instance carries no state and adds nothing to Object.
+''' </summary>
+Public Class GraphLegendPresenter
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' This class declares no fields, properties or methods of its own.
+''' </summary>
+Public Class DetailedResultPresenter
+
+End Class

@@ -1,0 +1,9 @@
+Imports System.Windows.Forms
+
+''' <summary>
+''' Holds the AnsurTypeLib test setup element together with the grid listing the devices under test.
+''' </summary>
+Public Interface IDeviceUnderTestView
+    Property TestSetupElement() As AnsurTypeLib.ITestSetup
+    Property DeviceUnderTestGrid() As DataGridView
+End Interface

@@ -1,0 +1,7 @@
+''' <summary>
+''' Has no members, so it carries no state or behavior.
+''' </summary>
+Public Class TestResultPresenter
+
+
+End Class

@@ -1,0 +1,31 @@
+Imports System.Runtime.InteropServices
+
+''' <summary>
+''' Holds the User32 declarations. Win32 SetParent returns the previous parent handle, and
+''' IntPtr.Zero means the call failed.
+''' </summary>
+Friend NotInheritable Class NativeMethods
+    ''' <summary>
+    ''' <para>
+    ''' A handle to the hWnd window and the new parent window.
+    ''' If this parameter is NULL, the desktop window becomes the new parent window.
+    ''' If this parameter is HWND_MESSAGE, the child window becomes a message-only window.
+    ''' </para>
+    ''' Parent of the newly assigned window
+    ''' </summary>
+    ''' <param name="childHandler">The hWnd form handler</param>
+    ''' <param name="parentHandler">The hWnd parent form handler</param>
+    ''' <returns>The hWnd of the new parent control.</returns>
+    ''' <remarks>The function changes the parent of the child control</remarks>
+    <DllImport("User32", ExactSpelling:=True, CharSet:=CharSet.Auto)>
+    Friend Shared Function SetParent(ByVal childHandler As IntPtr,
+                              ByVal parentHandler As IntPtr) _
+        As IntPtr
+    End Function
+
+    ''' <summary>
+    ''' The private constructor stops instances; only the shared members are used.
+    ''' </summary>
+    Private Sub New()
+    End Sub
+End Class
