@@ -998,49 +998,7 @@ End Class
 ''' The six Double values CG1 to CG6 for the viscosity coefficient. All six attributes are
 ''' always written, and one missing from the XML reads as 0.
 ''' </summary>
-<System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "2.0.50727.3038"), _
-System.SerializableAttribute(), _
-System.ComponentModel.DesignerCategoryAttribute("code"), _
-System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=True)> _
-Public Class PreferenceGasCalculatorCustomGasesUserGas4ViscosityCoefficientValue
-
-    Private cG1Field As Double
-
-    Private cG2Field As Double
-
-    Private cG3Field As Double
-
-    Private cG4Field As Double
-
-    Private cG5Field As Double
-
-    Private cG6Field As Double
-
-    ''' <summary>
-    ''' Reads one of CG1 to CG6 by name and stops at the first match. An unknown name returns
-    ''' 0.0, which looks the same as a stored zero.
-    ''' </summary>
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Default ReadOnly Property GetPropertyValue(ByVal PropName As String) As Double
-        Get
-            Dim returnValue As Double
-            Dim prop As Reflection.PropertyInfo
-            Dim propName1 As String
-
-            For Each prop In GetType(PreferenceGasCalculatorCustomGasesUserGas4ViscosityCoefficientValue).GetProperties
-                propName1 = prop.Name.ToString
-
-                If PropName = propName1 Then
-                    ' The name must be one of CG1 to CG6. Passing the name of either by-name
-                    ' member makes GetValue throw.
-                    returnValue = CDbl(prop.GetValue(Me, Nothing))
-                    Exit For
-                End If
-            Next
-            Return returnValue
-        End Get
-    End Property
-
+Partial Public Class PreferenceGasCalculatorCustomGasesUserGas4ViscosityCoefficientValue
     ''' <summary>
     ''' Writes one of CG1 to CG6 by name. An unknown name changes nothing and raises no error.
     ''' </summary>
@@ -1056,66 +1014,6 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas4ViscosityCoefficientValue
                     prop.SetValue(Me, value, Nothing)
                 End If
             Next
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG1() As Double
-        Get
-            Return Me.cG1Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG1Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG2() As Double
-        Get
-            Return Me.cG2Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG2Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG3() As Double
-        Get
-            Return Me.cG3Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG3Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG4() As Double
-        Get
-            Return Me.cG4Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG4Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG5() As Double
-        Get
-            Return Me.cG5Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG5Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG6() As Double
-        Get
-            Return Me.cG6Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG6Field = value
         End Set
     End Property
 
@@ -1249,49 +1147,7 @@ End Class
 ''' The six Double values CG1 to CG6 for the viscosity intercept. All six attributes are always
 ''' written, and one missing from the XML reads as 0.
 ''' </summary>
-<System.CodeDom.Compiler.GeneratedCodeAttribute("xsd", "2.0.50727.3038"), _
-System.SerializableAttribute(), _
-System.ComponentModel.DesignerCategoryAttribute("code"), _
-System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=True)> _
-Public Class PreferenceGasCalculatorCustomGasesUserGas4ViscosityInterceptValue
-
-    Private cG1Field As Double
-
-    Private cG2Field As Double
-
-    Private cG3Field As Double
-
-    Private cG4Field As Double
-
-    Private cG5Field As Double
-
-    Private cG6Field As Double
-
-    ''' <summary>
-    ''' Reads one of CG1 to CG6 by name and stops at the first match. An unknown name returns
-    ''' 0.0, which looks the same as a stored zero.
-    ''' </summary>
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Default ReadOnly Property GetPropertyValue(ByVal PropName As String) As Double
-        Get
-            Dim returnValue As Double
-            Dim prop As Reflection.PropertyInfo
-            Dim propName1 As String
-
-            For Each prop In GetType(PreferenceGasCalculatorCustomGasesUserGas4ViscosityInterceptValue).GetProperties
-                propName1 = prop.Name.ToString
-
-                If PropName = propName1 Then
-                    ' The name must be one of CG1 to CG6. Passing the name of either by-name
-                    ' member makes GetValue throw.
-                    returnValue = CDbl(prop.GetValue(Me, Nothing))
-                    Exit For
-                End If
-            Next
-            Return returnValue
-        End Get
-    End Property
-
+Partial Public Class PreferenceGasCalculatorCustomGasesUserGas4ViscosityInterceptValue
     ''' <summary>
     ''' Writes one of CG1 to CG6 by name. An unknown name changes nothing and raises no error.
     ''' </summary>
@@ -1307,66 +1163,6 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas4ViscosityInterceptValue
                     prop.SetValue(Me, value, Nothing)
                 End If
             Next
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG1() As Double
-        Get
-            Return Me.cG1Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG1Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG2() As Double
-        Get
-            Return Me.cG2Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG2Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG3() As Double
-        Get
-            Return Me.cG3Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG3Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG4() As Double
-        Get
-            Return Me.cG4Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG4Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG5() As Double
-        Get
-            Return Me.cG5Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG5Field = value
-        End Set
-    End Property
-
-    <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property CG6() As Double
-        Get
-            Return Me.cG6Field
-        End Get
-        Set(ByVal value As Double)
-            Me.cG6Field = value
         End Set
     End Property
 
