@@ -178,8 +178,6 @@ namespace ccrpTimers6
 
  		public void Dispose()
 		{
-			// Finalization is suppressed afterwards so the finalizer does not run a second time.
-			Finalize();
 			GC.SuppressFinalize(this);
 		}
  
@@ -442,7 +440,6 @@ namespace ccrpTimers6
 
  		public void Dispose()
 		{
-			Finalize();
 			GC.SuppressFinalize(this);
 		}
  
@@ -521,6 +518,11 @@ namespace ccrpTimers6
 		[DispId(1610809352)]
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void About();
+
+		public virtual extern int Interval { get; set; }
+		public virtual extern bool Enabled { get; set; }
+		public virtual extern Stats Stats { get; }
+		public virtual extern event __ccrpTimer_TimerEventHandler Timer;
 
         #endregion
 	}

@@ -320,7 +320,7 @@ Partial Public Class TestGuideScreen
         Try
             ' Each call creates a new ccrpTimer and replaces the previous one. It stays disabled
             ' while the toolbar is set up and is enabled as the last step.
-            Timer_MccrpTimer = New ccrpTimers6.ccrpTimerClass
+            Timer_MccrpTimer = New ccrpTimers6.ccrpTimer
             Timer_MccrpTimer.Enabled = False
 
             Dim toolbarObj As New ToolbarView

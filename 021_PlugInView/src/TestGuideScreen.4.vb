@@ -166,7 +166,7 @@ Partial Public Class TestGuideScreen
             ' timer is created, the guide is reset, and Stop starts disabled with its greyed
             ' image.
             If Not AutoAdvanceTag Then
-                Timer_MccrpTimer = New ccrpTimerClass
+                Timer_MccrpTimer = New ccrpTimer
                 ResetTestGuide()
 
                 AxXTgToolbar.TBarBtnStop.Enabled = False

@@ -98,7 +98,7 @@ Partial Public Class TestGuideScreen
 
                 ' The timer is created once and then reused for later tests.
                 If Timer_MccrpTimer Is Nothing Then
-                    Timer_MccrpTimer = New ccrpTimers6.ccrpTimerClass
+                    Timer_MccrpTimer = New ccrpTimers6.ccrpTimer
                 End If
                 testPresenterObject.TranslateTestStatus()
                 iSecondsElapsed = 0
