@@ -3572,13 +3572,10 @@ namespace TListProLibCtl {
         }
         
         /// <summary>
-        /// Runs Finalize directly and then tells the garbage collector not to call the finalizer,
-        /// so the cleanup runs once, on the caller's thread.
+        /// Tells the garbage collector not to call the finalizer; the class declares none, so
+        /// there is no cleanup of its own to run.
         /// </summary>
         public void Dispose() {
-            this.Finalize();
-            // Without this call, the finalizer thread would run the same cleanup a second time
-            // later.
             System.GC.SuppressFinalize(this);
         }
     }

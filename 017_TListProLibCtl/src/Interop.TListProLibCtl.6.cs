@@ -19,6 +19,8 @@ namespace TListProLibCtl
         /// </summary>
         [DispId(6)]
         public virtual extern void MoveTo(int lNewPos);
+        extern int TListColDef.Width { get; set; }
+        extern TListCellDef TListColDef.CellDef { get; }
     }
 
     /// <summary>
@@ -46,6 +48,7 @@ namespace TListProLibCtl
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern System.Collections.IEnumerator GetEnumerator();
+        extern TListColDef TListColDefs.this[object ValueName] { get; }
     }
 
     [Guid("A3FC172D-924C-11D5-8FE5-0004ACD846EA"), ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType((short) 2)]
@@ -204,6 +207,13 @@ namespace TListProLibCtl
         public virtual extern int AutoSizeColumn([MarshalAs(UnmanagedType.Struct)] object ColIndex, EGridColumnAutoSize lFlags);
         [DispId(0x33)]
         public virtual extern int AutoSizeRow(int RowIndex);
+        extern TListGridCell TListGrid.this[int RowIndex, object ColIndex] { get; }
+        extern int TListGrid.Rows { get; }
+        extern int TListGrid.Cols { get; set; }
+        extern int TListGrid.ShowRowTitles { get; set; }
+        extern TListCellDef TListGrid.GridCellDef { get; }
+        extern TListColDefs TListGrid.ColDefs { get; }
+        extern int TListGrid.ParentItemIndex { get; }
     }
 
     [Guid("A3FC1713-924C-11D5-8FE5-0004ACD846EA"), ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2), ComImport]

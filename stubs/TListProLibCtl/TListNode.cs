@@ -1,0 +1,11 @@
+// Declaration (no stand-in): the coclass interface TListNode of the list/grid control's type library,
+// which 017 names but does not declare. It is ITListNode under the coclass's name.
+using System.Runtime.InteropServices;
+
+namespace TListProLibCtl
+{
+    [ComImport, Guid("A3FC1722-924C-11D5-8FE5-0004ACD846EA"), CoClass(typeof(TListNodeClass))]
+    public interface TListNode : ITListNode
+    {
+    }
+}

@@ -1,0 +1,11 @@
+// Declaration (no stand-in): the coclass interface TListSelectedGridCells of the list/grid control's type library,
+// which 017 names but does not declare. It is ITListSelectedGridCells under the coclass's name.
+using System.Runtime.InteropServices;
+
+namespace TListProLibCtl
+{
+    [ComImport, Guid("A3FC173A-924C-11D5-8FE5-0004ACD846EA"), CoClass(typeof(TListSelectedGridCellsClass))]
+    public interface TListSelectedGridCells : ITListSelectedGridCells
+    {
+    }
+}
