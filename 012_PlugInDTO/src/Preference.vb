@@ -23,10 +23,10 @@ Public Class Preference
 #Region "Interface IPreference"
 
     ''' <summary>
-    ''' This and the other field properties are Private, so they can be reached only through an
-    ''' IPreference reference, not through a Preference variable.
+    ''' This and the other settings are Public under their XML element names, which Preference
+    ''' callers read; an IPreference reference reaches the same values as the ...Field members.
     ''' </summary>
-    Private Property IPreference_UnitSettingsField() As UnitSettings Implements IPreference.UnitSettingsField
+    Public Property UnitSettings() As UnitSettings Implements IPreference.UnitSettingsField
         Get
             Return UnitSettingsField
         End Get
@@ -35,7 +35,7 @@ Public Class Preference
         End Set
     End Property
 
-    Private Property IPreference_AdvanceGasSettingsField() As AdvanceGasSettings Implements IPreference.AdvanceGasSettingsField
+    Public Property AdvanceGasSettings() As AdvanceGasSettings Implements IPreference.AdvanceGasSettingsField
         Get
             Return AdvanceGasSettingsField
         End Get
@@ -45,7 +45,7 @@ Public Class Preference
     End Property
 
     ''' <summary>
-    ''' GasCalculator is the one IPreference member that Preference also exposes as Public.
+    ''' GasCalculator has the same name in the XML, on Preference and on IPreference.
     ''' </summary>
     Public Property GasCalculator() As GasCalculator Implements IPreference.GasCalculator
         Get
@@ -56,7 +56,7 @@ Public Class Preference
         End Set
     End Property
 
-    Private Property IPreference_GasSettingsField() As GasSettings Implements IPreference.GasSettingsField
+    Public Property GasSettings() As GasSettings Implements IPreference.GasSettingsField
         Get
             Return GasSettingsField
         End Get
@@ -65,7 +65,7 @@ Public Class Preference
         End Set
     End Property
 
-    Private Property IPreference_VentilatorTestSettingsField() As VentilatorTestSettings Implements IPreference.VentilatorTestSettingsField
+    Public Property VentilatorTestSettings() As VentilatorTestSettings Implements IPreference.VentilatorTestSettingsField
         Get
             Return VentilatorTestSettingsField
         End Get

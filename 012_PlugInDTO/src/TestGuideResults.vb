@@ -17,7 +17,7 @@ Public Class TestGuideResults
     Private ParameterNameField As String
 
 
-    Public Property SettingsValue() As String Implements ITestGuideResults.SettingsValue
+    Public Property Setting() As String Implements ITestGuideResults.SettingsValue
         Get
             Return SettingsValueField
 
@@ -29,7 +29,7 @@ Public Class TestGuideResults
     Private SettingsValueField As String
 
 
-    Public Property CurrentValue() As String Implements ITestGuideResults.CurrentValue
+    Public Property Current() As String Implements ITestGuideResults.CurrentValue
         Get
             Return CurrentValueField
         End Get
@@ -55,7 +55,7 @@ Public Class TestGuideResults
     ''' Min, average and max are set independently. Nothing here keeps MinValue at or below
     ''' MaxValue.
     ''' </summary>
-    Public Property MinValue() As String Implements ITestGuideResults.MinValue
+    Public Property Min() As String Implements ITestGuideResults.MinValue
         Get
             Return MinValueField
         End Get
@@ -65,7 +65,7 @@ Public Class TestGuideResults
     End Property
     Private MinValueField As String
 
-    Public Property AvgValue() As String Implements ITestGuideResults.AvgValue
+    Public Property Average() As String Implements ITestGuideResults.AvgValue
         Get
             Return AvgValueField
         End Get
@@ -75,7 +75,7 @@ Public Class TestGuideResults
     End Property
     Private AvgValueField As String
 
-    Public Property MaxValue() As String Implements ITestGuideResults.MaxValue
+    Public Property Max() As String Implements ITestGuideResults.MaxValue
         Get
             Return MaxValueField
         End Get
@@ -89,7 +89,7 @@ Public Class TestGuideResults
     ''' HighLimit and LowLimit start as empty strings, so they can be read and compared without a
     ''' null check. The other string fields start as Nothing.
     ''' </summary>
-    Public Property HighLimit() As String Implements ITestGuideResults.HighLimit
+    Public Property High() As String Implements ITestGuideResults.HighLimit
         Get
             Return HighLimiField
         End Get
@@ -100,7 +100,7 @@ Public Class TestGuideResults
     End Property
     Private HighLimiField As String = ""
 
-    Public Property LowLimit() As String Implements ITestGuideResults.LowLimit
+    Public Property Low() As String Implements ITestGuideResults.LowLimit
         Get
             Return LowLimitField
         End Get
