@@ -1,0 +1,12 @@
+// Stand-in for the utility library's HKEYS spelling of the registry roots (same values as
+// CRegistryKey.ENUM_ROOT_KEY_TYPE, which OpenKey takes).
+namespace DVUtils
+{
+    public enum HKEYS
+    {
+        HKEY_CLASSES_ROOT = unchecked((int)0x80000000),
+        HKEY_CURRENT_USER = unchecked((int)0x80000001),
+        HKEY_LOCAL_MACHINE = unchecked((int)0x80000002),
+        HKEY_USERS = unchecked((int)0x80000003),
+    }
+}
