@@ -436,6 +436,15 @@ namespace ansurCore {
         ealLicenseDemo = 1,
         
         ealLicenseOK = 2,
+        
+        /// <summary>
+        /// The same statuses under the names the plug-in reads them by.
+        /// </summary>
+        LC_LIC_USER_CANCEL = ealLicenseCancelled,
+        ANSUR_LICENSE_NONE = ealLicenseCancelled,
+        ANSUR_LICENSE_USER_DEMO = ealLicenseDemo,
+        elsValidPartial = ealLicenseDemo,
+        LC_LIC_SET_PROGRAMMING_MODE = ealLicenseOK,
     }
     
     /// <summary>

@@ -74,6 +74,9 @@ namespace ansurCore
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object GetMeasurementList();
+        public virtual extern AnsurTypeLib.IResultData Result { [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        public virtual extern AnsurTypeLib.ILimitData Limits { [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.Interface)] set; }
+        public virtual extern AnsurTypeLib.IConfigData Configuration { [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.Interface)] set; }
     }
 
     [ComImport, TypeLibType(2), Guid("8ADA1C18-A9A3-11D4-BF7A-0001029EEF77"), ClassInterface(ClassInterfaceType.None)]
@@ -171,6 +174,7 @@ namespace ansurCore
         public virtual extern AnsurTypeLib.IXmlElement Save([In, MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.IXmlDocument ixdOwner);
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void PrintReport([In, MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.IAnsurReport imrReport);
+        public virtual extern CWindowData WindowData { [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     /// <summary>

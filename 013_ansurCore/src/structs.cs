@@ -290,6 +290,12 @@ namespace ansurCore
 		/// </summary>
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		public virtual extern void SendEvent([In][MarshalAs(UnmanagedType.BStr)][Out] ref string sEventName, [In][Out] ref object[] vEventData);
+
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		public virtual extern void add_ReceivedEvent(__CCallBack_ReceivedEventEventHandler h);
+
+		[MethodImpl(MethodImplOptions.InternalCall)]
+		public virtual extern void remove_ReceivedEvent(__CCallBack_ReceivedEventEventHandler h);
 	}
 	[Guid("BE9EF4CA-AC5D-11D3-9A8E-0050DA3393D8")]
 	[TypeLibType(TypeLibTypeFlags.FCanCreate)]
