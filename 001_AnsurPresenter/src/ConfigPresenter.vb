@@ -586,7 +586,7 @@ Public Class ConfigPresenter
 
 
     Public Sub New()
-        Me.configObject = New ansurCore.CTestSetupClass
+        Me.configObject = New ansurCore.CTestSetup
         Me.dataServiceObject = DataService.DataServiceObject
     End Sub
 

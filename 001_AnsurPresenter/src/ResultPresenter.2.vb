@@ -187,7 +187,7 @@ Partial Public Class ResultPresenter
                         ' An NA result records status "NA" with empty readings.
                         strStatus = "NA"
                     End If
-                    serviceRecordObject = New ansurCore.CServiceRecordClass
+                    serviceRecordObject = New ansurCore.CServiceRecord
                     serviceRecordObject.Initialize(elementFilter, strStatus, strSRReading)
                 End If
             End If

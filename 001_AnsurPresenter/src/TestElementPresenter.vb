@@ -443,7 +443,7 @@ Partial Public Class TestElementPresenter
             ' saved step. The node list must hold at least one child, or item(0) fails before any
             ' branch is chosen.
             If ixeIn.childNodes.item(0).nodeName = "VtmDataDownload" Then
-                testSetUpObj = New ansurCore.CTestSetupClass()
+                testSetUpObj = New ansurCore.CTestSetup()
                 ' The standards collection is 1-based, so the loop runs from 1 to Count. An empty
                 ' collection copies nothing.
                 For iCount = 1 To ansurTestElementObject.Limits.Standards.Count
@@ -464,7 +464,7 @@ Partial Public Class TestElementPresenter
                 ansurTestElementObject.Result.Load(CType(ixeIn.ownerDocument.documentElement.childNodes.item(3).childNodes.item(1).childNodes.item(0), AnsurTypeLib.IXmlElement), iprLog)
             Else
                 If ixeIn.tagName = "ResultItem" Then
-                    testSetUpObj = New ansurCore.CTestSetupClass()
+                    testSetUpObj = New ansurCore.CTestSetup()
                     ' Item(1) takes the first standard, so a ResultItem element needs at least one
                     ' standard. Its name becomes the toolbar's previously checked standard.
                     If Not ansurTestElementObject.Limits.Standards.item(1).CompleteName Is Nothing Then

@@ -266,7 +266,7 @@ Partial Public Class TestGuideScreen
     ''' <param name="ITestSetUp">TestSetup Object</param>
     Public Sub initialize(ByVal iteOwner As Object, ByVal ITestSetUp As ITestSetup, ByVal testcount As Integer) Implements ITestGuideView.initialize
         Try
-            Dim clsglobalsObj As New GAnsurCoreUtilsClass
+            Dim clsglobalsObj As New GAnsurCoreUtils
             ' Set on every initialize, so each step starts with the reminder visible.
             VTMobileZeroingMode.isReminderVisible = True
             commonClassObject = New PlugInConstants

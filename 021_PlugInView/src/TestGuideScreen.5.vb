@@ -19,7 +19,7 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
     ''' Used for reading properties file
     ''' </summary>
     ''' <remarks>Added for MultiLanguage Changes</remarks>
-    Private gAnsurCoreUtilsObj As New ansurCore.GAnsurCoreUtilsClass
+    Private gAnsurCoreUtilsObj As New ansurCore.GAnsurCoreUtils
     Private rectObj As RECTP = New RECTP()
     Private ConfigDataObj As Object = New Object()
 

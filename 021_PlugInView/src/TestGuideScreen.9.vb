@@ -425,7 +425,7 @@ Partial Public Class TestGuideScreen
 
                         ' The caption is rebuilt from ITestElementobj each time the form returns
                         ' to windowed mode.
-                        Dim oGAnsurCoreUtils As New ansurCore.GAnsurCoreUtilsClass
+                        Dim oGAnsurCoreUtils As New ansurCore.GAnsurCoreUtils
                         Me.Text = oGAnsurCoreUtils.CreateTestGuideCaption(Me.ITestElementobj)
                         oGAnsurCoreUtils = Nothing
 
