@@ -6,7 +6,7 @@ namespace AxTListProLibCtl
     using System.Windows.Forms;
     
     
-    public partial class AxTList : System.Windows.Forms.AxHost
+    public partial class AxTList : AxHostStandIn.AxHostBase
     {
         public event AxTListProLibCtl._DTList7Events_OLEStartDragEventHandler OLEStartDrag;
         

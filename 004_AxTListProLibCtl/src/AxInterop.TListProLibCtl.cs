@@ -6,7 +6,7 @@ namespace AxTListProLibCtl {
     using System.Windows.Forms;
     
     
-    public partial class AxTList : AxHost {
+    public partial class AxTList : AxHostStandIn.AxHostBase {
         /// <summary>
         /// Exposes the control's mark picture as a managed Image. The getter and setter convert
         /// through the AxHost picture helpers, so what goes across COM is an IPicture cast to

@@ -10,7 +10,7 @@ namespace AxTListProLibCtl
     using System.Windows.Forms;
     using TListProLibCtl;
 
-    public partial class AxTList : AxHost
+    public partial class AxTList : AxHostStandIn.AxHostBase
     {
         /// <summary>
         /// Hidden means the designer never writes this value into generated initialization code. A
@@ -206,7 +206,7 @@ namespace AxTListProLibCtl
                 }
                 // AxHost.GetPictureFromIPicture turns the OLE picture into a System.Drawing.Image,
                 // so callers never handle stdole types directly.
-                return ((System.Drawing.Image)(AxHost.GetPictureFromIPicture(ocx.PicturePalette)));
+                return ((System.Drawing.Image)(GetPictureFromIPicture(ocx.PicturePalette)));
             }
             set
             {
@@ -217,7 +217,7 @@ namespace AxTListProLibCtl
                 // The setter converts the other way with GetIPictureFromPicture. The cast to
                 // stdole.StdPicture must match the declared type of the COM property, or the
                 // assignment throws InvalidCastException.
-                ocx.PicturePalette = ((stdole.StdPicture)(AxHost.GetIPictureFromPicture(value)));
+                ocx.PicturePalette = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
             }
         }
         
@@ -238,7 +238,7 @@ namespace AxTListProLibCtl
                 }
                 // AxHost.GetColorFromOleColor maps the unsigned OLE_COLOR into a Color.
                 // System-color values come back as system colors rather than fixed RGB values.
-                return AxHost.GetColorFromOleColor(ocx.TransparentBitmapColor);
+                return GetColorFromOleColor(ocx.TransparentBitmapColor);
             }
             set
             {
@@ -248,7 +248,7 @@ namespace AxTListProLibCtl
                 }
                 // GetOleColorFromColor packs the Color back into OLE_COLOR form. Any alpha in the
                 // Color has no place in that value and is dropped.
-                ocx.TransparentBitmapColor = AxHost.GetOleColorFromColor(value);
+                ocx.TransparentBitmapColor = GetOleColorFromColor(value);
             }
         }
         
@@ -523,7 +523,7 @@ namespace AxTListProLibCtl
                 }
                 // The conversion matches TransparentBitmapColor, including system colors and the
                 // dropped alpha.
-                return AxHost.GetColorFromOleColor(ocx.TreeLinesHighlightColor);
+                return GetColorFromOleColor(ocx.TreeLinesHighlightColor);
             }
             set
             {
@@ -532,7 +532,7 @@ namespace AxTListProLibCtl
                     throw new AxHost.InvalidActiveXStateException("TreeLinesHighlightColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 // Color is converted to OLE_COLOR on every set.
-                ocx.TreeLinesHighlightColor = AxHost.GetOleColorFromColor(value);
+                ocx.TreeLinesHighlightColor = GetOleColorFromColor(value);
             }
         }
         
@@ -548,7 +548,7 @@ namespace AxTListProLibCtl
                     throw new AxHost.InvalidActiveXStateException("TreeLinesShadowColor", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // This uses the same OLE_COLOR conversion as TreeLinesHighlightColor.
-                return AxHost.GetColorFromOleColor(ocx.TreeLinesShadowColor);
+                return GetColorFromOleColor(ocx.TreeLinesShadowColor);
             }
             set
             {
@@ -557,7 +557,7 @@ namespace AxTListProLibCtl
                     throw new AxHost.InvalidActiveXStateException("TreeLinesShadowColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 // Color is converted to OLE_COLOR on every set.
-                ocx.TreeLinesShadowColor = AxHost.GetOleColorFromColor(value);
+                ocx.TreeLinesShadowColor = GetOleColorFromColor(value);
             }
         }
         
@@ -786,7 +786,7 @@ namespace AxTListProLibCtl
                 // concurrent add and remove calls run one at a time. That keeps the
                 // read-combine-write of the delegate field from losing a subscriber. Any other
                 // code that locks on this instance shares the same lock.
-                this.a = ((_DTList7Events_PreparePageEventHandler)(System.Delegate.Combine(this.a, value)));
+                this.preparePageEventHandler = ((_DTList7Events_PreparePageEventHandler)(System.Delegate.Combine(this.preparePageEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
@@ -795,7 +795,7 @@ namespace AxTListProLibCtl
                 // stays subscribed once. Removing a handler that was never added, or removing
                 // null, changes nothing and does not throw. When the last handler is removed the
                 // field goes back to null.
-                this.a = ((_DTList7Events_PreparePageEventHandler)(System.Delegate.Remove(this.a, value)));
+                this.preparePageEventHandler = ((_DTList7Events_PreparePageEventHandler)(System.Delegate.Remove(this.preparePageEventHandler, value)));
             }
         }
         
@@ -806,13 +806,13 @@ namespace AxTListProLibCtl
             {
                 // This uses the same Synchronized combine pattern as PreparePage. Duplicate and
                 // null handling is the same.
-                this.b = ((_DTList7Events_AutoDragRequestEventHandler)(System.Delegate.Combine(this.b, value)));
+                this.autoDragRequestEventHandler = ((_DTList7Events_AutoDragRequestEventHandler)(System.Delegate.Combine(this.autoDragRequestEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
                 // Removing the last handler leaves the field null, as in PreparePage.
-                this.b = ((_DTList7Events_AutoDragRequestEventHandler)(System.Delegate.Remove(this.b, value)));
+                this.autoDragRequestEventHandler = ((_DTList7Events_AutoDragRequestEventHandler)(System.Delegate.Remove(this.autoDragRequestEventHandler, value)));
             }
         }
         
@@ -823,12 +823,12 @@ namespace AxTListProLibCtl
             {
                 // This uses the same Synchronized combine and remove pattern. Handlers are kept in
                 // subscription order.
-                this.c = ((_DTList7Events_AutoDragCompleteEventHandler)(System.Delegate.Combine(this.c, value)));
+                this.autoDragCompleteEventHandler = ((_DTList7Events_AutoDragCompleteEventHandler)(System.Delegate.Combine(this.autoDragCompleteEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.c = ((_DTList7Events_AutoDragCompleteEventHandler)(System.Delegate.Remove(this.c, value)));
+                this.autoDragCompleteEventHandler = ((_DTList7Events_AutoDragCompleteEventHandler)(System.Delegate.Remove(this.autoDragCompleteEventHandler, value)));
             }
         }
         
@@ -839,12 +839,12 @@ namespace AxTListProLibCtl
             {
                 // This uses the same Synchronized combine pattern. Each event writes only its own
                 // delegate field, so subscribing here does not touch the other events.
-                this.d = ((_DTList7Events_TitlesResizeEventHandler)(System.Delegate.Combine(this.d, value)));
+                this.titlesResizeEventHandler = ((_DTList7Events_TitlesResizeEventHandler)(System.Delegate.Combine(this.titlesResizeEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.d = ((_DTList7Events_TitlesResizeEventHandler)(System.Delegate.Remove(this.d, value)));
+                this.titlesResizeEventHandler = ((_DTList7Events_TitlesResizeEventHandler)(System.Delegate.Remove(this.titlesResizeEventHandler, value)));
             }
         }
         
@@ -858,12 +858,12 @@ namespace AxTListProLibCtl
             add
             {
                 // This uses the same Synchronized combine pattern as the other events.
-                this.f = ((_DTList7Events_MouseWheelEventHandler)(System.Delegate.Combine(this.f, value)));
+                this.mouseWheelEventHandler = ((_DTList7Events_MouseWheelEventHandler)(System.Delegate.Combine(this.mouseWheelEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.f = ((_DTList7Events_MouseWheelEventHandler)(System.Delegate.Remove(this.f, value)));
+                this.mouseWheelEventHandler = ((_DTList7Events_MouseWheelEventHandler)(System.Delegate.Remove(this.mouseWheelEventHandler, value)));
             }
         }
         
@@ -874,12 +874,12 @@ namespace AxTListProLibCtl
             {
                 // This uses the same Synchronized combine pattern. The add and remove accessors
                 // must keep writing the same field, or a removed handler would still fire.
-                this.g = ((_DTList7Events_GridCellRequestEditingEventHandler)(System.Delegate.Combine(this.g, value)));
+                this.gridCellRequestEditingEventHandler = ((_DTList7Events_GridCellRequestEditingEventHandler)(System.Delegate.Combine(this.gridCellRequestEditingEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.g = ((_DTList7Events_GridCellRequestEditingEventHandler)(System.Delegate.Remove(this.g, value)));
+                this.gridCellRequestEditingEventHandler = ((_DTList7Events_GridCellRequestEditingEventHandler)(System.Delegate.Remove(this.gridCellRequestEditingEventHandler, value)));
             }
         }
         
@@ -889,12 +889,12 @@ namespace AxTListProLibCtl
             add
             {
                 // This uses the same Synchronized combine pattern as GridCellRequestEditing.
-                this.h = ((_DTList7Events_GridCellAfterEditingEventHandler)(System.Delegate.Combine(this.h, value)));
+                this.gridCellAfterEditingEventHandler = ((_DTList7Events_GridCellAfterEditingEventHandler)(System.Delegate.Combine(this.gridCellAfterEditingEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.h = ((_DTList7Events_GridCellAfterEditingEventHandler)(System.Delegate.Remove(this.h, value)));
+                this.gridCellAfterEditingEventHandler = ((_DTList7Events_GridCellAfterEditingEventHandler)(System.Delegate.Remove(this.gridCellAfterEditingEventHandler, value)));
             }
         }
         
@@ -905,12 +905,12 @@ namespace AxTListProLibCtl
             {
                 // This uses the same Synchronized combine pattern. The key-down, key-press and
                 // key-up events each keep a separate delegate field.
-                this.i = ((_DTList7Events_GridCellEditingKeyDownEventHandler)(System.Delegate.Combine(this.i, value)));
+                this.gridCellEditingKeyDownEventHandler = ((_DTList7Events_GridCellEditingKeyDownEventHandler)(System.Delegate.Combine(this.gridCellEditingKeyDownEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.i = ((_DTList7Events_GridCellEditingKeyDownEventHandler)(System.Delegate.Remove(this.i, value)));
+                this.gridCellEditingKeyDownEventHandler = ((_DTList7Events_GridCellEditingKeyDownEventHandler)(System.Delegate.Remove(this.gridCellEditingKeyDownEventHandler, value)));
             }
         }
         
@@ -920,12 +920,12 @@ namespace AxTListProLibCtl
             add
             {
                 // This uses the same Synchronized combine pattern as GridCellEditingKeyDown.
-                this.j = ((_DTList7Events_GridCellEditingKeyPressEventHandler)(System.Delegate.Combine(this.j, value)));
+                this.gridCellEditingKeyPressEventHandler = ((_DTList7Events_GridCellEditingKeyPressEventHandler)(System.Delegate.Combine(this.gridCellEditingKeyPressEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.j = ((_DTList7Events_GridCellEditingKeyPressEventHandler)(System.Delegate.Remove(this.j, value)));
+                this.gridCellEditingKeyPressEventHandler = ((_DTList7Events_GridCellEditingKeyPressEventHandler)(System.Delegate.Remove(this.gridCellEditingKeyPressEventHandler, value)));
             }
         }
         
@@ -935,12 +935,12 @@ namespace AxTListProLibCtl
             add
             {
                 // This uses the same Synchronized combine pattern as GridCellEditingKeyDown.
-                this.k = ((_DTList7Events_GridCellEditingKeyUpEventHandler)(System.Delegate.Combine(this.k, value)));
+                this.gridCellEditingKeyUpEventHandler = ((_DTList7Events_GridCellEditingKeyUpEventHandler)(System.Delegate.Combine(this.gridCellEditingKeyUpEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.k = ((_DTList7Events_GridCellEditingKeyUpEventHandler)(System.Delegate.Remove(this.k, value)));
+                this.gridCellEditingKeyUpEventHandler = ((_DTList7Events_GridCellEditingKeyUpEventHandler)(System.Delegate.Remove(this.gridCellEditingKeyUpEventHandler, value)));
             }
         }
         
@@ -951,12 +951,12 @@ namespace AxTListProLibCtl
             {
                 // This uses the same Synchronized combine pattern. The grid-cell and item
                 // editing-change events are subscribed separately.
-                this.l = ((_DTList7Events_GridCellEditingChangeEventHandler)(System.Delegate.Combine(this.l, value)));
+                this.gridCellEditingChangeEventHandler = ((_DTList7Events_GridCellEditingChangeEventHandler)(System.Delegate.Combine(this.gridCellEditingChangeEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.l = ((_DTList7Events_GridCellEditingChangeEventHandler)(System.Delegate.Remove(this.l, value)));
+                this.gridCellEditingChangeEventHandler = ((_DTList7Events_GridCellEditingChangeEventHandler)(System.Delegate.Remove(this.gridCellEditingChangeEventHandler, value)));
             }
         }
         
@@ -966,12 +966,12 @@ namespace AxTListProLibCtl
             add
             {
                 // This uses the same Synchronized combine pattern as GridCellEditingChange.
-                this.m = ((_DTList7Events_ItemEditingChangeEventHandler)(System.Delegate.Combine(this.m, value)));
+                this.itemEditingChangeEventHandler = ((_DTList7Events_ItemEditingChangeEventHandler)(System.Delegate.Combine(this.itemEditingChangeEventHandler, value)));
             }
             [MethodImpl(MethodImplOptions.Synchronized)]
             remove
             {
-                this.m = ((_DTList7Events_ItemEditingChangeEventHandler)(System.Delegate.Remove(this.m, value)));
+                this.itemEditingChangeEventHandler = ((_DTList7Events_ItemEditingChangeEventHandler)(System.Delegate.Remove(this.itemEditingChangeEventHandler, value)));
             }
         }
     }

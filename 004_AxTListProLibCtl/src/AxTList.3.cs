@@ -1,7 +1,7 @@
 namespace AxTListProLibCtl {
     
     
-    public partial class AxTList : System.Windows.Forms.AxHost {
+    public partial class AxTList : AxHostStandIn.AxHostBase {
 
         /// <summary>
         /// Both bounds are passed as object so the component can accept whatever variant types it
@@ -45,7 +45,7 @@ namespace AxTListProLibCtl {
             stdole.StdPicture retVal = ocx.get_PictureList(index);
             // The component returns a COM picture, which is converted here to a
             // System.Drawing.Image for .NET callers.
-            return System.Windows.Forms.AxHost.GetPictureFromIPicture(retVal);
+            return GetPictureFromIPicture(retVal);
         }
         
         public virtual void set_PictureList(short index, System.Drawing.Image param0) {
@@ -54,7 +54,7 @@ namespace AxTListProLibCtl {
             }
             // The .NET image is turned into a COM picture and cast to StdPicture, the type the
             // component's setter expects.
-            stdole.StdPicture param0_cast = ((stdole.StdPicture)(System.Windows.Forms.AxHost.GetIPictureFromPicture(param0)));
+            stdole.StdPicture param0_cast = ((stdole.StdPicture)(GetIPictureFromPicture(param0)));
             this.ocx.set_PictureList(index, param0_cast);
         }
         
@@ -280,7 +280,7 @@ namespace AxTListProLibCtl {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LoadPicture", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             stdole.StdPicture retVal = ocx.LoadPicture(lpszFileName);
-            return System.Windows.Forms.AxHost.GetPictureFromIPicture(retVal);
+            return GetPictureFromIPicture(retVal);
         }
         
         public virtual short get_Shift(int index) {

@@ -4,7 +4,7 @@ using System.Windows.Forms;
 
 namespace AxTListProLibCtl
 {
-	public partial class AxTList : AxHost
+	public partial class AxTList : AxHostStandIn.AxHostBase
 	{
 		/// <summary>
 		/// Every member in this class follows the same pattern. When ocx is null it throws
@@ -519,7 +519,7 @@ namespace AxTListProLibCtl
 			// value of any other COM type throws InvalidCastException here before conversion.
 			// AxHost.GetPictureFromIPicture then turns it into a System.Drawing.Image.
 			stdole.StdPicture _ret_val = (stdole.StdPicture)ocx.get_Image(index);
-			return AxHost.GetPictureFromIPicture(_ret_val);
+			return GetPictureFromIPicture(_ret_val);
 		}
 		
 		public virtual void set_Image(int index, Image param0)
@@ -529,7 +529,7 @@ namespace AxTListProLibCtl
 			// The Image is converted with AxHost.GetIPictureFromPicture and cast to StdPicture
 			// before it crosses to the control. The other picture setters below repeat these two
 			// steps.
-			stdole.StdPicture param0_cast = (stdole.StdPicture)AxHost.GetIPictureFromPicture(param0);
+			stdole.StdPicture param0_cast = (stdole.StdPicture)GetIPictureFromPicture(param0);
 			ocx.set_Image(index, param0_cast);
 		}
 		
@@ -538,14 +538,14 @@ namespace AxTListProLibCtl
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_InvImage", AxHost.ActiveXInvokeKind.MethodInvoke);
 			stdole.StdPicture _ret_val = (stdole.StdPicture)ocx.get_InvImage(index);
-			return AxHost.GetPictureFromIPicture(_ret_val);
+			return GetPictureFromIPicture(_ret_val);
 		}
 		
 		public virtual void set_InvImage(int index, Image param0)
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("set_InvImage", AxHost.ActiveXInvokeKind.MethodInvoke);
-			stdole.StdPicture param0_cast = (stdole.StdPicture)AxHost.GetIPictureFromPicture(param0);
+			stdole.StdPicture param0_cast = (stdole.StdPicture)GetIPictureFromPicture(param0);
 			ocx.set_InvImage(index, param0_cast);
 		}
 		
@@ -554,14 +554,14 @@ namespace AxTListProLibCtl
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemPicValue", AxHost.ActiveXInvokeKind.MethodInvoke);
 			stdole.StdPicture _ret_val = (stdole.StdPicture)ocx.get_ItemPicValue(index);
-			return AxHost.GetPictureFromIPicture(_ret_val);
+			return GetPictureFromIPicture(_ret_val);
 		}
 		
 		public virtual void set_ItemPicValue(int index, Image param0)
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("set_ItemPicValue", AxHost.ActiveXInvokeKind.MethodInvoke);
-			stdole.StdPicture param0_cast = (stdole.StdPicture)AxHost.GetIPictureFromPicture(param0);
+			stdole.StdPicture param0_cast = (stdole.StdPicture)GetIPictureFromPicture(param0);
 			ocx.set_ItemPicValue(index, param0_cast);
 		}
 		
@@ -570,14 +570,14 @@ namespace AxTListProLibCtl
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_MarkPicture", AxHost.ActiveXInvokeKind.MethodInvoke);
 			stdole.StdPicture _ret_val = (stdole.StdPicture)ocx.get_MarkPicture(index);
-			return AxHost.GetPictureFromIPicture(_ret_val);
+			return GetPictureFromIPicture(_ret_val);
 		}
 		
 		public virtual void set_MarkPicture(int index, Image param0)
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("set_MarkPicture", AxHost.ActiveXInvokeKind.MethodInvoke);
-			stdole.StdPicture param0_cast = (stdole.StdPicture)AxHost.GetIPictureFromPicture(param0);
+			stdole.StdPicture param0_cast = (stdole.StdPicture)GetIPictureFromPicture(param0);
 			ocx.set_MarkPicture(index, param0_cast);
 		}
 		
@@ -637,14 +637,14 @@ namespace AxTListProLibCtl
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("AddItem", AxHost.ActiveXInvokeKind.MethodInvoke);
 			// Callers who omit the index reach this overload. It calls AddItem through reflection
-			// on TListProLibCtl._DTList7 and passes System.Reflection.Missing.Value in the second
+			// on the control's object and passes System.Reflection.Missing.Value in the second
 			// slot, which COM interop treats as an omitted optional argument. The two-element
 			// array must match the two declared parameters, or Invoke throws a parameter count
 			// mismatch.
 			object[] _temp0 = new object[2];
 			_temp0[0] = itemText;
 			_temp0[1] = System.Reflection.Missing.Value;
-			Type _temp1 = typeof(TListProLibCtl._DTList7);
+			Type _temp1 = ocx.GetType();
 			System.Reflection.MethodInfo _temp2_1 = _temp1.GetMethod("AddItem");
 			// Anything the control throws during Invoke comes back wrapped in a
 			// TargetInvocationException. The two-argument overload below lets it come through

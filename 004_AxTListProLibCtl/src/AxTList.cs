@@ -4,13 +4,14 @@ namespace AxTListProLibCtl {
     [System.ComponentModel.DefaultEvent("PictureClick")]
     [System.Windows.Forms.AxHost.ClsidAttribute("{a3fc1700-924c-11d5-8fe5-0004acd846ea}")]
     [System.ComponentModel.DesignTimeVisible(true)]
-    public partial class AxTList : System.Windows.Forms.AxHost {
+    public partial class AxTList : AxHostStandIn.AxHostBase {
         /// <summary>
-        /// Typed interface of the live control. While it is null, every property below throws
+        /// The live control's object, bound late (dynamic): members are looked up on it when they
+        /// are called. While it is null, every property below throws
         /// InvalidActiveXStateException instead of forwarding, so callers must wait until the
         /// control has been created before reading or writing any option.
         /// </summary>
-        private TListProLibCtl._DTList7 ocx;
+        private dynamic ocx;
         
         /// <summary>
         /// Holds the multicaster that relays control events; it is kept apart from the cookie below
@@ -22,7 +23,7 @@ namespace AxTListProLibCtl {
         /// Connection point cookie for the event sink. Releasing it ends event delivery from the
         /// control, so it must outlive every handler that is expected to fire.
         /// </summary>
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+        private ConnectionPointCookie cookie;
         
         /// <summary>
         /// Each field from here holds the handlers subscribed to one control event. A null field
@@ -52,109 +53,6 @@ namespace AxTListProLibCtl {
         
         private _DTList7Events_ItemEditingChangeEventHandler itemEditingChangeEventHandler;
         
-        private _DTList7Events_OLEStartDragEventHandler oleStartDragEventHandler;
-        
-        private _DTList7Events_OLECompleteDragEventHandler oleCompleteDragEventHandler;
-        
-        private _DTList7Events_OLEGiveFeedbackEventHandler oleGiveFeedbackEventHandler;
-        
-        private _DTList7Events_OLESetDataEventHandler oleSetDataEventHandler;
-        
-        private _DTList7Events_ItemActivateEventHandler itemActivateEventHandler;
-        
-        private _DTList7Events_ItemDeactivateEventHandler itemDeactivateEventHandler;
-        
-        private _DTList7Events_GridCellActivateEventHandler gridCellActivateEventHandler;
-        
-        private _DTList7Events_GridCellDeactivateEventHandler gridCellDeactivateEventHandler;
-        
-        private _DTList7Events_GridRowActivateEventHandler gridRowActivateEventHandler;
-        
-        private _DTList7Events_GridRowDeactivateEventHandler gridRowDeactivateEventHandler;
-        
-        private _DTList7Events_DragOverExEventHandler dragOverExEventHandler;
-        
-        private _DTList7Events_DragDropExEventHandler dragDropExEventHandler;
-        
-        private _DTList7Events_GridColumnTitleClickEventHandler gridColumnTitleClickEventHandler;
-        
-        private _DTList7Events_GridRowTitleClickEventHandler gridRowTitleClickEventHandler;
-        
-        private _DTList7Events_GridCornerTitleClickEventHandler gridCornerTitleClickEventHandler;
-        
-        private _DTList7Events_MouseDownEventHandler mouseDownEventHandler;
-        
-        private _DTList7Events_MouseMoveEventHandler mouseMoveEventHandler;
-        
-        private _DTList7Events_MouseUpEventHandler mouseUpEventHandler;
-        
-        private _DTList7Events_KeyDownEventHandler keyDownEventHandler;
-        
-        private _DTList7Events_KeyPressEventHandler keyPressEventHandler;
-        
-        private _DTList7Events_KeyUpEventHandler keyUpEventHandler;
-        
-        /// <summary>
-        /// These four share the plain System.EventHandler type, so they carry no event data beyond
-        /// sender and EventArgs. Their names do not say which event each one serves, so match them
-        /// by use, not by number.
-        /// </summary>
-        private System.EventHandler simpleEventHandler1;
-        
-        private System.EventHandler simpleEventHandler2;
-        
-        private System.EventHandler simpleEventHandler3;
-        
-        private System.EventHandler simpleEventHandler4;
-        
-        /// <summary>
-        /// The scroll handlers below are typed for the control's own scroll events, kept apart from
-        /// the plain handler slots above.
-        /// </summary>
-        private _DTList7Events_HScrollEventHandler hScrollEventHandler;
-        
-        private _DTList7Events_VScrollEventHandler vScrollEventHandler;
-        
-        private _DTList7Events_AfterEditingEventHandler afterEditingEventHandler;
-        
-        private _DTList7Events_EditingKeyDownEventHandler editingKeyDownEventHandler;
-        
-        private _DTList7Events_EditingKeyPressEventHandler editingKeyPressEventHandler;
-        
-        private _DTList7Events_EditingKeyUpEventHandler editingKeyUpEventHandler;
-        
-        private _DTList7Events_CollapseEventHandler collapseEventHandler;
-        
-        private _DTList7Events_ExpandEventHandler expandEventHandler;
-        
-        private _DTList7Events_MarkClickEventHandler markClickEventHandler;
-        
-        private _DTList7Events_MarkDblClickEventHandler markDblClickEventHandler;
-        
-        private _DTList7Events_PlusMinusClickEventHandler plusMinusClickEventHandler;
-        
-        private _DTList7Events_PlusMinusDblClickEventHandler plusMinusDblClickEventHandler;
-        
-        private _DTList7Events_RequestEditingEventHandler requestEditingEventHandler;
-        
-        private _DTList7Events_GridCellClickEventHandler gridCellClickEventHandler;
-        
-        private _DTList7Events_ItemClickEventHandler itemClickEventHandler;
-        
-        private _DTList7Events_ItemQueryDataEventHandler itemQueryDataEventHandler;
-        
-        private _DTList7Events_OLEDragDropEventHandler oleDragDropEventHandler;
-        
-        private _DTList7Events_OLEDragOverEventHandler oleDragOverEventHandler;
-        
-        private _DTList7Events_GridCellDblClickEventHandler gridCellDblClickEventHandler;
-        
-        private _DTList7Events_ItemDblClickEventHandler itemDblClickEventHandler;
-        
-        private _DTList7Events_BeginPageEventHandler beginPageEventHandler;
-        
-        private _DTList7Events_EndPageEventHandler endPageEventHandler;
-        
         /// <summary>
         /// The GUID string here must match the ClsidAttribute on the class. The base class creates
         /// the control from it, and until that happens the ocx field stays unusable for property
@@ -164,7 +62,7 @@ namespace AxTListProLibCtl {
                 base("a3fc1700-924c-11d5-8fe5-0004acd846ea") {
             // Registers AboutBox as the handler AxHost invokes when an about box is requested for
             // this control.
-            this.SetAboutBoxDelegate(new System.Windows.Forms.AxHost.AboutBoxDelegate(this.AboutBox));
+            this.SetAboutBoxDelegate(new AboutBoxDelegate(this.AboutBox));
         }
         
         /// <summary>
@@ -309,7 +207,7 @@ namespace AxTListProLibCtl {
                 // OLE colours keep red in the low byte (0x00BBGGRR), so a stored value of
                 // 0x000000FF comes back as Color.Red. The conversion also takes the alpha channel
                 // to fully opaque.
-                return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.ForeColor);
+                return GetColorFromOleColor(this.ocx.ForeColor);
             }
             set {
                 if ((this.ocx == null)) {
@@ -318,7 +216,7 @@ namespace AxTListProLibCtl {
                 // Converts to OLE order before the write. Color.Red becomes 0x000000FF and
                 // Color.Blue becomes 0x00FF0000. Any alpha in the value is dropped, because OLE
                 // colours have no alpha.
-                this.ocx.ForeColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+                this.ocx.ForeColor = GetOleColorFromColor(value);
             }
         }
         
@@ -455,7 +353,7 @@ namespace AxTListProLibCtl {
                 }
                 // Each read builds an Image from the control's IPicture. Call it once and keep the
                 // result rather than reading it repeatedly in a loop.
-                return ((System.Drawing.Image)(System.Windows.Forms.AxHost.GetPictureFromIPicture(this.ocx.PictureRoot)));
+                return ((System.Drawing.Image)(GetPictureFromIPicture(this.ocx.PictureRoot)));
             }
             set {
                 if ((this.ocx == null)) {
@@ -464,7 +362,7 @@ namespace AxTListProLibCtl {
                 // The Image is converted to an IPicture and cast to StdPicture before it is handed
                 // to the control. The cast throws if the conversion yields some other IPicture
                 // type.
-                this.ocx.PictureRoot = ((stdole.StdPicture)(System.Windows.Forms.AxHost.GetIPictureFromPicture(value)));
+                this.ocx.PictureRoot = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
             }
         }
         
@@ -477,7 +375,7 @@ namespace AxTListProLibCtl {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PictureOpen", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // Converted on every read, the same way as PictureRoot.
-                return ((System.Drawing.Image)(System.Windows.Forms.AxHost.GetPictureFromIPicture(this.ocx.PictureOpen)));
+                return ((System.Drawing.Image)(GetPictureFromIPicture(this.ocx.PictureOpen)));
             }
             set {
                 if ((this.ocx == null)) {
@@ -485,7 +383,7 @@ namespace AxTListProLibCtl {
                 }
                 // Converted and cast to StdPicture, the same way as PictureRoot; the same cast
                 // rule applies.
-                this.ocx.PictureOpen = ((stdole.StdPicture)(System.Windows.Forms.AxHost.GetIPictureFromPicture(value)));
+                this.ocx.PictureOpen = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
             }
         }
         
@@ -516,7 +414,7 @@ namespace AxTListProLibCtl {
                 }
                 // Uses the same BGR-to-Color conversion as CtlForeColor, so 0x0000FF00 reads back
                 // as pure green.
-                return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.SelForeColor);
+                return GetColorFromOleColor(this.ocx.SelForeColor);
             }
             set {
                 if ((this.ocx == null)) {
@@ -524,7 +422,7 @@ namespace AxTListProLibCtl {
                 }
                 // Alpha is dropped on the way in, so a semi-transparent colour is stored as fully
                 // opaque.
-                this.ocx.SelForeColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+                this.ocx.SelForeColor = GetOleColorFromColor(value);
             }
         }
         
@@ -537,14 +435,14 @@ namespace AxTListProLibCtl {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SelBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // Uses the same OLE-to-Color conversion as CtlForeColor.
-                return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.SelBackColor);
+                return GetColorFromOleColor(this.ocx.SelBackColor);
             }
             set {
                 if ((this.ocx == null)) {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SelBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 // Alpha is dropped on the way in, as for SelForeColor.
-                this.ocx.SelBackColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+                this.ocx.SelBackColor = GetOleColorFromColor(value);
             }
         }
         
@@ -732,14 +630,14 @@ namespace AxTListProLibCtl {
                 if ((this.ocx == null)) {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PicturePlus", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return ((System.Drawing.Image)(System.Windows.Forms.AxHost.GetPictureFromIPicture(this.ocx.PicturePlus)));
+                return ((System.Drawing.Image)(GetPictureFromIPicture(this.ocx.PicturePlus)));
             }
             set {
                 if ((this.ocx == null)) {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PicturePlus", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
                 }
                 // Converted and cast to StdPicture, the same way as PictureRoot.
-                this.ocx.PicturePlus = ((stdole.StdPicture)(System.Windows.Forms.AxHost.GetIPictureFromPicture(value)));
+                this.ocx.PicturePlus = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
             }
         }
         
@@ -752,7 +650,7 @@ namespace AxTListProLibCtl {
                     throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PictureMinus", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // Converted on every read, the same way as PictureRoot.
-                return ((System.Drawing.Image)(System.Windows.Forms.AxHost.GetPictureFromIPicture(this.ocx.PictureMinus)));
+                return ((System.Drawing.Image)(GetPictureFromIPicture(this.ocx.PictureMinus)));
             }
             set {
                 if ((this.ocx == null)) {
@@ -760,7 +658,7 @@ namespace AxTListProLibCtl {
                 }
                 // Converted and cast to StdPicture, the same way as PictureRoot; keep PicturePlus
                 // and PictureMinus in step so expanded and collapsed nodes stay distinct.
-                this.ocx.PictureMinus = ((stdole.StdPicture)(System.Windows.Forms.AxHost.GetIPictureFromPicture(value)));
+                this.ocx.PictureMinus = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
             }
         }
     }

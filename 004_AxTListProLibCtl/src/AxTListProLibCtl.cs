@@ -1,7 +1,7 @@
 namespace AxTListProLibCtl {
     #pragma warning disable 1591
     
-    public partial class AxTList : System.Windows.Forms.AxHost {
+    public partial class AxTList : AxHostStandIn.AxHostBase {
         /// <summary>
         /// Throws InvalidActiveXStateException while no control is attached, as every pass-through
         /// here does. pRect goes by ref, so whatever the control writes into it reaches the
@@ -80,7 +80,7 @@ namespace AxTListProLibCtl {
                 this.eventMulticaster = new AxTListEventMulticaster(this);
                 // Any failure here is swallowed, so the form still loads but no notifications
                 // arrive, and cookie can stay null.
-                this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(TListProLibCtl._DTList7Events));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(TListProLibCtl._DTList7Events));
             }
             catch (System.Exception ) {
             }
@@ -102,7 +102,7 @@ namespace AxTListProLibCtl {
             // If the cast fails, the exception is swallowed and ocx stays null, so later
             // pass-through calls throw InvalidActiveXStateException.
             try {
-                this.ocx = ((TListProLibCtl._DTList7)(this.GetOcx()));
+                this.ocx = this.GetOcx();
             }
             catch (System.Exception ) {
             }
@@ -113,8 +113,8 @@ namespace AxTListProLibCtl {
         /// dropped, and otherwise the handlers get the same data object the caller passed in.
         /// </summary>
         internal void RaiseOnPreparePage(object sender, _DTList7Events_PreparePageEvent e) {
-            if ((this.OnPreparePageEvent != null)) {
-                this.OnPreparePageEvent(sender, e);
+            if ((this.preparePageEventHandler != null)) {
+                this.preparePageEventHandler(sender, e);
             }
         }
         
@@ -123,8 +123,8 @@ namespace AxTListProLibCtl {
         /// them back depends on the code that raised the event.
         /// </summary>
         internal void RaiseOnAutoDragRequest(object sender, _DTList7Events_AutoDragRequestEvent e) {
-            if ((this.OnAutoDragRequestEvent != null)) {
-                this.OnAutoDragRequestEvent(sender, e);
+            if ((this.autoDragRequestEventHandler != null)) {
+                this.autoDragRequestEventHandler(sender, e);
             }
         }
         
@@ -132,122 +132,122 @@ namespace AxTListProLibCtl {
         /// Same null check as the others; a drag completion with no subscriber is simply lost.
         /// </summary>
         internal void RaiseOnAutoDragComplete(object sender, _DTList7Events_AutoDragCompleteEvent e) {
-            if ((this.OnAutoDragCompleteEvent != null)) {
-                this.OnAutoDragCompleteEvent(sender, e);
+            if ((this.autoDragCompleteEventHandler != null)) {
+                this.autoDragCompleteEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnTitlesResize(object sender, _DTList7Events_TitlesResizeEvent e) {
-            if ((this.OnTitlesResizeEvent != null)) {
-                this.OnTitlesResizeEvent(sender, e);
+            if ((this.titlesResizeEventHandler != null)) {
+                this.titlesResizeEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnMouseWheelEvent(object sender, _DTList7Events_MouseWheelEvent e) {
-            if ((this.OnMouseWheelEvent != null)) {
-                this.OnMouseWheelEvent(sender, e);
+            if ((this.mouseWheelEventHandler != null)) {
+                this.mouseWheelEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnGridCellRequestEditing(object sender, _DTList7Events_GridCellRequestEditingEvent e) {
-            if ((this.OnGridCellRequestEditingEvent != null)) {
-                this.OnGridCellRequestEditingEvent(sender, e);
+            if ((this.gridCellRequestEditingEventHandler != null)) {
+                this.gridCellRequestEditingEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnGridCellAfterEditing(object sender, _DTList7Events_GridCellAfterEditingEvent e) {
-            if ((this.OnGridCellAfterEditingEvent != null)) {
-                this.OnGridCellAfterEditingEvent(sender, e);
+            if ((this.gridCellAfterEditingEventHandler != null)) {
+                this.gridCellAfterEditingEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnGridCellEditingKeyDown(object sender, _DTList7Events_GridCellEditingKeyDownEvent e) {
-            if ((this.OnGridCellEditingKeyDownEvent != null)) {
-                this.OnGridCellEditingKeyDownEvent(sender, e);
+            if ((this.gridCellEditingKeyDownEventHandler != null)) {
+                this.gridCellEditingKeyDownEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnGridCellEditingKeyPress(object sender, _DTList7Events_GridCellEditingKeyPressEvent e) {
-            if ((this.OnGridCellEditingKeyPressEvent != null)) {
-                this.OnGridCellEditingKeyPressEvent(sender, e);
+            if ((this.gridCellEditingKeyPressEventHandler != null)) {
+                this.gridCellEditingKeyPressEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnGridCellEditingKeyUp(object sender, _DTList7Events_GridCellEditingKeyUpEvent e) {
-            if ((this.OnGridCellEditingKeyUpEvent != null)) {
-                this.OnGridCellEditingKeyUpEvent(sender, e);
+            if ((this.gridCellEditingKeyUpEventHandler != null)) {
+                this.gridCellEditingKeyUpEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnGridCellEditingChange(object sender, _DTList7Events_GridCellEditingChangeEvent e) {
-            if ((this.OnGridCellEditingChangeEvent != null)) {
-                this.OnGridCellEditingChangeEvent(sender, e);
+            if ((this.gridCellEditingChangeEventHandler != null)) {
+                this.gridCellEditingChangeEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnItemEditingChange(object sender, _DTList7Events_ItemEditingChangeEvent e) {
-            if ((this.OnItemEditingChangeEvent != null)) {
-                this.OnItemEditingChangeEvent(sender, e);
+            if ((this.itemEditingChangeEventHandler != null)) {
+                this.itemEditingChangeEventHandler(sender, e);
             }
         }
         
         internal void RaiseOnOLEStartDrag(object sender, _DTList7Events_OLEStartDragEvent e) {
-            if ((this.OnOLEStartDragEvent != null)) {
-                this.OnOLEStartDragEvent(sender, e);
+            if ((this.OLEStartDrag != null)) {
+                this.OLEStartDrag(sender, e);
             }
         }
         
         internal void RaiseOnOLECompleteDrag(object sender, _DTList7Events_OLECompleteDragEvent e) {
-            if ((this.OnOLECompleteDragEvent != null)) {
-                this.OnOLECompleteDragEvent(sender, e);
+            if ((this.OLECompleteDrag != null)) {
+                this.OLECompleteDrag(sender, e);
             }
         }
         
         internal void RaiseOnOLEGiveFeedback(object sender, _DTList7Events_OLEGiveFeedbackEvent e) {
-            if ((this.OnOLEGiveFeedbackEvent != null)) {
-                this.OnOLEGiveFeedbackEvent(sender, e);
+            if ((this.OLEGiveFeedback != null)) {
+                this.OLEGiveFeedback(sender, e);
             }
         }
         
         internal void RaiseOnOLESetData(object sender, _DTList7Events_OLESetDataEvent e) {
-            if ((this.OnOLESetDataEvent != null)) {
-                this.OnOLESetDataEvent(sender, e);
+            if ((this.OLESetData != null)) {
+                this.OLESetData(sender, e);
             }
         }
         
         internal void RaiseOnItemActivate(object sender, _DTList7Events_ItemActivateEvent e) {
-            if ((this.OnItemActivateEvent != null)) {
-                this.OnItemActivateEvent(sender, e);
+            if ((this.ItemActivate != null)) {
+                this.ItemActivate(sender, e);
             }
         }
         
         internal void RaiseOnItemDeactivate(object sender, _DTList7Events_ItemDeactivateEvent e) {
-            if ((this.OnItemDeactivateEvent != null)) {
-                this.OnItemDeactivateEvent(sender, e);
+            if ((this.ItemDeactivate != null)) {
+                this.ItemDeactivate(sender, e);
             }
         }
         
         internal void RaiseOnGridCellActivate(object sender, _DTList7Events_GridCellActivateEvent e) {
-            if ((this.OnGridCellActivateEvent != null)) {
-                this.OnGridCellActivateEvent(sender, e);
+            if ((this.GridCellActivate != null)) {
+                this.GridCellActivate(sender, e);
             }
         }
         
         internal void RaiseOnGridCellDeactivate(object sender, _DTList7Events_GridCellDeactivateEvent e) {
-            if ((this.OnGridCellDeactivateEvent != null)) {
-                this.OnGridCellDeactivateEvent(sender, e);
+            if ((this.GridCellDeactivate != null)) {
+                this.GridCellDeactivate(sender, e);
             }
         }
         
         internal void RaiseOnGridRowActivate(object sender, _DTList7Events_GridRowActivateEvent e) {
-            if ((this.OnGridRowActivateEvent != null)) {
-                this.OnGridRowActivateEvent(sender, e);
+            if ((this.GridRowActivate != null)) {
+                this.GridRowActivate(sender, e);
             }
         }
         
         internal void RaiseOnGridRowDeactivate(object sender, _DTList7Events_GridRowDeactivateEvent e) {
-            if ((this.OnGridRowDeactivateEvent != null)) {
-                this.OnGridRowDeactivateEvent(sender, e);
+            if ((this.GridRowDeactivate != null)) {
+                this.GridRowDeactivate(sender, e);
             }
         }
         
@@ -256,68 +256,68 @@ namespace AxTListProLibCtl {
         /// coordinates of the mouse events.
         /// </summary>
         internal void RaiseOnDragOverEx(object sender, _DTList7Events_DragOverExEvent e) {
-            if ((this.OnDragOverExEvent != null)) {
-                this.OnDragOverExEvent(sender, e);
+            if ((this.DragOverEx != null)) {
+                this.DragOverEx(sender, e);
             }
         }
         
         internal void RaiseOnDragDropEx(object sender, _DTList7Events_DragDropExEvent e) {
-            if ((this.OnDragDropExEvent != null)) {
-                this.OnDragDropExEvent(sender, e);
+            if ((this.DragDropEx != null)) {
+                this.DragDropEx(sender, e);
             }
         }
         
         internal void RaiseOnGridColumnTitleClick(object sender, _DTList7Events_GridColumnTitleClickEvent e) {
-            if ((this.OnGridColumnTitleClickEvent != null)) {
-                this.OnGridColumnTitleClickEvent(sender, e);
+            if ((this.GridColumnTitleClick != null)) {
+                this.GridColumnTitleClick(sender, e);
             }
         }
         
         internal void RaiseOnGridRowTitleClick(object sender, _DTList7Events_GridRowTitleClickEvent e) {
-            if ((this.OnGridRowTitleClickEvent != null)) {
-                this.OnGridRowTitleClickEvent(sender, e);
+            if ((this.GridRowTitleClick != null)) {
+                this.GridRowTitleClick(sender, e);
             }
         }
         
         internal void RaiseOnGridCornerTitleClick(object sender, _DTList7Events_GridCornerTitleClickEvent e) {
-            if ((this.OnGridCornerTitleClickEvent != null)) {
-                this.OnGridCornerTitleClickEvent(sender, e);
+            if ((this.GridCornerTitleClick != null)) {
+                this.GridCornerTitleClick(sender, e);
             }
         }
         
         internal void RaiseOnMouseDownEvent(object sender, _DTList7Events_MouseDownEvent e) {
-            if ((this.OnMouseDownEvent != null)) {
-                this.OnMouseDownEvent(sender, e);
+            if ((this.MouseDownEvent != null)) {
+                this.MouseDownEvent(sender, e);
             }
         }
         
         internal void RaiseOnMouseMoveEvent(object sender, _DTList7Events_MouseMoveEvent e) {
-            if ((this.OnMouseMoveEvent != null)) {
-                this.OnMouseMoveEvent(sender, e);
+            if ((this.MouseMoveEvent != null)) {
+                this.MouseMoveEvent(sender, e);
             }
         }
         
         internal void RaiseOnMouseUpEvent(object sender, _DTList7Events_MouseUpEvent e) {
-            if ((this.OnMouseUpEvent != null)) {
-                this.OnMouseUpEvent(sender, e);
+            if ((this.MouseUpEvent != null)) {
+                this.MouseUpEvent(sender, e);
             }
         }
         
         internal void RaiseOnKeyDownEvent(object sender, _DTList7Events_KeyDownEvent e) {
-            if ((this.OnKeyDownEvent != null)) {
-                this.OnKeyDownEvent(sender, e);
+            if ((this.KeyDownEvent != null)) {
+                this.KeyDownEvent(sender, e);
             }
         }
         
         internal void RaiseOnKeyPressEvent(object sender, _DTList7Events_KeyPressEvent e) {
-            if ((this.OnKeyPressEvent != null)) {
-                this.OnKeyPressEvent(sender, e);
+            if ((this.KeyPressEvent != null)) {
+                this.KeyPressEvent(sender, e);
             }
         }
         
         internal void RaiseOnKeyUpEvent(object sender, _DTList7Events_KeyUpEvent e) {
-            if ((this.OnKeyUpEvent != null)) {
-                this.OnKeyUpEvent(sender, e);
+            if ((this.KeyUpEvent != null)) {
+                this.KeyUpEvent(sender, e);
             }
         }
         
@@ -326,116 +326,116 @@ namespace AxTListProLibCtl {
         /// their own.
         /// </summary>
         internal void RaiseOnPictureClick(object sender, System.EventArgs e) {
-            if ((this.OnPictureClickEvent != null)) {
-                this.OnPictureClickEvent(sender, e);
+            if ((this.PictureClick != null)) {
+                this.PictureClick(sender, e);
             }
         }
         
         internal void RaiseOnPictureDblClick(object sender, System.EventArgs e) {
-            if ((this.OnPictureDblClickEvent != null)) {
-                this.OnPictureDblClickEvent(sender, e);
+            if ((this.PictureDblClick != null)) {
+                this.PictureDblClick(sender, e);
             }
         }
         
         internal void RaiseOnClickEvent(object sender, System.EventArgs e) {
-            if ((this.OnClickEvent != null)) {
-                this.OnClickEvent(sender, e);
+            if ((this.ClickEvent != null)) {
+                this.ClickEvent(sender, e);
             }
         }
         
         internal void RaiseOnDblClick(object sender, System.EventArgs e) {
-            if ((this.OnDblClickEvent != null)) {
-                this.OnDblClickEvent(sender, e);
+            if ((this.DblClick != null)) {
+                this.DblClick(sender, e);
             }
         }
         
         internal void RaiseOnHScroll(object sender, _DTList7Events_HScrollEvent e) {
-            if ((this.OnHScrollEvent != null)) {
-                this.OnHScrollEvent(sender, e);
+            if ((this.HScroll != null)) {
+                this.HScroll(sender, e);
             }
         }
         
         internal void RaiseOnVScroll(object sender, _DTList7Events_VScrollEvent e) {
-            if ((this.OnVScrollEvent != null)) {
-                this.OnVScrollEvent(sender, e);
+            if ((this.VScroll != null)) {
+                this.VScroll(sender, e);
             }
         }
         
         internal void RaiseOnAfterEditing(object sender, _DTList7Events_AfterEditingEvent e) {
-            if ((this.OnAfterEditingEvent != null)) {
-                this.OnAfterEditingEvent(sender, e);
+            if ((this.AfterEditing != null)) {
+                this.AfterEditing(sender, e);
             }
         }
         
         internal void RaiseOnEditingKeyDown(object sender, _DTList7Events_EditingKeyDownEvent e) {
-            if ((this.OnEditingKeyDownEvent != null)) {
-                this.OnEditingKeyDownEvent(sender, e);
+            if ((this.EditingKeyDown != null)) {
+                this.EditingKeyDown(sender, e);
             }
         }
         
         internal void RaiseOnEditingKeyPress(object sender, _DTList7Events_EditingKeyPressEvent e) {
-            if ((this.OnEditingKeyPressEvent != null)) {
-                this.OnEditingKeyPressEvent(sender, e);
+            if ((this.EditingKeyPress != null)) {
+                this.EditingKeyPress(sender, e);
             }
         }
         
         internal void RaiseOnEditingKeyUp(object sender, _DTList7Events_EditingKeyUpEvent e) {
-            if ((this.OnEditingKeyUpEvent != null)) {
-                this.OnEditingKeyUpEvent(sender, e);
+            if ((this.EditingKeyUp != null)) {
+                this.EditingKeyUp(sender, e);
             }
         }
         
         internal void RaiseOnCollapse(object sender, _DTList7Events_CollapseEvent e) {
-            if ((this.OnCollapseEvent != null)) {
-                this.OnCollapseEvent(sender, e);
+            if ((this.Collapse != null)) {
+                this.Collapse(sender, e);
             }
         }
         
         internal void RaiseOnExpandEvent(object sender, _DTList7Events_ExpandEvent e) {
-            if ((this.OnExpandEvent != null)) {
-                this.OnExpandEvent(sender, e);
+            if ((this.ExpandEvent != null)) {
+                this.ExpandEvent(sender, e);
             }
         }
         
         internal void RaiseOnMarkClick(object sender, _DTList7Events_MarkClickEvent e) {
-            if ((this.OnMarkClickEvent != null)) {
-                this.OnMarkClickEvent(sender, e);
+            if ((this.MarkClick != null)) {
+                this.MarkClick(sender, e);
             }
         }
         
         internal void RaiseOnMarkDblClick(object sender, _DTList7Events_MarkDblClickEvent e) {
-            if ((this.OnMarkDblClickEvent != null)) {
-                this.OnMarkDblClickEvent(sender, e);
+            if ((this.MarkDblClick != null)) {
+                this.MarkDblClick(sender, e);
             }
         }
         
         internal void RaiseOnPlusMinusClick(object sender, _DTList7Events_PlusMinusClickEvent e) {
-            if ((this.OnPlusMinusClickEvent != null)) {
-                this.OnPlusMinusClickEvent(sender, e);
+            if ((this.PlusMinusClick != null)) {
+                this.PlusMinusClick(sender, e);
             }
         }
         
         internal void RaiseOnPlusMinusDblClick(object sender, _DTList7Events_PlusMinusDblClickEvent e) {
-            if ((this.OnPlusMinusDblClickEvent != null)) {
-                this.OnPlusMinusDblClickEvent(sender, e);
+            if ((this.PlusMinusDblClick != null)) {
+                this.PlusMinusDblClick(sender, e);
             }
         }
         
         internal void RaiseOnRequestEditing(object sender, _DTList7Events_RequestEditingEvent e) {
-            if ((this.OnRequestEditingEvent != null)) {
-                this.OnRequestEditingEvent(sender, e);
+            if ((this.RequestEditing != null)) {
+                this.RequestEditing(sender, e);
             }
         }
         
         internal void RaiseOnGridCellClick(object sender, _DTList7Events_GridCellClickEvent e) {
-            if ((this.OnGridCellClickEvent != null)) {
-                this.OnGridCellClickEvent(sender, e);
+            if ((this.GridCellClick != null)) {
+                this.GridCellClick(sender, e);
             }
         }
         
         internal void RaiseOnItemClick(object sender, _DTList7Events_ItemClickEvent e) {
-            if ((this.OnItemClickEvent != null)) {
-                this.OnItemClickEvent(sender, e);
+            if ((this.ItemClick != null)) {
+                this.ItemClick(sender, e);
             }
         }
         
@@ -444,44 +444,44 @@ namespace AxTListProLibCtl {
         /// caller after the call.
         /// </summary>
         internal void RaiseOnItemQueryData(object sender, _DTList7Events_ItemQueryDataEvent e) {
-            if ((this.OnItemQueryDataEvent != null)) {
-                this.OnItemQueryDataEvent(sender, e);
+            if ((this.ItemQueryData != null)) {
+                this.ItemQueryData(sender, e);
             }
         }
         
         internal void RaiseOnOLEDragDrop(object sender, _DTList7Events_OLEDragDropEvent e) {
-            if ((this.OnOLEDragDropEvent != null)) {
-                this.OnOLEDragDropEvent(sender, e);
+            if ((this.OLEDragDrop != null)) {
+                this.OLEDragDrop(sender, e);
             }
         }
         
         internal void RaiseOnOLEDragOver(object sender, _DTList7Events_OLEDragOverEvent e) {
-            if ((this.OnOLEDragOverEvent != null)) {
-                this.OnOLEDragOverEvent(sender, e);
+            if ((this.OLEDragOver != null)) {
+                this.OLEDragOver(sender, e);
             }
         }
         
         internal void RaiseOnGridCellDblClick(object sender, _DTList7Events_GridCellDblClickEvent e) {
-            if ((this.OnGridCellDblClickEvent != null)) {
-                this.OnGridCellDblClickEvent(sender, e);
+            if ((this.GridCellDblClick != null)) {
+                this.GridCellDblClick(sender, e);
             }
         }
         
         internal void RaiseOnItemDblClick(object sender, _DTList7Events_ItemDblClickEvent e) {
-            if ((this.OnItemDblClickEvent != null)) {
-                this.OnItemDblClickEvent(sender, e);
+            if ((this.ItemDblClick != null)) {
+                this.ItemDblClick(sender, e);
             }
         }
         
         internal void RaiseOnBeginPage(object sender, _DTList7Events_BeginPageEvent e) {
-            if ((this.OnBeginPageEvent != null)) {
-                this.OnBeginPageEvent(sender, e);
+            if ((this.BeginPage != null)) {
+                this.BeginPage(sender, e);
             }
         }
         
         internal void RaiseOnEndPage(object sender, _DTList7Events_EndPageEvent e) {
-            if ((this.OnEndPageEvent != null)) {
-                this.OnEndPageEvent(sender, e);
+            if ((this.EndPage != null)) {
+                this.EndPage(sender, e);
             }
         }
     }
