@@ -138,13 +138,8 @@ namespace ansurView
         {
             this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
-        /// <summary>
-        /// Suppressing finalization after the explicit call keeps the finalizer from repeating the
-        /// same cleanup.
-        /// </summary>
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
     }
@@ -210,12 +205,8 @@ namespace ansurView
         {
             this.m_ConnectionPointContainer = (IConnectionPointContainer)container;
         }
-        /// <summary>
-        /// The finalizer is suppressed after the explicit call so the cleanup does not run twice.
-        /// </summary>
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
     }
@@ -521,7 +512,6 @@ namespace ansurView
         }
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
     }
@@ -733,7 +723,6 @@ namespace ansurView
         }
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
     }
@@ -1028,7 +1017,6 @@ namespace ansurView
         }
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
     }

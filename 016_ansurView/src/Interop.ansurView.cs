@@ -185,9 +185,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            // This runs the finalization step now. SuppressFinalize then keeps the garbage
-            // collector from running it a second time.
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -253,9 +250,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            // This runs the finalization step now and suppresses the later call by the garbage
-            // collector.
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -321,9 +315,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            // This runs the finalization step now and suppresses the later call by the garbage
-            // collector.
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -467,7 +458,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -609,7 +599,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -925,7 +914,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -991,9 +979,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            // This runs the finalization step now and suppresses the later call by the garbage
-            // collector.
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }
@@ -1136,7 +1121,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            Finalize();
             System.GC.SuppressFinalize(this);
         }
     }

@@ -35,11 +35,7 @@ namespace ansurView {
             this.m_ConnectionPointContainer = ((IConnectionPointContainer)(pContainer));
         }
         
-        /// <summary>
-        /// Runs the finalizer body directly, then tells the GC not to run it again.
-        /// </summary>
         public void Dispose() {
-            this.Finalize();
             System.GC.SuppressFinalize(this);
         }
     }

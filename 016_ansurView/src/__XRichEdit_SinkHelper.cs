@@ -287,12 +287,8 @@ namespace ansurView
             this.m_ConnectionPointContainer = (IConnectionPointContainer) pContainer;
         }
 
-        /// <summary>
-        /// Runs the finalizer body directly, then tells the GC not to run it again.
-        /// </summary>
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
     }

@@ -34,7 +34,6 @@ namespace ansurView
 
         public void Dispose()
         {
-            this.Finalize();
             GC.SuppressFinalize(this);
         }
     }

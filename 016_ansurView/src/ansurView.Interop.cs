@@ -152,8 +152,6 @@ namespace ansurView
 
     public void Dispose()
     {
-      Finalize();
-      // This stops the runtime from running the finalizer again after the explicit call above.
       GC.SuppressFinalize(this);
     }
   }
@@ -314,7 +312,6 @@ namespace ansurView
 
     public void Dispose()
     {
-      Finalize();
       GC.SuppressFinalize(this);
     }
   }

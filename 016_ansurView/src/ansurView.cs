@@ -202,6 +202,9 @@ namespace ansurView
         [DispId(1610809355)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void GetSelected([In] [MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.IStandardColl isc);
+
+        public virtual extern void add_SelectionChange(__XStandardList_SelectionChangeEventHandler handler);
+        public virtual extern void remove_SelectionChange(__XStandardList_SelectionChangeEventHandler handler);
     }
 
     [ComImport]
@@ -245,6 +248,11 @@ namespace ansurView
         [MethodImpl(MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string TruncFileName([In] [Out] [MarshalAs(UnmanagedType.BStr)] ref string sCap, [In] [Out] [MarshalAs(UnmanagedType.BStr)] ref string sfn);
+
+        public virtual extern void add_Click(__XStatusBar_ClickEventHandler handler);
+        public virtual extern void remove_Click(__XStatusBar_ClickEventHandler handler);
+        public virtual extern void add_LngSelect(__XStatusBar_LngSelectEventHandler handler);
+        public virtual extern void remove_LngSelect(__XStatusBar_LngSelectEventHandler handler);
     }
 
     [ComImport]
@@ -261,6 +269,9 @@ namespace ansurView
         [DispId(1610809346)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern int CallWndProc([In] [Out] ref int Msg, [In] [Out] ref int wParam, [In] [Out] ref int lParam);
+
+        public virtual extern void add_WndProc(__XSubClasser_WndProcEventHandler handler);
+        public virtual extern void remove_WndProc(__XSubClasser_WndProcEventHandler handler);
     }
 
     [TypeLibType(TypeLibTypeFlags.FControl)]
@@ -360,6 +371,9 @@ namespace ansurView
         [DispId(1610809345)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Initialize([In] [MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.ITestGuideSettings itgSettings);
+
+        public virtual extern void add_Change(__XTestGuideSettings_ChangeEventHandler handler);
+        public virtual extern void remove_Change(__XTestGuideSettings_ChangeEventHandler handler);
     }
 
     [ComImport]

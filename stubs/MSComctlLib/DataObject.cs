@@ -1,0 +1,7 @@
+// Declaration of Windows' common-controls library's DataObject (a COM interface), as ansurView uses it: as a type only.
+namespace MSComctlLib
+{
+    public interface DataObject
+    {
+    }
+}
