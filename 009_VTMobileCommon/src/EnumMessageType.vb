@@ -13,6 +13,10 @@ Public Enum EnumMessageType
     ''' </summary>
     ''' <remarks></remarks>
     ErrorType = 1
+    [Error] = ErrorType
+    Err = ErrorType
+    Errors = ErrorType
+    CommonErrorMessage = ErrorType
     ''' <summary>
     '''   Information.
     ''' </summary>
