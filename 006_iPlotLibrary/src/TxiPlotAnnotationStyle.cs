@@ -16,6 +16,8 @@ namespace iPlotLibrary
 		ipasLineX,
 		ipasLineY,
 		ipasImage,
-		ipasTextRectangle
+		ipasTextRectangle,
+		cLineHorizontal = ipasLineY,
+		cNoStyle = ipasText
 	}
 }

@@ -16,6 +16,8 @@ namespace iPlotLibrary
 		ipcsValueY,
 		ipcsDeltaX,
 		ipcsDeltaY,
-		ipcsInverseDeltaX
+		ipcsInverseDeltaX,
+		cGraphDataCursorVerticalAverage = ipcsDeltaX,
+		cGraphDataCursorHorizontal = ipcsDeltaY
 	}
 }

@@ -15,6 +15,9 @@ namespace iPlotLibrary
 		iplsBandX,
 		iplsBandY,
 		iplsPolyBandX,
-		iplsPolyBandY
+		iplsPolyBandY,
+		cHorizontalBetween = iplsBandY,
+		ls_BandReverse = iplsBandY,
+		ls_HorizontalLine = iplsLineY
 	}
 }

@@ -15,6 +15,14 @@ namespace iPlotLibrary
 		iplsDash,
 		iplsDot,
 		iplsDashDot,
-		iplsDashDotDot
+		iplsDashDotDot,
+		pldsSingle = iplsSolid,
+		pldsDashed = iplsDash,
+		pldsDashedDotted = iplsDashDot,
+		tls_Solid = iplsSolid,
+		ipsSolid = iplsSolid,
+		trlsSolid = iplsSolid,
+		trlsDash = iplsDash,
+		trlsDot = iplsDot
 	}
 }

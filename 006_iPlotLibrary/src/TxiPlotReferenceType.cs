@@ -13,6 +13,8 @@ namespace iPlotLibrary
 		iprtDataView,
 		iprtChannel,
 		iprtXChannelYDataView,
-		iprtXDataViewYChannel
+		iprtXDataViewYChannel,
+		cPointToChannel = iprtChannel,
+		cXDataViewYChannel = iprtXDataViewYChannel
 	}
 }

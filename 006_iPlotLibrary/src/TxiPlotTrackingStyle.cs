@@ -15,6 +15,8 @@ namespace iPlotLibrary
 		iptsScaleMin,
 		iptsScrollSmooth,
 		iptsScrollPage,
-		iptsExpandCollapse
+		iptsExpandCollapse,
+		cTrackMaxMin = iptsScaleMinMax,
+		cTrackNone = iptsScaleMinMax
 	}
 }
