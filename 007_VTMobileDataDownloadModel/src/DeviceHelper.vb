@@ -195,7 +195,6 @@ Public Class DeviceHelper
             commPort.Handshake = Handshake.None
             'set ReadBufferSize
             commPort.ReadBufferSize = 16000
-            commPort.ReceivedBytesThreshold = 1
             Try
                 'Opens a new serial port connection
                 commPort.Open()
@@ -382,7 +381,7 @@ Public Class DeviceHelper
                 '' add the data to the byteList
                 byteList.AddRange(tempData)
                 '' Converting Byte to Hex Formate using ByteToHex Method
-                _msg = ByteToHex(tempData) + Environment.NewLine
+                _msg = ByteToHex(tempData) + vbCrLf
                 '' Do while the byte is less than total count 
                 byteArray = byteList
                 If (msg = "3A4705860D") And (byteList.Count > 0) Then
@@ -479,7 +478,7 @@ Public Class DeviceHelper
                         Next
                         ' resultvalue is ByteToHex text, "XX " per byte, plus a line break; both
                         ' parsers strip these by fixed character counts.
-                        resultvalue = resultvalue + ByteToHex(tempParseData) + "" + Environment.NewLine + ""
+                        resultvalue = resultvalue + ByteToHex(tempParseData) + "" + vbCrLf + ""
                     End If
                 End If
                 ' The hex text of the first byte is compared with "0" plus ACK written in decimal,

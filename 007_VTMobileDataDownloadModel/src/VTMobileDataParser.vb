@@ -572,6 +572,90 @@ Public Class VTMobileDataParser
         Return signalStat
     End Function
 
+    ''' <summary>
+    ''' Fills the fields from one downloaded save record laid out as the offsets above describe.
+    ''' Stats, breath parameters and samples are held in hundredths; the year counts from 2000.
+    ''' </summary>
+    ''' <param name="buffer">The record's bytes, one value per entry, from offset 0.</param>
+    Public Sub LoadFromBuffer(ByVal buffer As ArrayList)
+        Try
+            Inuse = (buffer(SaveRecordsInUseOffset) <> 0)
+            FMainVersion = buffer(SaveRecordsMainVerOffset)
+            FSubVersion = buffer(SaveRecordsSubVerOffset)
+            FBuildVersion = buffer(SaveRecordsBuildVerOffset)
+            Readsonly = (buffer(SaveRecordsReadonlyOffset) <> 0)
+            SensorType = buffer(SaveRecordsSensorTypeOffset)
+            Title = ""
+            For address As Integer = SaveRecordsNameStringOffset To SaveRecordsTimeHourOffset - 1
+                If buffer(address) = 0 Then Exit For
+                Title = Title & ChrW(buffer(address))
+            Next
+            Try
+                datTime = New DateTime(2000 + buffer(SaveRecordsTimeYearOffset), buffer(SaveRecordsTimeMonthOffset), buffer(SaveRecordsTimeDayOffset), _
+                                       buffer(SaveRecordsTimeHourOffset), buffer(SaveRecordsTimeMinuteOffset), buffer(SaveRecordsTimeSecondOffset))
+            Catch argonExc As ArgumentOutOfRangeException
+                datTime = New DateTime()
+            End Try
+            BarometricPressure = ExtractRecordValue(buffer, SaveRecordsBaroOffset, 2, 100, True, False)
+            InternalTemperature = ExtractRecordValue(buffer, SaveRecordsInternalTempOffset, 2, 100, True, True)
+
+            SignalStats(SigFlow) = ReadStatsRecord(buffer, SaveRecordsFlowStatsOffset, 100)
+            SignalStats(SigApress) = ReadStatsRecord(buffer, SaveRecordsApressStatsOffset, 100)
+            SignalStats(SigHpress) = ReadStatsRecord(buffer, SaveRecordsHpressStatsOffset, 100)
+            SignalStats(SigVolume) = ReadStatsRecord(buffer, SaveRecordsVolumeStatsOffset, 100)
+            SignalStats(SigTemp) = ReadStatsRecord(buffer, SaveRecordsTempStatsOffset, 100)
+            SignalStats(SigRelHum) = ReadStatsRecord(buffer, SaveRecordsRelHumStatsOffset, 100)
+            SignalStats(SigOxygen) = ReadStatsRecord(buffer, SaveRecordsOxygenStatsOffset, 100)
+
+            BreathParamStats(BPTVE) = ReadStatsRecord(buffer, SaveRecordsVTStatsOffset, 100)
+            BreathParamStats(BPMV) = ReadStatsRecord(buffer, SaveRecordsMVStatsOffset, 100)
+            BreathParamStats(BPPIF) = ReadStatsRecord(buffer, SaveRecordsPIFStatsOffset, 100)
+            BreathParamStats(BPPEF) = ReadStatsRecord(buffer, SaveRecordsPEFStatsOffset, 100)
+            BreathParamStats(BPPIP) = ReadStatsRecord(buffer, SaveRecordsPIPStatsOffset, 100)
+            BreathParamStats(BPPEEP) = ReadStatsRecord(buffer, SaveRecordsPEEPStatsOffset, 100)
+            BreathParamStats(BPMAP) = ReadStatsRecord(buffer, SaveRecordsMAPStatsOffset, 100)
+            BreathParamStats(BPIPP) = ReadStatsRecord(buffer, SaveRecordsIPPStatsOffset, 100)
+            BreathParamStats(BPRR) = ReadStatsRecord(buffer, SaveRecordsRRStatsOffset, 100)
+            BreathParamStats(BPInTime) = ReadStatsRecord(buffer, SaveRecordsTIStatsOffset, 100)
+            BreathParamStats(BPExTime) = ReadStatsRecord(buffer, SaveRecordsTEStatsOffset, 100)
+
+            Dim breath As Integer = SaveRecordsBreathParamsOffset
+            Dim eRatio As Single = ExtractRecordValue(buffer, breath + BreathStructERatioOffset, 2, 100, True, True)
+            If eRatio <> 0 Then
+                LastbreathParameters.IE = ExtractRecordValue(buffer, breath + BreathStructIRatioOffset, 2, 100, True, True) / eRatio
+            End If
+            LastbreathParameters.RR = ExtractRecordValue(buffer, breath + BreathStructRespRateOffset, 2, 100, True, True)
+            LastbreathParameters.TI = ExtractRecordValue(buffer, breath + BreathStructITimeOffset, 2, 100, True, True)
+            LastbreathParameters.TE = ExtractRecordValue(buffer, breath + BreathStructETimeOffset, 2, 100, True, True)
+            LastbreathParameters.HoldTI = ExtractRecordValue(buffer, breath + BreathStructIHoldOffset, 2, 100, True, True)
+            LastbreathParameters.HoldTE = ExtractRecordValue(buffer, breath + BreathStructEHoldOffset, 2, 100, True, True)
+            LastbreathParameters.MV = ExtractRecordValue(buffer, breath + BreathStructMVInspOffset, 4, 100, True, True)
+            LastbreathParameters.TVI = ExtractRecordValue(buffer, breath + BreathStructTVInspOffset, 4, 100, True, True)
+            LastbreathParameters.TVE = ExtractRecordValue(buffer, breath + BreathStructTVExpOffset, 4, 100, True, True)
+            LastbreathParameters.PIF = ExtractRecordValue(buffer, breath + BreathStructPIFOffset, 2, 100, True, True)
+            LastbreathParameters.PEF = ExtractRecordValue(buffer, breath + BreathStructPEFOffset, 2, 100, True, True)
+            LastbreathParameters.MAP = ExtractRecordValue(buffer, breath + BreathStructMAPOffset, 2, 100, True, True)
+            LastbreathParameters.PIP = ExtractRecordValue(buffer, breath + BreathStructPIPOffset, 2, 100, True, True)
+            LastbreathParameters.PEEP = ExtractRecordValue(buffer, breath + BreathStructPEEPOffset, 2, 100, True, True)
+            LastbreathParameters.IPP = ExtractRecordValue(buffer, breath + BreathStructIPPOffset, 2, 100, True, True)
+            LastbreathParameters.MINP = ExtractRecordValue(buffer, breath + BreathStructMinPawOffset, 2, 100, True, True)
+            LastbreathParameters.ASSISTP = ExtractRecordValue(buffer, breath + BreathStructTrigPressOffset, 2, 100, True, True)
+
+            SignalCount = ExtractWord(buffer, SaveRecordsSignalCountOffset, True)
+            SignalHead = ExtractWord(buffer, SaveRecordsSignalHeadOffset, True)
+            For sample As Integer = 0 To SignalCount - 1
+                Dim address As Integer = SaveRecordsSignalBlockOffset + sample * SigStructSize
+                SignalBuffer(sample).Flow = ExtractRecordValue(buffer, address + SigStructFlowOffset, 2, 100, False, True)
+                SignalBuffer(sample).Volume = ExtractRecordValue(buffer, address + SigStructVolumeOffset, 4, 100, False, True)
+                SignalBuffer(sample).Apress = ExtractRecordValue(buffer, address + SigStructApressOffset, 2, 100, False, True)
+                SignalBuffer(sample).Hpress = ExtractRecordValue(buffer, address + SigStructHpressOffset, 2, 100, False, True)
+            Next
+        Catch anException As ArgumentOutOfRangeException
+            LogClass.LogMessages(Me, "Exception while parsing" + DateTime.Now.ToString(CultureInfo.CurrentCulture) + "\n " + anException.Message, EnumMessageType.Error)
+            Throw
+        End Try
+    End Sub
+
 #End Region
 
 End Class
