@@ -257,6 +257,32 @@ Private Function ReadInfo(ByVal attributeXmlElement As IXmlElement) As String
 End Function
 
 '''''' <summary>
+'''''' This method is used to read the element data stored in the file.
+'''''' </summary>
+'''''' <param> testElementData - the element being built
+'''''' xmlFileValue - its TestElement node
+'''''' </param>
+'''''' <remarks>Exception trapping is enabled to catch exception.
+'''''' The node's LID, translated, becomes the element's name.</remarks>
+'''''' <revisionHistory/>
+Private Sub ReadElementData(ByVal testElementData As ITestElement, ByVal xmlFileValue As IXmlElement)
+    Try
+        If Not testElementData Is Nothing Then
+            testElementData.Info.Name = ReadInfo(xmlFileValue)
+        End If
+    Catch gfaException As Common.GasFlowAnalyzerException
+        LogError("Exception when reading the MPC file content.", gfaException.StackTrace)
+        Throw
+    Catch gfaException As COMException
+        LogError("Exception when reading the MPC file content.", gfaException.StackTrace)
+        Throw
+    Catch gfaException As Exception
+        LogError("Exception when reading the MPC file content.", gfaException.StackTrace)
+        Throw
+    End Try
+End Sub
+
+'''''' <summary>
 '''''' This method is used to log the exceptions.
 '''''' </summary>
 '''''' <param> text - text to be logged
