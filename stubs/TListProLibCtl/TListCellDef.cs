@@ -5,7 +5,7 @@ namespace TListProLibCtl
     public interface TListCellDef : ITListCellDef
     {
         /// <summary>The cell's text.</summary>
-        string Text { get; set; }
+        string Text { get; }
 
         /// <summary>The font: an object with Size and Bold.</summary>
         object Font { get; }
