@@ -1,0 +1,7 @@
+// Stand-in for the host's type library (AnsurTypeLib): the kind of a limit.
+// Members are those the plug-in calls or implements.
+.class public auto ansi sealed AnsurTypeLib.ELimitType extends [mscorlib]System.Enum
+{
+  .field public specialname rtspecialname int32 value__
+  .field public static literal valuetype AnsurTypeLib.ELimitType 'eltNone' = int32(0)
+}

@@ -1,0 +1,37 @@
+// Stand-in for the host's type library (AnsurTypeLib): the result status of a test, a standard or a limit; several spellings of one status share its value.
+// Members are those the plug-in calls or implements.
+.class public auto ansi sealed AnsurTypeLib.EResultStatus extends [mscorlib]System.Enum
+{
+  .field public specialname rtspecialname int32 value__
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'eRNone' = int32(0)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_NONE' = int32(0)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'eUndefined' = int32(0)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'ersUnknown' = int32(0)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'erNotMeasured' = int32(0)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'eRPassed' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_PASS' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_OK' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_OK' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'ranSuccess' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RS_Pass' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'ResultStatus_PASSED' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'erPass' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'eRFailed' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_FAIL' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_FAILED' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_NOK' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'ranFailed' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RS_Fail' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'ResultStatus_FAILED' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'erFail' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'esResultFail' = int32(2)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'eRNotApplicable' = int32(3)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_NA' = int32(3)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'ranNotApplicable' = int32(3)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'NA' = int32(3)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'Skip' = int32(4)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_ABORTED' = int32(5)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'RESULT_STATUS_TEST_IN_PROGRESS' = int32(6)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'erError' = int32(7)
+  .field public static literal valuetype AnsurTypeLib.EResultStatus 'ranNonApplicablePortConfiguration' = int32(8)
+}

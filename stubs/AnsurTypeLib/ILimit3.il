@@ -1,0 +1,17 @@
+// Stand-in for the host's type library (AnsurTypeLib): the third interface of a limit.
+// Members are those the plug-in calls or implements.
+.class interface public abstract auto ansi AnsurTypeLib.ILimit3
+{
+  .method public hidebysig newslot specialname abstract virtual instance class AnsurTypeLib.IConverter 'get_Converter'() cil managed {}
+  .property instance class AnsurTypeLib.IConverter& 'Converter'()
+  {
+    .get instance class AnsurTypeLib.IConverter AnsurTypeLib.ILimit3::get_Converter()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance string 'get_InternalUnit'() cil managed {}
+  .property instance string& 'InternalUnit'()
+  {
+    .get instance string AnsurTypeLib.ILimit3::get_InternalUnit()
+  }
+  .method public hidebysig newslot abstract virtual instance void 'Initialize'(class AnsurTypeLib.IConverter& 'icvConverter', string& 'sInternalUnit') cil managed {}
+  .method public hidebysig newslot abstract virtual instance float32 'CalculateLimitValue'(float32 'rPreset', valuetype AnsurTypeLib.ELimitValueType 'elvHiLo') cil managed {}
+}

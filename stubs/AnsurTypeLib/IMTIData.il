@@ -1,0 +1,40 @@
+// Stand-in for the host's type library (AnsurTypeLib): the identity data of a test instrument.
+// Members are those the plug-in calls or implements.
+.class interface public abstract auto ansi AnsurTypeLib.IMTIData
+{
+  .method public hidebysig newslot specialname abstract virtual instance string 'get_PlugInID'() cil managed {}
+  .property instance string& 'PlugInID'()
+  {
+    .get instance string AnsurTypeLib.IMTIData::get_PlugInID()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance string 'get_SerialNo'() cil managed {}
+  .property instance string& 'SerialNo'()
+  {
+    .get instance string AnsurTypeLib.IMTIData::get_SerialNo()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance string 'get_FWVersion'() cil managed {}
+  .property instance string& 'FWVersion'()
+  {
+    .get instance string AnsurTypeLib.IMTIData::get_FWVersion()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance string 'get_MTIType'() cil managed {}
+  .property instance string& 'MTIType'()
+  {
+    .get instance string AnsurTypeLib.IMTIData::get_MTIType()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance int32 'get_MTIID'() cil managed {}
+  .property instance int32& 'MTIID'()
+  {
+    .get instance int32 AnsurTypeLib.IMTIData::get_MTIID()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance class AnsurTypeLib.IItemCollection 'get_CustomData'() cil managed {}
+  .property instance class AnsurTypeLib.IItemCollection& 'CustomData'()
+  {
+    .get instance class AnsurTypeLib.IItemCollection AnsurTypeLib.IMTIData::get_CustomData()
+  }
+  .method public hidebysig newslot abstract virtual instance void 'Initialize'(string& 'sPlugInID', int32 'iMTIID') cil managed {}
+  .method public hidebysig newslot abstract virtual instance void 'StoreMTIData'(string& 'sType', string& 'sSerialNo', string& 'sVersion') cil managed {}
+  .method public hidebysig newslot abstract virtual instance class AnsurTypeLib.IDataItem 'AddCustomData'(string& 'sItemName', string& 'sData') cil managed {}
+  .method public hidebysig newslot abstract virtual instance void 'Load'(class AnsurTypeLib.IXmlElement 'ixeIn', class AnsurTypeLib.IProgress 'iprLog') cil managed {}
+  .method public hidebysig newslot abstract virtual instance class AnsurTypeLib.IXmlElement 'Save'(class AnsurTypeLib.IXmlDocument 'ixdOwner') cil managed {}
+}

@@ -1,0 +1,39 @@
+// Stand-in for the host's type library (AnsurTypeLib): a standard: a named set of limits.
+// Members are those the plug-in calls or implements.
+.class interface public abstract auto ansi AnsurTypeLib.IStandard
+{
+  .method public hidebysig newslot specialname abstract virtual instance string 'get_AlphaName'() cil managed {}
+  .property instance string& 'AlphaName'()
+  {
+    .get instance string AnsurTypeLib.IStandard::get_AlphaName()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance string 'get_CompleteName'() cil managed {}
+  .property instance string& 'CompleteName'()
+  {
+    .get instance string AnsurTypeLib.IStandard::get_CompleteName()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance valuetype AnsurTypeLib.EStandardType 'get_StandardType'() cil managed {}
+  .property instance valuetype AnsurTypeLib.EStandardType& 'StandardType'()
+  {
+    .get instance valuetype AnsurTypeLib.EStandardType AnsurTypeLib.IStandard::get_StandardType()
+  }
+  .method public hidebysig newslot specialname abstract virtual instance class AnsurTypeLib.ILimitColl 'get_Limits'() cil managed {}
+  .property instance class AnsurTypeLib.ILimitColl& 'Limits'()
+  {
+    .get instance class AnsurTypeLib.ILimitColl AnsurTypeLib.IStandard::get_Limits()
+  }
+  .method public hidebysig newslot abstract virtual instance void 'Initialize'(string& 'sAlphaName', string& 'sCompleteName', [opt] valuetype AnsurTypeLib.EStandardType 'estType') cil managed
+  {
+    .param [3] = int32(0)
+  }
+  .method public hidebysig newslot abstract virtual instance class AnsurTypeLib.IStandard 'Clone'() cil managed {}
+  .method public hidebysig newslot abstract virtual instance void 'Load'(class AnsurTypeLib.IXmlElement 'ixeIn', class AnsurTypeLib.IProgress 'iprLog') cil managed {}
+  .method public hidebysig newslot abstract virtual instance class AnsurTypeLib.IXmlElement 'Save'(class AnsurTypeLib.IXmlDocument 'ixdOwner') cil managed {}
+  .method public hidebysig newslot abstract virtual instance void 'AddLimit'(class AnsurTypeLib.ILimit 'ilmNewLimit') cil managed {}
+  .method public hidebysig newslot abstract virtual instance void 'AddLimit2'(class AnsurTypeLib.ILimit 'ilmLimit', [opt] int32 'iBefore', [opt] int32 'iAfter') cil managed
+  {
+    .param [2] = int32(0)
+    .param [3] = int32(0)
+  }
+  .method public hidebysig newslot abstract virtual instance valuetype AnsurTypeLib.EResultStatus 'TestLimits'(string& 'sKey', float32 'rValue', [opt] object 'vPresetValue') cil managed {}
+}

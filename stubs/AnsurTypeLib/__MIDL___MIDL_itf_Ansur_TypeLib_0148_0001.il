@@ -1,0 +1,7 @@
+// Stand-in for the host's type library (AnsurTypeLib): the MIDL-named enum of the child relation.
+// Members are those the plug-in calls or implements.
+.class public auto ansi sealed AnsurTypeLib.__MIDL___MIDL_itf_Ansur_TypeLib_0148_0001 extends [mscorlib]System.Enum
+{
+  .field public specialname rtspecialname int32 value__
+  .field public static literal valuetype AnsurTypeLib.__MIDL___MIDL_itf_Ansur_TypeLib_0148_0001 'tltAfterChild' = int32(0)
+}
