@@ -1,5 +1,6 @@
-// Declaration (no stand-in): the coclass interface TList of the list/grid control, which 017 names
-// but does not declare: the control's dispatch interface _DTList7 with its events.
+// Declaration: the coclass interface TList of the list/grid control, which 017 names but does not
+// declare: the control's dispatch interface _DTList7 with its events. (The control's object itself is
+// stood in by TListStandIn, which AxTList reaches late-bound: it has the members called, not this interface.)
 using System.Runtime.InteropServices;
 
 namespace TListProLibCtl
