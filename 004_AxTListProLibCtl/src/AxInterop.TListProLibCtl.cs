@@ -660,6 +660,21 @@ namespace AxTListProLibCtl {
         /// control.
         /// </summary>
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        public virtual TListProLibCtl.EBorderStyle BorderStyle {
+            get {
+                if ((ocx == null)) {
+                    throw new InvalidActiveXStateException("BorderStyle", ActiveXInvokeKind.PropertyGet);
+                }
+                return ocx.BorderStyle;
+            }
+            set {
+                if ((ocx == null)) {
+                    throw new InvalidActiveXStateException("BorderStyle", ActiveXInvokeKind.PropertySet);
+                }
+                ocx.BorderStyle = value;
+            }
+        }
+        [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         [DispId(65)]
         public virtual int ListCount {
             get {

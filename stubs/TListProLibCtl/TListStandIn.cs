@@ -55,6 +55,8 @@ namespace TListProLibCtl
 
         public short ColDelimiter { get; set; }
 
+        public EBorderStyle BorderStyle { get; set; }
+
         public bool ExpandNewItem { get; set; }
 
         public bool Redraw
@@ -126,6 +128,17 @@ namespace TListProLibCtl
                 }
             }
             return -1;
+        }
+
+        public object get_List(int Index)
+        {
+            return items[Index].Text.Value;
+        }
+
+        public void set_List(int Index, object range)
+        {
+            items[Index].Text.Value = range;
+            Changed();
         }
 
         public int get_ItemBM(int Index)
@@ -258,6 +271,10 @@ namespace TListProLibCtl
             if (!redraw)
             {
                 return;
+            }
+            if (BorderStyle != EBorderStyle.TLBORD_NONE)
+            {
+                ControlPaint.DrawBorder3D(e.Graphics, ClientRectangle, BorderStyle == EBorderStyle.TLBORD_FIXEDSINGLE ? Border3DStyle.Flat : BorderStyle == EBorderStyle.TLBORD_3DOUTSET ? Border3DStyle.Raised : Border3DStyle.Sunken);
             }
             e.Graphics.TranslateTransform(AutoScrollPosition.X, AutoScrollPosition.Y);
             foreach (Row row in Layout())
