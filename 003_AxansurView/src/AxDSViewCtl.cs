@@ -12,11 +12,11 @@ namespace AxansurView
     /// must match ClsidAttribute.
     /// </summary>
     [DefaultEvent("Change"), AxHost.ClsidAttribute("{ee116245-948a-11d4-bf79-0001029eef77}"), DesignTimeVisible(true)]
-    public class AxXDropDown : AxHost
+    public class AxXDropDown : AxHostStandIn.AxHostBase
     {
         private ansurView._XDropDown ocx;
         private AxXDropDownEventMulticaster eventMulticaster;
-        private AxHost.ConnectionPointCookie cookie;
+        private ConnectionPointCookie cookie;
         /// <summary>
         /// One delegate field per event the control raises. The add and remove accessors lock on
         /// the instance, so two subscriptions made at the same time both survive.
@@ -106,7 +106,7 @@ namespace AxansurView
             {
                 throw new AxHost.InvalidActiveXStateException("get_Text", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _ret = this.ocx.Text;
+            string _ret = this.ocx.get_Text();
             return _ret;
         }
 
@@ -117,7 +117,7 @@ namespace AxansurView
                 this.eventMulticaster = new AxXDropDownEventMulticaster(this);
                 // If this throws, the exception is swallowed and none of the three events will
                 // ever fire.
-                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XDropDown));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XDropDown));
             }
             catch (Exception )
             {
@@ -177,6 +177,8 @@ namespace AxansurView
             }
         }
     }
+
+    public delegate void __XDropDown_KeyDownEventHandler(object sender, __XDropDown_KeyDownEvent e);
 
     /// <summary>
     /// The fields are public and writable because a KeyDown handler may change them, and the sink

@@ -10,11 +10,11 @@ namespace AxansurView
     /// The constructor passes this same id, so the two must change together.
     /// </summary>
     [AxHost.ClsidAttribute("{03d6f9e3-bcff-11d5-9b30-0050da3393d8}"), DesignTimeVisible(true)]
-    public class AxXTestWizardRTF : AxHost
+    public class AxXTestWizardRTF : AxHostStandIn.AxHostBase
     {
         private ansurView._XTestWizardRTF ocx;
         private AxXTestWizardRTFEventMulticaster eventMulticaster;
-        private AxHost.ConnectionPointCookie cookie;
+        private ConnectionPointCookie cookie;
         
         public AxXTestWizardRTF() : base("03d6f9e3-bcff-11d5-9b30-0050da3393d8")
         {
@@ -34,7 +34,7 @@ namespace AxansurView
                 {
                     throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
-                return AxHost.GetColorFromOleColor(this.ocx.BackColor);
+                return GetColorFromOleColor(this.ocx.BackColor);
             }
             set
             {
@@ -42,7 +42,7 @@ namespace AxansurView
                 {
                     throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                this.ocx.BackColor = AxHost.GetOleColorFromColor(value);
+                this.ocx.BackColor = GetOleColorFromColor(value);
             }
         }
 
@@ -103,7 +103,7 @@ namespace AxansurView
             {
                 this.eventMulticaster = new AxXTestWizardRTFEventMulticaster(this);
                 // A failure to connect is swallowed, and the control runs without a sink.
-                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestWizardRTF));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestWizardRTF));
             }
             catch (Exception )
             {

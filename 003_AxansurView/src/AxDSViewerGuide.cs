@@ -10,11 +10,11 @@ namespace AxansurView
     /// Change is the default event. The constructor id must match ClsidAttribute.
     /// </summary>
     [DefaultEvent("Change"), AxHost.ClsidAttribute("{8ada1dfd-a9a3-11d4-bf7a-0001029eef77}"), DesignTimeVisible(true)]
-    public class AxXTestGuideSettings : AxHost
+    public class AxXTestGuideSettings : AxHostStandIn.AxHostBase
     {
         private ansurView._XTestGuideSettings ocx;
         private AxXTestGuideSettingsEventMulticaster eventMulticaster;
-        private AxHost.ConnectionPointCookie cookie;
+        private ConnectionPointCookie cookie;
         private System.EventHandler changeHandler;
         
         public AxXTestGuideSettings() : base("8ada1dfd-a9a3-11d4-bf7a-0001029eef77")
@@ -78,7 +78,7 @@ namespace AxansurView
             {
                 // Failures here are swallowed, and Change then never fires.
                 this.eventMulticaster = new AxXTestGuideSettingsEventMulticaster(this);
-                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestGuideSettings));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestGuideSettings));
             }
             catch (Exception )
             {

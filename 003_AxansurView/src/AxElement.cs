@@ -10,11 +10,11 @@ namespace AxansurView
     /// NameChange is the default event. The constructor id must match ClsidAttribute.
     /// </summary>
     [DefaultEvent("NameChange"), AxHost.ClsidAttribute("{03d6f9c5-bcff-11d5-9b30-0050da3393d8}"), DesignTimeVisible(true)]
-    public class AxXElementInfo : AxHost
+    public class AxXElementInfo : AxHostStandIn.AxHostBase
     {
         private ansurView._XElementInfo ocx;
         private AxXElementInfoEventMulticaster eventMulticaster;
-        private AxHost.ConnectionPointCookie cookie;
+        private ConnectionPointCookie cookie;
         /// <summary>
         /// One delegate field per event the control raises, each combined and removed under the
         /// instance lock.
@@ -135,7 +135,7 @@ namespace AxansurView
                 this.eventMulticaster = new AxXElementInfoEventMulticaster(this);
                 // If connecting fails, the exception is swallowed, and NameChange, Change and
                 // ShortCutKey never fire.
-                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XElementInfo));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XElementInfo));
             }
             catch (Exception )
             {
@@ -195,6 +195,8 @@ namespace AxansurView
         }
     }
 
+    public delegate void __XElementInfo_NameChangeEventHandler(object sender, __XElementInfo_NameChangeEvent e);
+
     /// <summary>
     /// sName is writable because NameChange copies it back to the control after the handlers run.
     /// </summary>
@@ -207,6 +209,8 @@ namespace AxansurView
             this.sName = sName;
         }
     }
+
+    public delegate void __XElementInfo_ShortCutKeyEventHandler(object sender, __XElementInfo_ShortCutKeyEvent e);
 
     /// <summary>
     /// These fields are writable, but ShortCutKey receives its values by value, so changes made

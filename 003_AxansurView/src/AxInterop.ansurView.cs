@@ -13,7 +13,7 @@ using System.Windows.Forms;
 namespace AxansurView
 {
 	[DesignTimeVisible(true), ClsidAttribute("{7e2bdf99-affc-11d3-bf79-0050da3393d8}"), DefaultEvent("SelectionChange")]
-	public class AxXStandardList : AxHost
+	public class AxXStandardList : AxHostStandIn.AxHostBase
 	{
 		private ansurView._XStandardList ocx;
 		private AxXStandardListEventMulticaster eventMulticaster;
@@ -271,6 +271,8 @@ namespace AxansurView
 		}
 	}
 
+	public delegate void __XStandardList_SelectionChangeEventHandler(object sender, __XStandardList_SelectionChangeEvent e);
+
 	/// <summary>
 	/// Fields are public and mutable so handlers can change the names sent back to the control.
 	/// </summary>
@@ -318,7 +320,7 @@ namespace AxansurView
 	}
 
 	[DesignTimeVisible(true), ClsidAttribute("{7e2bdfa0-affc-11d3-bf79-0050da3393d8}")]
-	public class AxXProgressSphere : AxHost
+	public class AxXProgressSphere : AxHostStandIn.AxHostBase
 	{
 		private ansurView._XProgressSphere ocx;
 		private AxXProgressSphereEventMulticaster eventMulticaster;
@@ -397,7 +399,7 @@ namespace AxansurView
 	}
 
 	[DesignTimeVisible(true), ClsidAttribute("{7e2bdfc0-affc-11d3-bf79-0050da3393d8}"), DefaultEvent("SelectionChange")]
-	public class AxXActivityList : AxHost
+	public class AxXActivityList : AxHostStandIn.AxHostBase
 	{
 		private ansurView._XActivityList ocx;
 		private AxXActivityListEventMulticaster eventMulticaster;
@@ -532,6 +534,8 @@ namespace AxansurView
 		}
 	}
 
+	public delegate void __XActivityList_SelectionChangeEventHandler(object sender, __XActivityList_SelectionChangeEvent e);
+
 	/// <summary>
 	/// Fields are public and mutable so handlers can change the strings sent back to the control.
 	/// </summary>
@@ -575,7 +579,7 @@ namespace AxansurView
 	}
 
 	[DesignTimeVisible(true), ClsidAttribute("{17ef4902-647e-11d4-bf79-0050da3393d8}")]
-	public class AxXHelpText : AxHost
+	public class AxXHelpText : AxHostStandIn.AxHostBase
 	{
 		private ansurView._XHelpText ocx;
 		private AxXHelpTextEventMulticaster eventMulticaster;
@@ -598,14 +602,14 @@ namespace AxansurView
 					throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				// Named CtlBackColor to stay apart from Control.BackColor on the host.
-				return AxHost.GetColorFromOleColor(ocx.BackColor);
+				return GetColorFromOleColor(ocx.BackColor);
 			}
 			set
 			{
 				if (ocx == null) {
 					throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.BackColor = AxHost.GetOleColorFromColor(value);
+				ocx.BackColor = GetOleColorFromColor(value);
 			}
 		}
 
@@ -636,7 +640,7 @@ namespace AxansurView
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("get_Caption", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string retVal = ocx.Caption;
+			string retVal = ocx.get_Caption();
 			return retVal;
 		}
 
@@ -692,7 +696,7 @@ namespace AxansurView
 	}
 
 	[DesignTimeVisible(true), ClsidAttribute("{7e2bdfa9-affc-11d3-bf79-0050da3393d8}"), DefaultEvent("SizeControls")]
-	public class AxXSplitterH : AxHost
+	public class AxXSplitterH : AxHostStandIn.AxHostBase
 	{
 		private ansurView._XSplitterH ocx;
 		private AxXSplitterHEventMulticaster eventMulticaster;
@@ -811,14 +815,14 @@ namespace AxansurView
 				if (ocx == null) {
 					throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertyGet);
 				}
-				return AxHost.GetColorFromOleColor(ocx.BackColor);
+				return GetColorFromOleColor(ocx.BackColor);
 			}
 			set
 			{
 				if (ocx == null) {
 					throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertySet);
 				}
-				ocx.BackColor = AxHost.GetOleColorFromColor(value);
+				ocx.BackColor = GetOleColorFromColor(value);
 			}
 		}
 
@@ -873,6 +877,8 @@ namespace AxansurView
 			}
 		}
 	}
+
+	public delegate void __XSplitterH_SizeControlsEventHandler(object sender, __XSplitterH_SizeControlsEvent e);
 
 	/// <summary>
 	/// y carries the position reported by the control in its own units.

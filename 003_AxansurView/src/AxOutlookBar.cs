@@ -12,11 +12,11 @@ namespace AxansurView
     /// ItemClick is the default event. The constructor id must match ClsidAttribute.
     /// </summary>
     [DefaultEvent("ItemClick"), AxHost.ClsidAttribute("{03d6f9d7-bcff-11d5-9b30-0050da3393d8}"), DesignTimeVisible(true)]
-    public class AxXOutlookBar : AxHost
+    public class AxXOutlookBar : AxHostStandIn.AxHostBase
     {
         private ansurView._XOutlookBar ocx;
         private AxXOutlookBarEventMulticaster eventMulticaster;
-        private AxHost.ConnectionPointCookie cookie;
+        private ConnectionPointCookie cookie;
         private __XOutlookBar_ItemClickEventHandler itemClickHandler;
         
         public AxXOutlookBar() : base("03d6f9d7-bcff-11d5-9b30-0050da3393d8")
@@ -50,7 +50,7 @@ namespace AxansurView
             }
             // The Image is converted to an OLE picture for the call. Afterwards ipdPic refers to a
             // new Image built from what the control returned.
-            stdole.StdPicture ipdPicConvert = ((StdPicture)(AxHost.GetIPictureFromPicture(ipdPic)));
+            stdole.StdPicture ipdPicConvert = ((StdPicture)(GetIPictureFromPicture(ipdPic)));
             object[] args;
             System.Type t;
             System.Reflection.MethodInfo m;
@@ -65,7 +65,7 @@ namespace AxansurView
             // are read from the array.
             sCaption = ((string)(args[0]));
             ipdPicConvert = ((StdPicture)(args[1]));
-            ipdPic = AxHost.GetPictureFromIPicture(ipdPicConvert);
+            ipdPic = GetPictureFromIPicture(ipdPicConvert);
         }
 
         public virtual void AddItem(ref string sCaption, ref System.Drawing.Image ipdPic, ref object vTag)
@@ -74,10 +74,10 @@ namespace AxansurView
             {
                 throw new AxHost.InvalidActiveXStateException("AddItem", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            stdole.StdPicture ipdPicConvert = ((StdPicture)(AxHost.GetIPictureFromPicture(ipdPic)));
+            stdole.StdPicture ipdPicConvert = ((StdPicture)(GetIPictureFromPicture(ipdPic)));
             // A direct call, in which sCaption, the picture and vTag can all come back changed.
             this.ocx.AddItem(ref sCaption, ref ipdPicConvert, ref vTag);
-            ipdPic = AxHost.GetPictureFromIPicture(ipdPicConvert);
+            ipdPic = GetPictureFromIPicture(ipdPicConvert);
         }
 
         protected override void CreateSink()
@@ -86,7 +86,7 @@ namespace AxansurView
             {
                 this.eventMulticaster = new AxXOutlookBarEventMulticaster(this);
                 // A failed connection is swallowed, and ItemClick then never fires.
-                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XOutlookBar));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XOutlookBar));
             }
             catch (Exception )
             {
@@ -124,6 +124,8 @@ namespace AxansurView
             }
         }
     }
+
+    public delegate void __XOutlookBar_ItemClickEventHandler(object sender, __XOutlookBar_ItemClickEvent e);
 
     /// <summary>
     /// Both fields are writable because ItemClick copies them back to the control after the

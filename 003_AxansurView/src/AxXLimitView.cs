@@ -10,7 +10,7 @@ namespace AxansurView
 		System.ComponentModel.DefaultEvent("UnitChanged"),
 		System.Windows.Forms.AxHost.Clsid("{17ef4931-647e-11d4-bf79-0050da3393d8}")
 	]
-	public class AxXLimitView : System.Windows.Forms.AxHost
+	public class AxXLimitView : AxHostStandIn.AxHostBase
 	{
 		/// <summary>
 		/// Null until AttachInterfaces succeeds; every call below throws before that.
@@ -19,7 +19,7 @@ namespace AxansurView
 		
 		private AxXLimitViewEventMulticaster eventMulticaster;
 		
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private ConnectionPointCookie cookie;
 		
 		public AxXLimitView() : 
 				base("17ef4931-647e-11d4-bf79-0050da3393d8")
@@ -140,7 +140,7 @@ namespace AxansurView
 			{
 				this.eventMulticaster = new AxXLimitViewEventMulticaster(this);
 				// Failures are swallowed, so no UnitChanged or LimitRemoved events arrive.
-				this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XLimitView));
+				this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XLimitView));
 			}
 			catch (System.Exception)
 			{

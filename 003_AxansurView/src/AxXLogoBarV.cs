@@ -9,7 +9,7 @@ namespace AxansurView
 		System.Windows.Forms.AxHost.Clsid("{7e2bdf9d-affc-11d3-bf79-0050da3393d8}"),
 		System.ComponentModel.DesignTimeVisible(true)
 	]
-	public class AxXLogoBarV : System.Windows.Forms.AxHost
+	public class AxXLogoBarV : AxHostStandIn.AxHostBase
 	{
 		/// <summary>
 		/// Null until AttachInterfaces succeeds.
@@ -18,7 +18,7 @@ namespace AxansurView
 		
 		private AxXLogoBarVEventMulticaster eventMulticaster;
 		
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private ConnectionPointCookie cookie;
 		
 		public AxXLogoBarV() : 
 				base("7e2bdf9d-affc-11d3-bf79-0050da3393d8")
@@ -31,8 +31,8 @@ namespace AxansurView
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Logo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			stdole.StdPicture retVal = this.ocx.Logo;
-			return System.Windows.Forms.AxHost.GetPictureFromIPicture(retVal);
+			stdole.StdPicture retVal = this.ocx.get_Logo();
+			return GetPictureFromIPicture(retVal);
 		}
 		
 		/// <summary>
@@ -46,10 +46,10 @@ namespace AxansurView
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("let_Logo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// Wraps the Image as an OLE picture for the call.
-			stdole.StdPicture track0 = (stdole.StdPicture)System.Windows.Forms.AxHost.GetIPictureFromPicture(param0);
+			stdole.StdPicture track0 = (stdole.StdPicture)GetIPictureFromPicture(param0);
 			this.ocx.let_Logo(ref track0);
 			// Returns the picture after the control's call, converted back to an Image.
-			param0 = System.Windows.Forms.AxHost.GetPictureFromIPicture(track0);
+			param0 = GetPictureFromIPicture(track0);
 		}
 		
 		protected override  void CreateSink()
@@ -58,7 +58,7 @@ namespace AxansurView
 			{
 				this.eventMulticaster = new AxXLogoBarVEventMulticaster(this);
 				// Failures are ignored, so no events are delivered.
-				this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XLogoBarV));
+				this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XLogoBarV));
 			}
 			catch (System.Exception)
 			{

@@ -11,7 +11,7 @@ namespace AxansurView
 		System.ComponentModel.DesignTimeVisible(true),
 		System.Windows.Forms.AxHost.Clsid("{7e2bdfa6-affc-11d3-bf79-0050da3393d8}")
 	]
-	public class AxXSplitterV : System.Windows.Forms.AxHost
+	public class AxXSplitterV : AxHostStandIn.AxHostBase
 	{		
 		/// <summary>
 		/// Stays null until AttachInterfaces succeeds; each property getter and setter throws
@@ -21,7 +21,7 @@ namespace AxansurView
 		
 		private AxXSplitterVEventMulticaster eventMulticaster;
 		
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private ConnectionPointCookie cookie;
 		
 		public AxXSplitterV() : 
 				base("7e2bdfa6-affc-11d3-bf79-0050da3393d8")
@@ -135,7 +135,7 @@ namespace AxansurView
 					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertyGet);
 				}
 				// Converts the OLE color value to a System.Drawing.Color.
-				return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.BackColor);
+				return GetColorFromOleColor(this.ocx.BackColor);
 			}
 			set
 			{
@@ -144,7 +144,7 @@ namespace AxansurView
 					throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CtlBackColor", System.Windows.Forms.AxHost.ActiveXInvokeKind.PropertySet);
 				}
 				// Converts back to an OLE color before the control receives it.
-				this.ocx.BackColor = System.Windows.Forms.AxHost.GetOleColorFromColor(value);
+				this.ocx.BackColor = GetOleColorFromColor(value);
 			}
 		}
 		public event  __XSplitterV_SizeControlsEventHandler SizeControls;
@@ -155,7 +155,7 @@ namespace AxansurView
 			{
 				// Failures are swallowed; SizeControls is then never raised.
 				this.eventMulticaster = new AxXSplitterVEventMulticaster(this);
-				this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XSplitterV));
+				this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XSplitterV));
 			}
 			catch (System.Exception)
 			{

@@ -9,7 +9,7 @@ namespace AxansurView
 		System.Windows.Forms.AxHost.Clsid("{7e2bdfb4-affc-11d3-bf79-0050da3393d8}"),
 		System.ComponentModel.DesignTimeVisible(true)
 	]
-	public class AxXStatusBar : System.Windows.Forms.AxHost
+	public class AxXStatusBar : AxHostStandIn.AxHostBase
 	{		
 		/// <summary>
 		/// Stays null until AttachInterfaces succeeds; every member checks it and throws
@@ -17,7 +17,7 @@ namespace AxansurView
 		/// </summary>
 		private ansurView._XStatusBar ocx;
 		private AxXStatusBarEventMulticaster eventMulticaster;
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private ConnectionPointCookie cookie;
 		
 		public AxXStatusBar() : 
 				base("7e2bdfb4-affc-11d3-bf79-0050da3393d8")
@@ -48,7 +48,7 @@ namespace AxansurView
 				// here rather than as a property.
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Caption", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string ret = this.ocx.Caption;
+			string ret = this.ocx.get_Caption();
 			return ret;
 		}
 		
@@ -58,7 +58,7 @@ namespace AxansurView
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Establishment", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string ret = this.ocx.Establishment;
+			string ret = this.ocx.get_Establishment();
 			return ret;
 		}
 		
@@ -81,7 +81,7 @@ namespace AxansurView
 			try
 			{
 				this.eventMulticaster = new AxXStatusBarEventMulticaster(this);
-				this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XStatusBar));
+				this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XStatusBar));
 			}
 			catch (System.Exception)
 			{

@@ -10,16 +10,16 @@ namespace AxansurView
 		System.ComponentModel.DesignTimeVisible(true),
 		System.Windows.Forms.AxHost.Clsid("{7e2bdfba-affc-11d3-bf79-0050da3393d8}")
 	]
-	public class AxXTestGuideInfo : System.Windows.Forms.AxHost
+	public class AxXTestGuideInfo : AxHostStandIn.AxHostBase
 	{
 		/// <summary>
 		/// Null until AttachInterfaces succeeds; the members below throw until then.
 		/// </summary>
-		private ansurView._XTestGuideInfo ocx;
+		private ansurView.XTestGuideInfo___v0 ocx;
 		
 		private AxXTestGuideInfoEventMulticaster eventMulticaster;
 		
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private ConnectionPointCookie cookie;
 		
 		public AxXTestGuideInfo() : 
 				base("7e2bdfba-affc-11d3-bf79-0050da3393d8")
@@ -37,7 +37,7 @@ namespace AxansurView
 				}
 				// Converts the control's OLE picture to a System.Drawing.Image on every read, so
 				// each get returns a new conversion.
-				return System.Windows.Forms.AxHost.GetPictureFromIPicture(this.ocx.Picture);
+				return GetPictureFromIPicture(this.ocx.Picture);
 			}
 			set
 			{
@@ -47,7 +47,7 @@ namespace AxansurView
 				}
 				// The Image is converted back to an OLE picture before it is assigned to the
 				// control.
-				this.ocx.Picture = ((stdole.StdPicture)(System.Windows.Forms.AxHost.GetIPictureFromPicture(value)));
+				this.ocx.Picture = ((stdole.StdPicture)(GetIPictureFromPicture(value)));
 			}
 		}
 
@@ -78,7 +78,7 @@ namespace AxansurView
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_MtiToolTip", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string ret = this.ocx.MtiToolTip;
+			string ret = this.ocx.get_MtiToolTip();
 			return ret;
 		}
 		
@@ -100,7 +100,7 @@ namespace AxansurView
 			try
 			{
 				this.eventMulticaster = new AxXTestGuideInfoEventMulticaster(this);
-				this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestGuideInfo));
+				this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestGuideInfo));
 			}
 			catch (System.Exception)
 			{
@@ -124,7 +124,7 @@ namespace AxansurView
 			try
 			{
 				// When this cast fails, ocx stays null.
-				this.ocx = ((ansurView._XTestGuideInfo)(this.GetOcx()));
+				this.ocx = ((ansurView.XTestGuideInfo___v0)(this.GetOcx()));
 			}
 			catch (System.Exception)
 			{

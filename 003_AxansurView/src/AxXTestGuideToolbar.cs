@@ -8,7 +8,7 @@ namespace AxansurView
 		System.ComponentModel.DesignTimeVisible(true),
 		System.Windows.Forms.AxHost.Clsid("{845e5804-8334-11d4-bf79-0001029eef77}")
 	]
-	public class AxXTestGuideToolbar : System.Windows.Forms.AxHost
+	public class AxXTestGuideToolbar : AxHostStandIn.AxHostBase
 	{
 		/// <summary>
 		/// Null until AttachInterfaces succeeds; this wrapper exposes no members that use it.
@@ -17,7 +17,7 @@ namespace AxansurView
 		
 		private AxXTestGuideToolbarEventMulticaster eventMulticaster;
 		
-		private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+		private ConnectionPointCookie cookie;
 		
 		public AxXTestGuideToolbar() : 
 				base("845e5804-8334-11d4-bf79-0001029eef77")
@@ -30,7 +30,7 @@ namespace AxansurView
 			{
 				this.eventMulticaster = new AxXTestGuideToolbarEventMulticaster(this);
 				// Failures are ignored, leaving the toolbar without events.
-				this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestGuideToolbar));
+				this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestGuideToolbar));
 			}
 			catch (System.Exception)
 			{

@@ -12,7 +12,7 @@ namespace AxansurView
     /// string must always change together.
     /// </summary>
     [AxHost.ClsidAttribute("{845e580b-8334-11d4-bf79-0001029eef77}"), DesignTimeVisible(true)]
-    public class AxXTestWizard : AxHost
+    public class AxXTestWizard : AxHostStandIn.AxHostBase
     {
         /// <summary>
         /// Stays null until AttachInterfaces has cast the hosted object, and every member below
@@ -20,7 +20,7 @@ namespace AxansurView
         /// </summary>
         private ansurView._XTestWizard ocx;
         private AxXTestWizardEventMulticaster eventMulticaster;
-        private AxHost.ConnectionPointCookie cookie;
+        private ConnectionPointCookie cookie;
         
         public AxXTestWizard() : base("845e580b-8334-11d4-bf79-0001029eef77")
         {
@@ -40,7 +40,7 @@ namespace AxansurView
                     throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertyGet);
                 }
                 // Converts the OLE color into a Color; the setter does the reverse.
-                return AxHost.GetColorFromOleColor(this.ocx.BackColor);
+                return GetColorFromOleColor(this.ocx.BackColor);
             }
             set
             {
@@ -48,7 +48,7 @@ namespace AxansurView
                 {
                     throw new AxHost.InvalidActiveXStateException("CtlBackColor", AxHost.ActiveXInvokeKind.PropertySet);
                 }
-                this.ocx.BackColor = AxHost.GetOleColorFromColor(value);
+                this.ocx.BackColor = GetOleColorFromColor(value);
             }
         }
 
@@ -124,7 +124,7 @@ namespace AxansurView
             try
             {
                 this.eventMulticaster = new AxXTestWizardEventMulticaster(this);
-                this.cookie = new AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestWizard));
+                this.cookie = new ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(ansurView.__XTestWizard));
             }
             catch (Exception )
             {

@@ -9,7 +9,7 @@ namespace AxansurView
     [System.ComponentModel.DefaultEvent("WndProc")]
     [System.Windows.Forms.AxHost.ClsidAttribute("{17ef4911-647e-11d4-bf79-0050da3393d8}")]
     [System.ComponentModel.DesignTimeVisible(true)]
-    public class AxXSubClasser : System.Windows.Forms.AxHost
+    public class AxXSubClasser : AxHostStandIn.AxHostBase
     {
         /// <summary>
         /// Set only by AttachInterfaces; every member checks it and throws
@@ -17,7 +17,7 @@ namespace AxansurView
         /// </summary>
         private ansurView._XSubClasser ocx = null;
         private AxXSubClasserEventMulticaster eventMulticaster = null;
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie = null;
+        private ConnectionPointCookie cookie = null;
 
         public AxXSubClasser() : base("17ef4911-647e-11d4-bf79-0050da3393d8") {}
 
@@ -112,7 +112,7 @@ namespace AxansurView
                 // The connection point hooks the multicaster to the control's event interface. If
                 // it fails the catch swallows the error and the wrapper stays usable, but no
                 // WndProc events are ever raised and cookie stays null.
-                cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XSubClasser));
+                cookie = new ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XSubClasser));
             }
             catch (System.Exception)
             {
@@ -156,6 +156,8 @@ namespace AxansurView
             }
         }
     }
+
+    public delegate void __XSubClasser_WndProcEventHandler(object sender, __XSubClasser_WndProcEvent e);
 
     /// <summary>
     /// Carries one message to WndProc handlers. The fields are public and can be written, because
@@ -217,11 +219,11 @@ namespace AxansurView
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.Windows.Forms.AxHost.ClsidAttribute("{7e2bdfd4-affc-11d3-bf79-0050da3393d8}")]
     [System.ComponentModel.DefaultEvent("ElementNameChange")]
-    public class AxXElementSetup : System.Windows.Forms.AxHost
+    public class AxXElementSetup : AxHostStandIn.AxHostBase
     {
         private ansurView._XElementSetup ocx = null;
         private AxXElementSetupEventMulticaster eventMulticaster = null;
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie = null;
+        private ConnectionPointCookie cookie = null;
 
         public AxXElementSetup() : base("7e2bdfd4-affc-11d3-bf79-0050da3393d8") {}
         
@@ -355,7 +357,7 @@ namespace AxansurView
                 eventMulticaster = new AxXElementSetupEventMulticaster(this);
                 // Same rule as the other wrappers: if this fails, no editor events are raised and
                 // cookie stays null.
-                cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XElementSetup));
+                cookie = new ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XElementSetup));
             }
             catch (System.Exception)
             {
@@ -409,6 +411,8 @@ namespace AxansurView
         }
     }
 
+    public delegate void __XElementSetup_ElementNameChangeEventHandler(object sender, __XElementSetup_ElementNameChangeEvent e);
+
     /// <summary>
     /// sName can be written by a handler, and its value is passed back to the control.
     /// </summary>
@@ -422,6 +426,8 @@ namespace AxansurView
             this.sName = sName;
         }
     }
+
+    public delegate void __XElementSetup_ShortCutKeyEventHandler(object sender, __XElementSetup_ShortCutKeyEvent e);
 
     /// <summary>
     /// Read-only as far as the control is concerned: the multicaster does not copy these fields
@@ -484,11 +490,11 @@ namespace AxansurView
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.ComponentModel.DefaultEvent("ItemChange")]
     [System.Windows.Forms.AxHost.ClsidAttribute("{7e2bdfb1-affc-11d3-bf79-0050da3393d8}")]
-    public class AxXItemCollEdit : System.Windows.Forms.AxHost
+    public class AxXItemCollEdit : AxHostStandIn.AxHostBase
     {
         private ansurView._XItemCollEdit ocx = null;
         private AxXItemCollEditEventMulticaster eventMulticaster = null;
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie = null;
+        private ConnectionPointCookie cookie = null;
 
         public AxXItemCollEdit() : base("7e2bdfb1-affc-11d3-bf79-0050da3393d8") {}
         
@@ -578,7 +584,7 @@ namespace AxansurView
                 }
                 // The control stores colour as an OLE colour value, so it is converted to a .NET
                 // Color on the way out.
-                return System.Windows.Forms.AxHost.GetColorFromOleColor(this.ocx.BackColor);
+                return GetColorFromOleColor(this.ocx.BackColor);
             }
             set
             {
@@ -588,7 +594,7 @@ namespace AxansurView
                 }
                 // The OLE colour is taken as a uint for the control's BackColor; Convert.ToUInt32
                 // throws OverflowException if the value passed is negative.
-                this.ocx.BackColor = System.Convert.ToUInt32(System.Windows.Forms.AxHost.GetOleColorFromColor(value));
+                this.ocx.BackColor = System.Convert.ToUInt32(GetOleColorFromColor(value));
             }
         }
         
@@ -634,7 +640,7 @@ namespace AxansurView
             try
             {
                 eventMulticaster = new AxXItemCollEditEventMulticaster(this);
-                cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XItemCollEdit));
+                cookie = new ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XItemCollEdit));
             }
             catch (System.Exception)
             {
@@ -671,6 +677,8 @@ namespace AxansurView
             }
         }
     }
+
+    public delegate void __XItemCollEdit_ItemChangeEventHandler(object sender, __XItemCollEdit_ItemChangeEvent e);
 
     public class __XItemCollEdit_ItemChangeEvent
     {
@@ -712,11 +720,11 @@ namespace AxansurView
     [System.ComponentModel.DesignTimeVisible(true)]
     [System.ComponentModel.DefaultEvent("NodeDragStart")]
     [System.Windows.Forms.AxHost.ClsidAttribute("{7e2bdfac-affc-11d3-bf79-0050da3393d8}")]
-    public class AxXDDTreeView : System.Windows.Forms.AxHost
+    public class AxXDDTreeView : AxHostStandIn.AxHostBase
     {
         private ansurView._XDDTreeView ocx = null;
         private AxXDDTreeViewEventMulticaster eventMulticaster = null;
-        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie = null;
+        private ConnectionPointCookie cookie = null;
 
         public AxXDDTreeView() : base("7e2bdfac-affc-11d3-bf79-0050da3393d8") {}
         
@@ -1006,7 +1014,7 @@ namespace AxansurView
             {
                 eventMulticaster = new AxXDDTreeViewEventMulticaster(this);
                 // If this fails, none of the four tree events are raised and cookie stays null.
-                cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XDDTreeView));
+                cookie = new ConnectionPointCookie(this.ocx, eventMulticaster, typeof(ansurView.__XDDTreeView));
             }
             catch (System.Exception)
             {
@@ -1068,6 +1076,8 @@ namespace AxansurView
         }        
     }
 
+    public delegate void __XDDTreeView_NodeDragStartEventHandler(object sender, __XDDTreeView_NodeDragStartEvent e);
+
     /// <summary>
     /// The fields are public and can be written, but the multicaster that would copy them back is
     /// not shown here, so do not rely on a handler's changes reaching the control.
@@ -1082,6 +1092,8 @@ namespace AxansurView
             this.allowedEffects = allowedEffects;
         }
     }
+
+    public delegate void __XDDTreeView_NodeDragOverEventHandler(object sender, __XDDTreeView_NodeDragOverEvent e);
 
     /// <summary>
     /// Built per drag-over callback; the effect and state values are passed through as the control
@@ -1107,6 +1119,8 @@ namespace AxansurView
             this.container = container;
         }
     }
+
+    public delegate void __XDDTreeView_NodeDragDropEventHandler(object sender, __XDDTreeView_NodeDragDropEvent e);
 
     /// <summary>
     /// nodRel and iRel describe where the drop lands relative to a node, in the same form MoveNode
@@ -1137,6 +1151,8 @@ namespace AxansurView
             this.iRel = iRel;
         }
     }
+
+    public delegate void __XDDTreeView_NodeClickEventHandler(object sender, __XDDTreeView_NodeClickEvent e);
 
     public class __XDDTreeView_NodeClickEvent
     {

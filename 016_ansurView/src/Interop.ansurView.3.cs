@@ -70,6 +70,8 @@ namespace ansurView
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809345)]
         void Initialize([In] [MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.ITestGuideSettings itgSettings);
+
+        [DispId(1745027072)] bool Locked { get; set; }
     }
     
     /// <summary>
@@ -103,6 +105,9 @@ namespace ansurView
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809348)]
         void HighLightItem([In] [Out()] ref object[] iItems);
+
+        [DispId(1745027073)] uint BackColor { get; set; }
+        [DispId(1745027072)] bool Border { get; set; }
     }
     
     /// <summary>
@@ -121,6 +126,10 @@ namespace ansurView
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809347)]
         void Initialize([In] [Out()] [MarshalAs(UnmanagedType.BStr)] ref string sInfoText);
+
+        [DispId(1745027074)] uint BackColor { get; set; }
+        [DispId(1745027073)] bool Border { get; set; }
+        [DispId(1745027072)] int hWnd { get; }
     }
 
     /// <summary>
@@ -334,6 +343,15 @@ namespace ansurView
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809355)]
         void GetSelected([In] [MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.IStandardColl isc);
+
+        [DispId(1745027077)] bool FullRowSelect { get; set; }
+        [DispId(1745027075)] int ItemCount { get; }
+        [DispId(1745027073)] AnsurTypeLib.IStandardColl Filter { set; }
+        bool get_Value(ref string sAlpha, ref string sComplete);
+        void set_Value(ref string sAlpha, ref string sComplete, bool param0);
+        [DispId(1745027080)] bool Enabled { get; set; }
+        [DispId(1745027079)] bool HideSelection { get; set; }
+        [DispId(1745027078)] bool Locked { get; set; }
     }
     
     /// <summary>
@@ -355,6 +373,11 @@ namespace ansurView
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809348)]
         void StartEdit();
+
+        [DispId(1745027074)] bool Enabled { get; set; }
+        [DispId(1745027073)] bool FixLeftCol { get; set; }
+        [DispId(1745027072)] bool Locked { get; set; }
+        uint BackColor { get; set; }
     }
     
     /// <summary>
@@ -399,6 +422,8 @@ namespace ansurView
         [DispId(1610809347)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string TruncFileName([In] [Out()] [MarshalAs(UnmanagedType.BStr)] ref string sCap, [In] [Out()] [MarshalAs(UnmanagedType.BStr)] ref string sfn);
+
+        [DispId(1745027072)] object ProgBar { get; }
     }
 
     /// <summary>
@@ -604,6 +629,10 @@ namespace ansurView
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809346)]
         int CallWndProc([In] [Out()] ref int Msg, [In] [Out()] ref int wParam, [In] [Out()] ref int lParam);
+
+        int hWnd { get; set; }
+        bool get_Messages(int iMessage);
+        void set_Messages(int iMessage, bool param0);
     }
 
     /// <summary>
@@ -633,5 +662,8 @@ namespace ansurView
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [DispId(1610809347)]
         float AutoSize([In] float dy);
+
+        [DispId(1745027074)] uint BackColor { get; set; }
+        [DispId(1745027073)] bool Border { get; set; }
     }
 }

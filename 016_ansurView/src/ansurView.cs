@@ -11,7 +11,7 @@ namespace ansurView
     [ComImport]
     [TypeLibType(TypeLibTypeFlags.FHidden)]
     [Guid("17EF498A-647E-11D4-BF79-0050DA3393D8")]
-    public interface XSplitterH___v0
+    public interface _XSplitterH
     {
         [DispId(1745027076)]
         bool Border
@@ -101,7 +101,7 @@ namespace ansurView
     [ComImport]
     [TypeLibType(TypeLibTypeFlags.FHidden)]
     [Guid("17EF49A6-647E-11D4-BF79-0050DA3393D8")]
-    public interface XSplitterV___v0
+    public interface _XSplitterV
     {
         [DispId(1745027075)]
         bool Border
@@ -205,6 +205,15 @@ namespace ansurView
 
         public virtual extern void add_SelectionChange(__XStandardList_SelectionChangeEventHandler handler);
         public virtual extern void remove_SelectionChange(__XStandardList_SelectionChangeEventHandler handler);
+
+        [DispId(1745027077)] public virtual extern bool FullRowSelect { get; set; }
+        [DispId(1745027075)] public virtual extern int ItemCount { get; }
+        [DispId(1745027073)] public virtual extern AnsurTypeLib.IStandardColl Filter { set; }
+        public virtual extern bool get_Value(ref string sAlpha, ref string sComplete);
+        public virtual extern void set_Value(ref string sAlpha, ref string sComplete, bool param0);
+        [DispId(1745027080)] public virtual extern bool Enabled { get; set; }
+        [DispId(1745027079)] public virtual extern bool HideSelection { get; set; }
+        [DispId(1745027078)] public virtual extern bool Locked { get; set; }
     }
 
     [ComImport]
@@ -253,6 +262,8 @@ namespace ansurView
         public virtual extern void remove_Click(__XStatusBar_ClickEventHandler handler);
         public virtual extern void add_LngSelect(__XStatusBar_LngSelectEventHandler handler);
         public virtual extern void remove_LngSelect(__XStatusBar_LngSelectEventHandler handler);
+
+        [DispId(1745027072)] public virtual extern object ProgBar { get; }
     }
 
     [ComImport]
@@ -272,6 +283,10 @@ namespace ansurView
 
         public virtual extern void add_WndProc(__XSubClasser_WndProcEventHandler handler);
         public virtual extern void remove_WndProc(__XSubClasser_WndProcEventHandler handler);
+
+        public virtual extern int hWnd { get; set; }
+        public virtual extern bool get_Messages(int iMessage);
+        public virtual extern void set_Messages(int iMessage, bool param0);
     }
 
     [TypeLibType(TypeLibTypeFlags.FControl)]
@@ -374,6 +389,8 @@ namespace ansurView
 
         public virtual extern void add_Change(__XTestGuideSettings_ChangeEventHandler handler);
         public virtual extern void remove_Change(__XTestGuideSettings_ChangeEventHandler handler);
+
+        [DispId(1745027072)] public virtual extern bool Locked { get; set; }
     }
 
     [ComImport]
@@ -405,6 +422,9 @@ namespace ansurView
         [DispId(1610809348)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void HighLightItem([In] [Out] ref object[] iItems);
+
+        [DispId(1745027073)] public virtual extern uint BackColor { get; set; }
+        [DispId(1745027072)] public virtual extern bool Border { get; set; }
     }
 
     [ClassInterface(ClassInterfaceType.None)]
@@ -421,6 +441,10 @@ namespace ansurView
         [DispId(1610809347)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void Initialize([In] [Out] [MarshalAs(UnmanagedType.BStr)] ref string sInfoText);
+
+        [DispId(1745027074)] public virtual extern uint BackColor { get; set; }
+        [DispId(1745027073)] public virtual extern bool Border { get; set; }
+        [DispId(1745027072)] public virtual extern int hWnd { get; }
     }
 
     /// <summary>
@@ -455,6 +479,8 @@ namespace ansurView
         [DispId(1610809348)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void SelectActivities([In] [MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.IActivities iasSelect);
+
+        [DispId(1745027072)] bool Locked { get; set; }
     }
 
     [ComImport]
@@ -494,6 +520,14 @@ namespace ansurView
         [DispId(1610809357)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void Refresh();
+
+        [DispId(1745027078)] MSComctlLib.Node DragNode { get; }
+        [DispId(1745027077)] bool Locked { get; set; }
+        [DispId(1745027076)] MSComctlLib.Nodes Nodes { get; }
+        [DispId(1745027075)] object NodeImages { get; set; }
+        [DispId(1745027074)] MSComctlLib.Node SelectedItem { get; }
+        [DispId(1745027073)] bool Enabled { get; set; }
+        [DispId(1745027072)] bool HideSelection { get; set; }
     }
 
     [ComImport]
@@ -515,6 +549,8 @@ namespace ansurView
         [SpecialName]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void set_Text([In] [Out] [MarshalAs(UnmanagedType.BStr)] ref string p0);
+
+        [DispId(1745027072)] bool Locked { get; set; }
     }
 
     [ComImport]
@@ -529,6 +565,9 @@ namespace ansurView
         [DispId(1610809347)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void DisplayElement([In] [MarshalAs(UnmanagedType.Interface)] AnsurTypeLib.IElementInfo ieiInfo);
+
+        [DispId(1745027073)] bool Locked { get; set; }
+        [DispId(1745027072)] int hWnd { get; }
     }
 
     [ComImport]
@@ -551,5 +590,8 @@ namespace ansurView
         [DispId(1610809348)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void SelectTab([In] EElementSetupTab eesTab);
+
+        [DispId(1745027073)] MSComctlLib.PlacementConstants TabPlacement { get; set; }
+        [DispId(1745027072)] bool Locked { get; set; }
     }
 }
