@@ -99,7 +99,7 @@ namespace AxTListProLibCtl {
 
         /// <summary>obtiene el control</summary>
         protected override void AttachInterfaces() {
-            // If the cast fails, the exception is swallowed and ocx stays null, so later
+            // If this fails, the exception is swallowed and ocx stays null, so later
             // pass-through calls throw InvalidActiveXStateException.
             try {
                 this.ocx = this.GetOcx();
