@@ -1230,9 +1230,8 @@ exitloop:
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetCheckSum(ByVal Bytelistvalidate As List(Of Byte)) As Boolean
-        ' Sums every byte except the last two and compares the hex text of the sum with the hex of
-        ' the second-to-last byte. A three-digit sum keeps only its last two digits; a sum of four
-        ' or more digits never matches. Example: {0x10, 0x20, 0x05, 0x35, x} sums to 0x35 and
+        ' Sums every byte except the last two and compares the hex text of the sum's low byte with
+        ' the hex of the second-to-last byte. Example: {0x10, 0x20, 0x05, 0x35, x} sums to 0x35 and
         ' passes. Fewer than two bytes makes the index negative and throws.
         Dim strOPResult As String = String.Empty
         Dim intTotalBytes As Long = 0
@@ -1241,7 +1240,7 @@ exitloop:
         For m = 0 To Bytelistvalidate.Count - 3
             intTotalBytes += Bytelistvalidate(m)
         Next
-        strOPResult = Hex(intTotalBytes)
+        strOPResult = Hex(intTotalBytes Mod 256)
 
         If (strOPResult.Length() = 3) Then
             strOPResult = strOPResult.Substring(strOPResult.Length() - 2, strOPResult.Length() - 1)
