@@ -41,6 +41,7 @@ namespace TListProLibCtl
         private readonly List<Item> items = new List<Item>();
         private readonly List<_DTList7Events> sinks = new List<_DTList7Events>();
         private Item current, newest;
+        private readonly TListCellDef listCellDef = new TListCellDefStandIn(null);
         private int lastBookmark;
         private bool redraw = true;
 
@@ -141,9 +142,10 @@ namespace TListProLibCtl
             Changed();
         }
 
+        /// <summary>An item's bookmark; -1 for an index with no item.</summary>
         public int get_ItemBM(int Index)
         {
-            return items[Index].Bookmark;
+            return Index >= 0 && Index < items.Count ? items[Index].Bookmark : -1;
         }
 
         public int IndexByBM(int hTreeBookmark)
@@ -151,9 +153,10 @@ namespace TListProLibCtl
             return items.FindIndex(i => i.Bookmark == hTreeBookmark);
         }
 
+        /// <summary>An item's cell definition; -1 (the parent of a top-level item) gives the list's own.</summary>
         public TListCellDef get_ItemCell(int Index)
         {
-            return items[Index].CellDef;
+            return Index == -1 ? listCellDef : items[Index].CellDef;
         }
 
         public int get_ItemParent(int Index)
