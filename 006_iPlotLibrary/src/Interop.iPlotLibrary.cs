@@ -29,6 +29,18 @@ namespace iPlotLibrary
         [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispIdAttribute(11)]
         public virtual extern void AddBandElement([System.Runtime.InteropServices.InAttribute()] double Position, [System.Runtime.InteropServices.InAttribute()] double UpperLimit, [System.Runtime.InteropServices.InAttribute()] double LowerLimit);
+
+        public virtual extern uint Color { get; set; }
+        public virtual extern TxPenStyle LineStyle { get; set; }
+        public virtual extern int LineWidth { get; set; }
+        public virtual extern TxBrushStyle FillStyle { get; set; }
+        public virtual extern TxiPlotLimitStyle Style { get; set; }
+        public virtual extern bool Enabled { get; set; }
+        public virtual extern bool PopupEnabled { get; set; }
+        public virtual extern bool UserCanMove { get; set; }
+        public virtual extern bool Visible { get; set; }
+        public virtual extern double Line1Position { get; set; }
+        public virtual extern double Line2Position { get; set; }
     }
     
     /// <summary>

@@ -17,7 +17,7 @@ namespace iPlotLibrary
 		ipcsDeltaX,
 		ipcsDeltaY,
 		ipcsInverseDeltaX,
-		cGraphDataCursorVerticalAverage = ipcsDeltaX,
-		cGraphDataCursorHorizontal = ipcsDeltaY
+		cGraphDataCursorVerticalAverage = ipcsDeltaY,
+		cGraphDataCursorHorizontal = ipcsDeltaX
 	}
 }

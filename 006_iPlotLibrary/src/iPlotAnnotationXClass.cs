@@ -38,5 +38,16 @@ namespace iPlotLibrary
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(26)]
 		public extern virtual double PixelsYToPosition([In] int Value);
+
+		public extern virtual TxiPlotReferenceType Reference { get; set; }
+		public extern virtual string ChannelName { get; set; }
+		public extern virtual TxiPlotAnnotationStyle Style { get; set; }
+		public extern virtual uint PenColor { get; set; }
+		public extern virtual TxPenStyle PenStyle { get; set; }
+		public extern virtual int PenWidth { get; set; }
+		public extern virtual uint FontColor { get; set; }
+		public extern virtual double X { get; set; }
+		public extern virtual double Y { get; set; }
+		public extern virtual bool Visible { get; set; }
 	}
 }

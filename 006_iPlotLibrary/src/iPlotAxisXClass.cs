@@ -69,5 +69,19 @@ namespace iPlotLibrary
 		[MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
 		[DispId(62)]
 		public extern virtual void ZoomToFit();
+
+		public extern virtual double Min { get; set; }
+		public extern virtual double Max { get; }
+		public extern virtual double Span { get; set; }
+		public extern virtual bool TrackingEnabled { get; set; }
+		public extern virtual TxiPlotTrackingStyle TrackingStyle { get; set; }
+		public extern virtual double ScrollMin { get; set; }
+		public extern virtual double ScrollMax { get; set; }
+		public extern virtual bool ScrollMinMaxEnabled { get; set; }
+		public extern virtual string Title { get; set; }
+		public extern virtual double DesiredIncrement { get; set; }
+		public extern virtual double DesiredStart { get; set; }
+		public extern virtual int LabelSeparation { get; set; }
+		public extern virtual bool Enabled { get; set; }
 	}
 }

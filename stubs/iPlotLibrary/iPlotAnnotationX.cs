@@ -7,5 +7,15 @@ namespace iPlotLibrary
     [CoClass(typeof(iPlotAnnotationXClass))]
     public interface iPlotAnnotationX : IiPlotAnnotationX, IiPlotAnnotationEvents_Event
     {
+        TxiPlotReferenceType Reference { get; set; }
+        string ChannelName { get; set; }
+        TxiPlotAnnotationStyle Style { get; set; }
+        uint PenColor { get; set; }
+        TxPenStyle PenStyle { get; set; }
+        int PenWidth { get; set; }
+        uint FontColor { get; set; }
+        double X { get; set; }
+        double Y { get; set; }
+        bool Visible { get; set; }
     }
 }

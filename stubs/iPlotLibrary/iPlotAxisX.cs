@@ -7,5 +7,19 @@ namespace iPlotLibrary
     [CoClass(typeof(iPlotAxisXClass))]
     public interface iPlotAxisX : IiPlotAxisX, IiPlotAxisXEvents_Event
     {
+        double Min { get; set; }
+        double Max { get; }
+        double Span { get; set; }
+        bool TrackingEnabled { get; set; }
+        TxiPlotTrackingStyle TrackingStyle { get; set; }
+        double ScrollMin { get; set; }
+        double ScrollMax { get; set; }
+        bool ScrollMinMaxEnabled { get; set; }
+        string Title { get; set; }
+        double DesiredIncrement { get; set; }
+        double DesiredStart { get; set; }
+        int LabelSeparation { get; set; }
+        bool Enabled { get; set; }
+        double PercentToPosition(double Value);
     }
 }

@@ -4,5 +4,21 @@ namespace iPlotLibrary
 {
     public interface iPlotDataCursorX
     {
+        string ChannelName { get; set; }
+        uint Color { get; set; }
+        TxiPlotDataCursorStyle Style { get; set; }
+        double HintPosition { get; set; }
+        bool MenuItemVisibleDeltaX { get; set; }
+        bool MenuItemVisibleDeltaY { get; set; }
+        bool MenuItemVisibleInverseDeltaX { get; set; }
+        bool MenuItemVisibleValueX { get; set; }
+        bool MenuItemVisibleValueXY { get; set; }
+        bool MenuItemVisibleValueY { get; set; }
+        bool PopupEnabled { get; set; }
+        bool Visible { get; set; }
+        double Pointer1Position { get; set; }
+        double Pointer2Position { get; set; }
+        double ValueX { get; }
+        double ValueY { get; }
     }
 }

@@ -7,5 +7,17 @@ namespace iPlotLibrary
     [CoClass(typeof(iPlotLimitXClass))]
     public interface iPlotLimitX : IiPlotLimitX, IiPlotLimitXEvents_Event
     {
+        uint Color { get; set; }
+        TxPenStyle LineStyle { get; set; }
+        int LineWidth { get; set; }
+        TxBrushStyle FillStyle { get; set; }
+        TxiPlotLimitStyle Style { get; set; }
+        bool Enabled { get; set; }
+        bool PopupEnabled { get; set; }
+        bool UserCanMove { get; set; }
+        bool Visible { get; set; }
+        double Line1Position { get; set; }
+        double Line2Position { get; set; }
+        void ClearAllElements();
     }
 }
