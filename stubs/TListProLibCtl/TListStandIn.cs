@@ -91,14 +91,21 @@ namespace TListProLibCtl
             get { return items.IndexOf(newest); }
         }
 
-        /// <summary>Adds an item at the end of the list, or, given the index of an item, as its last sub-item.</summary>
+        /// <summary>
+        /// Adds an item at the end of the list, or, given the index of an item, as its last sub-item;
+        /// with ExpandNewItem its parents are expanded so that it shows.
+        /// </summary>
         public void AddItem(string ItemText, object Index = null)
         {
             int parentIndex = Index == null ? -1 : Convert.ToInt32(Index);
-            Item item = new Item { Parent = parentIndex < 0 ? null : items[parentIndex], Bookmark = ++lastBookmark, Expanded = ExpandNewItem };
+            Item item = new Item { Parent = parentIndex < 0 ? null : items[parentIndex], Bookmark = ++lastBookmark };
             item.Text.Value = ItemText;
             item.CellDef = new TListCellDefStandIn(item.Text);
             items.Insert(parentIndex < 0 ? items.Count : LastSubItemIndex(parentIndex) + 1, item);
+            for (Item parent = item.Parent; ExpandNewItem && parent != null; parent = parent.Parent)
+            {
+                parent.Expanded = true;
+            }
             newest = item;
             Changed();
         }
@@ -290,7 +297,7 @@ namespace TListProLibCtl
                     {
                         e.Graphics.FillRectangle(SystemBrushes.Highlight, bounds);
                     }
-                    if (row.Item.Grid != null || get_HasSubItems(items.IndexOf(row.Item)))
+                    if (get_HasSubItems(items.IndexOf(row.Item)))
                     {
                         TextRenderer.DrawText(e.Graphics, row.Item.Expanded ? "-" : "+", Font, new Rectangle(left, row.Top, Indent, row.Height), ForeColor);
                     }
@@ -361,7 +368,7 @@ namespace TListProLibCtl
             }
         }
 
-        /// <summary>The rows shown: each item whose parents are expanded, and below an expanded item the rows of its grid.</summary>
+        /// <summary>The rows shown: each item whose parents are expanded, each followed by the rows of its grid.</summary>
         private List<Row> Layout()
         {
             List<Row> rows = new List<Row>();
@@ -382,7 +389,7 @@ namespace TListProLibCtl
                     rows.Add(new Row { Item = item, Top = top, Height = font.Height + 4 });
                     top += font.Height + 4;
                 }
-                if (item.Grid == null || !item.Expanded)
+                if (item.Grid == null)
                 {
                     continue;
                 }
