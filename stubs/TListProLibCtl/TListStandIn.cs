@@ -292,7 +292,7 @@ namespace TListProLibCtl
                 int left = Depth(row.Item) * Indent;
                 if (row.GridRow < 0)
                 {
-                    Rectangle bounds = new Rectangle(left + Indent, row.Top, Width - left - Indent, row.Height);
+                    Rectangle bounds = new Rectangle(left + Indent, row.Top, ClientSize.Width - left - Indent, row.Height);
                     if (row.Item.Selected)
                     {
                         e.Graphics.FillRectangle(SystemBrushes.Highlight, bounds);
