@@ -1,7 +1,8 @@
 // Stand-in for the ansurView library's limit view (an ActiveX control; its CLSID is the Guid below):
 // it lists the limits defined on it (key, caption, units, operands) and keeps the limit data it is
 // shown or initialized with, and hands both back (DefinedLimit, LimitData). Its ICustomControl (from
-// GetICustom) is the view itself. AxansurView.AxXLimitView hosts it through the ActiveX stand-in base
+// GetICustom) is the view itself, and it is the coclass of XLimitView. AxansurView.AxXLimitView hosts
+// it through the ActiveX stand-in base
 // (stubs/AxHostStandIn), which finds it by that CLSID.
 namespace ansurView
 {
@@ -10,7 +11,7 @@ namespace ansurView
 
     [Guid("17EF4931-647E-11D4-BF79-0050DA3393D8")]
     [ClassInterface(ClassInterfaceType.None)]
-    public class XLimitViewStandIn : UserControl, _XLimitView, AnsurTypeLib.ICustomControl
+    public class XLimitViewStandIn : UserControl, XLimitView, AnsurTypeLib.ICustomControl
     {
         private readonly ListView limits = new ListView();
         private readonly Label help = new Label();
@@ -28,6 +29,12 @@ namespace ansurView
             Controls.Add(limits);
             Controls.Add(help);
         }
+
+#pragma warning disable 0067 // The stand-in has no editing, so no unit changes or removals to tell of.
+        public event __XLimitView_UnitChangedEventHandler UnitChanged;
+
+        public event __XLimitView_LimitRemovedEventHandler LimitRemoved;
+#pragma warning restore 0067
 
         /// <summary>The limit data last shown or given to Initialize.</summary>
         public AnsurTypeLib.ILimitData LimitData { get; private set; }
