@@ -2,8 +2,7 @@
 // it lists the limits defined on it (key, caption, units, operands) and keeps the limit data it is
 // shown or initialized with, and hands both back (DefinedLimit, LimitData). Its ICustomControl (from
 // GetICustom) is the view itself, and it is the coclass of XLimitView. AxansurView.AxXLimitView hosts
-// it through the ActiveX stand-in base
-// (stubs/AxHostStandIn), which finds it by that CLSID.
+// it through the ActiveX stand-in base (stubs/AxHostStandIn), which finds it by that CLSID.
 namespace ansurView
 {
     using System.Runtime.InteropServices;
