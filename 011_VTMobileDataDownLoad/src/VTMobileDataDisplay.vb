@@ -21,7 +21,7 @@ Public Class VTMobileDataDisplay
 
     Private mtrFIle As Xml.XmlDocument
     Private downloadedFileName As String
-    Private ansurLang As AnsurLng.CLanguageSet
+    Private ansurLang As AnsurLng.CLanguageSet = New AnsurLng.CLanguageSet
     Private countFiles As Integer
     Private parameter As System.Collections.Generic.KeyValuePair(Of String, String)()
     Private ansurGlobal As ansurCore.GInitialize
@@ -239,11 +239,11 @@ Public Class VTMobileDataDisplay
                         saveFileDialog1 = New SaveFileDialog
                         Dim cellvalue As String
                         cellvalue = CStr(myrow.Cells(2).Value)
-                        ' Takes the two characters at positions 1 and 2 of the listed entry,
-                        ' skipping the first character. An entry shorter than three characters
+                        ' Takes the two hex digits at positions 1 and 2 of the listed entry,
+                        ' skipping the first character, as the file's number. An entry shorter than three characters
                         ' raises ArgumentOutOfRangeException, which the ArgumentException catch
                         ' logs and rethrows.
-                        filepath = cellvalue.Substring(1, 2)
+                        filepath = CStr(Convert.ToInt32(cellvalue.Substring(1, 2), 16))
 
                         Dim dialogResult1 As MsgBoxResult
 ' Target of the Retry loop. Every retry asks the device for the same file again, until it succeeds
@@ -502,7 +502,7 @@ Start:
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property SelectedProtName() As String Implements VTMDataDownloadPresenter.IVTMDataDisplayView.SelectedPort
+    Public Property SelectedProtName() As String Implements VTMDataDownloadPresenter.IVTMDataDisplayView.SelectedProtName
         Get
             ' The backing field is Shared, so the selected port is the same for every instance of
             ' the form and is kept after the form closes.
@@ -566,7 +566,7 @@ Start:
     ''' </summary>
     ''' <remarks></remarks>
 
-    Public Sub DeleteFromMemory() Implements VTMDataDownloadPresenter.IVTMDataDisplayView.DeleteFromMemory
+    Public Sub DeleteFromMemory()
         Dim selectedIndex As Integer
         Dim indexForDeletion As List(Of Integer)
         Dim logCounter As Integer
@@ -603,8 +603,8 @@ Start:
                     myRow = Me.DgvVTMList.Rows(selectedIndex)
                     cellValue = CStr(Me.DgvVTMList.Rows(selectedIndex).Cells(2).Value)
                     ' The identifier is cut from every row, not only from checked rows, so every
-                    ' entry must be at least three characters long. For checked rows, CInt also
-                    ' requires those two characters to be numeric. A failure here is logged by the
+                    ' entry must be at least three characters long. For checked rows, those two
+                    ' characters must be hex digits. A failure here is logged by the
                     ' general Catch, and the remaining rows are not processed.
                     filePath = cellValue.Substring(1, 2)
 
@@ -615,7 +615,7 @@ Start:
 ' Target of the Retry loop for the same file. Cancel sets flag, clears every check and leaves the
 ' loop. Rows already acknowledged are still removed below.
 Start:
-                            VTMDataDisplayPresenter.DeleteFromMemory("Delete", CInt(filePath))
+                            VTMDataDisplayPresenter.DeleteFromMemory("Delete", Convert.ToInt32(filePath, 16))
                             If (VTMDataDisplayPresenter.IsDeviceChecked) = False Then
                                 dialogResult = MsgBox(ansurLang.Translate("GasFlowAnalyzer", "20940::Device communication failed, Please try again "), 5, ansurLang.Translate("GasFlowAnalyzer", "20634::VT Mobile Data Download"))
                                 Me.Refresh()
@@ -1021,7 +1021,7 @@ Start:
     ''' <param name="deviceCheck"></param>
     ''' <remarks></remarks>
 
-    Public Overloads Sub Close(ByVal deviceCheck As Boolean)
+    Public Overloads Sub Close(ByVal deviceCheck As Boolean) Implements VTMDataDownloadPresenter.IVTMDataDisplayView.Close
         ' Overloads the base Close. The parameterless Me.Close() calls below go to Form.Close. A
         ' failed device check shows the error before closing.
         Try
