@@ -2,9 +2,6 @@
 // Its members are the ones 015 Graph calls.
 namespace iPlotLibrary
 {
-    using System.Runtime.InteropServices;
-
-    [CoClass(typeof(iPlotAnnotationXClass))]
     public interface iPlotAnnotationX : IiPlotAnnotationX, IiPlotAnnotationEvents_Event
     {
         TxiPlotReferenceType Reference { get; set; }

@@ -2,9 +2,6 @@
 // Its members are the ones 015 Graph calls.
 namespace iPlotLibrary
 {
-    using System.Runtime.InteropServices;
-
-    [CoClass(typeof(iPlotAxisXClass))]
     public interface iPlotAxisX : IiPlotAxisX, IiPlotAxisXEvents_Event
     {
         double Min { get; set; }

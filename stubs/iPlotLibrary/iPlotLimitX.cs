@@ -2,9 +2,6 @@
 // Its members are the ones 015 Graph calls.
 namespace iPlotLibrary
 {
-    using System.Runtime.InteropServices;
-
-    [CoClass(typeof(iPlotLimitXClass))]
     public interface iPlotLimitX : IiPlotLimitX, IiPlotLimitXEvents_Event
     {
         uint Color { get; set; }

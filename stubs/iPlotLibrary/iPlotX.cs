@@ -1,9 +1,6 @@
 // Declaration of the ActiveX plot library's coclass interface iPlotX, which the interop code 006 lacks.
 namespace iPlotLibrary
 {
-    using System.Runtime.InteropServices;
-
-    [CoClass(typeof(iPlotXClass))]
     public interface iPlotX : IiPlotX, IiPlotXEvents_Event
     {
     }

@@ -1,9 +1,6 @@
 // Declaration of the ActiveX plot library's coclass interface iXYPlotChannelX, which the interop code 006 lacks.
 namespace iPlotLibrary
 {
-    using System.Runtime.InteropServices;
-
-    [CoClass(typeof(iXYPlotChannelXClass))]
     public interface iXYPlotChannelX : IiXYPlotChannelX, IiXYPlotChannelXEvents_Event
     {
     }

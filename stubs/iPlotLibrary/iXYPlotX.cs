@@ -1,9 +1,6 @@
 // Declaration of the ActiveX plot library's coclass interface iXYPlotX, which the interop code 006 lacks.
 namespace iPlotLibrary
 {
-    using System.Runtime.InteropServices;
-
-    [CoClass(typeof(iXYPlotXClass))]
     public interface iXYPlotX : IiXYPlotX, IiXYPlotXEvents_Event
     {
     }
