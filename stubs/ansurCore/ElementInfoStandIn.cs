@@ -1,0 +1,12 @@
+// Stand-in for the host core's description of a test element (IElementInfo): its name and its
+// description.
+using AnsurTypeLib;
+
+namespace ansurCore
+{
+    public class ElementInfoStandIn : IElementInfo
+    {
+        public string Name { get; set; }
+        public string Description { get; set; }
+    }
+}
