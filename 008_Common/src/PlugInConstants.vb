@@ -115,6 +115,17 @@ Public Class PlugInConstants
     '''' Constant for ContinuosFlowTestId.
     '''' </summary>
     Public Const ContinuosFlowTestId As Integer = 3000
+
+    ' The three test ids under the other names the presenters read.
+    Public Const FullBreath As Integer = FullBreadthParameterTestId
+    Public Const LeakTest As Integer = LeakTestId
+    Public Const ContinuousFlow As Integer = ContinuosFlowTestId
+
+    Public Enum TestId
+        FullBreath = FullBreadthParameterTestId
+        LeakTest = LeakTestId
+        ContinuousFlows = ContinuosFlowTestId
+    End Enum
 #End Region
 
 #Region " Constants for Masterxml "

@@ -385,4 +385,39 @@ Public Enum EnumMessageType
     ''' None is explicitly -1; the other members keep the default values 0, 1 and 2.
     ''' </summary>
     None = -1
+    ' The other spellings the callers use, by the kind each names.
+    [Error] = ErrorType
+    Errors = ErrorType
+    ErrorMessage = ErrorType
+    Exception = ErrorType
+    Err = ErrorType
+    CRTICIAL = ErrorType
+    Danger = ErrorType
+    ApplicationError = ErrorType
+    Error_ = ErrorType
+    Clinical = ErrorType
+    Fatal = ErrorType
+    ErrorMsg = ErrorType
+    GasFlowAnalyzerError = ErrorType
+    ErrorLog = ErrorType
+    CommonErrorMessage = ErrorType
+    FatalError = ErrorType
+    ErrMsg = ErrorType
+    MsgError = ErrorType
+    Faulty = ErrorType
+    ExceptionMessage = ErrorType
+    kMsgError = ErrorType
+    ERROR_MESSAGE = ErrorType
+    Appication = ErrorType
+    MessageError = ErrorType
+    Warning = WarningType
+    Warn = WarningType
+    WarningMessage = WarningType
+    Info = InformationType
+    Information = InformationType
+    FYI = InformationType
+    Usage = InformationType
+    EventMsg = InformationType
+    Comm = InformationType
+    LogOnly = InformationType
 End Enum
