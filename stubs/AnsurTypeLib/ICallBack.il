@@ -2,5 +2,5 @@
 // Members are those the plug-in calls or implements.
 .class interface public abstract auto ansi AnsurTypeLib.ICallBack
 {
-  .method public hidebysig newslot abstract virtual instance void 'SendEvent'(string& 'sEventName', object[]& 'vEventData') cil managed {}
+  .method public hidebysig newslot abstract virtual instance void 'SendEvent'(string& 'sEventName', [opt] object[]& 'vEventData') cil managed {}
 }

@@ -1,5 +1,8 @@
 // Stand-in for the host's type library (AnsurTypeLib): the configuration data of a test element.
 // Members are those the plug-in calls or implements.
+// HasDialog is a plain property: 001's ConfigPresenter implements it in Visual Basic, which can't
+// implement a ByRef-signature property; 013's CTestSetupClass implements it through an explicit
+// extern accessor (IConfigData.HasDialog) beside its get_HasDialog method.
 .class interface public abstract auto ansi AnsurTypeLib.IConfigData
 {
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_HasDialog'() cil managed {}

@@ -2,4 +2,33 @@
 // Members are those the plug-in calls or implements.
 .class interface public abstract auto ansi AnsurTypeLib.ICustomControl
 {
+  .method public hidebysig newslot specialname abstract virtual instance class AnsurTypeLib.ICallBack 'get_CallBack'() cil managed {}
+  .method public hidebysig newslot specialname abstract virtual instance void 'set_CallBack'(class AnsurTypeLib.ICallBack 'value') cil managed {}
+  .property instance class AnsurTypeLib.ICallBack 'CallBack'()
+  {
+    .get instance class AnsurTypeLib.ICallBack AnsurTypeLib.ICustomControl::get_CallBack()
+    .set instance void AnsurTypeLib.ICustomControl::set_CallBack(class AnsurTypeLib.ICallBack)
+  }
+  .method public hidebysig newslot abstract virtual instance void 'Initialize'(object 'vInData') cil managed {}
+  .method public hidebysig newslot specialname abstract virtual instance bool 'get_Locked'() cil managed {}
+  .method public hidebysig newslot specialname abstract virtual instance void 'set_Locked'(bool 'value') cil managed {}
+  .property instance bool 'Locked'()
+  {
+    .get instance bool AnsurTypeLib.ICustomControl::get_Locked()
+    .set instance void AnsurTypeLib.ICustomControl::set_Locked(bool)
+  }
+  .method public hidebysig newslot abstract virtual instance void 'Refresh'() cil managed {}
+  .method public hidebysig newslot abstract virtual instance void 'SetFocus'() cil managed {}
+  .method public hidebysig newslot specialname abstract virtual instance bool 'get_Visible'() cil managed {}
+  .method public hidebysig newslot specialname abstract virtual instance void 'set_Visible'(bool 'value') cil managed {}
+  .property instance bool 'Visible'()
+  {
+    .get instance bool AnsurTypeLib.ICustomControl::get_Visible()
+    .set instance void AnsurTypeLib.ICustomControl::set_Visible(bool)
+  }
+  .method public hidebysig newslot specialname abstract virtual instance int32 'get_hWnd'() cil managed {}
+  .property instance int32 'hWnd'()
+  {
+    .get instance int32 AnsurTypeLib.ICustomControl::get_hWnd()
+  }
 }

@@ -2,4 +2,5 @@
 // Members are those the plug-in calls or implements.
 .class interface public abstract auto ansi AnsurTypeLib.IXmlMetronFile
 {
+  .method public hidebysig newslot abstract virtual instance void 'Load'(string 'fileName') cil managed {}
 }
