@@ -164,6 +164,7 @@ namespace ansurCore
         public virtual extern void Reset();
         [SpecialName, MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern bool get_HasDialog();
+        extern bool AnsurTypeLib.IConfigData.HasDialog { [MethodImpl(MethodImplOptions.InternalCall)] get; }
         [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AnsurTypeLib.IConfigData Clone();
         [MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]
