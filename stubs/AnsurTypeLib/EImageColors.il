@@ -3,5 +3,4 @@
 .class public auto ansi sealed AnsurTypeLib.EImageColors extends [mscorlib]System.Enum
 {
   .field public specialname rtspecialname int32 value__
-  .field public static literal valuetype AnsurTypeLib.EImageColors 'IMAGE_COLORS_DEFAULT' = int32(0)
 }

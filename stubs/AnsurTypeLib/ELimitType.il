@@ -3,5 +3,4 @@
 .class public auto ansi sealed AnsurTypeLib.ELimitType extends [mscorlib]System.Enum
 {
   .field public specialname rtspecialname int32 value__
-  .field public static literal valuetype AnsurTypeLib.ELimitType 'eltNone' = int32(0)
 }

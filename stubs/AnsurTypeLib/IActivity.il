@@ -1,5 +1,7 @@
 // Stand-in for the host's type library (AnsurTypeLib): a service activity.
 // Members are those the plug-in calls or implements.
+// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
+// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.IActivity
 {
   .method public hidebysig newslot specialname abstract virtual instance string 'get_Activity'() cil managed {}

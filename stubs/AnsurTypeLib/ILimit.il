@@ -1,5 +1,7 @@
 // Stand-in for the host's type library (AnsurTypeLib): a limit of a standard (high and low side).
 // Members are those the plug-in calls or implements.
+// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
+// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.ILimit
 {
   .custom instance void [mscorlib]System.Reflection.DefaultMemberAttribute::.ctor(string) = ( 01 00 05 76 61 6C 75 65 00 00 )

@@ -1,5 +1,7 @@
 // Stand-in for the host's type library (AnsurTypeLib): the third interface of a limit.
 // Members are those the plug-in calls or implements.
+// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
+// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.ILimit3
 {
   .method public hidebysig newslot specialname abstract virtual instance class AnsurTypeLib.IConverter 'get_Converter'() cil managed {}

@@ -1,5 +1,7 @@
 // Stand-in for the host's type library (AnsurTypeLib): a standard: a named set of limits.
 // Members are those the plug-in calls or implements.
+// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
+// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.IStandard
 {
   .method public hidebysig newslot specialname abstract virtual instance string 'get_AlphaName'() cil managed {}
@@ -30,10 +32,5 @@
   .method public hidebysig newslot abstract virtual instance void 'Load'(class AnsurTypeLib.IXmlElement 'ixeIn', class AnsurTypeLib.IProgress 'iprLog') cil managed {}
   .method public hidebysig newslot abstract virtual instance class AnsurTypeLib.IXmlElement 'Save'(class AnsurTypeLib.IXmlDocument 'ixdOwner') cil managed {}
   .method public hidebysig newslot abstract virtual instance void 'AddLimit'(class AnsurTypeLib.ILimit 'ilmNewLimit') cil managed {}
-  .method public hidebysig newslot abstract virtual instance void 'AddLimit2'(class AnsurTypeLib.ILimit 'ilmLimit', [opt] int32 'iBefore', [opt] int32 'iAfter') cil managed
-  {
-    .param [2] = int32(0)
-    .param [3] = int32(0)
-  }
   .method public hidebysig newslot abstract virtual instance valuetype AnsurTypeLib.EResultStatus 'TestLimits'(string& 'sKey', float32 'rValue', [opt] object 'vPresetValue') cil managed {}
 }

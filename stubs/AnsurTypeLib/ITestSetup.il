@@ -1,5 +1,7 @@
 // Stand-in for the host's type library (AnsurTypeLib): the setup of the test run the host hands to the plug-in.
 // Members are those the plug-in calls or implements.
+// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
+// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.ITestSetup
 {
   .method public hidebysig newslot specialname abstract virtual instance valuetype AnsurTypeLib.ETestAction 'get_Action'() cil managed {}
