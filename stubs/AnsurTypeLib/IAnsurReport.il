@@ -77,5 +77,5 @@
   }
   .method public hidebysig newslot abstract virtual instance int32 'TextHeight'(string 'text') cil managed {}
   .method public hidebysig newslot abstract virtual instance int32 'TextWidth'(string 'text') cil managed {}
-  .method public hidebysig newslot abstract virtual instance string 'Translate'(string 'section', string 'text') cil managed {}
+  .method public hidebysig newslot abstract virtual instance string 'Translate'(string 'sPlugInID', string 'sTxt', [opt] object[] 'vParams') cil managed {}
 }
