@@ -121,6 +121,13 @@ Public Class MeasurementData
 
     End Sub
 
+    ''' <summary>
+    ''' No report row comes from this class; the report is written from the result's own measurements.
+    ''' </summary>
+    Public Function CreateReportBody(ByVal iarReport As IAnsurReport) As String Implements IMeasurement.CreateReportBody
+        Return Nothing
+    End Function
+
     Public ReadOnly Property PresetValue() As Object Implements IMeasurement.PresetValue
         Get
             Return _objMeasurement.PresetValue
