@@ -3,5 +3,5 @@
 .class public auto ansi sealed AnsurTypeLib.EAnsurReportOption extends [mscorlib]System.Enum
 {
   .field public specialname rtspecialname int32 value__
-  .field public static literal valuetype AnsurTypeLib.EAnsurReportOption 'aroSnapshot' = int32(1)
+  .field public static literal valuetype AnsurTypeLib.EAnsurReportOption 'aroSnapshot' = int32(2)
 }
