@@ -1,0 +1,70 @@
+Imports System.IO
+Imports AnsurTypeLib
+Imports ansurCore
+Imports Microsoft.Win32
+Imports PlugInBO
+Imports PlugInDTO
+Imports Xunit
+
+' Preferences, the gas calculator and a test's setup, past the licence check: as BasePlugIn.Initialize
+' does, XmlParser.ValidateXml restores the master file into the folder the registry names (a new
+' temporary folder for each test; MONO_IOMAP in test.runsettings reads the host's backslashes).
+Public Class SettingsTests
+
+    Private ReadOnly service As DataService = DataService.DataServiceObject
+
+    Public Sub New()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Registry.CurrentUser.CreateSubKey("Software\Fluke\ansur\VTPlus").SetValue("Configuration", folder & "\ansur.ini")
+        Assert.True(New Common.XmlParser().ValidateXml())
+    End Sub
+
+    <Fact>
+    Public Sub LoadPreferenceReadsTheMasterFileAndSeesAWrittenChange()
+        Dim preference As IPreference = service.LoadPreference()
+        Assert.Equal(CByte(1), preference.UnitSettingsField.FlowUnit.SetValue)
+        preference.UnitSettingsField.FlowUnit.SetValue = 3
+        service.SetUnitSettingControlToXML("/DeviceCommunication/Devices/Device/Preference/UnitSettings", preference.UnitSettingsField)
+        Assert.Equal(CByte(3), CType(service.LoadPreference(), IPreference).UnitSettingsField.FlowUnit.SetValue)
+    End Sub
+
+    <Fact>
+    Public Sub SavedSetupLoadsBackItsDurationAndPreference()
+        service.FullBreathObject = Nothing
+        service.ContinuousFlowObject = Nothing
+        service.LeakTestObject = service.LoadCustomControl(2000)
+        service.PreferenceObject = service.LoadPreference()
+        service.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 5
+        service.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = 2
+        Dim saved As IXmlElement = service.SaveSettings(New GMetronXML().CreateMetronFile())
+
+        service.LeakTestObject = service.LoadCustomControl(2000)
+        service.PreferenceObject = service.LoadPreference()
+        service.LoadSettings(saved)
+        Assert.Equal(5, CInt(service.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue))
+        Assert.Equal(2, CInt(service.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue))
+    End Sub
+
+    ' Air (79 % N2, 21 % O2): dry at 20 °C breathed in, saturated at 37 °C breathed out.
+    <Fact>
+    Public Sub GasCalculatorGivesTheMixturesViscosityAndMolecularWeight()
+        Dim preference As IPreference = service.LoadPreference()
+        With preference.GasCalculator.Calculator
+            .N2.Inspiratory.Value.BG1 = 79
+            .O2.Inspiratory.Value.BG1 = 21
+            .Settings.Temperature.Inspiratory.Value.BG1 = 20
+            .Settings.Humidity.Inspiratory.Value.BG1 = 0
+            .N2.Expiratory.Value.BG1 = 79
+            .O2.Expiratory.Value.BG1 = 21
+            .Settings.Temperature.Expiratory.Value.BG1 = 37
+            .Settings.Humidity.Expiratory.Value.BG1 = 100
+        End With
+        With service.CalculateGasCalculatorValues("BG1", preference).GasCalculator.Calculator.Settings
+            Assert.Equal(18.173, .Viscosity.Inspiratory.Value.GetPropertyValue("BG1"), 3)
+            Assert.Equal(28.848, .MolecularWeight.Inspiratory.Value.GetPropertyValue("BG1"), 3)
+            Assert.Equal(18.582, .Viscosity.Expiratory.Value.GetPropertyValue("BG1"), 3)
+            Assert.Equal(28.170, .MolecularWeight.Expiratory.Value.GetPropertyValue("BG1"), 3)
+        End With
+    End Sub
+
+End Class
