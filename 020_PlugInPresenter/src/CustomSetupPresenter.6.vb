@@ -10,40 +10,6 @@ Imports System.Drawing
 Partial Public Class CustomSetupPresenter
 
 
-#Region "Properties"
-
-    ''' <summary>
-    ''' Getter/Setter for the LeakTestInterface property
-    ''' used as LeakTestInterface = value; and value = LeakTestInterface;
-    ''' </summary>
-    ''' <value></value>
-    ''' <returns></returns>
-    Public Property LeakTestInterface() As ILeakTest
-
-    ''' <summary>
-    ''' Gets or sets the ContinuousFlow Test Interface.
-    ''' </summary>
-    ''' <value></value>
-    ''' <returns></returns>
-    Public Property ContinuousFlowTestInterface() As IContinuousFlowTest
-
-    ''' <summary>
-    ''' Gets or sets the FullBreath Test Interface.
-    ''' </summary>
-    ''' <value></value>
-    ''' <returns></returns>
-    Public Property FullBreathInterface() As IFullBreathParameterTest
-
-
-    ''' <summary>
-    ''' Getter/Setter for the CustomSetupView property
-    ''' </summary>
-    ''' <value></value>
-    ''' <returns></returns>
-    Public Property CustomSetupView() As ICustomSetupView
-
-
-#End Region
 
 #Region "Functions"
 

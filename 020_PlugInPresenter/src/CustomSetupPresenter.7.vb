@@ -3,7 +3,7 @@ Imports Common
 Imports PlugInDTO
 Imports PlugInBO
 Imports DeviceAccess
-Imports Interop.ansurCore
+Imports ansurCore
 
 Partial Public Class CustomSetupPresenter
 

@@ -84,6 +84,29 @@ Public Class DeviceUnderTestPresenter
             Throw
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Writes the grid's values back into the DUT information, in the order LoadUserControl
+    ''' filled the rows.
+    ''' </summary>
+    Public Sub SaveDetails()
+        Try
+            Dim iCount As Integer = 0
+            For Each lDUTInfo As AnsurTypeLib.IDataItem In _IDeviceUnderTestView.TestSetupElement.DUTInfo
+                lDUTInfo.data = CStr(_IDeviceUnderTestView.DeviceUnderTestGrid.Rows(iCount).Cells(0).Value)
+                iCount = iCount + 1
+            Next
+        Catch ex As GasFlowAnalyzerException
+            LogMessages(Me, "Exception when saving the template." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            Throw
+        Catch ex As System.Runtime.InteropServices.COMException
+            LogMessages(Me, "Exception when saving the template." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            Throw
+        Catch ex As Exception
+            LogMessages(Me, "Exception when saving the template." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            Throw
+        End Try
+    End Sub
 #End Region
 
 End Class

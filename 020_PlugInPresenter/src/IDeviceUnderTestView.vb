@@ -6,4 +6,6 @@ Imports System.Windows.Forms
 Public Interface IDeviceUnderTestView
     Property TestSetupElement() As AnsurTypeLib.ITestSetup
     Property DeviceUnderTestGrid() As DataGridView
+    Sub Initialize(ByVal objTestSetup As AnsurTypeLib.ITestSetup)
+    Function SaveDetails() As AnsurTypeLib.ITestSetup
 End Interface
