@@ -92,7 +92,7 @@ SendCommand:
                         End If
                     End If
                     Debug.Print(Asc(smsg))
-                    If (smsg.Contains("06") = False Or setVTMobile = True) And (smsg = vbCrLf Or smsg = "") Then
+                    If (smsg.Contains("06") = False Or setVTMobile = True) And (smsg = System.Environment.NewLine Or smsg = "") Then
                         retryCount = retryCount + 1
                         If retryCount <= PlugInConstants.MaxRetry Then
                             ' Runs once per call, because intFlag is a local that is never reset.

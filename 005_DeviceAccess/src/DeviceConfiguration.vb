@@ -330,8 +330,9 @@ Partial Public Class DeviceConfiguration
             commPortObj.DtrEnable = True
             commPortObj.Handshake = System.IO.Ports.Handshake.None
             ' SerialPort raises DataReceived only once at least 25 bytes are waiting in the
-            ' buffer. Smaller frames wait until more data arrives.
-            commPortObj.ReceivedBytesThreshold = 25
+            ' buffer. Smaller frames wait until more data arrives. Mono's SerialPort has no
+            ' threshold (setting it throws), so it is left at its default there.
+            If Type.GetType("Mono.Runtime") Is Nothing Then commPortObj.ReceivedBytesThreshold = 25
             ' The read buffer size can only be changed while the port is closed, so it is set
             ' before Open.
             commPortObj.ReadBufferSize = 10000
