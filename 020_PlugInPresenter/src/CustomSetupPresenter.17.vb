@@ -163,7 +163,7 @@ Partial Public Class CustomSetupPresenter
 
             ' The grid gets copies with translated names, as for the other tests' grids.
             For Each stored As ParameterDetails In LeakTestInterface.ParameterSetting.ParameterList.ParameterDetails
-                parameterDetails.Add(New ParameterDetails With {.ParamID = stored.ParamID, .MapParamID = stored.MapParamID, .Checked = stored.Checked, .DisplayName = Translate(stored.DisplayName), .Settings = stored.Settings, .KeyName = stored.KeyName, .UnitID = stored.UnitID, .UnitSelectedID = stored.UnitSelectedID, .ApplyTo = stored.ApplyTo})
+                parameterDetails.Add(New ParameterDetails With {.ParamID = stored.ParamID, .MapParamID = stored.MapParamID, .Checked = stored.Checked, .DisplayName = Translate(stored.DisplayName), .Settings = stored.Settings, .KeyName = stored.KeyName, .UnitID = stored.UnitID, .UnitSelectedID = stored.UnitSelectedID})
             Next
             unit.HeaderText = Translate("20920 :: Unit")
             unit.Name = "Unit"
