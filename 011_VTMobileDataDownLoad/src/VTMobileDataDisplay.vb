@@ -239,8 +239,8 @@ Public Class VTMobileDataDisplay
                         saveFileDialog1 = New SaveFileDialog
                         Dim cellvalue As String
                         cellvalue = CStr(myrow.Cells(2).Value)
-                        ' Takes the two hex digits at positions 1 and 2 of the listed entry,
-                        ' skipping the first character, as the file's number. An entry shorter than three characters
+                        ' Takes the two hex digits (the file's number) at positions 1 and 2 of the listed entry,
+                        ' skipping the first character. An entry shorter than three characters
                         ' raises ArgumentOutOfRangeException, which the ArgumentException catch
                         ' logs and rethrows.
                         filepath = CStr(Convert.ToInt32(cellvalue.Substring(1, 2), 16))
