@@ -8,7 +8,6 @@ Partial Public Class CustomSetupView
     Implements ICustomControl, ICustomSetupView, IDialog
 
     Private commonObject As Common.PlugInConstants
-    Public Property PresenterObject As PlugInPresenter.CustomSetupPresenter
 
     ''' <summary>
     '''  will show the textbox value in a cell

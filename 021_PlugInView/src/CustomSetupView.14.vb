@@ -912,7 +912,10 @@ Partial Public Class CustomSetupView
     ''' Get the Flow By Trend Graph Sampling Seconds Value.
     ''' </summary>
     ''' <remarks></remarks>
-    Public ReadOnly Property FBSamplingSecondsValue As String Implements ICustomSetupView.FBSamplingSecondsValue
+    Public Property FBSamplingSecondsValue As String Implements ICustomSetupView.FBSamplingSecondsValue
+        Set(ByVal value As String)
+            txtFBSamplingSeconds.Text = value
+        End Set
         Get
             ' Raw text with no setter in this interface, so it changes only through the text box
             ' itself.

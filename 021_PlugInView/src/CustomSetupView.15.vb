@@ -22,16 +22,6 @@ Partial Public Class CustomSetupView
 #Region "FB Trend"
 #Region "Trend Period"
     ''' <summary>
-    ''' Sets the value of FB Sampling Period seconds textbox
-    ''' </summary>
-    Public WriteOnly Property FBSamplingSecondsValue() As String Implements ICustomSetupView.FBSamplingSecondsValue
-        Set(ByVal value As String)
-            ' Write-only: the seconds text cannot be read back through this property.
-            txtFBSamplingSeconds.Text = value
-        End Set
-    End Property
-
-    ''' <summary>
     ''' Sets the text for FB Sampling Period Seconds label
     ''' </summary>
     Public Property FBSamplingSecondsLabel() As String Implements ICustomSetupView.FBSamplingSecondsLabel

@@ -13,15 +13,6 @@ Partial Public Class CustomSetupView
 
 #Region "Properties"
 
-    ''' <summary>
-    ''' Gets or sets the presenter to the model class.
-    ''' </summary>
-    ''' <value>The object of the presenter class.</value>
-    ''' <returns>Returns the object of the presenter class.</returns>
-    ''' <remarks></remarks>
-    Public Property PresenterObject() As CustomSetupPresenter _
-        Implements ICustomSetupView.PresenterObject
-
 #End Region
 
 #Region "Methods"

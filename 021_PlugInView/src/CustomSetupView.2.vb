@@ -44,12 +44,12 @@ Partial Public Class CustomSetupView
     ''' <remarks></remarks>
     Public Property TestId As Long Implements ICustomSetupView.TestId
         Get
-            Return testId
+            Return m_testId
         End Get
         Set(value As Long)
             ' Read by Locked and Initialize to choose the controls and configuration. 1000 is
             ' full-breath, 2000 is leak and 3000 is continuous-flow.
-            testId = value
+            m_testId = value
         End Set
     End Property
 

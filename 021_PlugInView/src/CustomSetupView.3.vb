@@ -19,6 +19,11 @@ Partial Public Class CustomSetupView
     ''' assigned for that row.
     ''' </summary>
     Dim setValueChange(1) As String
+    Private callbackObject As AnsurTypeLib.ICallBack
+    Private configDataObject As AnsurTypeLib.IConfigData
+    Private controlLocked As Boolean
+    Private customControlInterface As AnsurTypeLib.ICustomControl
+    Private controlDocked As Boolean
 
     Public Sub LoadCFControl()
         Try
@@ -130,7 +135,7 @@ Partial Public Class CustomSetupView
     ''' This is private, so it can only be reached through IDialog. Both accessors go to
     ''' CustomControl, which must already be set.
     ''' </summary>
-    Private Property CallBack() As ICallBack Implements IDialog.CallBack
+    Private Property DialogCallBack() As ICallBack Implements IDialog.CallBack
         Set(ByVal Value As ICallBack)
             CustomControl.CallBack = Value
         End Set
@@ -145,14 +150,6 @@ Partial Public Class CustomSetupView
         End Get
     End Property
 
-    Private Property Locked() As Boolean Implements IDialog.Locked
-        Set(ByVal Value As Boolean)
-            customControlInterface.Locked = Value
-        End Set
-        Get
-            Return customControlInterface.Locked
-        End Get
-    End Property
 
     ''' <summary>
     ''' parentHandle is tested as a Boolean. Any nonzero handle docks the control; zero leaves both

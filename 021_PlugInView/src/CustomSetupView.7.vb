@@ -11,13 +11,12 @@ Partial Public Class CustomSetupView
 #Region "Variable Declarations"
 
     'Shared form data fields that are provided from the base form
-    Private testId As Long
+    Private m_testId As Long
 
     ''' <summary>
     ''' While this is True, a flow port selection is still stored in the DTO, but the presenter's
     ''' FlowPortChanged is not called.
     ''' </summary>
-    Private loadingFromFile As Boolean 'fixes bug 7140
 
 #End Region
 

@@ -14,10 +14,6 @@ Partial Public Class FullScreenViewMenuView
 
 #Region "Constants"
 
-    ''' <summary>
-    ''' Used in Resize as a 10-pixel margin.
-    ''' </summary>
-    Private Const FONT_SIZE_MEDIUM As Int32 = 10
 
 #End Region
 

@@ -43,7 +43,6 @@ Partial Public Class TestGuideScreen
     ''' one screen is seen by the others.
     ''' </summary>
     Public Shared changeFilterMode As New VT305FilteringOption
-    Private ReadOnly Property Timer_MccrpTimer() As ccrpTimers6.ccrpTimer
 #End Region
 
 

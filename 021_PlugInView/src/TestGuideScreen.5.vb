@@ -36,7 +36,6 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
     Dim listOfRecordOption As New List(Of String)
     Dim listOfTrend As New List(Of String)
 
-    Dim gasSettingsEventForm As frmGasSettings = New frmGasSettings()
     Dim resultCheckNext As Boolean = False
     Dim fullscreenCheck As Boolean = False
 
