@@ -28,6 +28,12 @@ Public Class GasCalculatorPresenter
     Dim setValue As Integer
 
     ''' <summary>
+    ''' Decimal places the calculator shows and stores viscosity and molecular weight with.
+    ''' </summary>
+    Public Const defaultViscoitySignificantDigits As Integer = 1
+    Public Const defaultMolecularWeightSignificantDigits As Integer = 2
+
+    ''' <summary>
     ''' Constructor of the GasCalculatorPresenter .
     ''' </summary>
     Public Sub New(ByVal objGasCalculatorView As IGasCalculatorView)
