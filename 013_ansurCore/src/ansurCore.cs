@@ -138,6 +138,7 @@ namespace ansurCore
         public virtual extern AnsurTypeLib.ETestAction get_Action();
         [SpecialName, MethodImpl(MethodImplOptions.InternalCall)]
         public virtual extern void set_Action([In, ComAliasName("AnsurTypeLib.ETestAction")] AnsurTypeLib.ETestAction __MIDL_0321);
+        extern AnsurTypeLib.ETestAction AnsurTypeLib.ITestSetup.Action { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
         [SpecialName, MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern AnsurTypeLib.IItemCollection get_DUTInfo();
         [SpecialName, MethodImpl(MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]

@@ -2,11 +2,14 @@
 // Members are those the plug-in calls or implements.
 // A property whose own signature is ByRef (&) is used as a property from Visual Basic and
 // implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
+// Action is a plain property: Visual Basic assigns it (001), and an assignment to a ByRef-signature
+// property stores through the getter's result (NullReferenceException here); 013's
+// CTestSetupClass implements it through an explicit extern accessor.
 .class interface public abstract auto ansi AnsurTypeLib.ITestSetup
 {
   .method public hidebysig newslot specialname abstract virtual instance valuetype AnsurTypeLib.ETestAction 'get_Action'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_Action'(valuetype AnsurTypeLib.ETestAction 'value') cil managed {}
-  .property instance valuetype AnsurTypeLib.ETestAction& 'Action'()
+  .property instance valuetype AnsurTypeLib.ETestAction 'Action'()
   {
     .get instance valuetype AnsurTypeLib.ETestAction AnsurTypeLib.ITestSetup::get_Action()
     .set instance void AnsurTypeLib.ITestSetup::set_Action(valuetype AnsurTypeLib.ETestAction)

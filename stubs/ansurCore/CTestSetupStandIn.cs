@@ -9,7 +9,6 @@ namespace ansurCore
 {
     public class CTestSetupStandIn : CTestSetup
     {
-        private ETestAction action;
         private readonly IItemCollection dutInfo = new CItemCollectionStandIn();
         private readonly IItemCollection docLinks = new CItemCollectionStandIn();
         private readonly IMTIDataColl testInstruments = new MTIDataCollStandIn();
@@ -17,8 +16,7 @@ namespace ansurCore
         private readonly TestStatusStandIn status = new TestStatusStandIn();
         private readonly CWindowData windowData = new CWindowDataStandIn();
 
-        public ETestAction get_Action() { return action; }
-        public void set_Action(ETestAction value) { action = value; }
+        public ETestAction Action { get; set; }
         public IItemCollection get_DUTInfo() { return dutInfo; }
         public IItemCollection get_DocLinks() { return docLinks; }
         public IMTIDataColl get_TestInstruments() { return testInstruments; }
@@ -48,7 +46,7 @@ namespace ansurCore
 
         public void Reset()
         {
-            action = ETestAction.eTAdvance;
+            Action = ETestAction.eTAdvance;
             status.Performed.Clear();
         }
     }
