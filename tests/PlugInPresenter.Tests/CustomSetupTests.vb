@@ -1,0 +1,91 @@
+Imports System.Windows.Forms
+Imports ansurCore
+Imports PlugInPresenter
+Imports Xunit
+
+' A test's setup through CustomSetupPresenter, called as CustomSetupView calls it.
+Public Class CustomSetupTests
+    Inherits PastTheLicence
+
+    ' Answers as CustomSetupView does: its list counts the items loaded, its grids hold what was bound.
+    Private Shared Function SetupView(ByVal testId As Long) As FakeView(Of ICustomSetupView)
+        Dim fake As New FakeView(Of ICustomSetupView)
+        Dim fbGrid As New DataGridView, ltGrid As New DataGridView, standardGrid As New DataGridView
+        fake.Values("TestId") = testId
+        fake.Handlers("get_ListItemCount") = Function(a) fake.CallsOf("LoadListItem").Count
+        fake.Handlers("LoadFBDataGridItem") = Function(a) Bind(fbGrid, a(0))
+        fake.Handlers("LoadLTDataGridItem") = Function(a) Bind(ltGrid, a(0))
+        fake.Handlers("LoadFBStandardParameterUnit") = Function(a) Bind(standardGrid, a(0))
+        fake.Handlers("get_FBDataGrid") = Function(a) fbGrid
+        fake.Handlers("get_LTDataGrid") = Function(a) ltGrid
+        fake.Handlers("get_FBStandardDataGrid") = Function(a) standardGrid
+        fake.Handlers("GetFBLastSettingValue") = Function(a) New String(1) {}
+        Return fake
+    End Function
+
+    Private Shared Function Bind(ByVal grid As DataGridView, ByVal source As Object) As Object
+        grid.DataSource = source
+        Return Nothing
+    End Function
+
+    ' A test's setup as the master file gives it. The master file here names its predefined setting and
+    ' parameter view where the program keys them by number, and lists one item for continuous flow,
+    ' whose parameter tab reads the second: those are filled in as the shipped template would have them.
+    Private Function Stored(ByVal testId As Long) As Object
+        Dim test As Object = service.LoadCustomControl(testId)
+        If testId = 1000 Then
+            test.ParameterSetting.PredefinedSetting.PrefTypeID(0).ParamID = "1"
+            test.ParameterSetting.ParameterView.ParameterType(0).ParamID = "1"
+            test.ParameterSetting.ParameterView.ParameterType(0).MapParamID = "1"
+        ElseIf testId = 3000 Then
+            test.ListItems = New PlugInDTO.ContinuousFlowTestListItem() {test.ListItems(0), New PlugInDTO.ContinuousFlowTestListItem With {.ID = "3001", .DisplayName = "Parameter Setting"}}
+        End If
+        Return test
+    End Function
+
+    ' No message box may stop an unattended run: each counts as already shown.
+    Private Shared Function Presenter(ByVal fake As FakeView(Of ICustomSetupView)) As CustomSetupPresenter
+        Return New CustomSetupPresenter(fake.View) With {.DurationMessage = True, .TrendTimeMessage = True, .SamplingPeriodMessage = True}
+    End Function
+
+    <Theory>
+    <InlineData(1000L, "FBTestExecutionMinute")>
+    <InlineData(2000L, "LTTestExecutionMinuteValue")>
+    Public Sub SetupShowsInTheViewAndIsStoredInTheTemplate(ByVal testId As Long, ByVal minutesField As String)
+        Dim fake As FakeView(Of ICustomSetupView) = SetupView(testId)
+        Dim setup As CustomSetupPresenter = Presenter(fake)
+        Dim test As Object = Stored(testId)
+        setup.LoadUserControl(test, service.LoadPreference())
+        Assert.Equal(test.GetListItem().Length, fake.CallsOf("LoadListItem").Count)
+        Assert.Equal(CStr(test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue), CStr(fake.Values(minutesField)))
+        Assert.NotEmpty(fake.CallsOf("LoadLTSnapshotApplyTo").Concat(fake.CallsOf("LoadFBSnapshotApplyTo")))
+
+        fake.Values(minutesField) = "7"
+        setup.UpdateTestMinutes()
+        Dim template As AnsurTypeLib.IXmlElement = setup.SaveSetting(New GMetronXML().CreateMetronFile())
+
+        Dim other As FakeView(Of ICustomSetupView) = SetupView(testId)
+        Dim loaded As CustomSetupPresenter = Presenter(other)
+        loaded.LoadUserControl(Stored(testId), service.LoadPreference())
+        loaded.LoadSetting(template)
+        Assert.Equal("7", CStr(other.Values(minutesField)))
+    End Sub
+
+    ' Continuous flow shows its test settings on the full breath tab and its graph settings on the
+    ' leak test tab; a change goes into the continuous flow test.
+    <Fact>
+    Public Sub ContinuousFlowSetupShowsOnTheSharedTabsAndTakesAChange()
+        Dim fake As FakeView(Of ICustomSetupView) = SetupView(3000)
+        Dim setup As CustomSetupPresenter = Presenter(fake)
+        Dim test As PlugInDTO.IContinuousFlowTest = Stored(3000)
+        setup.LoadUserControl(test, service.LoadPreference())
+        Assert.Equal(CStr(test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue), CStr(fake.Values("FBTestExecutionMinute")))
+        Assert.Equal(CStr(test.GraphSettings.TrendGraphSetting.TrendPeriod.Minutes.Value), CStr(fake.Values("LTTrendMinutesValue")))
+        Assert.Equal(test.ParameterSetting.ParameterList.Count, CType(CType(fake.View.LTDataGrid.DataSource, BindingSource).List, IList).Count)
+
+        fake.Values("FBTestExecutionMinute") = "7"
+        setup.UpdateTestMinutes()
+        Assert.Equal(7, CInt(test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue))
+    End Sub
+
+End Class
