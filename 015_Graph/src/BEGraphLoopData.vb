@@ -82,7 +82,7 @@ Public Class BEGraphLoopData
         End Set
     End Property
 
-    Public ReadOnly Property Title As String
+    Public ReadOnly Property Title(Optional ByVal fTranslate As Boolean = True) As String Implements IGraphData.Title
         Get
             Return paramDetailsObj1.Title & " / " & paramDetailsObj2.Title
         End Get

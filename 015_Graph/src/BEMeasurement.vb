@@ -3,7 +3,6 @@ Imports System.Runtime.InteropServices
 Imports AnsurLng
 Imports AnsurTypeLib
 Imports Common
-Imports AnsurLng.CLanguageSet
 Imports ansurCore
 
 ''' <summary>
@@ -211,9 +210,19 @@ Public Class BEMeasurement : Implements IMeasurement
         End Get
     End Property
 
-    Public Sub SetStatus(ByVal ers As EResultStatus)
+    Public Sub SetStatus(ByVal ers As EResultStatus) Implements IMeasurement.SetStatus
         rsStatus = ers
     End Sub
+
+    Private valueChangedTrue As Boolean
+    Public Property ValueChanged() As Boolean Implements IMeasurement.ValueChanged
+        Get
+            Return valueChangedTrue
+        End Get
+        Set(ByVal value As Boolean)
+            valueChangedTrue = value
+        End Set
+    End Property
 
     Public Sub SetCurrentValue(ByVal inputCurrentValue As String)
         Me.currentValues = inputCurrentValue

@@ -105,7 +105,7 @@ Public Class BETrendData
         End Set
     End Property
 
-    Private ReadOnly Property KEY_RECORD() As String
+    Private ReadOnly Property KEY_RECORD() As String Implements IGraphDataParent.KeyRecord
         Get
             Return KeyRecord
         End Get
@@ -242,7 +242,7 @@ Public Class BETrendData
 #End Region
 
     ' initializes the KeyValue and adds a trend parameter for each trend parameter of the parameter list
-    Public Sub Initialize(ByVal sKey As String, ByVal cplParamList As Common.BEParameterList)
+    Public Sub Initialize(ByVal sKey As String, ByVal cplParamList As BEParameterList)
         Try
             Dim param As BETrendParameter
             KeyValue = sKey

@@ -142,9 +142,9 @@ Public Class BETrendParameter
         End Set
     End Property
 
-    Public ReadOnly Property Title(Optional ByVal fTranslate As Boolean = True) As String
+    Public ReadOnly Property Title(Optional ByVal fTranslate As Boolean = True) As String Implements IGraphData.Title
         Get
-            Return cpdDefinition(fTranslate)
+            Return cpdDefinition.Title(fTranslate)
         End Get
     End Property
     Public ReadOnly Property Key() As String
@@ -160,7 +160,7 @@ Public Class BETrendParameter
         Get
             Dim arrValues(CountValue - 1) As Single
             Dim x As Integer
-            Dim converter As IConverter
+            Dim converter As Common.IConverter
             Dim tmm As TMinMax
 
             tmm = New TMinMax
@@ -541,7 +541,7 @@ Public Class BETrendParameter
     Optional ByVal rMaxDraw As Double = 0, _
     Optional ByVal rAvgDraw As Double = 0)
 
-        Dim conv As IConverter
+        Dim conv As Common.IConverter
 
         Try
 

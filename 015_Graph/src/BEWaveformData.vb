@@ -46,7 +46,7 @@ Public Class BEWaveformData
     Private isTruncatedPreviousValue As Boolean
     Private endTimeValue As Long
     Private startTimeValue As Long
-    Private coverterType As IConverter
+    Private coverterType As Common.IConverter
     Private waveFormState As WaveformDataState
     Private lowPressureTable As BEGraphData
     Private highPressureTable As BEGraphData
@@ -334,7 +334,7 @@ End Property
 ''' <summary>
 ''' Set only by Load from a Record element's Key attribute. Snapshot keys go to Key instead.
 ''' </summary>
-Public ReadOnly Property KeyRecord() As String
+Public ReadOnly Property KeyRecord() As String Implements IGraphDataParent.KeyRecord
     Get
         Return keyRecordValue
     End Get

@@ -275,7 +275,7 @@ Public Class GraphSettings
 
                 ' An element with no children leaves the loop body unrun.
                 For iSub As Long = 0 To xmlElement.childNodes.length - 1
-                    Dim subnode As AnsurTypeLib.IXmlElement = xmlElement.childNodes(iSub)
+                    Dim subnode As AnsurTypeLib.IXmlElement = xmlElement.childNodes.item(iSub)
                     value = subnode.Text = "True"
                     floatvalue = Val(subnode.Text)
                     Select Case subnode.tagName
@@ -453,7 +453,7 @@ Public Class GraphSettings
                 Dim floatvalue As Single
 
                 For iSub As Integer = 0 To ixeIn.childNodes.length - 1
-                    Dim subnode As AnsurTypeLib.IXmlElement = ixeIn.childNodes(iSub)
+                    Dim subnode As AnsurTypeLib.IXmlElement = ixeIn.childNodes.item(iSub)
                     ' Only the exact text "True" gives True. Any other text, including "true" or
                     ' an empty element, gives False. Save writes the literals "True" and "False"
                     ' so the two sides match.

@@ -5,5 +5,6 @@ Public Interface IGraphDataParent
 	ReadOnly Property ParentType() As GraphType
 	Property Key() As String
 	ReadOnly Property Title() As String
+	ReadOnly Property KeyRecord() As String
 	ReadOnly Property Comment() As String
 End Interface

@@ -99,4 +99,19 @@ Public Enum GraphType
 	SnapshotGraph
 	LoopGraph
 	RecordOption
+	' Other names the views and presenters read for the same types.
+	Graph = WaveformGraph
+	eWaveform_Graph = WaveformGraph
+	Trend = TrendGraph
+	Trend3AxesType = TrendGraph
+	GRAPH_TYPE_TREND = TrendGraph
+	Snapshot = SnapshotGraph
+	GRAPH_TYPE_NEW_SNAPSHOT = SnapshotGraph
+	[Loop] = LoopGraph
+	Record = RecordOption
+	GRAPH_TYPE_INDIVIDUAL_RECORD = RecordOption
+	' Menu entries that are no graph data.
+	GRAPH_TYPE_PROBLEM_INFO
+	GRAPH_TYPE_TREND_MEASUREMENT
+	GRAPH_TYPE_INCOMP_TABLE
 End Enum

@@ -581,13 +581,6 @@ Public Class TrendPipeline
             Throw
         End Try
     End Sub
-    Public Enum EGraphScaleAction
-        IncreaseScale
-        ShiftViewPointUp
-        ToggleAutoScale
-        ShiftViewPointDown
-        DecreaseScale
-    End Enum
 
     ''' <summary>
     ''' Responsible for Showing Or Hiding Items On The General Graph
@@ -1032,7 +1025,7 @@ Public Class TrendPipeline
                     .ShowAvg = showAvg
                     .ShowLimits = showLimit
                 Else
-                    If limitsAppliedTo = commonClassObject.LanguageSet.Translate("20565::Average Value", "20001::VTPlus") Then
+                    If limitsAppliedTo = commonClassObject.LanguageSet.Translate("20001::VTPlus", "20565::Average Value") Then
                         graphSettings.ShowAvg = True
                         showAvg = True
                         showMin = False

@@ -89,7 +89,7 @@ Public Class TrendPrinter
         Dim lIntPageTop As Integer
         Dim lIntPageBottom As Integer
         repPrint = ansurReport2
-        stringPrinted = repPrint.Translate("VTPlus", trendParameter.Text(BETrendParameter.TextType.Title)) & vbCrLf
+        stringPrinted = repPrint.Translate("VTPlus", trendParameter.Title) & vbCrLf
         stringPrinted = stringPrinted & "[" & repPrint.Translate("VTPlus", "20830::Trend") & ": " & trendTitle & "]"
         '-----------------------------------------------------------------------
         'Check to see if room on the report

@@ -162,7 +162,7 @@ Public Class SnapshotPipeline
                 With ucGraphView
                     If graphData.Title = Me.commonObject.LanguageSet.Translate("VTPlus", "20260::Flow") Then
                         Me.hasDetectLevel = True
-                        With .LegendListX(GraphLegend.DetectedLevel)
+                        With .Legend(GraphLegend.DetectedLevel)
                             .Visible = Me.hasDetectLevel
                             ' CShort(True) is -1, and -1 \ -1 = 1 gives True. False gives 0 \ -1 =
                             ' 0, which is False. The legend therefore mirrors the setting.
@@ -170,18 +170,18 @@ Public Class SnapshotPipeline
                         End With
                     Else
                         Me.hasDetectLevel = False
-                        With .LegendListX(GraphLegend.DetectedLevel)
+                        With .Legend(GraphLegend.DetectedLevel)
                             .Visible = False
                             .Value = False
                         End With
                     End If
-                    With .LegendListX(GraphLegend.Limit)
+                    With .Legend(GraphLegend.Limit)
                         .Visible = False
                         .Value = CBool(CShort(graphData.Settings.ShowLimits) \ -1)
                     End With
-                    .LegendListX(GraphLegend.MinimumAnnotation).Visible = False
-                    .LegendListX(GraphLegend.MaximumAnnotation).Visible = False
-                    .LegendListX(GraphLegend.AverageAnnotation).Visible = False
+                    .Legend(GraphLegend.MinimumAnnotation).Visible = False
+                    .Legend(GraphLegend.MaximumAnnotation).Visible = False
+                    .Legend(GraphLegend.AverageAnnotation).Visible = False
                     Me.ucGraphView.lblCurrentCaption.Visible = True
                     Me.ucGraphView.lblCurrentValue.Visible = True
                     Me.ucGraphView.lblMaxCaption.Visible = True
@@ -326,7 +326,7 @@ Public Class SnapshotPipeline
             .Line1Position = CDbl(level)
             .Line2Position = CDbl(-level)
         End With
-        Me.ucGraphView.LegendListX(GraphLegend.DetectedLevel).Visible = True
+        Me.ucGraphView.Legend(GraphLegend.DetectedLevel).Visible = True
     End Sub
 #End Region
 #Region "SetGraphSettings"
@@ -456,8 +456,8 @@ Public Class SnapshotPipeline
                 End If
                 .MaxY = .MinY + Me.ipxYAxis.Span
                 ' Legend
-                .ShowDetectLevel = Me.ucGraphView.LegendListX(GraphLegend.DetectedLevel).Value
-                .ShowLimits = Me.ucGraphView.LegendListX(GraphLegend.Limit).Value
+                .ShowDetectLevel = Me.ucGraphView.Legend(GraphLegend.DetectedLevel).Value
+                .ShowLimits = Me.ucGraphView.Legend(GraphLegend.Limit).Value
                 ' These flags come from label visibility. Whatever Initialize or the view has
                 ' shown or hidden is what gets persisted.
                 .ShowStacked = Me.ucGraphView.lblStackedCaption.Visible
@@ -564,14 +564,6 @@ Public Class SnapshotPipeline
         MyBase.New()
         Me.commonObject = New PlugInConstants
     End Sub
-    Public Enum EGraphScaleAction
-        IncreaseScale = 0
-        ShiftViewPointUp = 1
-        ToggleAutoScale = 2
-        ShiftViewPointDown = 3
-        DecreaseScale = 4
-
-    End Enum
 
     Public Sub SetXSpan(ByVal span As Integer) Implements IGraphPipeline.SetXSpan
 
