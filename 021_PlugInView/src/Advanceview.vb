@@ -257,7 +257,7 @@ Public Class AdvanceView
     ''' <summary>
     ''' This instantiates the advance controller when the IAdvanceView is loaded
     ''' </summary>
-    Public Sub InitializeAdvancedPresenter() Implements IAdvancedView.InitializeAdvancedPresenter
+    Public Sub InitializeAdvancedPresenter()
         Try
             ' The presenter receives this view. This must run before LoadGasControl, which calls
             ' into the presenter.
@@ -277,7 +277,7 @@ Public Class AdvanceView
     ''' <summary>
     ''' This loads all the controls in the Advance Gas Setting Screen
     ''' </summary>
-    Public Sub LoadGasControl(ByVal objPreference As IPreference) Implements IAdvancedView.LoadGasControl
+    Public Sub LoadGasControl(ByVal objPreference As IPreference)
         ' Order matters here. The preference object is stored before LoadControls, so any handler
         ' that fires while the presenter fills the controls reads the new object.
         ' advancePresenterObject is created only by InitializeAdvancedPresenter, which must run

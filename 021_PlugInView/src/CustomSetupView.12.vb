@@ -62,7 +62,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Public Property FBTestSettingVisible() As Boolean
+    Public Property FBTestSettingVisible() As Boolean Implements ICustomSetupView.FBTestSettingVisible
         Get
             Return gbFBTestSettings.Visible
         End Get
@@ -76,7 +76,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBTestSettingLabel() As String
+    Public Property FBTestSettingLabel() As String Implements ICustomSetupView.FBTestSettingLabel
         Get
             Return gbFBTestSettings.Text
         End Get
@@ -85,7 +85,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBExecutionTimeLabel() As String
+    Public Property FBExecutionTimeLabel() As String Implements ICustomSetupView.FBExecutionTimeLabel
         Get
             Return gbFBTestExecution.Text
         End Get
@@ -94,7 +94,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBTestDurationLabel() As String
+    Public Property FBTestDurationLabel() As String Implements ICustomSetupView.FBTestDurationLabel
         Get
             Return lblFBTestDuration.Text
         End Get
@@ -103,7 +103,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBTestExecutionHours() As String
+    Public Property FBTestExecutionHours() As String Implements ICustomSetupView.FBTestExecutionHours
         Get
             Return txtFBTestExecutionHours.Text
         End Get
@@ -112,7 +112,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBTestExecutionHoursLabel() As String
+    Public Property FBTestExecutionHoursLabel() As String Implements ICustomSetupView.FBTestExecutionHoursLabel
         Get
             Return lblFBTestExecutionHours.Text
         End Get
@@ -122,7 +122,7 @@ Partial Public Class CustomSetupView
     End Property
 
 
-    Public Property FBTestExecutionMinute() As String
+    Public Property FBTestExecutionMinute() As String Implements ICustomSetupView.FBTestExecutionMinute
         Get
             Return txtFBTestExecutionMinutes.Text
         End Get
@@ -131,7 +131,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBTestExecutionMinuteLabel() As String
+    Public Property FBTestExecutionMinuteLabel() As String Implements ICustomSetupView.FBTestExecutionMinuteLabel
         Get
             Return lblFBTestExecutionMinutes.Text
         End Get
@@ -141,7 +141,7 @@ Partial Public Class CustomSetupView
     End Property
 
 
-    Public Property FBTestExecutionSeconds() As String
+    Public Property FBTestExecutionSeconds() As String Implements ICustomSetupView.FBTestExecutionSeconds
         Get
             Return txtFBTestExecutionSeconds.Text
         End Get
@@ -150,7 +150,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBTestExecutionSecondsLabel() As String
+    Public Property FBTestExecutionSecondsLabel() As String Implements ICustomSetupView.FBTestExecutionSecondsLabel
         Get
             Return lblFBTestExecutionSeconds.Text
         End Get
@@ -159,7 +159,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBIndefiniteLabel() As String
+    Public Property FBIndefiniteLabel() As String Implements ICustomSetupView.FBIndefiniteLabel
         Get
             Return chkFBIndefinite.Text
         End Get
@@ -169,7 +169,7 @@ Partial Public Class CustomSetupView
     End Property
 
 
-    Public Property FBVT305FlowPortLabel() As String
+    Public Property FBVT305FlowPortLabel() As String Implements ICustomSetupView.FBVT305FlowPortLabel
         Get
             Return lblVT305FlowPort.Text
         End Get
@@ -179,7 +179,7 @@ Partial Public Class CustomSetupView
     End Property
 
 
-    Public Property FBVT305TidalVolumeLabel() As String
+    Public Property FBVT305TidalVolumeLabel() As String Implements ICustomSetupView.FBVT305TidalVolumeLabel
         Get
             Return lblVT305TidalVolumeLabel.Text
         End Get
@@ -206,7 +206,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBIndefiniteChecked() As Boolean
+    Public Property FBIndefiniteChecked() As Boolean Implements ICustomSetupView.FBIndefiniteChecked
         Get
             Return chkFBIndefinite.Checked
         End Get
@@ -220,7 +220,7 @@ Partial Public Class CustomSetupView
     ''' number to text. The setter needs numeric text within the slider's Minimum..Maximum, or the
     ''' conversion or assignment throws.
     ''' </summary>
-    Public Property FBSliderValue() As String
+    Public Property FBSliderValue() As String Implements ICustomSetupView.FBSliderValue
         Get
             Return tblFBExecitionSlider.Value
         End Get
@@ -229,7 +229,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Sub FBTestExecutionEnable(ByVal enabled As Boolean)
+    Public Sub FBTestExecutionEnable(ByVal enabled As Boolean) Implements ICustomSetupView.FBTestExecutionEnable
         Try
             txtFBTestExecutionHours.Enabled = enabled
             txtFBTestExecutionMinutes.Enabled = enabled
@@ -271,7 +271,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Public Property FBDeviceSettingLabel() As String
+    Public Property FBDeviceSettingLabel() As String Implements ICustomSetupView.FBDeviceSettingLabel
         Get
             Return gbFBDeviceSetting.Text
         End Get
@@ -280,7 +280,7 @@ Partial Public Class CustomSetupView
         End Set
     End Property
 
-    Public Property FBPressurePortLabel() As String
+    Public Property FBPressurePortLabel() As String Implements ICustomSetupView.FBPressurePortLabel
         Get
             Return lblFBPressurePort.Text
         End Get
@@ -294,7 +294,7 @@ Partial Public Class CustomSetupView
     ''' are set again on every call, which repeats the same values. The Boolean argument of
     ''' Items.Add(Object, Boolean) sets the item's initial checked state.
     ''' </summary>
-    Public Sub LoadFBPressurePortItem(ByVal listItem As Object, ByVal enabled As Boolean)
+    Public Sub LoadFBPressurePortItem(ByVal listItem As Object, ByVal enabled As Boolean) Implements ICustomSetupView.LoadFBPressurePortItem
         Try
             chkFBListBoxPressurePort.DisplayMember = "Value"
             chkFBListBoxPressurePort.ValueMember = "Key"
@@ -314,7 +314,7 @@ Partial Public Class CustomSetupView
     ''' <summary>
     ''' Same contract as LoadFBPressurePortItem, but for the VT305 pressure port list.
     ''' </summary>
-    Public Sub LoadVT305FBPressurePortItem(ByVal listItem As Object, ByVal enabled As Boolean)
+    Public Sub LoadVT305FBPressurePortItem(ByVal listItem As Object, ByVal enabled As Boolean) Implements ICustomSetupView.LoadVT305FBPressurePortItem
         Try
             chkFBVT305PressurePort.DisplayMember = "Value"
             chkFBVT305PressurePort.ValueMember = "Key"
@@ -331,7 +331,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Public Property FBFlowPortLabel() As String
+    Public Property FBFlowPortLabel() As String Implements ICustomSetupView.FBFlowPortLabel
         Get
             Return lblFBFlowPort.Text
         End Get
@@ -344,7 +344,7 @@ Partial Public Class CustomSetupView
     ''' Same contract as LoadFBPressurePortItem: items need Key and Value, and the Boolean is the
     ''' initial check state.
     ''' </summary>
-    Public Sub LoadFBFlowPortItem(ByVal listItem As Object, ByVal enabled As Boolean)
+    Public Sub LoadFBFlowPortItem(ByVal listItem As Object, ByVal enabled As Boolean) Implements ICustomSetupView.LoadFBFlowPortItem
         Try
             chkFBListBoxFlowPort.DisplayMember = "Value"
             chkFBListBoxFlowPort.ValueMember = "Key"
@@ -364,7 +364,7 @@ Partial Public Class CustomSetupView
     ''' <summary>
     ''' The VT305 flow port is shown as label text, not as a list item. "A" is displayed as "- A".
     ''' </summary>
-    Public Sub LoadFBVT305FlowPortItem(ByVal listItem As String, ByVal enabled As Boolean)
+    Public Sub LoadFBVT305FlowPortItem(ByVal listItem As String, ByVal enabled As Boolean) Implements ICustomSetupView.LoadFBVT305FlowPortItem
         Try
             lblVT305FlowPortSensor.Text = "- " + listItem
         Catch ex As GasFlowAnalyzerException
@@ -384,7 +384,7 @@ Partial Public Class CustomSetupView
     ''' the lowest index. The setter changes only the highlighted SelectedItem, not the check state,
     ''' so assigning here does not change what the getter returns.
     ''' </summary>
-    Public Property FBFlowPortSelected() As Object
+    Public Property FBFlowPortSelected() As Object Implements ICustomSetupView.FBFlowPortSelected
         Get
             If chkFBListBoxFlowPort.CheckedItems.Count > 0 Then
                 Return chkFBListBoxFlowPort.CheckedItems(0)
@@ -471,7 +471,7 @@ Partial Public Class CustomSetupView
     ''' <summary>
     ''' The VT305 zeroing mode is shown as label text with a "- " prefix, e.g. "A" becomes "- A".
     ''' </summary>
-    Public Sub LoadFBVT305ZeroModeItem(ByVal listItem As String, ByVal enabled As Boolean)
+    Public Sub LoadFBVT305ZeroModeItem(ByVal listItem As String, ByVal enabled As Boolean) Implements ICustomSetupView.LoadFBVT305ZeroModeItem
         Try
             lblVT305ZeroingMode.Text = "- " + listItem
         Catch ex As GasFlowAnalyzerException
@@ -581,7 +581,7 @@ Partial Public Class CustomSetupView
     ''' Same matching as SetFBPlusBreathDetectionModeSelected. Earlier checks are not cleared, and
     ''' an unmatched value leaves the list unchanged.
     ''' </summary>
-    Public Sub SetFBFlowPortSelected(ByVal selectedValue As Integer)
+    Public Sub SetFBFlowPortSelected(ByVal selectedValue As Integer) Implements ICustomSetupView.SetFBFlowPortSelected
         Try
             Dim i As Integer
             For i = 0 To chkFBListBoxFlowPort.Items.Count - 1
@@ -603,7 +603,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Public Sub SetFBVT305FlowPortSelected(ByVal selectedValue As Integer)
+    Public Sub SetFBVT305FlowPortSelected(ByVal selectedValue As Integer) Implements ICustomSetupView.SetFBVT305FlowPortSelected
         Try
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when changing the property of the control.", ex.StackTrace, EnumMessageType.ERROR)
@@ -621,7 +621,7 @@ Partial Public Class CustomSetupView
     ''' Same matching as SetFBPlusBreathDetectionModeSelected. Earlier checks are not cleared, and
     ''' an unmatched value leaves the list unchanged.
     ''' </summary>
-    Public Sub SetFBPressurePortSelected(ByVal selectedValue As Integer)
+    Public Sub SetFBPressurePortSelected(ByVal selectedValue As Integer) Implements ICustomSetupView.SetFBPressurePortSelected
 
         Try
             Dim i As Integer

@@ -14,7 +14,7 @@ Partial Public Class CustomSetupView
     ''' checked state, and when nothing matches the list is left as it is. Each item must expose a
     ''' key member, which is resolved late-bound because Option Strict is off.
     ''' </summary>
-    Public Sub SetLTPressurePortSelected(ByVal selectedValue As Integer)
+    Public Sub SetLTPressurePortSelected(ByVal selectedValue As Integer) Implements ICustomSetupView.SetLTPressurePortSelected
         Try
             For i As Integer = 0 To chkLTListBoxPressurePort.Items.Count - 1
                 If chkLTListBoxPressurePort.Items.Item(i).key = selectedValue Then
@@ -39,7 +39,7 @@ Partial Public Class CustomSetupView
     ''' <summary>
     ''' Same rule as SetLTPressurePortSelected, applied to the VT305 port list.
     ''' </summary>
-    Public Sub SetVT305LTPressurePortSelected(ByVal selectedValue As Integer)
+    Public Sub SetVT305LTPressurePortSelected(ByVal selectedValue As Integer) Implements ICustomSetupView.SetVT305LTPressurePortSelected
         Try
             For i As Integer = 0 To chkVT305LTListBoxPressurePort.Items.Count - 1
                 If chkVT305LTListBoxPressurePort.Items.Item(i).key = selectedValue Then

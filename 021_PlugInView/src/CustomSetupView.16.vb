@@ -176,7 +176,7 @@ Partial Public Class CustomSetupView
     ''' <value>Set the value of initializing control  boolean value.</value>
     ''' <returns>True or False.</returns>
     ''' <remarks></remarks>
-    Public Property LoadingFromFile() As Boolean
+    Public Property LoadingFromFile() As Boolean Implements ICustomSetupView.LoadingFromFile
         Get
             Return m_loadingFromFile
         End Get
@@ -236,7 +236,7 @@ Partial Public Class CustomSetupView
     ''' The field is WithEvents, so assigning a new worker moves the DoWork handler onto the new
     ''' instance.
     ''' </summary>
-    Public Property Background() As System.ComponentModel.BackgroundWorker
+    Public Property Background() As System.ComponentModel.BackgroundWorker Implements ICustomSetupView.Background
         Get
             Return BackgroundWorker1
         End Get

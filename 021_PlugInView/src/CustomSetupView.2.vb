@@ -32,9 +32,9 @@ Partial Public Class CustomSetupView
 
 #Region "ICustomSetupView Implementation"
 
-    Public Event Change As EventHandler(Of EventArgs) Implements ICustomSetupView.Change
+    Public Event Change As EventHandler(Of EventArgs)
 
-    Public Event UpdateObjects As EventHandler(Of EventArgs) Implements ICustomSetupView.UpdateObjects
+    Public Event UpdateObjects As EventHandler(Of EventArgs)
 
     ''' <summary>
     ''' Property to retrieve the Test Id
@@ -59,7 +59,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property CustomControl As ICustomControl Implements ICustomSetupView.CustomControl
+    Public Property CustomControl As ICustomControl
         Get
             Return customControlInterface
         End Get
@@ -74,7 +74,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property LoadingXml As Boolean Implements ICustomSetupView.LoadingXml
+    Public Property LoadingXml As Boolean
         Get
             Return loadingFromFile
         End Get
@@ -89,7 +89,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property PresenterObject As CustomSetupPresenter Implements ICustomSetupView.PresenterObject
+    Public Property PresenterObject As CustomSetupPresenter
         Get
             Return customSetupPresenterObject
         End Get
@@ -103,7 +103,7 @@ Partial Public Class CustomSetupView
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function GetValue() As String() Implements ICustomSetupView.GetValue
+    Public Function GetValue() As String()
         ' Returns the field's own array, so callers share and can change the same array.
         Return setValueChange
     End Function
@@ -114,7 +114,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property LeakTestObject As ILeakTest Implements ICustomSetupView.LeakTestObject
+    Public Property LeakTestObject As ILeakTest
         Get
             ' Delegates to the presenter, so it needs PresenterObject to be set first.
             Return PresenterObject.LeakTestInterface
@@ -130,7 +130,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property FullBreathObject As IFullBreathParameterTest Implements ICustomSetupView.FullBreathObject
+    Public Property FullBreathObject As IFullBreathParameterTest
         Get
             ' Delegates to the presenter, so it needs PresenterObject to be set first.
             Return PresenterObject.FullBreathInterface
@@ -146,7 +146,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property ContinuousFlowTestObject As IContinuousFlowTest Implements ICustomSetupView.ContinuousFlowTestObject
+    Public Property ContinuousFlowTestObject As IContinuousFlowTest
         Get
             ' Delegates to the presenter, so it needs PresenterObject to be set first.
             Return PresenterObject.ContinuousFlowTestInterface
@@ -162,7 +162,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property PreferenceInterface As IPreference Implements ICustomSetupView.PreferenceInterface
+    Public Property PreferenceInterface As IPreference
         Get
             ' Delegates to the presenter, so it needs PresenterObject to be set first.
             Return PresenterObject.Preference
@@ -178,7 +178,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property CallBack As ICallBack Implements ICustomSetupView.CallBack
+    Public Property CallBack As ICallBack Implements ICustomControl.CallBack
         Get
             Return callbackObject
         End Get
@@ -189,7 +189,7 @@ Partial Public Class CustomSetupView
 #End Region
 
 #Region "IDialog Implementation"
-    Public ReadOnly Property hWnd As Integer Implements IDialog.hWnd
+    Public ReadOnly Property hWnd As Integer Implements IDialog.hWnd, ICustomControl.hWnd
         Get
             ' Reading Handle creates the window handle if it does not exist yet. On a 64-bit
             ' process ToInt32 throws OverflowException when the handle value does not fit in 32
@@ -202,7 +202,7 @@ Partial Public Class CustomSetupView
     ''' Overloads hides the base Visible so it can implement IDialog.Visible, and it passes straight
     ''' through to the control's own Visible.
     ''' </summary>
-    Public Overloads Property Visible As Boolean Implements IDialog.Visible
+    Public Overloads Property Visible As Boolean Implements IDialog.Visible, ICustomControl.Visible
         Get
             Return MyBase.Visible
         End Get
@@ -221,7 +221,7 @@ Partial Public Class CustomSetupView
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Property Locked As Boolean Implements IDialog.Locked
+    Public Property Locked As Boolean Implements IDialog.Locked, ICustomControl.Locked
 
         Get
             Return controlLocked
@@ -407,7 +407,7 @@ Partial Public Class CustomSetupView
     ''' </summary>
     ''' <param name="vInData"></param>
     ''' <remarks></remarks>
-    Public Sub Initialize(vInData As Object) Implements ICustomSetupView.Initialize
+    Public Sub Initialize(vInData As Object) Implements ICustomControl.Initialize
         Try
             ' initialized is True only while the sub-view presenters and this presenter load. It
             ' is cleared before LoadCFControl. The three sub-views are given True and this method

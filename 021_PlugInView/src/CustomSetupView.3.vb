@@ -98,7 +98,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Public Overloads Sub Refresh()
+    Public Overloads Sub Refresh() Implements ICustomControl.Refresh
         Try
             MyBase.Refresh()
         Catch Common As GasFlowAnalyzerException
@@ -113,7 +113,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Public Sub SetFocus()
+    Public Sub SetFocus() Implements ICustomControl.SetFocus
         Try
             pnlCustomSecreen.Visible = True
         Catch Common As GasFlowAnalyzerException
@@ -144,7 +144,7 @@ Partial Public Class CustomSetupView
         End Get
     End Property
 
-    ReadOnly Property IsDocked() As Boolean
+    ReadOnly Property IsDocked() As Boolean Implements IDialog.IsDocked
         Get
             Return controlDocked
         End Get
@@ -349,7 +349,7 @@ Partial Public Class CustomSetupView
             Throw
         End Try
     End Sub
-    Function SaveSetting(ByVal xmlDocument As AnsurTypeLib.IXmlDocument) As AnsurTypeLib.IXmlElement Implements PlugInPresenter.ICustomSetupView.SaveSetting
+    Function SaveSetting(ByVal xmlDocument As AnsurTypeLib.IXmlDocument) As AnsurTypeLib.IXmlElement
         Try
             If Not PresenterObject Is Nothing Then
                 ' The caller receives Nothing whenever no presenter is attached and must handle
@@ -369,7 +369,7 @@ Partial Public Class CustomSetupView
         End Try
     End Function
 
-    Sub LoadSetting(ByVal xmlElement As AnsurTypeLib.IXmlElement) Implements PlugInPresenter.ICustomSetupView.LoadSetting
+    Sub LoadSetting(ByVal xmlElement As AnsurTypeLib.IXmlElement)
         Try
             If Not PresenterObject Is Nothing Then
                 ' The flag is set before the presenter loads, so code run during the load can tell

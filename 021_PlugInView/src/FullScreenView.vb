@@ -1712,7 +1712,7 @@ Public Class FullScreenView
             queryInfo.TargetKey = igdp.Key
             queryInfo.TargetType = igdp.ParentType
             UCxfvmMenu.DisableControls()
-            UcxqryQuery.Show(commonClassObj.LanguageSet.Translate("VTPlus", "20848::Stop current trend?"), Graph.EQueryType.YesNo, commonClassObj.LanguageSet.Translate("VTPlus", "20846::Confirm?"))
+            UcxqryQuery.Show(commonClassObj.LanguageSet.Translate("VTPlus", "20848::Stop current trend?"), QueryView.EQueryType.YesNo, commonClassObj.LanguageSet.Translate("VTPlus", "20846::Confirm?"))
 
         Catch ex As Exception
             Throw
@@ -1728,7 +1728,7 @@ Public Class FullScreenView
                 queryInfo.TargetKey = igdp.KeyRecord
                 queryInfo.TargetType = igdp.ParentType
                 UCxfvmMenu.DisableControls()
-                UcxqryQuery.Show(commonClassObj.LanguageSet.Translate("VTPlus", "20823::Stop"), Graph.EQueryType.YesNo, commonClassObj.LanguageSet.Translate("VTPlus", "20846::Confirm?"))
+                UcxqryQuery.Show(commonClassObj.LanguageSet.Translate("VTPlus", "20823::Stop"), QueryView.EQueryType.YesNo, commonClassObj.LanguageSet.Translate("VTPlus", "20846::Confirm?"))
             End If
         Catch ex As Exception
             Throw

@@ -53,7 +53,7 @@ Partial Public Class GasCalculatorScreen
     ''' </summary>
     ''' <param name="objControl"></param>
     ''' <remarks></remarks>
-    Public Sub CalculateInspiratoryBalanceGas(ByVal objControl As NumericUpDown) Implements PlugInPresenter.IGasCalculatorView.CalculateInspiratoryBalanceGas
+    Public Sub CalculateInspiratoryBalanceGas(ByVal objControl As NumericUpDown)
         Try
             ' While isGasCalculatorLoaded is False, its default, the method changes nothing. Value
             ' changes made before the flag is set do not trigger a recalculation.

@@ -1,8 +1,8 @@
 Imports PlugInPresenter
 Imports System.Math
 Imports PlugInDTO
-Imports Interop.DVP_Resources
-Imports Interop.AnsurTypeLib
+Imports DVP_Resources
+Imports AnsurTypeLib
 Imports System.Windows.Forms
 
 Partial Class GasCalculatorScreen

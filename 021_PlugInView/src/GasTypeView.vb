@@ -16,7 +16,7 @@ Public Class GasTypeView
     Private IPreferenceObject As PlugInDTO.IPreference
     Private preferenceViewObject As PreferenceView
 
-    Public Property VTPlusMobileGasTypeCombo() As KeyValuePair(Of String, String)
+    Public Property VTPlusMobileGasTypeCombo() As KeyValuePair(Of String, String) Implements PlugInPresenter.IGasTypeView.VTPlusMobileGasTypeCombo
 
         Get
             Return cboGasType.DataSource()

@@ -348,7 +348,7 @@ Partial Public Class PreferenceView
         End Set
     End Property
 
-    Public ReadOnly Property hWnd() As Integer Implements ICustomControl.hWnd
+    Public ReadOnly Property hWnd() As Integer Implements ICustomControl.hWnd, IDialog.hWnd
         Get
             ' Reading Handle forces the window handle to be created if it does not exist yet.
             Return Me.Handle.ToInt32()
@@ -369,7 +369,7 @@ Partial Public Class PreferenceView
         End Set
     End Property
 
-    Public Shadows Property Visible() As Boolean Implements ICustomControl.Visible
+    Public Shadows Property Visible() As Boolean Implements ICustomControl.Visible, IDialog.Visible
         Get
             Return MyBase.Visible
         End Get
@@ -563,7 +563,7 @@ Partial Public Class PreferenceView
         End Set
     End Property
 
-    Public Property VTPlusMobileGasTemperatureNumericUpDown() As Double
+    Public Property VTPlusMobileGasTemperatureNumericUpDown() As Double Implements IPreferenceView.VTPlusMobileGasTemperatureNumericUpDown
         Get
             Return Convert.ToDouble(nudGasTemperature.Value)
         End Get
@@ -652,7 +652,7 @@ Partial Public Class PreferenceView
         End Set
     End Property
 
-    Public Property VTPlusFlowPortSensorCombo() As KeyValuePair(Of Integer, String)
+    Public Property VTPlusFlowPortSensorCombo() As KeyValuePair(Of Integer, String) Implements IPreferenceView.VTPlusFlowPortSensorCombo
         Get
             Return CType(cboVTPlusFlowPortSensor.DataSource, KeyValuePair(Of Integer, String))
         End Get

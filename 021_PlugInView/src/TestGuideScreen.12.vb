@@ -410,7 +410,7 @@ Partial Public Class TestGuideScreen
     ''' Puts the screen into its failed state. ResetTestGuide runs first, then both timers stop, so
     ''' no further device data reaches the reset view.
     ''' </summary>
-    Public Sub SetToolBarStatus()
+    Public Sub SetToolBarStatus() Implements ITestGuideView.SetToolBarStatus
 
         ResetTestGuide()
         Timer_MccrpTimer.Enabled = False

@@ -182,7 +182,7 @@ Partial Public Class TestGuideScreen
         deviceConfigObj = Deviceconfig
     End Sub
 
-    Public Sub GetDeviceData(ByVal deviceConfig As DeviceAccess.DeviceConfiguration)
+    Public Sub GetDeviceData(ByVal deviceConfig As DeviceAccess.DeviceConfiguration) Implements ITestGuideView.GetDeviceData
 
         ' For a VT305 the polling timer stays off. The interval is not changed here, so it keeps
         ' whatever value was set last.
@@ -316,7 +316,7 @@ Partial Public Class TestGuideScreen
         End Set
     End Property
 
-    Public Sub AutoAdvEvent() Implements PlugInPresenter.ITestGuideView.AutoAdvEvent
+    Public Sub AutoAdvEvent()
         Try
             ' Each call creates a new ccrpTimer and replaces the previous one. It stays disabled
             ' while the toolbar is set up and is enabled as the last step.
@@ -348,7 +348,7 @@ Partial Public Class TestGuideScreen
         End Try
 
     End Sub
-    Public Sub NextStart() Implements PlugInPresenter.ITestGuideView.NextStart
+    Public Sub NextStart()
         'Raises the test starting event to do 
         'some other things (other than the event occured when Test START button is clicked)
         Try

@@ -66,7 +66,7 @@ Partial Public Class TestGuideScreen
     Public Delegate Sub UpdateSerialNumberEventHandler(ByVal sender As Object, ByVal e As System.EventArgs, ByVal value As String)
     Public Delegate Sub UpdateTimerDataEventHandler(ByVal StartTime As String, ByVal TestProcedureEndTime As String, ByVal TestProcedureStartTime As String)
     Public Delegate Sub TestGuide_TrendValuesEventHandler(ByVal ListTestGuideResults As List(Of TestGuideResults), ByVal IERatioValu As Double, ByVal stackedVolumeCalculated As Double)
-    Private Delegate Sub tmrGetDeviceDataTickEventHandler()
+    Public Delegate Sub tmrGetDeviceDataTickEventHandler()
 #End Region
 
 

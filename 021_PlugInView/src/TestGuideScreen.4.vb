@@ -36,7 +36,7 @@ Partial Public Class TestGuideScreen
     ''' <returns>Time of Starting Test</returns>
 #Disable Warning BC42301
     ''' <exclude />
-    Public Property TestProcedureStartTime() As Date Implements ITestGuideView.TestProcedureStartTime
+    Public Property TestProcedureStartTime() As Date
 #Enable Warning BC42301
         Get
             Return Me.TestprocedureStartTimeField
@@ -264,7 +264,7 @@ Partial Public Class TestGuideScreen
     ''' </summary>
     ''' <param name="iteOwner">Test Element Object</param>
     ''' <param name="ITestSetUp">TestSetup Object</param>
-    Public Sub initialize(ByVal iteOwner As Object, ByVal ITestSetUp As ITestSetup, ByVal testcount As Integer) Implements ITestGuideView.initialize
+    Public Sub initialize(ByVal iteOwner As Object, ByVal ITestSetUp As ITestSetup, ByVal testcount As Integer)
         Try
             Dim clsglobalsObj As New GAnsurCoreUtils
             ' Set on every initialize, so each step starts with the reminder visible.
@@ -392,7 +392,7 @@ Partial Public Class TestGuideScreen
     ''' <summary>
     ''' Clear the Graph Points.
     ''' </summary>
-    Public Sub ClearGraph() Implements ITestGuideView.ClearGraph
+    Public Sub ClearGraph()
 
         ' A missing main pipeline raises ResumeWaveFormGraphs instead of clearing. Missing
         ' full-screen pipelines are simply skipped.

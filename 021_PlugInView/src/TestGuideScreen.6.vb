@@ -5,7 +5,7 @@ Imports System.Drawing.Color
 Imports System.IO.IsolatedStorage.IsolatedStorageFile
 Imports System.Convert
 Imports System.Globalization
-Imports PlugInPresenter.ITestGuideView
+Imports ITestGuideView = PlugInPresenter.ITestGuideView
 Imports Common
 Imports System.Resources
 Imports System.Windows.Forms
@@ -133,7 +133,7 @@ Partial Public Class TestGuideScreen
     ''' <param name="defaultresultobj"></param>
     ''' <param name="testCount">Test repeated count</param>
     ''' <remarks>this method used to start the Testguide procedure</remarks>
-    Public Sub StartTest(ByVal customValuesViewObj As Object, ByVal defaultresultobj As List(Of TestGuideResults), ByVal testCount As Integer) Implements ITestGuideView.StartTest
+    Public Sub StartTest(ByVal customValuesViewObj As Object, ByVal defaultresultobj As List(Of TestGuideResults), ByVal testCount As Integer)
 
         Try
             Dim fSingularTest As Boolean
@@ -381,7 +381,7 @@ Partial Public Class TestGuideScreen
     ''' </summary>
     ''' <param name="iTestDurn">TestChoose Test Duration</param>
     ''' <remarks>used to set the thresholod values</remarks>
-    Public Sub LoadDefaultValues(ByVal resultListObj As List(Of TestGuideResults), ByVal iTestDurn As Long, ByVal LImitValuesList As List(Of KeyValuePair(Of Object, String))) Implements ITestGuideView.LoadDefaultValues
+    Public Sub LoadDefaultValues(ByVal resultListObj As List(Of TestGuideResults), ByVal iTestDurn As Long, ByVal LImitValuesList As List(Of KeyValuePair(Of Object, String)))
         Try
             LImitValuesListdefault = LImitValuesList
             defaultresultobj = resultListObj
@@ -438,7 +438,7 @@ Partial Public Class TestGuideScreen
         End Try
     End Sub
 
-    Public Property TestRunning As Boolean Implements ITestGuideView.TestRunning
+    Public Property TestRunning As Boolean
         Get
             Return isRunning
         End Get

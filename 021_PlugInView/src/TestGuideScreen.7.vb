@@ -3,7 +3,7 @@ Imports System.Threading
 Imports DeviceAccess.DeviceActionAdaptor
 Imports System.ComponentModel
 Imports PlugInPresenter.PlugInPresenterReports
-Imports PlugInPresenter.ITestGuideView
+Imports ITestGuideView = PlugInPresenter.ITestGuideView
 Imports System.Globalization
 Imports Common
 Imports PlugInPresenter

@@ -141,7 +141,7 @@ Partial Public Class TestGuideScreen
     ''' This picks the zeroing command for the current test ID and connected device. It also decides
     ''' whether the periodic zeroing reminder runs.
     ''' </summary>
-    Public Sub Zeroing()
+    Public Sub Zeroing() Implements ITestGuideView.Zeroing
         Dim zeroMode As String = testGuidePresenterObject.LoadControls(ITestElementobj)
         customValueObject = customValuesViewObj
         If ToolbarView.SelectedZeroMode IsNot Nothing Then

@@ -12,7 +12,7 @@ Imports ansurCore
 Imports Graph
 Imports System.Runtime.InteropServices
 Imports System.Runtime.InteropServices.Marshal
-Imports Interop.TListProLibCtl
+Imports TListProLibCtl
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TestGuideScreen

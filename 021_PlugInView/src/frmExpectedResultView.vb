@@ -281,13 +281,13 @@ Public Class frmExpectedResultView
         End Set
     End Property
 
-    Public ReadOnly Property ControlHandle() As Integer
+    Public ReadOnly Property ControlHandle() As Integer Implements AnsurTypeLib.IDialog.hWnd
         Get
             Return customControlObject.hWnd
         End Get
     End Property
 
-    Public Property VisibleControl() As Boolean
+    Public Property VisibleControl() As Boolean Implements AnsurTypeLib.IDialog.Visible
         Get
             Return customControlObject.Visible()
         End Get
@@ -563,7 +563,7 @@ Public Class frmExpectedResultView
 
     End Sub
 
-    Public Sub Unload()
+    Public Sub Unload() Implements IDialog.Unload
 
         Try
             If controlDocked = True Then
@@ -583,7 +583,7 @@ Public Class frmExpectedResultView
 
     End Sub
 
-    Public Sub DefineLimits(ByVal key As String, ByVal caption As String, ByVal unitList As String, ByVal operandList As String)
+    Public Sub DefineLimits(ByVal key As String, ByVal caption As String, ByVal unitList As String, ByVal operandList As String) Implements IExpectedResultView.DefineLimits
 
         Try
             If Not maxLimitView Is Nothing Then
@@ -603,7 +603,7 @@ Public Class frmExpectedResultView
 
     End Sub
 
-    Public Sub ShowLimits()
+    Public Sub ShowLimits() Implements IExpectedResultView.ShowLimits
 
         Try
             If Not maxLimitView Is Nothing Then
