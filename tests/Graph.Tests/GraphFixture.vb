@@ -1,0 +1,30 @@
+''' <summary>
+''' What the result presenter builds behind the licence check for a full breath test (1000): the
+''' six waveform parameters, and packets as the device access hands them on.
+''' </summary>
+Friend Module GraphFixture
+
+    Friend Function FullBreathParameters() As BEParameterList
+        Dim list As New BEParameterList
+        list.TestID = 1000
+        list.AddParameter("20260::Flow", "FLOW", "l/min", 0)
+        list.AddParameter("20262::AirwayPressure", "AIRPRESS", "cmH2O", 0)
+        list.AddParameter("20263::High Pressure", "HIGHPRESS", "psi", 0)
+        list.AddParameter("20264::Low Pressure", "LOWPRESS", "cmH2O", 0)
+        list.AddParameter("20261::Volume", "VOL", "ml", 0)
+        list.AddParameter("20265::Oxygen", "OXY", "%", 0)
+        Return list
+    End Function
+
+    ''' <summary>
+    ''' One packet: the sample, then max, min and average of the breath, the rest unused.
+    ''' </summary>
+    Friend Function Packet(ByVal value As Double) As Double()
+        Dim values(13) As Double
+        values(0) = value
+        values(1) = value
+        values(2) = value
+        values(3) = value
+        Return values
+    End Function
+End Module
