@@ -1,12 +1,13 @@
 // Stand-in for the host's type library (AnsurTypeLib): a collection of service activities.
 // Members are those the plug-in calls or implements.
-// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
-// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
+// A property whose own signature says object while its accessors take another type is used
+// as a property from Visual Basic and implemented through its get_/set_ methods by the C#
+// coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.IActivities implements [mscorlib]System.Collections.IEnumerable
 {
   .custom instance void [mscorlib]System.Reflection.DefaultMemberAttribute::.ctor(string) = ( 01 00 04 69 74 65 6D 00 00 )
   .method public hidebysig newslot specialname abstract virtual instance int32 'get_Count'() cil managed {}
-  .property instance int32& 'Count'()
+  .property instance object 'Count'()
   {
     .get instance int32 AnsurTypeLib.IActivities::get_Count()
   }
@@ -22,7 +23,7 @@
   }
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_SelectAll'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_SelectAll'(bool 'value') cil managed {}
-  .property instance bool& 'SelectAll'()
+  .property instance object 'SelectAll'()
   {
     .get instance bool AnsurTypeLib.IActivities::get_SelectAll()
     .set instance void AnsurTypeLib.IActivities::set_SelectAll(bool)

@@ -1,7 +1,8 @@
 // Stand-in for the host's type library (AnsurTypeLib): a service activity.
 // Members are those the plug-in calls or implements.
-// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
-// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
+// A property whose own signature says object while its accessors take another type is used
+// as a property from Visual Basic and implemented through its get_/set_ methods by the C#
+// coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.IActivity
 {
   .method public hidebysig newslot specialname abstract virtual instance string 'get_Activity'() cil managed {}
@@ -20,7 +21,7 @@
   }
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_SelectAll'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_SelectAll'(bool 'value') cil managed {}
-  .property instance bool& 'SelectAll'()
+  .property instance object 'SelectAll'()
   {
     .get instance bool AnsurTypeLib.IActivity::get_SelectAll()
     .set instance void AnsurTypeLib.IActivity::set_SelectAll(bool)

@@ -1,7 +1,8 @@
 // Stand-in for the host's type library (AnsurTypeLib): a named data item.
 // Members are those the plug-in calls or implements.
-// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
-// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
+// A property whose own signature says object while its accessors take another type is used
+// as a property from Visual Basic and implemented through its get_/set_ methods by the C#
+// coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.IDataItem
 {
   .method public hidebysig newslot specialname abstract virtual instance string 'get_Name'() cil managed {}
@@ -13,7 +14,7 @@
   }
   .method public hidebysig newslot specialname abstract virtual instance int16 'get_Order'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_Order'(int16 'value') cil managed {}
-  .property instance int16& 'Order'()
+  .property instance object 'Order'()
   {
     .get instance int16 AnsurTypeLib.IDataItem::get_Order()
     .set instance void AnsurTypeLib.IDataItem::set_Order(int16)
@@ -34,14 +35,14 @@
   }
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_Required'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_Required'(bool 'value') cil managed {}
-  .property instance bool& 'Required'()
+  .property instance object 'Required'()
   {
     .get instance bool AnsurTypeLib.IDataItem::get_Required()
     .set instance void AnsurTypeLib.IDataItem::set_Required(bool)
   }
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_IsKey'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_IsKey'(bool 'value') cil managed {}
-  .property instance bool& 'IsKey'()
+  .property instance object 'IsKey'()
   {
     .get instance bool AnsurTypeLib.IDataItem::get_IsKey()
     .set instance void AnsurTypeLib.IDataItem::set_IsKey(bool)

@@ -1,12 +1,13 @@
 // Stand-in for the host's type library (AnsurTypeLib): a collection of data items.
 // Members are those the plug-in calls or implements.
-// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
-// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
+// A property whose own signature says object while its accessors take another type is used
+// as a property from Visual Basic and implemented through its get_/set_ methods by the C#
+// coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.IItemCollection implements [mscorlib]System.Collections.IEnumerable
 {
   .custom instance void [mscorlib]System.Reflection.DefaultMemberAttribute::.ctor(string) = ( 01 00 04 69 74 65 6D 00 00 )
   .method public hidebysig newslot specialname abstract virtual instance int32 'get_Count'() cil managed {}
-  .property instance int32& 'Count'()
+  .property instance object 'Count'()
   {
     .get instance int32 AnsurTypeLib.IItemCollection::get_Count()
   }

@@ -1,12 +1,13 @@
 // Stand-in for the host's type library (AnsurTypeLib): a limit of a standard (high and low side).
 // Members are those the plug-in calls or implements.
-// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
-// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
+// A property whose own signature says object while its accessors take another type is used
+// as a property from Visual Basic and implemented through its get_/set_ methods by the C#
+// coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.ILimit
 {
   .custom instance void [mscorlib]System.Reflection.DefaultMemberAttribute::.ctor(string) = ( 01 00 05 76 61 6C 75 65 00 00 )
   .method public hidebysig newslot specialname abstract virtual instance string 'get_Key'() cil managed {}
-  .property instance string& 'Key'()
+  .property instance object 'Key'()
   {
     .get instance string AnsurTypeLib.ILimit::get_Key()
   }
@@ -19,7 +20,7 @@
   }
   .method public hidebysig newslot specialname abstract virtual instance valuetype AnsurTypeLib.ELimitType 'get_LimitType'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_LimitType'(valuetype AnsurTypeLib.ELimitType 'value') cil managed {}
-  .property instance valuetype AnsurTypeLib.ELimitType& 'LimitType'()
+  .property instance object 'LimitType'()
   {
     .get instance valuetype AnsurTypeLib.ELimitType AnsurTypeLib.ILimit::get_LimitType()
     .set instance void AnsurTypeLib.ILimit::set_LimitType(valuetype AnsurTypeLib.ELimitType)
@@ -32,7 +33,7 @@
   {
     .param [1] = int32(0)
   }
-  .property instance float32& 'value'(valuetype AnsurTypeLib.ELimitValueType)
+  .property instance object 'value'(valuetype AnsurTypeLib.ELimitValueType)
   {
     .get instance float32 AnsurTypeLib.ILimit::get_value(valuetype AnsurTypeLib.ELimitValueType)
     .set instance void AnsurTypeLib.ILimit::set_value(valuetype AnsurTypeLib.ELimitValueType, float32)

@@ -1,33 +1,34 @@
 // Stand-in for the host's type library (AnsurTypeLib): the settings of the test guide window.
 // Members are those the plug-in calls or implements.
-// A property whose own signature is ByRef (&) is used as a property from Visual Basic and
-// implemented through its get_/set_ methods by the C# coclasses (see AnsurTypeLib.il).
+// A property whose own signature says object while its accessors take another type is used
+// as a property from Visual Basic and implemented through its get_/set_ methods by the C#
+// coclasses (see AnsurTypeLib.il).
 .class interface public abstract auto ansi AnsurTypeLib.ITestGuideSettings
 {
   .method public hidebysig newslot specialname abstract virtual instance int32 'get_EnableButton'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_EnableButton'(int32 'value') cil managed {}
-  .property instance int32& 'EnableButton'()
+  .property instance object 'EnableButton'()
   {
     .get instance int32 AnsurTypeLib.ITestGuideSettings::get_EnableButton()
     .set instance void AnsurTypeLib.ITestGuideSettings::set_EnableButton(int32)
   }
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_AllowResize'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_AllowResize'(bool 'value') cil managed {}
-  .property instance bool& 'AllowResize'()
+  .property instance object 'AllowResize'()
   {
     .get instance bool AnsurTypeLib.ITestGuideSettings::get_AllowResize()
     .set instance void AnsurTypeLib.ITestGuideSettings::set_AllowResize(bool)
   }
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_ShowMaximized'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_ShowMaximized'(bool 'value') cil managed {}
-  .property instance bool& 'ShowMaximized'()
+  .property instance object 'ShowMaximized'()
   {
     .get instance bool AnsurTypeLib.ITestGuideSettings::get_ShowMaximized()
     .set instance void AnsurTypeLib.ITestGuideSettings::set_ShowMaximized(bool)
   }
   .method public hidebysig newslot specialname abstract virtual instance bool 'get_AlwaysOnTop'() cil managed {}
   .method public hidebysig newslot specialname abstract virtual instance void 'set_AlwaysOnTop'(bool 'value') cil managed {}
-  .property instance bool& 'AlwaysOnTop'()
+  .property instance object 'AlwaysOnTop'()
   {
     .get instance bool AnsurTypeLib.ITestGuideSettings::get_AlwaysOnTop()
     .set instance void AnsurTypeLib.ITestGuideSettings::set_AlwaysOnTop(bool)
