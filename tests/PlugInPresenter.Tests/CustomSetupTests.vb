@@ -49,9 +49,9 @@ Public Class CustomSetupTests
     End Function
 
     <Theory>
-    <InlineData(1000L, "FBTestExecutionMinute")>
-    <InlineData(2000L, "LTTestExecutionMinuteValue")>
-    Public Sub SetupShowsInTheViewAndIsStoredInTheTemplate(ByVal testId As Long, ByVal minutesField As String)
+    <InlineData(1000L, "FBTestExecutionMinute", "FBTrendMinutesValue")>
+    <InlineData(2000L, "LTTestExecutionMinuteValue", "LTTrendMinutesValue")>
+    Public Sub SetupShowsInTheViewAndIsStoredInTheTemplate(ByVal testId As Long, ByVal minutesField As String, ByVal trendMinutesField As String)
         Dim fake As FakeView(Of ICustomSetupView) = SetupView(testId)
         Dim setup As CustomSetupPresenter = Presenter(fake)
         Dim test As Object = Stored(testId)
@@ -62,6 +62,8 @@ Public Class CustomSetupTests
 
         fake.Values(minutesField) = "7"
         setup.UpdateTestMinutes()
+        fake.Values(trendMinutesField) = "3"
+        setup.UpdateTrendMinutesValue()
         Dim template As AnsurTypeLib.IXmlElement = setup.SaveSetting(New GMetronXML().CreateMetronFile())
 
         Dim other As FakeView(Of ICustomSetupView) = SetupView(testId)
@@ -69,6 +71,7 @@ Public Class CustomSetupTests
         loaded.LoadUserControl(Stored(testId), service.LoadPreference())
         loaded.LoadSetting(template)
         Assert.Equal("7", CStr(other.Values(minutesField)))
+        Assert.Equal("3", CStr(other.Values(trendMinutesField)))
     End Sub
 
     ' Continuous flow shows its test settings on the full breath tab and its graph settings on the
