@@ -1,6 +1,6 @@
 Imports Common
 Imports System.Text
-Imports PlugInBO = PlugInDTO
+Imports PlugInDTO
 Imports PresenterExceptions = AnsurPresenter
 
 Partial Public Class LimitPresenter
@@ -15,10 +15,10 @@ Partial Public Class LimitPresenter
     Private WithEvents configPresenterObject As ConfigPresenter
     Private standardItem As AnsurTypeLib.IStandard
     Private disposedValue As Boolean
-    Private fullBreath As PlugInBO.FullBreathParameterTest
-    Private leakTestDTOObject As PlugInBO.LeakTest
-    Private continuousFlowTestDTOObject As PlugInBO.ContinuousFlowTest
-    Private preferenceDTOObject As PlugInBO.Preference
+    Private fullBreath As PlugInDTO.FullBreathParameterTest
+    Private leakTestDTOObject As PlugInDTO.LeakTest
+    Private continuousFlowTestDTOObject As PlugInDTO.ContinuousFlowTest
+    Private preferenceDTOObject As PlugInDTO.Preference
     Private commonObject As Common.PlugInConstants
     ''' <summary>
     ''' This value is kept across CreateTestLimits calls. It is replaced only when a preference
@@ -56,41 +56,41 @@ Partial Public Class LimitPresenter
         End Get
     End Property
 
-    Public Property FullBreathObject As PlugInBO.IFullBreathParameterTest
+    Public Property FullBreathObject As PlugInDTO.IFullBreathParameterTest
         Get
             Return fullBreath
         End Get
-        Set(ByVal value As PlugInBO.IFullBreathParameterTest)
+        Set(ByVal value As PlugInDTO.IFullBreathParameterTest)
             ' The setter casts to the concrete class, so any other implementation of the interface
             ' throws InvalidCastException.
-            fullBreath = CType(value, PlugInBO.FullBreathParameterTest)
+            fullBreath = CType(value, PlugInDTO.FullBreathParameterTest)
         End Set
     End Property
 
-    Public Property LeakTestObject As PlugInBO.ILeakTest
+    Public Property LeakTestObject As PlugInDTO.ILeakTest
         Get
             Return leakTestDTOObject
         End Get
-        Set(ByVal value As PlugInBO.ILeakTest)
-            leakTestDTOObject = CType(value, PlugInBO.LeakTest)
+        Set(ByVal value As PlugInDTO.ILeakTest)
+            leakTestDTOObject = CType(value, PlugInDTO.LeakTest)
         End Set
     End Property
 
-    Public Property ContinuousFlowTestObject As PlugInBO.IContinuousFlowTest
+    Public Property ContinuousFlowTestObject As PlugInDTO.IContinuousFlowTest
         Get
             Return continuousFlowTestDTOObject
         End Get
-        Set(ByVal value As PlugInBO.IContinuousFlowTest)
-            continuousFlowTestDTOObject = CType(value, PlugInBO.ContinuousFlowTest)
+        Set(ByVal value As PlugInDTO.IContinuousFlowTest)
+            continuousFlowTestDTOObject = CType(value, PlugInDTO.ContinuousFlowTest)
         End Set
     End Property
 
-    Public Property PreferenceObject As PlugInBO.IPreference
+    Public Property PreferenceObject As PlugInDTO.IPreference
         Get
             Return preferenceDTOObject
         End Get
-        Set(ByVal value As PlugInBO.IPreference)
-            preferenceDTOObject = CType(value, PlugInBO.Preference)
+        Set(ByVal value As PlugInDTO.IPreference)
+            preferenceDTOObject = CType(value, PlugInDTO.Preference)
         End Set
     End Property
 
@@ -392,6 +392,31 @@ Partial Public Class LimitPresenter
         End Try
 
     End Sub
+
+    ''' <summary>
+    ''' The standards are saved as the "ExpectedResult" element that Load reads back; without
+    ''' standards the element is empty.
+    ''' </summary>
+    Public Overrides Function Save(ByVal xmlDocument As AnsurTypeLib.IXmlDocument) As AnsurTypeLib.IXmlElement
+
+        Try
+            If standardCollection Is Nothing Then
+                Return xmlDocument.createElement("ExpectedResult")
+            End If
+            Return standardCollection.Save(xmlDocument)
+
+        Catch ex As GasFlowAnalyzerException
+            LogError("Exception when saving the template.", ex.StackTrace)
+            Throw
+        Catch ex As System.Runtime.InteropServices.COMException
+            LogError("Exception when saving the template.", ex.StackTrace)
+            Throw
+        Catch ex As Exception
+            LogError("Exception when saving the template.", ex.StackTrace)
+            Throw
+        End Try
+
+    End Function
 
 
     Public Overrides Sub PrintReport(ByVal report As AnsurTypeLib.IAnsurReport, ByVal testSetup As AnsurTypeLib.ITestSetup)
@@ -859,7 +884,7 @@ Partial Public Class LimitPresenter
             For Each standard As AnsurTypeLib.IStandard In standardCollection
 
                 ' Refresh standard
-                RefreshStandardList(standard)
+                CreateTestLimits(standard)
 
                 ' The limits should be stored based on sort order
                 SortLimit(standard)
@@ -936,9 +961,9 @@ Partial Public Class LimitPresenter
     Private Function GetId(ByVal keyname As String) As Integer
         Dim id As Integer
         Try
-            Dim lstFullBreath As Collections.ObjectModel.Collection(Of PlugInBO.FullBreathParameterDetails)
-            Dim lstLeakTest As Collections.ObjectModel.Collection(Of PlugInBO.ParameterDetails)
-            Dim lstContinuousFlow As Collections.ObjectModel.Collection(Of PlugInBO.ContinuousFlowTestParameterSettingParameterDetails)
+            Dim lstFullBreath As Collections.ObjectModel.Collection(Of PlugInDTO.FullBreathParameterDetails)
+            Dim lstLeakTest As Collections.ObjectModel.Collection(Of PlugInDTO.ParameterDetails)
+            Dim lstContinuousFlow As Collections.ObjectModel.Collection(Of PlugInDTO.ContinuousFlowTestParameterSettingParameterDetails)
 
             ' The id comes from the first parameter whose KeyName matches. It stays 0 when nothing
             ' matches or when the test id is not 1000, 2000 or 3000.
@@ -1285,6 +1310,17 @@ Partial Public Class LimitPresenter
     Private Sub configPresenterObject_Change(sender As Object, e As System.EventArgs) _
                 Handles configPresenterObject.Change
         ConfigDataChange()
+    End Sub
+
+    ''' <summary>
+    ''' A changed test setup adds the limits of newly checked parameters to every standard, and
+    ''' the expected-results dialog is initialized again on its next refresh.
+    ''' </summary>
+    Private Sub ConfigDataChange()
+        If Not standardCollection Is Nothing Then
+            RefreshLimits()
+        End If
+        flag = True
     End Sub
 
     Public Sub New()

@@ -558,6 +558,72 @@ Partial Public Class ResultPresenter
         End Try
     End Function
 
+    ''' -----------------------------------------------------------------------------
+    ''' <summary>
+    ''' This Method will load the result from the element Save wrote, or the measurements of
+    ''' downloaded data
+    ''' </summary>
+    ''' <param name="ixeIn">The result element</param>
+    ''' <param name="iprLog">The host's progress object</param>
+    ''' -----------------------------------------------------------------------------
+    Public Overrides Sub Load(ByVal ixeIn As AnsurTypeLib.IXmlElement, ByVal iprLog As AnsurTypeLib.IProgress)
+        Dim gmobjXML As ansurCore.GMetronXML
+        Dim ianItem, iplItem As Integer
+        Dim ixeCurrent As AnsurTypeLib.IXmlElement
+        Dim ixePlugIn As AnsurTypeLib.IXmlElement
+        Dim failedStandard As String = ""
+        Try
+            gmobjXML = New ansurCore.GMetronXMLClass
+            If Not ixeIn.getAttribute("MTI") Is Nothing Then
+                LocalMtiId = CLng(ixeIn.getAttribute("MTI"))
+            End If
+            For ianItem = 0 To ixeIn.childNodes.length - 1
+                ixeCurrent = ixeIn.childNodes.item(ianItem)
+                Select Case ixeCurrent.tagName
+                    Case "Status"
+                        gmobjXML.XmlLoadStatus(ixeCurrent, resultStatus, failedStandard)
+                    Case "Settings"
+                        DurationValue = ixeCurrent.getAttribute("Duration")
+                        StartTime = ixeCurrent.getAttribute("StartTime")
+                        procedureStartTime = ixeCurrent.getAttribute("ProcedureStartTime")
+                        procedureEndTime = ixeCurrent.getAttribute("ProcedureEndTime")
+                    Case "Comment"
+                        set_Comment(ixeCurrent.Text)
+                    Case "ServiceRecord"
+                        serviceRecordObject = New ansurCore.CServiceRecord
+                        serviceRecordObject.Load(ixeCurrent, iprLog)
+                    Case "Measurement"
+                        parameterCalculationSet.Item(ixeCurrent.getAttribute("Key")).Load(ixeCurrent, iprLog)
+                    Case "PlugInData"
+                        For iplItem = 0 To ixeCurrent.childNodes.length - 1
+                            ixePlugIn = ixeCurrent.childNodes.item(iplItem)
+                            Select Case ixePlugIn.tagName
+                                Case "Trends"
+                                    trendData.Load(ixePlugIn, ParamsList, Nothing)
+                                Case "Snapshots"
+                                    snapShotsObj.Load(ixePlugIn, ParamsList)
+                                Case "Recordings"
+                                    RecordOptionObj.Load(ixePlugIn, ParamsList)
+                            End Select
+                        Next
+                End Select
+            Next
+
+        Catch ex As Common.GasFlowAnalyzerException
+
+            LogError("Exception when loading XML file.", ex.StackTrace, Common.EnumMessageType.ErrorMessage)
+            Throw
+        Catch excep As System.Runtime.InteropServices.COMException
+
+            LogError("Exception when loading XML file.", excep.StackTrace, Common.EnumMessageType.ErrorMessage)
+            Throw
+        Catch exception As Exception
+
+            LogError("Exception when loading XML file.", exception.StackTrace, Common.EnumMessageType.ErrorMessage)
+            Throw
+        End Try
+    End Sub
+
 #End Region
 
 End Class

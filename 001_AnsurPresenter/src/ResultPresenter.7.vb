@@ -33,7 +33,7 @@ Partial Public Class ResultPresenter
             ' A zero elapsed time is raised to one second, so the window set at the end spans 0 to
             ' 1 rather than being empty.
             If ElapsedTime = 0 Then ElapsedTime = 1
-            If (ParamsList.PressurePort = WaveformPressurePort.HighPressure) Then
+            If (ParamsList.PressurePort = CommonPressure.Highpressure) Then
                 ' The first and last timestamps of the last snapshot are read without a check, so
                 ' the series for the selected port is expected to hold at least one sample.
                 EndTime = snapShotsObj1.LastItem.HighPressure.dataTimeValues(snapShotsObj1.LastItem.HighPressure.Count - 1)
@@ -278,7 +278,7 @@ Partial Public Class ResultPresenter
 
                 End If
                 'Below is for LowPressure ELse if part
-            ElseIf (ParamsList.PressurePort = WaveformPressurePort.LowPressure) Then
+            ElseIf (ParamsList.PressurePort = CommonPressure.Lowpressure) Then
                 ' The low-pressure branch follows the same three cases and steps as the
                 ' high-pressure branch, applied to the LowPressure series.
                 EndTime = snapShotsObj1.LastItem.LowPressure.dataTimeValues(snapShotsObj1.LastItem.LowPressure.Count - 1)
@@ -486,7 +486,7 @@ Partial Public Class ResultPresenter
 
                 End If
 
-            ElseIf (ParamsList.PressurePort = WaveformPressurePort.Airway) Then
+            ElseIf (ParamsList.PressurePort = CommonPressure.AirwayPressure) Then
                 ' The airway branch follows the same three cases as the other ports, with the
                 ' differences noted below.
                 EndTime = snapShotsObj1.LastItem.AirwayPressure.dataTimeValues(snapShotsObj1.LastItem.AirwayPressure.Count - 1)
@@ -705,17 +705,17 @@ Partial Public Class ResultPresenter
                 snapShotsObj1.LastItem.StartTime = ElapsedTime - 60
                 snapShotsObj1.LastItem.EndTime = ElapsedTime
 
-                If (ParamsList.PressurePort = WaveformPressurePort.HighPressure) Then
+                If (ParamsList.PressurePort = CommonPressure.Highpressure) Then
                     snapShotsObj1.LastItem.HighPressure.SnapShotStartTime = ElapsedTime - 60
                     snapShotsObj1.LastItem.HighPressure.SnapShotEndTime = ElapsedTime
                 End If
 
-                If (ParamsList.PressurePort = WaveformPressurePort.LowPressure) Then
+                If (ParamsList.PressurePort = CommonPressure.Lowpressure) Then
                     snapShotsObj1.LastItem.LowPressure.SnapShotStartTime = ElapsedTime - 60
                     snapShotsObj1.LastItem.LowPressure.SnapShotEndTime = ElapsedTime
                 End If
 
-                If (ParamsList.PressurePort = WaveformPressurePort.Airway) Then
+                If (ParamsList.PressurePort = CommonPressure.AirwayPressure) Then
                     snapShotsObj1.LastItem.AirwayPressure.SnapShotStartTime = ElapsedTime - 60
                     snapShotsObj1.LastItem.AirwayPressure.SnapShotEndTime = ElapsedTime
                 End If
@@ -723,17 +723,17 @@ Partial Public Class ResultPresenter
                 snapShotsObj1.LastItem.StartTime = 0
                 snapShotsObj1.LastItem.EndTime = ElapsedTime
 
-                If (ParamsList.PressurePort = WaveformPressurePort.HighPressure) Then
+                If (ParamsList.PressurePort = CommonPressure.Highpressure) Then
                     snapShotsObj1.LastItem.HighPressure.SnapShotStartTime = 0
                     snapShotsObj1.LastItem.HighPressure.SnapShotEndTime = ElapsedTime
                 End If
 
-                If (ParamsList.PressurePort = WaveformPressurePort.LowPressure) Then
+                If (ParamsList.PressurePort = CommonPressure.Lowpressure) Then
                     snapShotsObj1.LastItem.LowPressure.SnapShotStartTime = 0
                     snapShotsObj1.LastItem.LowPressure.SnapShotEndTime = ElapsedTime
                 End If
 
-                If (ParamsList.PressurePort = WaveformPressurePort.Airway) Then
+                If (ParamsList.PressurePort = CommonPressure.AirwayPressure) Then
                     snapShotsObj1.LastItem.AirwayPressure.SnapShotStartTime = 0
                     snapShotsObj1.LastItem.AirwayPressure.SnapShotEndTime = ElapsedTime
                 End If

@@ -72,14 +72,12 @@ Public Class SetupPresenter
     ''' <summary>
     ''' Settings always reads as an empty string, and assigned values are discarded.
     ''' </summary>
-    Public Overrides Property Settings() As String
-        Get
+    Public Overrides Function get_Settings() As String
             Return ""
-        End Get
-        Set(ByVal commentString As String)
+    End Function
+    Public Overrides Sub set_Settings(ByRef commentString As String)
 
-        End Set
-    End Property
+    End Sub
 
     ''' <summary>
     ''' This always reports that a dialog is available through CreateDialog.
@@ -110,6 +108,27 @@ Public Class SetupPresenter
             Throw
         Finally
             VTViewObject.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' FileName is the test template beside the configuration named by the key's Configuration
+    ''' value: the value is kept up to its last backslash and the template's file name follows.
+    ''' </summary>
+    Public Overrides Sub RegLoad(ByVal hKey As Integer, ByRef sRegKey As String)
+        Try
+            Dim registryKey As DVUtils.CRegistryKey = New DVUtils.CRegistryKey
+            registryKey.OpenKey(hKey, sRegKey)
+            For index As Integer = 1 To registryKey.ItemCount
+                If registryKey.ItemName(index) = "Configuration" Then
+                    Dim configuration As String = CStr(registryKey.Item("Configuration"))
+                    FileName = configuration.Substring(0, configuration.LastIndexOf("\") + 1) & PlugInConstants.ConfigFileName
+                    Exit For
+                End If
+            Next
+        Catch ex As Exception
+            Common.LogClass.LogMessages(Me, PlugInConstants.RegLoadError + DateTime.Now.ToString(CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            Throw
         End Try
     End Sub
 

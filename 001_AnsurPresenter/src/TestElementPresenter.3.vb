@@ -223,4 +223,63 @@ Partial Public Class TestElementPresenter
 
     End Sub
 
+    ''' <summary>
+    ''' Set the limit values of a selected standard: each checked parameter takes the high and low
+    ''' limits that the standard's limit with its key works out from the parameter's setting.
+    ''' </summary>
+    ''' <remarks>A parameter set to None, or whose limit has no operand, keeps empty limits.</remarks>
+    Private Sub ShowLimitValues(ByVal alphaName As String, ByVal completeName As String)
+
+        Dim limitKeyValuePairObj As KeyValuePair(Of Object, String)
+        Dim standardObject As AnsurTypeLib.IStandard = miscLimitsObj.Item(0, alphaName, completeName)
+        ' Typed Object, so the three tests' parameter lists are read alike at run time.
+        Dim parameterList As Object = Nothing
+        Dim operand As String
+        testGuideResultsListObj = New List(Of TestGuideResults)
+        If TestID = 1000 Then
+            parameterList = configDataObj.FullBreathObject.ParameterSetting.ParameterList
+        ElseIf TestID = 2000 Then
+            parameterList = configDataObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails
+        ElseIf TestID = 3000 Then
+            parameterList = configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList
+        End If
+        If Not parameterList Is Nothing Then
+            For iParameterListIndex As Integer = 0 To parameterList.Count - 1
+                If parameterList(iParameterListIndex).Checked = True Then
+                    testGuideObj = New TestGuideResults
+                    testGuideObj.ParameterName = parameterList(iParameterListIndex).DisplayName
+                    testGuideObj.Unit = parameterList(iParameterListIndex).UnitSelected
+                    testGuideObj.Setting = parameterList(iParameterListIndex).Settings
+                    testGuideObj.KeyName = parameterList(iParameterListIndex).KeyName
+                    testGuideObj.Current = Me.paramValue
+                    testGuideObj.High = ""
+                    testGuideObj.Low = ""
+                    For Each limitItem As AnsurTypeLib.ILimit In standardObject.Limits
+                        operand = limitItem.Operand(AnsurTypeLib.ELimitValueType.eLimitValueTypeActual)
+                        If limitItem.Key = testGuideObj.KeyName And Len(operand) > 0 And Not testGuideObj.Setting = commonClassObject.LanguageSet.Translate(Me.PlugInID, "20211::None") Then
+                            Me.HighValue = limitItem.Argument(AnsurTypeLib.ELimitValueType.eLimitValueTypeMaximum)
+                            Me.LowValue = limitItem.Argument(AnsurTypeLib.ELimitValueType.eLimitValueTypeActual)
+                            CalculateLimitValue(Me.HighValue, operand, testGuideObj.Setting)
+                            CalculateLimitValue(Me.LowValue, operand, testGuideObj.Setting)
+                            testGuideObj.High = Me.HighValue
+                            testGuideObj.Low = Me.LowValue
+                        End If
+                    Next
+                    If Not ParamCollection.Contains(testGuideObj.KeyName) Then
+                        ParamCollection.Add(testGuideObj.ParameterName, testGuideObj.KeyName)
+                        testGuideResultsListObj.Add(testGuideObj)
+                    End If
+                    If Not totalParameters.Exists(Function(total) total.KeyName = testGuideObj.KeyName) Then
+                        totalParameters.Add(testGuideObj)
+                    End If
+                End If
+            Next
+        End If
+
+        KeyCollection.Add(completeName)
+        limitKeyValuePairObj = New KeyValuePair(Of Object, String)(testGuideResultsListObj, completeName)
+        LImitValuesList.Add(limitKeyValuePairObj)
+
+    End Sub
+
 End Class

@@ -59,11 +59,11 @@ Partial Public Class TestElementPresenter
             ' Standard parameters are added before trend parameters, so a list holds both kinds in
             ' that order.
             For stdPrm = 0 To parameterDetailslist.Count - 1 Step 1
-                tmpBEListStd.AddParameter(parameterDetailslist(stdPrm).ParameterName, parameterDetailslist(stdPrm).keyName, parameterDetailslist(stdPrm).UnitName, BEParameterTypeEnum.StandardParameter)
+                tmpBEListStd.AddParameter(parameterDetailslist(stdPrm).ParameterName, parameterDetailslist(stdPrm).keyName, parameterDetailslist(stdPrm).UnitName, BEParameterDetails.VTParameterType.Waveform)
             Next
 
             For trendPrm = 0 To testGuideResultsListObj.Count - 1 Step 1
-                tmpBEListStd.AddParameter(testGuideResultsListObj(trendPrm).ParameterName, testGuideResultsListObj(trendPrm).KeyName, testGuideResultsListObj(trendPrm).Unit, BEParameterTypeEnum.TrendParameter)
+                tmpBEListStd.AddParameter(testGuideResultsListObj(trendPrm).ParameterName, testGuideResultsListObj(trendPrm).KeyName, testGuideResultsListObj(trendPrm).Unit, BEParameterDetails.VTParameterType.Trend)
             Next
             ' Trend settings are initialized only for tests 1000, 2000 and 3000. For any other
             ' TestID they stay as freshly constructed.
@@ -95,11 +95,11 @@ Partial Public Class TestElementPresenter
             End If
 
             For stdPrm = 0 To parameterDetailslist.Count - 1 Step 1
-                tmpBEListTrend.AddParameter(parameterDetailslist(stdPrm).ParameterName, parameterDetailslist(stdPrm).keyName, parameterDetailslist(stdPrm).UnitName, BEParameterTypeEnum.StandardParameter)
+                tmpBEListTrend.AddParameter(parameterDetailslist(stdPrm).ParameterName, parameterDetailslist(stdPrm).keyName, parameterDetailslist(stdPrm).UnitName, BEParameterDetails.VTParameterType.Waveform)
             Next
 
             For trendPrm = 0 To testGuideResultsListObj.Count - 1 Step 1
-                tmpBEListTrend.AddParameter(testGuideResultsListObj(trendPrm).ParameterName, testGuideResultsListObj(trendPrm).KeyName, testGuideResultsListObj(trendPrm).Unit, BEParameterTypeEnum.TrendParameter)
+                tmpBEListTrend.AddParameter(testGuideResultsListObj(trendPrm).ParameterName, testGuideResultsListObj(trendPrm).KeyName, testGuideResultsListObj(trendPrm).Unit, BEParameterDetails.VTParameterType.Trend)
             Next
 
             tmpBEListTrend.TrendPreDefinedSettings = New BEPreDefinedTrendSettings()

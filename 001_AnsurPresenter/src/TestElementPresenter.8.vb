@@ -35,8 +35,8 @@ Partial Public Class TestElementPresenter
             If PlugInView.FullScreenView.snapShotCounter = 0 Then
                 frmTestGuide.UCFullScreen.AutoSnap()
             End If
-            Common.PlugInConstants.SnapShotCounter = 0
-            Common.PlugInConstants.snapElapseValue = 0
+            PlugInView.FullScreenView.SnapShotCounter = 0
+            PlugInView.FullScreenView.snapElapseValue = 0
 
             ' This sets the ByRef argument, not the field of the same name, which the parameter
             ' hides. It starts as True and goes back to False only when the user answers No, which
@@ -212,8 +212,8 @@ Partial Public Class TestElementPresenter
             If PlugInView.FullScreenView.snapShotCounter = 0 Then
                 frmTestGuide.UCFullScreen.AutoSnap()
             End If
-            Common.PlugInConstants.SnapShotCounter = 0
-            Common.PlugInConstants.snapElapseValue = 0
+            PlugInView.FullScreenView.SnapShotCounter = 0
+            PlugInView.FullScreenView.snapElapseValue = 0
             frmTestGuide.IsSuccessiveAutoAdvanceTestStarted = False
             frmTestGuide.EnableManualZeroTools()
 
