@@ -28,9 +28,9 @@ Public Class CustomSetupTests
         Return Nothing
     End Function
 
-    ' A test's setup as the master file gives it. The master file here names its predefined setting and
-    ' parameter view where the program keys them by number, and lists one item for continuous flow,
-    ' whose parameter tab reads the second: those are filled in as the shipped template would have them.
+    ' A test's setup as the master file (008) gives it. That file names its predefined setting and
+    ' parameter view where the presenter keys them by number, and lists one item for continuous flow,
+    ' whose parameter tab reads the second: the test fills those in.
     Private Function Stored(ByVal testId As Long) As Object
         Dim test As Object = service.LoadCustomControl(testId)
         If testId = 1000 Then
