@@ -151,7 +151,7 @@ Partial Public Class TestGuideScreen
             ' bytes just copied. Only those leading bytes are removed, and bytes added to the
             ' shared buffer after the copy stay for a later tick.
             deviceConfigObj.RefStByteList.RemoveRange(0, byteList.Count)
-            deviceConfigObj.ParameterValues = byteList
+            deviceConfigObj.ParameterValues(byteList)
             CommunicationError(deviceConfigObj, REf, byteList)
             byteList.Clear()
         End If
