@@ -1821,12 +1821,12 @@ Public Class FullScreenView
                     ' Loop panes map by their combined title. Flow / Volume takes the bookmark of
                     ' list entry LoopBookmark1 + 1, and Volume / AirwayPressure that of entry
                     ' LoopBookmark1 + 2.
-                    itemBM(GraphIndexTop) = UCxfvmMenu.AxtliList.ItemBM(UCxfvmMenu.LoopBookmark1 + 1)
+                    itemBM(GraphIndexTop) = UCxfvmMenu.AxtliList.get_ItemBM(UCxfvmMenu.LoopBookmark1 + 1)
                     UCxfvmMenu.AxtliList.Focus()
 
                 End If
                 If Not UcGraphsTop.GraphData Is Nothing AndAlso UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") + " / " + commonClassObj.LanguageSet.Translate("VTPlus", "20262::AirwayPressure") Then
-                    itemBM(GraphIndexTop) = UCxfvmMenu.AxtliList.ItemBM(UCxfvmMenu.LoopBookmark1 + 2)
+                    itemBM(GraphIndexTop) = UCxfvmMenu.AxtliList.get_ItemBM(UCxfvmMenu.LoopBookmark1 + 2)
                     UCxfvmMenu.AxtliList.Focus()
                 End If
 
@@ -1860,11 +1860,11 @@ Public Class FullScreenView
 
             If afterInit Then
                 If Not UcGraphsMiddle.GraphData Is Nothing AndAlso UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") + " / " + commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") Then
-                    itemBM(GraphIndexMiddle) = UCxfvmMenu.AxtliList.ItemBM(UCxfvmMenu.LoopBookmark1 + 1)
+                    itemBM(GraphIndexMiddle) = UCxfvmMenu.AxtliList.get_ItemBM(UCxfvmMenu.LoopBookmark1 + 1)
                     UCxfvmMenu.AxtliList.Focus()
                 End If
                 If Not UcGraphsMiddle.GraphData Is Nothing AndAlso UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") + " / " + commonClassObj.LanguageSet.Translate("VTPlus", "20262::AirwayPressure") Then
-                    itemBM(GraphIndexMiddle) = UCxfvmMenu.AxtliList.ItemBM(UCxfvmMenu.LoopBookmark1 + 2)
+                    itemBM(GraphIndexMiddle) = UCxfvmMenu.AxtliList.get_ItemBM(UCxfvmMenu.LoopBookmark1 + 2)
                     UCxfvmMenu.AxtliList.Focus()
                 End If
 
@@ -1893,11 +1893,11 @@ Public Class FullScreenView
 
             If afterInit Then
                 If Not UcGraphsBottom.GraphData Is Nothing AndAlso UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") + " / " + commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") Then
-                    itemBM(GraphIndexBottom) = UCxfvmMenu.AxtliList.ItemBM(UCxfvmMenu.LoopBookmark1 + 1)
+                    itemBM(GraphIndexBottom) = UCxfvmMenu.AxtliList.get_ItemBM(UCxfvmMenu.LoopBookmark1 + 1)
                     UCxfvmMenu.AxtliList.Focus()
                 End If
                 If Not UcGraphsBottom.GraphData Is Nothing AndAlso UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") + " / " + commonClassObj.LanguageSet.Translate("VTPlus", "20262::AirwayPressure") Then
-                    itemBM(GraphIndexBottom) = UCxfvmMenu.AxtliList.ItemBM(UCxfvmMenu.LoopBookmark1 + 2)
+                    itemBM(GraphIndexBottom) = UCxfvmMenu.AxtliList.get_ItemBM(UCxfvmMenu.LoopBookmark1 + 2)
                     UCxfvmMenu.AxtliList.Focus()
                 End If
                 UCxfvmMenu.SetActiveItem(itemBM(GraphIndexBottom))

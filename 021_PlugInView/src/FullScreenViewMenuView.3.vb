@@ -38,7 +38,7 @@ Partial Public Class FullScreenViewMenuView
             ' before any child is added. Bookmarks are stored instead of indexes because removing
             ' rows shifts indexes.
             iIndex = AxtliList.NewIndex
-            waveformsBookmark = AxtliList.ItemBM(iIndex)
+            waveformsBookmark = AxtliList.get_ItemBM(iIndex)
             If Not crvResult Is Nothing Then
                 ' The test element id decides the waveform children. 1000 adds all six, 2000 adds
                 ' one pressure curve picked by port, and 3000 adds flow and oxygen. Any other id
@@ -46,32 +46,32 @@ Partial Public Class FullScreenViewMenuView
                 If iTestElementId = 1000 Then
                     Dim waveformData As Object = crvResult.WaveformData
                     AddEntry(iIndex, waveformData.FlowTable.Title, True, 10, waveformData.FlowTable)
-                    flowBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    flowBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     AddEntry(iIndex, waveformData.AirwayPressure.Title, True, 10, waveformData.AirwayPressure)
-                    airWayPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    airWayPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     AddEntry(iIndex, waveformData.VolumeTable.Title, True, 10, waveformData.VolumeTable)
-                    volumeBookMark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    volumeBookMark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     AddEntry(iIndex, waveformData.LowPressure.Title, True, 10, waveformData.LowPressure)
-                    lowPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    lowPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     AddEntry(iIndex, waveformData.HighPressure.Title, True, 10, waveformData.HighPressure)
 
-                    highPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    highPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     AddEntry(iIndex, waveformData.OxygenTable.Title, True, 10, waveformData.OxygenTable)
 
-                    oxygenBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    oxygenBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                 ElseIf iTestElementId = 2000 Then
                     Dim waveformData As Object = crvResult.WaveformData
                     ' Port 0 shows high pressure, 1 low and 2 airway. Any other port adds no
                     ' child.
                     If cpList.PressurePort = 0 Then
                         AddEntry(iIndex, waveformData.HighPressure.Title, True, 10, waveformData.HighPressure)
-                        highPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                        highPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     ElseIf cpList.PressurePort = 1 Then
                         AddEntry(iIndex, waveformData.LowPressure.Title, True, 10, waveformData.LowPressure)
-                        lowPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                        lowPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     ElseIf cpList.PressurePort = 2 Then
                         AddEntry(iIndex, waveformData.AirwayPressure.Title, True, 10, waveformData.AirwayPressure)
-                        airWayPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                        airWayPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     End If
 
 
@@ -79,9 +79,9 @@ Partial Public Class FullScreenViewMenuView
                     If iTestElementId = 3000 Then
                         Dim waveformData As Object = crvResult.WaveformData
                         AddEntry(iIndex, waveformData.FlowTable.Title, True, 10, waveformData.FlowTable)
-                        flowBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                        flowBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                         AddEntry(iIndex, waveformData.OxygenTable.Title, True, 10, waveformData.OxygenTable)
-                        oxygenBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                        oxygenBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     End If
                 End If
 
@@ -90,13 +90,13 @@ Partial Public Class FullScreenViewMenuView
                     AddEntry(-1, commonClassObj.LanguageSet.Translate("VTPlus", "20857::Loop"), True, 12, Nothing)
                     ' 12 = size of font -1= main menu item
                     iIndex = AxtliList.NewIndex
-                    LoopBookmark = AxtliList.ItemBM(iIndex)
+                    LoopBookmark = AxtliList.get_ItemBM(iIndex)
                     LoopBookmark1 = iIndex
                     AddEntry(iIndex, waveformData.FlowVolume.Title, True, 10, waveformData.FlowVolume)
                     loopFVBookmark1 = AxtliList.NewIndex
-                    loopFVBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    loopFVBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     AddEntry(iIndex, waveformData.VolumeAirway.Title, True, 10, waveformData.VolumeAirway)
-                    loopVAPBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                    loopVAPBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     loopVAPBookmark = AxtliList.NewIndex
                 End If
                 Dim trends As BETrendCollection = crvResult.Trends
@@ -146,8 +146,8 @@ Partial Public Class FullScreenViewMenuView
                     ' Only rows tagged BETrendData can match, so headers and snapshot rows are
                     ' passed over even though the scan runs to the end of the list. Index 0 is
                     ' never tested.
-                    If iIndex > 0 AndAlso TypeOf CType(.ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag Is BETrendData Then
-                        trend = CType(CType(.ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag, BETrendData)
+                    If iIndex > 0 AndAlso TypeOf CType(.get_ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag Is BETrendData Then
+                        trend = CType(CType(.get_ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag, BETrendData)
                         If trend.Key = sKey Then
                             ' Exit For right after the removal is required: the loop bound
                             ' ListCount - 1 was fixed on entry, so going on would step past the
@@ -181,8 +181,8 @@ Partial Public Class FullScreenViewMenuView
                 ' snapshotsBookmark is only meaningful after the Snapshots header has been added.
                 If hasSnapshotsEntry = True Then
                     For iIndex = .IndexByBM(snapshotsBookmark) To .ListCount - 1
-                        If iIndex > 0 AndAlso TypeOf CType(.ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag Is BEWaveformData Then
-                            snapshot = CType(CType(.ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag, BEWaveformData)
+                        If iIndex > 0 AndAlso TypeOf CType(.get_ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag Is BEWaveformData Then
+                            snapshot = CType(CType(.get_ItemCell(iIndex), TListProLibCtl.ITListCellDef).Tag, BEWaveformData)
                             ' The first snapshot with a matching key is removed, and the loop
                             ' stops there.
                             If Not snapshot Is Nothing AndAlso snapshot.Key = sKey Then
@@ -217,13 +217,13 @@ Partial Public Class FullScreenViewMenuView
                 ' left as they were.
                 If Not iIndex = -1 Then
                     .ListIndex = iIndex
-                    iParent = .ItemParent(iIndex)
+                    iParent = .get_ItemParent(iIndex)
                     ' A parent with no tag is a plain header, so there is nothing to show.
-                    If IsNothing(CType(.ItemCell(iParent), TListProLibCtl.ITListCellDef).Tag) = True Then
+                    If IsNothing(CType(.get_ItemCell(iParent), TListProLibCtl.ITListCellDef).Tag) = True Then
                         ClearInfo()
                         Exit Sub
                     End If
-                    gdpSelectedParent = CType(CType(.ItemCell(iParent), TListProLibCtl.ITListCellDef).Tag, IGraphDataParent)
+                    gdpSelectedParent = CType(CType(.get_ItemCell(iParent), TListProLibCtl.ITListCellDef).Tag, IGraphDataParent)
                     EnableControls()
                     With gdpSelectedParent
                         ' Details are shown only for event waveforms, loops and trends; any other

@@ -206,42 +206,42 @@ Partial Public Class FullScreenViewMenuView
                         ' Only indexes above zero are tagged. A match at index 0, or any other
                         ' result, leaves the list untouched.
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
                         gd = cwdWaveforms.AirwayPressure
                         hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
                         gd = cwdWaveforms.LowPressure
                         hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
                         gd = cwdWaveforms.HighPressure
                         hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
                         gd = cwdWaveforms.VolumeTable
                         hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
                         gd = cwdWaveforms.OxygenTable
                         hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
                         gld = cwdWaveforms.FlowVolume
                         hItem = .FindItem(gld.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gld
+                            .get_ItemCell(hItem).Tag = gld
                         End If
                         gld = cwdWaveforms.VolumeAirway
                         hItem = .FindItem(gld.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gld
+                            .get_ItemCell(hItem).Tag = gld
                         End If
                     End With
                 ElseIf iTestElementId = 2000 Then
@@ -252,19 +252,19 @@ Partial Public Class FullScreenViewMenuView
                             gd = cwdWaveforms.AirwayPressure
                             hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                             If hItem > 0 Then
-                                .ItemCell(hItem).Tag = gd
+                                .get_ItemCell(hItem).Tag = gd
                             End If
                         ElseIf cwdWaveforms.ParamDefList.PressurePort = 1 Then
                             gd = cwdWaveforms.LowPressure
                             hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                             If hItem > 0 Then
-                                .ItemCell(hItem).Tag = gd
+                                .get_ItemCell(hItem).Tag = gd
                             End If
                         ElseIf cwdWaveforms.ParamDefList.PressurePort = 0 Then
                             gd = cwdWaveforms.HighPressure
                             hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                             If hItem > 0 Then
-                                .ItemCell(hItem).Tag = gd
+                                .get_ItemCell(hItem).Tag = gd
                             End If
                         End If
                     End With
@@ -274,13 +274,13 @@ Partial Public Class FullScreenViewMenuView
                         gd = cwdWaveforms.FlowTable
                         hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
 
                         gd = cwdWaveforms.OxygenTable
                         hItem = .FindItem(gd.Title, 0, 0, .ListCount)
                         If hItem > 0 Then
-                            .ItemCell(hItem).Tag = gd
+                            .get_ItemCell(hItem).Tag = gd
                         End If
                     End With
                 End If
@@ -392,7 +392,7 @@ Partial Public Class FullScreenViewMenuView
             iSelectedItem = -1
             With AxtliList
                 For hItem = 0 To .ListCount - 1
-                    If .Selected(hItem) Then
+                    If .get_Selected(hItem) Then
                         iSelectedItem = hItem
                         Exit For
                     End If
@@ -456,7 +456,7 @@ Partial Public Class FullScreenViewMenuView
                 If allowInfo = True Then
                     ' Reads gdpSelectedParent, so that field must be set before this call. It is
                     ' passed together with the bookmark of the parent row.
-                    .Show(gdpSelectedParent, AxtliList.ItemBM(iParentIdx))
+                    .Show(gdpSelectedParent, AxtliList.get_ItemBM(iParentIdx))
                 End If
             End With
         Catch ex As Common.GasFlowAnalyzerException
@@ -479,9 +479,9 @@ Partial Public Class FullScreenViewMenuView
         Dim iParentIndex As Integer
         Try
             ' The parent row is taken from the clicked row before any listener runs.
-            iParentIndex = AxtliList.ItemParent(iItemIdx)
+            iParentIndex = AxtliList.get_ItemParent(iItemIdx)
             ' Listeners receive ItemSelected before the info area is opened or closed.
-            RaiseEvent ItemSelected(igd, AxtliList.ItemBM(iItemIdx))
+            RaiseEvent ItemSelected(igd, AxtliList.get_ItemBM(iItemIdx))
             ' Problem info and trend measurement items close the info area. Every other graph type
             ' opens it.
             If igd.GraphType <> Graph.GraphType.GRAPH_TYPE_PROBLEM_INFO And igd.GraphType <> Graph.GraphType.GRAPH_TYPE_TREND_MEASUREMENT Then

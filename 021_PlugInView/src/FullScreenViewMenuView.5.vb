@@ -6,6 +6,8 @@ Imports System.Runtime.InteropServices
 
 Partial Public Class FullScreenViewMenuView
     Inherits System.Windows.Forms.UserControl
+    Private Const vbBlack As Integer = &H0
+    Private Const vbWhite As Integer = &HFFFFFF
 
     'Private member variable for  Plug In Constant class object. Will be
     'filled in constructor but referred fairly intensively. That's why keep
@@ -88,14 +90,14 @@ Partial Public Class FullScreenViewMenuView
 
                 ' NewIndex refers to the item just added, so these properties must be set before
                 ' any other item is added.
-                .ItemFontBold(Me.AxtliList.NewIndex) = fBold
-                .ItemFontSize(Me.AxtliList.NewIndex) = iFontSize
+                .set_ItemFontBold(Me.AxtliList.NewIndex, fBold)
+                .set_ItemFontSize(Me.AxtliList.NewIndex, iFontSize)
                 ' 16777215 is &HFFFFFF, which is white as an OLE color value.
-                .ItemForeColor(Me.AxtliList.NewIndex) = 16777215
+                .set_ItemForeColor(Me.AxtliList.NewIndex, 16777215)
                 If Not (igdData Is Nothing) Then
                     ' The graph data is kept in the item's Tag so it can be found from the list
                     ' entry later. It is only set when the caller supplies it.
-                    Me.AxtliList.ItemCell(Me.AxtliList.NewIndex).Tag = igdData
+                    Me.AxtliList.get_ItemCell(Me.AxtliList.NewIndex).Tag = igdData
                 End If
                 Return .NewIndex
             End With
@@ -166,7 +168,7 @@ Partial Public Class FullScreenViewMenuView
                 ' This stores the bookmark of the list item added most recently. The call must
                 ' therefore follow the AddEntry for the matching entry, or the row links to the
                 ' wrong item.
-                grd.Cells(grd.Rows - 1, 1).CellDef.Tag = AxtliList.ItemBM(AxtliList.NewIndex)
+                grd.Cells(grd.Rows - 1, 1).CellDef.Tag = AxtliList.get_ItemBM(AxtliList.NewIndex)
                 'End of Fix End Fix 1104
 
                 'BUG Fix 1264
@@ -189,7 +191,7 @@ Partial Public Class FullScreenViewMenuView
                 End If
 
                 'BUG Fix 1263
-                If iTestElementId = eTestElement.ApneaPressureTest Then
+                If iTestElementId = Common.EnumPlugInTestId.LeakTest Then
                     If (grd.Cells(grd.Rows - 1, 0).Value.Value = "AC") Then
                         grdPresDrop = grd.Cells(grd.Rows - 1, 0)
                     ElseIf (grd.Cells(grd.Rows - 1, 0).Value.Value = "VL") Then
@@ -199,7 +201,7 @@ Partial Public Class FullScreenViewMenuView
                     End If
                 End If
 
-                If iTestElementId = eTestElement.CompOxyTest Then
+                If iTestElementId = Common.EnumPlugInTestId.ContinuousFlowTest Then
                     If (grd.Cells(grd.Rows - 1, 0).Value.Value = "OXY") Then
                         grdOxygen = grd.Cells(grd.Rows - 1, 0)
                     ElseIf (grd.Cells(grd.Rows - 1, 0).Value.Value = "FLOW") Then
@@ -234,7 +236,7 @@ Partial Public Class FullScreenViewMenuView
                 ' The bookmark is kept so RemoveHeader can find this item again with IndexByBM.
                 ' trendsBookmark1 holds the plain index, which is only correct until items before
                 ' it are inserted or removed.
-                trendsBookmark = .ItemBM(.NewIndex)
+                trendsBookmark = .get_ItemBM(.NewIndex)
                 trendsBookmark1 = .NewIndex
                 Return .NewIndex
             End With
@@ -261,7 +263,7 @@ Partial Public Class FullScreenViewMenuView
                 hasSnapshotsEntry = True
                 ' Only the bookmark is stored here. RemoveHeader turns it back into an index at
                 ' removal time.
-                snapshotsBookmark = .ItemBM(.NewIndex)
+                snapshotsBookmark = .get_ItemBM(.NewIndex)
                 Return .NewIndex
             End With
         Catch gfaEx As GasFlowAnalyzerException
@@ -340,23 +342,23 @@ Partial Public Class FullScreenViewMenuView
                 ' match their headings.
                 With .ColDefs(1)
                     .Width = 1900
-                    .CellDef.TextAlignment = TListProLibCtl.ETextAlignment.nugToRight
+                    .CellDef.TextAlignment = TListProLibCtl.ETextAlignment.TLTEXTALIGNMENT_RIGHT_CENTER
                 End With
 
                 With .ColDefs(2)
                     .Width = 700
-                    .CellDef.TextAlignment = TListProLibCtl.ETextAlignment.nugToHCenter
+                    .CellDef.TextAlignment = TListProLibCtl.ETextAlignment.TLTEXTALIGNMENT_CENTER_CENTER
                 End With
                 With .ColDefs(3)
                     .Width = 700
-                    .CellDef.TextAlignment = TListProLibCtl.ETextAlignment.nugToHCenter
+                    .CellDef.TextAlignment = TListProLibCtl.ETextAlignment.TLTEXTALIGNMENT_CENTER_CENTER
                 End With
 
                 ' First row
                 With .Cells(0, 1)
 
                     'Bug Fix 1285
-                    If iTestElementId = eTestElement.CompOxyTest Then
+                    If iTestElementId = Common.EnumPlugInTestId.ContinuousFlowTest Then
                         .Value.Value = commonClassObj.LanguageSet.Translate("VTPlus", "20912::WaveForm")
                     Else
                         .Value.Value = commonClassObj.LanguageSet.Translate("VTPlus", "20844::Parameter")
@@ -364,7 +366,7 @@ Partial Public Class FullScreenViewMenuView
                     With .CellDef
                         .Font.Size = 8
                         .ForeColor = vbBlack
-                        .TextAlignment = TListProLibCtl.ETextAlignment.nugToRight
+                        .TextAlignment = TListProLibCtl.ETextAlignment.TLTEXTALIGNMENT_RIGHT_CENTER
                     End With
                 End With
 
@@ -376,7 +378,7 @@ Partial Public Class FullScreenViewMenuView
                     With .CellDef
                         .Font.Size = 8
                         .ForeColor = vbBlack
-                        .TextAlignment = TListProLibCtl.ETextAlignment.nugToHCenter
+                        .TextAlignment = TListProLibCtl.ETextAlignment.TLTEXTALIGNMENT_CENTER_CENTER
                     End With
                 End With
 
@@ -387,7 +389,7 @@ Partial Public Class FullScreenViewMenuView
                     With .CellDef
                         .Font.Size = 8
                         .ForeColor = vbBlack
-                        .TextAlignment = TListProLibCtl.ETextAlignment.nugToHCenter
+                        .TextAlignment = TListProLibCtl.ETextAlignment.TLTEXTALIGNMENT_CENTER_CENTER
                     End With
                 End With
             End With

@@ -63,23 +63,23 @@ Partial Public Class FullScreenViewMenuView
 
                     ' Only the first default limit list of the test guide is searched. A key that
                     ' is not in it keeps its current low and high values.
-                    For item As Integer = count To CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.count - 1
+                    For item As Integer = count To CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.count - 1
 
-                        If (DirectCast(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen)).LImitValuesListdefault(0).Key.item(item).KeyName = CType(objGraphData, Graph.BETrendParameter).Key Then
+                        If (DirectCast(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen)).LImitValuesListdefault(0).Key.item(item).KeyName = CType(objGraphData, Graph.BETrendParameter).Key Then
 
-                            If Not String.IsNullOrEmpty(CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low) Then
+                            If Not String.IsNullOrEmpty(CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low) Then
 
                                 ' A "1:" prefix marks a formatted limit. For "-1:25.5", the
                                 ' characters '-', '1' and ':' are trimmed from both ends, giving
                                 ' "25.5". That is formatted to "25.50" with a leading digit, then
                                 ' negated.
-                                If CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains("1:") Then
+                                If CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains("1:") Then
                                     ' The sign flag is reset here so that a sign from an earlier
                                     ' key does not carry over.
                                     isnegative = False
 
                                     If _
-                                        CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains("-") Then
+                                        CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains("-") Then
                                         val = "-1:"
                                         isnegative = True
                                     Else
@@ -90,7 +90,7 @@ Partial Public Class FullScreenViewMenuView
 
                                     CType(objGraphData, Graph.BETrendParameter).LowValue =
                                         FormatNumber(
-                                            CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(
+                                            CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
                                                 0).Key.item(item).low.Trim(q), 2, TriState.True)
 
 
@@ -98,33 +98,33 @@ Partial Public Class FullScreenViewMenuView
                                         CType(objGraphData, Graph.BETrendParameter).LowValue = -CType(objGraphData, Graph.BETrendParameter).LowValue
                                     End If
 
-                                ElseIf CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains(":1") Then
+                                ElseIf CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains(":1") Then
                                     val = ":1"
                                     Dim q As Char() = val.ToCharArray()
 
 
                                     CType(objGraphData, Graph.BETrendParameter).LowValue =
-                                        CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(
+                                        CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
                                             0).Key.item(item).low.Trim(q)
 
                                 Else
 
                                     CType(objGraphData, Graph.BETrendParameter).LowValue =
-                                        CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(
+                                        CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
                                             0).Key.item(item).low
                                 End If
 
                             End If
 
-                            If Not String.IsNullOrEmpty(CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high) Then
+                            If Not String.IsNullOrEmpty(CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high) Then
 
-                                If CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains("1:") Then
+                                If CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains("1:") Then
                                     ' The flag is reset so that a negative low limit does not also
                                     ' negate the high limit.
                                     isnegative = False
 
                                     If _
-                                        CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains("-") Then
+                                        CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains("-") Then
                                         sflowval = "-1:"
                                         isnegative = True
                                     Else
@@ -134,23 +134,23 @@ Partial Public Class FullScreenViewMenuView
 
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
                                         FormatNumber(
-                                            CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(
+                                            CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
                                                 0).Key.item(item).high.Trim(q), 2, TriState.True)
 
                                     If isnegative = True Then
                                         CType(objGraphData, Graph.BETrendParameter).HighValue = -CType(objGraphData, Graph.BETrendParameter).HighValue
                                     End If
 
-                                ElseIf CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains(":1") Then
+                                ElseIf CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains(":1") Then
                                     sflowval = ":1"
                                     Dim q As Char() = sflowval.ToCharArray()
 
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
-                                        CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(
+                                        CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
                                             0).Key.item(item).high.Trim(q)
                                 Else
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
-                                        CType(Me.ucFullScreenView.TestGuideResultObj, DataDictionary.TestGuideScreen).LImitValuesListdefault(
+                                        CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
                                             0).Key.item(item).high
                                 End If
                             End If
@@ -165,7 +165,7 @@ Partial Public Class FullScreenViewMenuView
                     RaiseEvent ItemSelected(objGraphData, intIndex)
 
                     idxParent = objGridCell.Grid.ParentItemIndex
-                    Dim objCell As TListProLibCtl.TListCellDef = AxtliList.ItemCell(idxParent)
+                    Dim objCell As TListProLibCtl.TListCellDef = AxtliList.get_ItemCell(idxParent)
                         ' If the parent item has no tag, the method returns here, and the buttons
                         ' keep their previous state.
                         If IsNothing(objCell.Tag) Then Exit Sub
@@ -204,7 +204,7 @@ Partial Public Class FullScreenViewMenuView
                 'Check if the selected object is in bounds.
                 'Avoid exception if selected object is already removed
                 If e.itemIndex <= AxtliList.ListCount - 1 Then
-                    objCell = AxtliList.ItemCell(e.itemIndex)
+                    objCell = AxtliList.get_ItemCell(e.itemIndex)
                     If Not IsNothing(objCell.Tag) Then
                         If Not objCell.Tag Is Nothing Then
                             If TypeOf objCell.Tag Is Graph.IGraphData Then
@@ -222,7 +222,7 @@ Partial Public Class FullScreenViewMenuView
                                 gdpSelectedParent = objCell.Tag
                                 ' A group item shows the info of its parent entry, not of the item
                                 ' itself.
-                                DisplayInfo(AxtliList.ItemParent(e.itemIndex))
+                                DisplayInfo(AxtliList.get_ItemParent(e.itemIndex))
                             End If
                         End If
                         UCXcmiInfo.Visible = True

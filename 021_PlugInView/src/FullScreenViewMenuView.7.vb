@@ -260,7 +260,7 @@ Partial Public Class FullScreenViewMenuView
                 .Redraw = False
                 ' The trend's grid is found by its title, so the list text must match
                 ' activeTrend.Title.
-                gTrend = .ItemGrid(.FindItem(activeTrend.Title, , , .ListCount))
+                gTrend = .get_ItemGrid(.FindItem(activeTrend.Title, 0, 0, .ListCount))
             End With
 
             Dim ParameterKey As String
@@ -353,8 +353,8 @@ Partial Public Class FullScreenViewMenuView
                 ' The bookmark is mapped to the current row index. Only rows whose tag is an
                 ' IGraphDataParent get the new text.
                 itemIndex = .IndexByBM(ItemBookmark)
-                If TypeOf (.ItemCell(itemIndex).Tag) Is IGraphDataParent Then
-                    .List(itemIndex) = NewTitle
+                If TypeOf (.get_ItemCell(itemIndex).Tag) Is IGraphDataParent Then
+                    .set_List(itemIndex, NewTitle)
                 End If
             End With
             ' TitleChanged is raised even when no row text was changed.

@@ -99,6 +99,15 @@ Partial Public Class FullScreenViewMenuView
 
 #Region " Public Functions"
     ''' <summary>Gets the control ready</summary>
+    ''' <summary>
+    ''' The trend command buttons by index: 0 start, 1 stop, 2 delete.
+    ''' </summary>
+    Public ReadOnly Property Item(ByVal index As Long) As Button
+        Get
+            Return New Button() {btnTrendNew, btnTrendStop, btnTrendDelete}(CInt(index))
+        End Get
+    End Property
+
     Public Sub LoadUsercontrols()
 
         Try
@@ -187,19 +196,19 @@ Partial Public Class FullScreenViewMenuView
 
                 ' A bookmark of -1 means the index has no item, and nothing is expanded or
                 ' selected then.
-                ItemBm = AxtliList.ItemBM(idx)
+                ItemBm = AxtliList.get_ItemBM(idx)
                 If ItemBm <> -1 Then
-                    If (.HasSubItems(idx)) Then
-                        If (.ItemHasGrid(idx)) Then
+                    If (.get_HasSubItems(idx)) Then
+                        If (.get_ItemHasGrid(idx)) Then
                         Else
                         End If
 
-                        .Expand(idx) = True
-                        idx = .ItemLastSubItemIndex(idx)
-                        .Selected(idx - 6) = True
+                        .set_Expand(idx, True)
+                        idx = .get_ItemLastSubItemIndex(idx)
+                        .set_Selected(idx - 6, True)
                     End If
 
-                    SelectItemByBM(AxtliList.ItemBM(idx))
+                    SelectItemByBM(AxtliList.get_ItemBM(idx))
                 End If
             End With
         Catch exGFA As GasFlowAnalyzerException
@@ -289,41 +298,41 @@ Partial Public Class FullScreenViewMenuView
                 End If
 
                 'Close al lists
-                .ExpandEx(-1) = False
+                .set_ExpandEx(-1, False)
 
                 ' leave waveform as it is
                 'Waveform might be closed so expand it if necessary
                 If (waveformsBookmark <> 0) Then
-                    .Expand(.IndexByBM(waveformsBookmark)) = True
+                    .set_Expand(.IndexByBM(waveformsBookmark), True)
                 End If
 
                 'Snapshot might be closed so expand it if necessary
                 If (hasSnapshotsEntry) Then
-                    .Expand(.IndexByBM(snapshotsBookmark)) = True
+                    .set_Expand(.IndexByBM(snapshotsBookmark), True)
                 End If
 
                 'Expand trends list (and make sure parent is closed).
-                .Expand(iListItemTrend) = True
+                .set_Expand(iListItemTrend, True)
 
                 ' From here iListItemTrend is the new trend item, not the Trends parent.
                 iListItemTrend = AddEntry(iListItemTrend, ctrTrendIn.Title, True, 10, Nothing)
                 ' The trend object is stored on the item's cell as its Tag.
-                CType(.ItemCell(iListItemTrend), TListProLibCtl.ITListCellDef).Tag = ctrTrendIn
+                CType(.get_ItemCell(iListItemTrend), TListProLibCtl.ITListCellDef).Tag = ctrTrendIn
 
                 .ExpandNewItem = True
                 'Add grid
-                InitGrid(.ItemGrid(iListItemTrend))
+                InitGrid(.get_ItemGrid(iListItemTrend))
 
                 'Fill grid
                 '20081027 : CR 80028 : Port CR 5260 - 20xVT
                 'Do not consider Swap Raw and Average parameters.
                 For iParam = 1 To ctrTrendIn.ItemCount
                     'Add the parameter to the trends grid
-                    AddParameter(AxtliList.ItemGrid(iListItemTrend), ctrTrendIn(iParam))
+                    AddParameter(AxtliList.get_ItemGrid(iListItemTrend), ctrTrendIn(iParam))
                 Next
 
 
-                SelectItemByBM(AxtliList.ItemBM(iListItemTrend))
+                SelectItemByBM(AxtliList.get_ItemBM(iListItemTrend))
                 .Redraw = True
             End With
         Catch exGFA As GasFlowAnalyzerException

@@ -54,23 +54,23 @@ Partial Public Class FullScreenViewMenuView
 
 
                 ' Porting fix
-                .ExpandEx(-1) = False
+                .set_ExpandEx(-1, False)
                 ' A nonzero Integer counts as True here, so a bookmark of 0 is taken to mean there
                 ' is no waveforms group. After the ExpandEx(-1) call, only the waveforms, trends
                 ' and target groups are expanded again.
                 If (waveformsBookmark) Then
 
-                    .Expand(.IndexByBM(waveformsBookmark)) = True
+                    .set_Expand(.IndexByBM(waveformsBookmark), True)
 
                 End If
 
                 If hasTrendsEntry Then
-                    .Expand(.IndexByBM(trendsBookmark)) = True
+                    .set_Expand(.IndexByBM(trendsBookmark), True)
                 End If
 
 
                 ' The group is expanded before its new child is added.
-                .Expand(snapEntryIndex) = True
+                .set_Expand(snapEntryIndex, True)
 
                 ' Add the waveform Entry to the list
                 snapEntryIndex = AddEntry(snapEntryIndex, cwdSnapshot.Title, True, 10)
@@ -80,7 +80,7 @@ Partial Public Class FullScreenViewMenuView
 
 
                 ' Save the object with the list entry
-                .ItemCell(snapEntryIndex).Tag = cwdSnapshot
+                .get_ItemCell(snapEntryIndex).Tag = cwdSnapshot
 
 
                 ' This is set only after the title row is added, so it applies to the curve rows
@@ -97,16 +97,16 @@ Partial Public Class FullScreenViewMenuView
 
                     ' The pressure port picks a single curve. A port matching none of the three
                     ' adds no curve row.
-                    If cwdSnapshot.ParamDefList.PressurePort = TypeGraph.PRESSURE_HIGH Then
+                    If cwdSnapshot.ParamDefList.PressurePort = Common.EnumProximal.PROXIMAL_HIGHPRESSURE Then
 
                         AddEntry(snapEntryIndex, occWaveform.HighPressure.Title, True, 10, occWaveform.HighPressure)
 
-                    ElseIf cwdSnapshot.ParamDefList.PressurePort = TypeGraph.PRESSURE_LOW Then
+                    ElseIf cwdSnapshot.ParamDefList.PressurePort = Common.EnumProximal.PROXIMAL_LOWPRESSURE Then
 
 
                         AddEntry(snapEntryIndex, occWaveform.LowPressure.Title, True, 10, occWaveform.LowPressure)
 
-                    ElseIf cwdSnapshot.ParamDefList.PressurePort = TypeGraph.AIRWAY_PRESSURE Then
+                    ElseIf cwdSnapshot.ParamDefList.PressurePort = Common.EnumProximal.PROXIMAL_AIRWAYPRESSURE Then
 
 
                         AddEntry(snapEntryIndex, occWaveform.AirwayPressure.Title, True, 10, occWaveform.AirwayPressure)
@@ -192,8 +192,8 @@ Partial Public Class FullScreenViewMenuView
                     ' through the group's children. It stops at the first row whose Tag is a
                     ' BEWaveformData with the given key.
                     For i = findItemEntry To .ListCount - 1
-                        If (TypeOf .ItemCell(i).Tag Is BEWaveformData) Then
-                            snapshotname = CType(.ItemCell(i).Tag, BEWaveformData)
+                        If (TypeOf .get_ItemCell(i).Tag Is BEWaveformData) Then
+                            snapshotname = CType(.get_ItemCell(i).Tag, BEWaveformData)
 
                             If Not snapshotname Is Nothing Then
                                 If snapshotname.Key = sSnapshotKey Then
@@ -208,11 +208,11 @@ Partial Public Class FullScreenViewMenuView
                     If (bListItemFound) Then
                         ' The text search starts at the matched row, so it finds the first row
                         ' with this text at or below that entry.
-                        foundItemIndex = .FindItem(sItemText, , indexListItem, .ListCount)
+                        foundItemIndex = .FindItem(sItemText, 0, indexListItem, .ListCount)
                     End If
 
                     'find the bookmarker of the index
-                    Return .ItemBM(foundItemIndex)
+                    Return .get_ItemBM(foundItemIndex)
                 End If
             End With
         Catch ex As GasFlowAnalyzerException
@@ -264,19 +264,19 @@ Partial Public Class FullScreenViewMenuView
 
 
                     ' Porting fix
-                    .ExpandEx(-1) = False
+                    .set_ExpandEx(-1, False)
                     If (waveformsBookmark) Then
 
-                        .Expand(.IndexByBM(waveformsBookmark)) = True
+                        .set_Expand(.IndexByBM(waveformsBookmark), True)
 
                     End If
 
                     If hasTrendsEntry Then
-                        .Expand(.IndexByBM(trendsBookmark)) = True
+                        .set_Expand(.IndexByBM(trendsBookmark), True)
                     End If
 
 
-                    .Expand(recordOptionindex) = True
+                    .set_Expand(recordOptionindex, True)
 
                     ' Add the waveform Entry to the list
                     recordOptionindex = AddEntry(recordOptionindex, recordOption.Title, True, 10)
@@ -285,7 +285,7 @@ Partial Public Class FullScreenViewMenuView
 
 
                     ' Save the object with the list entry
-                    .ItemCell(recordOptionindex).Tag = recordOption
+                    .get_ItemCell(recordOptionindex).Tag = recordOption
 
 
                     .ExpandNewItem = True
@@ -314,26 +314,26 @@ Partial Public Class FullScreenViewMenuView
                         'getting the type of the selected pressure waveform
                         niFWaveform = recordOption
 
-                        If (niFWaveform.ParamDefList.PressurePort = TypeGraph.PRESSURE_HIGH) Then
+                        If (niFWaveform.ParamDefList.PressurePort = Common.EnumProximal.PROXIMAL_HIGHPRESSURE) Then
 
                             AddEntry(recordOptionindex, niFWaveform.HighPressure.Title, True, 10, niFWaveform.HighPressure)
 
                             ' Only this path stores bookmarks of the pressure curve rows, read
                             ' from NewIndex right after AddEntry. AddSnapshot keeps none.
-                            highPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                            highPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
 
-                        ElseIf (niFWaveform.ParamDefList.PressurePort = TypeGraph.PRESSURE_LOW) Then
+                        ElseIf (niFWaveform.ParamDefList.PressurePort = Common.EnumProximal.PROXIMAL_LOWPRESSURE) Then
 
                             AddEntry(recordOptionindex, niFWaveform.LowPressure.Title, True, 10, niFWaveform.LowPressure)
 
-                            lowPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                            lowPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
 
-                        ElseIf (niFWaveform.ParamDefList.PressurePort = TypeGraph.AIRWAY_PRESSURE) Then
+                        ElseIf (niFWaveform.ParamDefList.PressurePort = Common.EnumProximal.PROXIMAL_AIRWAYPRESSURE) Then
 
 
                             AddEntry(recordOptionindex, niFWaveform.AirwayPressure.Title, True, 10, niFWaveform.AirwayPressure)
 
-                            airWayPressureBookmark = AxtliList.ItemBM(AxtliList.NewIndex)
+                            airWayPressureBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
 
                         End If
                         niFWaveform = Nothing
@@ -394,8 +394,8 @@ Partial Public Class FullScreenViewMenuView
                     'Get Record Option Entry index
                     findItemEntry = .IndexByBM(recordOptionBookMark)
                     For i = findItemEntry To .ListCount - 1
-                        If (TypeOf .ItemCell(i).Tag Is BEWaveformData) Then
-                            snapshotname = CType(.ItemCell(i).Tag, BEWaveformData)
+                        If (TypeOf .get_ItemCell(i).Tag Is BEWaveformData) Then
+                            snapshotname = CType(.get_ItemCell(i).Tag, BEWaveformData)
 
                             If Not snapshotname Is Nothing Then
                                 If snapshotname.Key = recordoptionKey Then
@@ -408,11 +408,11 @@ Partial Public Class FullScreenViewMenuView
                     Next
                     'Get the index of the List Item
                     If (bListItemFound) Then
-                        foundItemIndex = .FindItem(sItemText, , indexListItem, .ListCount)
+                        foundItemIndex = .FindItem(sItemText, 0, indexListItem, .ListCount)
                     End If
 
                     'find the bookmarker of the index
-                    Return .ItemBM(foundItemIndex)
+                    Return .get_ItemBM(foundItemIndex)
                 End If
             End With
         Catch ex As GasFlowAnalyzerException
@@ -451,7 +451,7 @@ Partial Public Class FullScreenViewMenuView
                 hasRecordOptionEntry = True
 
                 'Get the record option book mark
-                recordOptionBookMark = .ItemBM(.NewIndex)
+                recordOptionBookMark = .get_ItemBM(.NewIndex)
                 ' NewIndex is read right after AddEntry and must still refer to the row it added,
                 ' so no other row may be added in between.
                 Return .NewIndex
@@ -488,8 +488,8 @@ Partial Public Class FullScreenViewMenuView
                     For idx = fromIndex To .ListCount - 1
                         ' Row 0 is never removed, even when its key matches.
                         If (idx > 0) Then
-                            If (TypeOf .ItemCell(idx).Tag Is BEWaveformData) Then
-                                recordOption = CType(.ItemCell(idx).Tag, BEWaveformData)
+                            If (TypeOf .get_ItemCell(idx).Tag Is BEWaveformData) Then
+                                recordOption = CType(.get_ItemCell(idx).Tag, BEWaveformData)
 
                                 If Not recordOption Is Nothing Then
                                     If recordOption.Key = sKey Then
@@ -530,7 +530,7 @@ Partial Public Class FullScreenViewMenuView
 
 
         With AxtliList
-            Return CType(.List(.IndexByBM(lBookmark)), String)
+            Return CType(.get_List(.IndexByBM(lBookmark)), String)
         End With
     End Function
 

@@ -268,7 +268,7 @@ Partial Public Class GasCalculatorScreen
     Private Sub nudViscosityCoEfficientUserGas7_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudViscosityCoEfficientUserGas7.ValueChanged
         Try
             validateControlsClassObject.UpDownConfigure(nudViscosityCoEfficientUserGas7, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.ViscosityCoefficient.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.ViscosityCoefficient.MaxValue)
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.ViscosityCoefficient.Value.SetPropertyValue(userGas7SelectedItemKey) = CDbl(nudViscosityCoEfficientUserGas7.Value)
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.ViscosityCoefficient.Value.GetPropertyValue(userGas7SelectedItemKey) = CDbl(nudViscosityCoEfficientUserGas7.Value)
             gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
 
         Catch exceptionObject As GasFlowAnalyzerException

@@ -20,7 +20,7 @@ Partial Public Class GasCalculatorScreen
             ' Store the new value before recalculating, so the blend is computed from it.
             ' NumericUpDown.Value is Decimal and is converted to Double here, so a value such as
             ' 28.97 is kept as the nearest Double, not exactly.
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.ViscosityIntercept.Value.SetPropertyValue(userGas7SelectedItemKey) = Convert.ToDouble(nudViscosityInterceptUserGas7.Value)
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.ViscosityIntercept.Value.GetPropertyValue(userGas7SelectedItemKey) = Convert.ToDouble(nudViscosityInterceptUserGas7.Value)
             ' The blend's molecular weight and viscosity are rebuilt after every single change,
             ' not in a batch.
             gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
@@ -70,7 +70,7 @@ Partial Public Class GasCalculatorScreen
             CboSelectGasUserGas8.DropDownStyle = ComboBoxStyle.DropDownList
             ' The gas type is recorded against the blend, while the gas's own values are kept
             ' under the gas key held in userGas8SelectedItemKey.
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.GasType.SetPropertyValue(blendSelectedItemKey) = CboSelectGasUserGas8.SelectedItem.key
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.GasType.GetPropertyValue(blendSelectedItemKey) = CboSelectGasUserGas8.SelectedItem.key
             ' If loading the gas sets the numeric controls, their ValueChanged handlers store
             ' under userGas8SelectedItemKey. This key is set before LoadUserGas8Controls so those
             ' values land on the newly chosen gas.
@@ -153,7 +153,7 @@ Partial Public Class GasCalculatorScreen
     Private Sub nudMolecularWeightUserGas8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudMolecularWeightUserGas8.ValueChanged
         Try
             validateControlsClassObject.UpDownConfigure(nudMolecularWeightUserGas8, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.MolecularWeight.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.MolecularWeight.MaxValue)
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.MolecularWeight.Value.SetPropertyValue(userGas8SelectedItemKey) = Convert.ToDouble(nudMolecularWeightUserGas8.Value)
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.MolecularWeight.Value.GetPropertyValue(userGas8SelectedItemKey) = Convert.ToDouble(nudMolecularWeightUserGas8.Value)
             gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
         Catch gfaException As GasFlowAnalyzerException
             LogClass.LogMessages(Me, "Exception while changing the value of MolecularWeight8 control." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & gfaException.StackTrace, EnumMessageType.Errors)

@@ -83,8 +83,8 @@ Partial Public Class GasCalculatorScreen
                 ' The preference entry is renamed only when its ID at the captured index still
                 ' equals the key captured at Edit. The combo has already been rewritten by this
                 ' point, so if they differ only the combo shows the new name.
-                If editSelectedItemKey = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas5.GasType.ListValue.Item(editSelectedIndex).ListValueID Then
-                    Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas5.GasType.ListValue.Item(editSelectedIndex).DisplayName = CboSelectGasUserGas5.Text
+                If editSelectedItemKey = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas5.GasType.ListValue(editSelectedIndex).ListValueID Then
+                    Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas5.GasType.ListValue(editSelectedIndex).DisplayName = CboSelectGasUserGas5.Text
                 End If
 
             End If
@@ -203,8 +203,8 @@ Partial Public Class GasCalculatorScreen
 
                 ' The preferences are renamed only when the ID at the captured index still matches
                 ' the captured key.
-                If editSelectedItemKey = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas6.GasType.ListValue.Item(editSelectedIndex).ListValueID Then
-                    Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas6.GasType.ListValue.Item(editSelectedIndex).DisplayName = CboSelectGasUserGas6.Text
+                If editSelectedItemKey = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas6.GasType.ListValue(editSelectedIndex).ListValueID Then
+                    Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas6.GasType.ListValue(editSelectedIndex).DisplayName = CboSelectGasUserGas6.Text
                 End If
             End If
 
@@ -316,8 +316,8 @@ Partial Public Class GasCalculatorScreen
 
                 ' The preferences are renamed only when the ID at the captured index still matches
                 ' the captured key.
-                If editSelectedItemKey = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.GasType.ListValue.Item(editSelectedIndex).ListValueID Then
-                    Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.GasType.ListValue.Item(editSelectedIndex).DisplayName = CboSelectGasUserGas7.Text
+                If editSelectedItemKey = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.GasType.ListValue(editSelectedIndex).ListValueID Then
+                    Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.GasType.ListValue(editSelectedIndex).DisplayName = CboSelectGasUserGas7.Text
                 End If
             End If
 

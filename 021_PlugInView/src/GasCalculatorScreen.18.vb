@@ -44,6 +44,16 @@ Partial Public Class GasCalculatorScreen
 
     End Sub
 
+    ''' <summary>
+    ''' Makes the presenter and fills the user gases and blend gases from the given preferences (the
+    ''' data service's when Nothing); selecting the blend gas then loads the calculator's values.
+    ''' </summary>
+    Public Sub initialize(ByVal preferenceObject As PlugInDTO.IPreference)
+        gasCalculatorPresenterObject = New PlugInPresenter.GasCalculatorPresenter(Me)
+        gasCalculatorPresenterObject.LoadUserGases(preferenceObject)
+        gasCalculatorPresenterObject.LoadBlendItems()
+    End Sub
+
 #End Region
 
 #Region "Calculate balance gases Method"

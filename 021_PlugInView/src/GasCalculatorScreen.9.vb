@@ -25,7 +25,7 @@ Partial Public Class GasCalculatorScreen
             If initialized Then
                 validateControlsClassObject.UpDownConfigure(nudExpiratoryHumidity, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Humidity.Expiratory.MinValue, _
                 gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Humidity.Expiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Humidity.Expiratory.Value.SetPropertyValue(Me.blendSelectedItemKey, Convert.ToDouble(nudExpiratoryHumidity.Value))
+                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Humidity.Expiratory.Value.SetPropertyValue(Me.blendSelectedItemKey) = Convert.ToDouble(nudExpiratoryHumidity.Value)
             End If
             ' The recalculation runs for the blend key whether or not the humidity value was
             ' stored above.
@@ -51,7 +51,7 @@ Partial Public Class GasCalculatorScreen
             ' converts it back. With two places, "1.236" is stored as 1.24. Text that is not a
             ' number, including an empty box, makes FormatNumber throw, and the exception is
             ' logged and rethrown.
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Viscosity.Inspiratory.Value.SetPropertyValue(Me.blendSelectedItemKey, CDbl(FormatNumber(txtInspiratoryViscosity.Text, GasCalculatorPresenter.defaultViscoitySignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault)))
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Viscosity.Inspiratory.Value.SetPropertyValue(Me.blendSelectedItemKey) = CDbl(FormatNumber(txtInspiratoryViscosity.Text, GasCalculatorPresenter.defaultViscoitySignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault))
         Catch ex As GasFlowAnalyzerException
             Common.LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Viscosity control.", EnumMessageType.Clinical)
             Throw
@@ -68,7 +68,7 @@ Partial Public Class GasCalculatorScreen
     'To set the Expiratory Viscosity on the UI
     Private Sub txtExpiratoryViscosity_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtExpiratoryViscosity.TextChanged
         Try
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Viscosity.Expiratory.Value.SetPropertyValue(Me.blendSelectedItemKey, CDbl(FormatNumber(txtExpiratoryViscosity.Text, GasCalculatorPresenter.defaultViscoitySignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault)))
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.Viscosity.Expiratory.Value.SetPropertyValue(Me.blendSelectedItemKey) = CDbl(FormatNumber(txtExpiratoryViscosity.Text, GasCalculatorPresenter.defaultViscoitySignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault))
         Catch ex As GasFlowAnalyzerException
             Common.LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Viscosity control.", EnumMessageType.Clinical)
             Throw
@@ -88,7 +88,7 @@ Partial Public Class GasCalculatorScreen
             ' This uses the same rounding as the viscosity boxes, but with
             ' defaultMolecularWeightSignificantDigits places. Unlike the humidity and custom gas
             ' handlers, the text boxes do not trigger a recalculation.
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.MolecularWeight.Inspiratory.Value.SetPropertyValue(Me.blendSelectedItemKey, CDbl(FormatNumber(txtInspiratoryMolecularWeight.Text, GasCalculatorPresenter.defaultMolecularWeightSignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault)))
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.MolecularWeight.Inspiratory.Value.SetPropertyValue(Me.blendSelectedItemKey) = CDbl(FormatNumber(txtInspiratoryMolecularWeight.Text, GasCalculatorPresenter.defaultMolecularWeightSignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault))
         Catch ex As GasFlowAnalyzerException
             Common.LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory MolecularWeight control.", EnumMessageType.Clinical)
             Throw
@@ -105,7 +105,7 @@ Partial Public Class GasCalculatorScreen
     'To set the Expiratory molecular weight on the UI.
     Private Sub txtExpiratoryMolecularWeight_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtExpiratoryMolecularWeight.TextChanged
         Try
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.MolecularWeight.Expiratory.Value.SetPropertyValue(Me.blendSelectedItemKey, CDbl(FormatNumber(txtExpiratoryMolecularWeight.Text, GasCalculatorPresenter.defaultMolecularWeightSignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault)))
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Settings.MolecularWeight.Expiratory.Value.SetPropertyValue(Me.blendSelectedItemKey) = CDbl(FormatNumber(txtExpiratoryMolecularWeight.Text, GasCalculatorPresenter.defaultMolecularWeightSignificantDigits, TriState.True, TriState.UseDefault, TriState.UseDefault))
         Catch ex As GasFlowAnalyzerException
             Common.LogClass.LogMessages(Me, "Exception while changing the value of Expiratory MolecularWeight control.", EnumMessageType.Clinical)
             Throw
@@ -154,7 +154,7 @@ Partial Public Class GasCalculatorScreen
             ' Setting DropDownList stops free typing again once an item has been chosen.
             Me.CboSelectGasUserGas1.DropDownStyle = ComboBoxStyle.DropDownList
             ' The gas type is stored under the blend key, not under the user gas key.
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.SetPropertyValue(Me.blendSelectedItemKey, CStr(CboSelectGasUserGas1.SelectedItem.key))
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.SetPropertyValue(Me.blendSelectedItemKey) = CStr(CboSelectGasUserGas1.SelectedItem.key)
             ' The index and key are cached before LoadUserGas1Controls runs because the user gas 1
             ' ValueChanged handlers store their values under userGas1SelectedItemKey. Any value
             ' change made while loading therefore goes to the newly selected gas.
@@ -163,7 +163,7 @@ Partial Public Class GasCalculatorScreen
             gasCalculatorPresenterObject.LoadUserGas1Controls(CStr(CboSelectGasUserGas1.SelectedItem.key))
             ' The caption comes from the language set on every selection change, and the KeyPress
             ' handler compares it with "Edit" and "Save".
-            btnUserGas1.Text = Me.commonClassObject.LanguageSet.Translate(Constants_Renamed.lookUpVTPlus, Constants_Renamed.key20799)
+            btnUserGas1.Text = Me.commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")
             ' Only index 1 allows editing through the button.
             If (CboSelectGasUserGas1.SelectedIndex.Equals(1)) Then
                 btnUserGas1.Enabled = True
@@ -230,7 +230,7 @@ Partial Public Class GasCalculatorScreen
             gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.MolecularWeight.MaxValue)
             ' Custom gas values are stored under the user gas key, while the recalculation below
             ' uses the blend key, so these two keys must not be swapped.
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.MolecularWeight.Value.SetPropertyValue(Me.userGas1SelectedItemKey, Convert.ToDouble(nudMolecularWeightUserGas1.Value))
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.MolecularWeight.Value.SetPropertyValue(Me.userGas1SelectedItemKey) = Convert.ToDouble(nudMolecularWeightUserGas1.Value)
             gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(Me.blendSelectedItemKey)
         Catch ex As GasFlowAnalyzerException
             Common.LogClass.LogMessages(Me, "Exception while changing the value of MolecularWeight1 control.", EnumMessageType.Clinical)
@@ -274,7 +274,7 @@ Partial Public Class GasCalculatorScreen
             gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.ViscosityCoefficient.MaxValue)
             ' The coefficient is stored under the user gas key, and derived values are then
             ' recalculated for the blend key.
-            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.ViscosityCoefficient.Value.SetPropertyValue(Me.userGas1SelectedItemKey, Convert.ToDouble(nudViscosityCoEfficientUserGas1.Value))
+            gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.ViscosityCoefficient.Value.SetPropertyValue(Me.userGas1SelectedItemKey) = Convert.ToDouble(nudViscosityCoEfficientUserGas1.Value)
             gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(Me.blendSelectedItemKey)
         Catch ex As GasFlowAnalyzerException
             Common.LogClass.LogMessages(Me, "Exception while changing the value of  ViscosityCoefficient1 control.", EnumMessageType.Clinical)

@@ -107,6 +107,8 @@ Partial Public Class GasCalculatorScreen
     ''' Starts False for every new instance of the form.
     ''' </summary>
     Dim writeXml As Boolean
+    Dim blendEditIndex As Integer
+    Dim blendEditItemKey As String
 #End Region
 
 End Class

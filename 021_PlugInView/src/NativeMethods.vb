@@ -17,10 +17,16 @@ Friend NotInheritable Class NativeMethods
     ''' <param name="parentHandler">The hWnd parent form handler</param>
     ''' <returns>The hWnd of the new parent control.</returns>
     ''' <remarks>The function changes the parent of the child control</remarks>
-    <DllImport("User32", ExactSpelling:=True, CharSet:=CharSet.Auto)>
     Friend Shared Function SetParent(ByVal childHandler As IntPtr,
                               ByVal parentHandler As IntPtr) _
         As IntPtr
+        ' No User32 under Mono: both windows are managed controls, so the child control moves into the parent's.
+        Dim child As Control = Control.FromHandle(childHandler)
+        If child Is Nothing Then Return IntPtr.Zero
+        Dim previous As Control = child.Parent
+        If TypeOf child Is Form Then CType(child, Form).TopLevel = False
+        child.Parent = Control.FromHandle(parentHandler)
+        Return If(previous Is Nothing, IntPtr.Zero, previous.Handle)
     End Function
 
     ''' <summary>

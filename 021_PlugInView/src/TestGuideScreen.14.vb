@@ -204,7 +204,7 @@ Partial Public Class TestGuideScreen
 
 
     Private Sub UCFullScreen_ClearLoopPipeline(ByVal title As String) Handles UCFullScreen.ClearLoopPipeline
-        ITestElementobj.Result.ClearLoopPipeline(title)
+        CObj(ITestElementobj.Result).ClearLoopPipeline(title)
     End Sub
 
     Private Sub UcTestResult1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UcTestResult1.Load
@@ -279,5 +279,31 @@ Partial Public Class TestGuideScreen
     Private Sub txtDeviceSerialNumber_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDeviceSerialNumber.LostFocus
         Common.PlugInConstants.SerialNumber = txtDeviceSerialNumber.Text
         RaiseEvent UpdateSerialNumber(sender, e, Common.PlugInConstants.SerialNumber)
+    End Sub
+
+    ''' <summary>
+    ''' Translates a text of the plug-in's language set, for callers that hold no screen.
+    ''' </summary>
+    Public Shared Function AutoGetTrans(ByVal text As String) As String
+        Return New Common.PlugInConstants().LanguageSet.Translate("VTPlus", text)
+    End Function
+
+    ''' <summary>
+    ''' Shows the result's waveform data on the test guide's graph; a waveform already running
+    ''' there goes on from its current position.
+    ''' </summary>
+    Public Sub SyncWaveForm(ByVal resultObject As Object, ByVal previousData As Boolean)
+        Dim counter As Integer
+        If UCWaveform.GraphData IsNot Nothing AndAlso UCWaveform.GraphData.GraphType = GraphType.WaveformGraph Then
+            counter = UCWaveform.CurrentX
+        End If
+        UCWaveform.CreatePipeLine(resultObject.WaveformData, counter, previousData)
+    End Sub
+
+    ''' <summary>
+    ''' As SyncWaveForm, after the calculation was reset: the waveform starts again at the left.
+    ''' </summary>
+    Public Sub SyncWaveFormAfterResetCalc(ByVal resultObject As Object, ByVal previousData As Boolean)
+        UCWaveform.CreatePipeLine(resultObject.WaveformData, 0, previousData)
     End Sub
 End Class

@@ -304,12 +304,12 @@ Partial Public Class TestGuideScreen
                     ltp = ltppObj.PreferenceObject
                     ' The configured pressure port picks the resource key for the leak graph
                     ' title. Any other port value shows "(No Items Selected)".
-                    If ltp.VentilatorTestSettings.VTPlus.PressurePort.SetValue = EVTPLTestPort.ePrxHighPressure Then       'flag indicates that the Sensor is set to High Pressure
+                    If ltp.VentilatorTestSettings.VTPlus.PressurePort.SetValue = Common.EnumProximal.PROXIMAL_HIGHPRESSURE Then       'flag indicates that the Sensor is set to High Pressure
                         strLTParam = "20264::HighPressure"
-                    ElseIf ltp.VentilatorTestSettings.VTPlus.PressurePort.SetValue = EVTPLTestPort.ePrxLowPressure Then
+                    ElseIf ltp.VentilatorTestSettings.VTPlus.PressurePort.SetValue = Common.EnumProximal.PROXIMAL_LOWPRESSURE Then
                         strLTParam = "20263::LowPressure"
 
-                    ElseIf ltp.VentilatorTestSettings.VTPlus.PressurePort.SetValue = EVTPLTestPort.ePrxAirwayPressure Then
+                    ElseIf ltp.VentilatorTestSettings.VTPlus.PressurePort.SetValue = Common.EnumProximal.PROXIMAL_AIRWAYPRESSURE Then
                         strLTParam = "20262::AirwayPressure"
                     Else
                         strLTParam = "20835::(No Items Selected)"

@@ -21,13 +21,13 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
     ''' <remarks>Added for MultiLanguage Changes</remarks>
     Private gAnsurCoreUtilsObj As New ansurCore.GAnsurCoreUtils
     Private rectObj As RECTP = New RECTP()
-    Private ConfigDataObj As Object = New Object()
+    Public ConfigDataObj As Object = New Object()
 
     Private testStarted As Boolean = False
     ''' <summary>
     ''' This list contain the limit values of the selected test.
     ''' </summary>
-    Private LImitValuesListdefault As New List(Of KeyValuePair(Of Object, String))
+    Public LImitValuesListdefault As New List(Of KeyValuePair(Of Object, String))
     Private byteList As New List(Of Byte)
 
 #End Region
@@ -36,7 +36,7 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
     Dim listOfRecordOption As New List(Of String)
     Dim listOfTrend As New List(Of String)
 
-    Dim resultCheckNext As Boolean = False
+    Public resultCheckNext As Boolean = False
     Dim fullscreenCheck As Boolean = False
 
     ''' <summary>

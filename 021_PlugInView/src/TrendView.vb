@@ -19,6 +19,18 @@ Public Class TrendView
         ' Add any initialization after the InitializeComponent() call
     End Sub
 
+    ''' <summary>
+    ''' Translates the captions that have a language key.
+    ''' </summary>
+    Public Sub LoadUsercontrols()
+        commonClassObj = New Common.PlugInConstants()
+        With commonClassObj.LanguageSet
+            lblSamplingIntervalSeconds.Text = .Translate("VTPlus", "20813::Seconds")
+            btnOk.Text = .Translate("VTPlus", "20258::OK")
+            btnCancel.Text = .Translate("VTPlus", "20259::Cancel")
+        End With
+    End Sub
+
     Sub Initialize(ByVal SuggestedTitle As String, ByVal isBreadthChecked As Boolean, ByVal SamplingSeconds As Integer)
         txtDescription.Text = SuggestedTitle
         ' Selects the suggested title so typing replaces it.
