@@ -228,7 +228,7 @@ Partial Public Class FullScreenViewMenuView
                     With gdpSelectedParent
                         ' Details are shown only for event waveforms, loops and trends; any other
                         ' graph type clears them.
-                        If .ParentType = GraphType.gtEventWaveform Or .ParentType = GraphType.gtLoop Or .ParentType = GraphType.gtTrend Then
+                        If .ParentType = GraphType.SnapshotGraph Or .ParentType = GraphType.LoopGraph Or .ParentType = GraphType.TrendGraph Then
                             DisplayInfo(iParent)
                         Else
                             ClearInfo()

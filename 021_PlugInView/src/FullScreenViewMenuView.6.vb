@@ -42,7 +42,7 @@ Partial Public Class FullScreenViewMenuView
                 If Not objGraphData Is Nothing Then
                     Dim intIndex As Integer = objGridCell.Grid.Cells(objGridCell.Row, 1).CellDef.Tag
 
-                    If objGraphData.GraphType = Graph.GraphType.BETrend Then
+                    If objGraphData.GraphType = Graph.GraphType.TrendGraph Then
                         ' Only trend data hands the screen's test guide result to the shared trend
                         ' pipeline. Other graph types leave whatever was set there before.
                         Graph.TrendPipeline.TestGuideResultObj = ucFullScreenView.TestGuideResultObj
@@ -239,20 +239,20 @@ Partial Public Class FullScreenViewMenuView
                 EnableControls()
 
                 If Not gdpSelectedParent Is Nothing Then
-                    If gdpSelectedParent.ParentType = Graph.GraphType.Sweep Then
+                    If gdpSelectedParent.ParentType = Graph.GraphType.WaveformGraph Then
                         btnRecordDelete.Enabled = True
                         btnSnapShotDelete.Enabled = False
                         ' Stop is enabled exactly when New is disabled, which means a trend is
                         ' running.
                         If Not btnTrendNew.Enabled Then btnTrendStop.Enabled = True Else btnTrendStop.Enabled = False
-                    ElseIf gdpSelectedParent.ParentType = Graph.GraphType.BETrend Then
+                    ElseIf gdpSelectedParent.ParentType = Graph.GraphType.TrendGraph Then
                         ' A trend can only be deleted while it is not running.
                         If btnTrendStop.Enabled Then btnTrendDelete.Enabled = False Else btnTrendDelete.Enabled = True
-                    ElseIf gdpSelectedParent.ParentType = Graph.GraphType.Multi Then
+                    ElseIf gdpSelectedParent.ParentType = Graph.GraphType.SnapshotGraph Then
                         btnRecordDelete.Enabled = False
                         btnSnapShotDelete.Enabled = True
                         If Not btnTrendNew.Enabled Then btnTrendStop.Enabled = True Else btnTrendStop.Enabled = False
-                    ElseIf gdpSelectedParent.ParentType = Graph.GraphType.TrendArea Then
+                    ElseIf gdpSelectedParent.ParentType = Graph.GraphType.TrendGraph Then
                         If Not btnTrendNew.Enabled Then btnTrendStop.Enabled = True Else btnTrendStop.Enabled = False
                     End If
                 Else

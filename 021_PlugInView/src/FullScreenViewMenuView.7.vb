@@ -171,7 +171,7 @@ Partial Public Class FullScreenViewMenuView
             ' closed.
             If Not gdpSelectedParent Is Nothing Then
 
-                If gdpSelectedParent.ParentType = GraphType.Waveform Then
+                If gdpSelectedParent.ParentType = GraphType.WaveformGraph Then
                     Dim waveform As Graph.BEWaveformData = CType(gdpSelectedParent, Graph.BEWaveformData)
                     waveform.CloseRecordTimer()
                 End If
