@@ -1,3 +1,5 @@
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' What the result presenter builds behind the licence check for a full breath test (1000): the
 ''' six waveform parameters, and packets as the device access hands them on.
@@ -13,7 +15,23 @@ Friend Module GraphFixture
         list.AddParameter("20264::Low Pressure", "LOWPRESS", "cmH2O", 0)
         list.AddParameter("20261::Volume", "VOL", "ml", 0)
         list.AddParameter("20265::Oxygen", "OXY", "%", 0)
+        list.AddParameter("20300::PIP", "PIP", "cmH2O", 1)
         Return list
+    End Function
+
+    ''' <summary>
+    ''' A graph as the full screen view shows it: on a form, loaded (InitGraph sets up its channels,
+    ''' limits and annotations). Dispose the form when done.
+    ''' </summary>
+    Friend Function OpenGraphView() As GraphView
+        Dim form As New System.Windows.Forms.Form
+        Dim view As New GraphView
+        form.Size = New System.Drawing.Size(1100, 420)
+        view.Dock = System.Windows.Forms.DockStyle.Fill
+        form.Controls.Add(view)
+        form.Show()
+        view.LoadUsercontrols()
+        Return view
     End Function
 
     ''' <summary>

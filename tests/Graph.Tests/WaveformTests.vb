@@ -6,7 +6,8 @@ Public Class WaveformTests
     ' moves to the previous-sweep channel and the live channel starts again from the left.
     <Fact>
     Public Sub WaveformPipelineWrapsItsSweepAtTheSpan()
-        Using view As New GraphView
+        Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
+            Dim view As GraphView = CType(form.Controls(0), GraphView)
             Dim waveform As New BEWaveformData
             waveform.Initialize("W0", FullBreathParameters())
             view.CreatePipeLine(waveform.VolumeTable, 0, True)

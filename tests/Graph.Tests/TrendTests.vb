@@ -1,0 +1,35 @@
+Imports Xunit
+
+Public Class TrendTests
+
+    ' Three breaths' results go the way the result presenter stores them (calculation set, then a
+    ' sample of the active trend); the trend graph draws their max, min and average.
+    <Fact>
+    Public Sub TrendPipelineGivesMaxMinAndAverageOfWhatItWasFed()
+        Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
+            Dim view As GraphView = CType(form.Controls(0), GraphView)
+            Dim parameters As BEParameterList = FullBreathParameters()
+            Dim trend As New BETrendData
+            trend.Initialize("T0", parameters)
+            trend.StoreTrendData("Trend", 1, 0)
+            trend.StartTrend()
+            Dim results As New BECalculationSet
+            results.Initialize(parameters)
+            Dim pip As BETrendParameter = trend("PIP")
+            view.CreatePipeLine(pip, 0)
+            Dim breaths(,) As Double = {{1, 5, 3}, {2, 8, 4}, {0, 6, 2}}
+            For i As Integer = 0 To 2
+                results.StoreResult("PIP", New Double() {breaths(i, 2), breaths(i, 1), breaths(i, 0), breaths(i, 2), 0, Double.MaxValue, Double.MaxValue}, breaths(i, 0), breaths(i, 1), breaths(i, 2))
+                trend.CreateSample(results, i + 1)
+            Next
+            With view.PlotObject
+                Assert.Equal(8.0, .Channel(1).GetYMax())
+                Assert.Equal(0.0, .Channel(2).GetYMin())
+                Assert.Equal(4.0, .Channel(3).GetYMax())
+                Assert.Equal(2.0, .Channel(3).GetYMin())
+            End With
+            Assert.Equal(8.0F, pip.OverallMax)
+            Assert.Equal(0.0F, pip.OverallMin)
+        End Using
+    End Sub
+End Class
