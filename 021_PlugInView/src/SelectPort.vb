@@ -31,7 +31,15 @@ Public Class SelectPort
             Dim searcher As New Management.ManagementObjectSearcher("root\CIMV2", _
             "SELECT * FROM Win32_PnPEntity WHERE Caption like '%(COM%'")
 
-            Dim collection = searcher.Get()
+            Dim collection As Object = New Object() {}
+            Try
+                collection = searcher.Get()
+            Catch ex As NotImplementedException
+                ' Mono has no WMI: the serial ports Mono finds and the master file's port (the analyzer's link) while they exist.
+                For Each port As String In New List(Of String)(IO.Ports.SerialPort.GetPortNames()) From {DeviceAccess.DeviceCommunication.IBEDeviceSettings.SerialPortSettings.PortSettings.DefaultPort}
+                    If IO.File.Exists(port) Then list.Add(New KeyValuePair(Of String, String)(port, port))
+                Next
+            End Try
             Dim before As String, comport As String, nameArr() As String, displayport As String
             For Each device As Management.ManagementObject In collection
 
