@@ -540,9 +540,9 @@ Public Class RecordStorageParameters
 
             Select Case waveFormState
                 Case WaveformDataState.Live
-                    Return Graph.GraphType.Live_sVideo
+                    Return Graph.GraphType.WaveformGraph
                 Case WaveformDataState.SnapShot
-                    Return Graph.GraphType.SnapShot_auto
+                    Return Graph.GraphType.SnapshotGraph
                 Case WaveformDataState.RecordOPtion
                     Return Graph.GraphType.RecordOption
             End Select
@@ -578,7 +578,7 @@ Public Class RecordStorageParameters
         End Set
     End Property
 
-    Public ReadOnly Property KeyRecord() As String
+    Public ReadOnly Property KeyRecord() As String Implements Graph.IGraphDataParent.KeyRecord
         Get
             Return keyValueRecord
         End Get

@@ -76,6 +76,7 @@ Partial Public Class ResultPresenter
     Private isSnapshot As Boolean
     Private iResultDataForSanpshot As GraphParameters
     Private count As Integer
+    Private mid As Integer
     Private snapshotDataCount As Integer
     Private isSnapShotStartedFor1Min As Boolean      ''CR 768 fix
     WithEvents backgroundWorker1 As System.ComponentModel.BackgroundWorker

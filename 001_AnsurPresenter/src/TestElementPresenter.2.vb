@@ -353,15 +353,15 @@ Partial Public Class TestElementPresenter
 
         Catch ex As GasFlowAnalyzerException
             LogClass.LogMessages(Me, "Exception while loading the WaveForm component." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & _
-               ex.StackTrace)
+               ex.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         Catch ex As System.Runtime.InteropServices.COMException
             LogClass.LogMessages(Me, "Exception while loading the WaveForm component." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & _
-                 ex.StackTrace)
+                 ex.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         Catch ex As System.Exception
             LogClass.LogMessages(Me, "Exception while loading the WaveForm component." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & _
-               ex.StackTrace)
+               ex.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         End Try
     End Sub
@@ -386,7 +386,7 @@ Partial Public Class TestElementPresenter
                 resultObj = ansurTestElementObject.Result
 
                 If Not resultObj Is Nothing Then
-                    resultObj.Comment = value
+                    resultObj.set_Comment(value)
                 End If
 
                 ' The result is assigned back through the property so the test element's setter
@@ -705,15 +705,15 @@ Partial Public Class TestElementPresenter
 
         Catch ex As GasFlowAnalyzerException
 
-            LogClass.LogMessages(Me, "TestElementPresenter Exception in perfomr" & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace)
+            LogClass.LogMessages(Me, "TestElementPresenter Exception in perfomr" & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         Catch ex As System.Runtime.InteropServices.COMException
 
-            LogClass.LogMessages(Me, "TestElementPresenter Exception in perfomr" & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace)
+            LogClass.LogMessages(Me, "TestElementPresenter Exception in perfomr" & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         Catch ex As System.Exception
 
-            LogClass.LogMessages(Me, "TestElementPresenter Exception in perfomr" & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace)
+            LogClass.LogMessages(Me, "TestElementPresenter Exception in perfomr" & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         End Try
     End Sub
