@@ -504,7 +504,7 @@ Partial Public Class CustomSetupView
             Throw
         End Try
     End Sub
-    Private Sub txtFBTestExecutionMinutes_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFBTestExecutionMinutes.KeyPress
+    Private Sub txtFBTestExecutionMinutes_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFBTestExecutionMinutes.KeyPress, txtFBTestExecutionSeconds.KeyPress
         Try
             ' Only number characters and Backspace get through. Char.IsNumber also accepts Unicode
             ' number characters other than 0-9.

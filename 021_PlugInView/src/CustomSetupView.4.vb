@@ -104,7 +104,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Private Sub txtFBTestExecutionHours_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFBTestExecutionHours.LostFocus
+    Private Sub txtFBTestExecutionHours_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFBTestExecutionHours.LostFocus, txtFBTestExecutionMinutes.LostFocus, txtFBTestExecutionSeconds.LostFocus
         Try
             ' Runs regardless of initialized, so the duration is validated each time the box loses
             ' focus.
@@ -173,6 +173,88 @@ Partial Public Class CustomSetupView
             LogError("Exception when executing event.", comEx.StackTrace, EnumMessageType.Exception)
             Throw
 
+        Catch ex As Exception
+            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
+            Throw
+        End Try
+    End Sub
+
+    Private Sub txtFBTestExecutionMinutes_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtFBTestExecutionMinutes.TextChanged
+        Try
+            If Not initialized Then
+                If Not PresenterObject Is Nothing Then
+                    If Not IsNumeric(txtFBTestExecutionMinutes.Text) Then
+                        txtFBTestExecutionMinutes.Text = 0
+                    End If
+
+                    If txtFBTestExecutionMinutes.Text < 0 Then
+                        txtFBTestExecutionMinutes.Text = 0
+                    End If
+
+                    PresenterObject.UpdateTestMinutes()
+                    PresenterObject.UpdateDuration()
+                    If Me.TestId = 1000 Then
+                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
+                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
+                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
+                    ElseIf Me.TestId = 3000 Then
+                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
+                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
+                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
+                    End If
+
+                    PresenterObject.DurationMessage = PresenterObject.DurationUpdating
+                    PresenterObject.ValidateDurationTimer()
+                End If
+                SendChangeEvent()
+            End If
+        Catch ex As GasFlowAnalyzerException
+            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
+            Throw
+        Catch comEx As System.Runtime.InteropServices.COMException
+            LogError("Exception when executing event.", comEx.StackTrace, EnumMessageType.Exception)
+            Throw
+        Catch ex As Exception
+            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
+            Throw
+        End Try
+    End Sub
+
+    Private Sub txtFBTestExecutionSeconds_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtFBTestExecutionSeconds.TextChanged
+        Try
+            If Not initialized Then
+                If Not PresenterObject Is Nothing Then
+                    If Not IsNumeric(txtFBTestExecutionSeconds.Text) Then
+                        txtFBTestExecutionSeconds.Text = 0
+                    End If
+
+                    If txtFBTestExecutionSeconds.Text < 0 Then
+                        txtFBTestExecutionSeconds.Text = 0
+                    End If
+
+                    PresenterObject.UpdateTestSeconds()
+                    PresenterObject.UpdateDuration()
+                    If Me.TestId = 1000 Then
+                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
+                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
+                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
+                    ElseIf Me.TestId = 3000 Then
+                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
+                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
+                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
+                    End If
+
+                    PresenterObject.DurationMessage = PresenterObject.DurationUpdating
+                    PresenterObject.ValidateDurationTimer()
+                End If
+                SendChangeEvent()
+            End If
+        Catch ex As GasFlowAnalyzerException
+            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
+            Throw
+        Catch comEx As System.Runtime.InteropServices.COMException
+            LogError("Exception when executing event.", comEx.StackTrace, EnumMessageType.Exception)
+            Throw
         Catch ex As Exception
             LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
             Throw
@@ -261,7 +343,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Private Sub txtLTExecutionHours_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLTExecutionHours.KeyPress
+    Private Sub txtLTExecutionHours_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLTExecutionHours.KeyPress, txtLTTextExecutionSeconds.KeyPress
         Try
             If Char.IsNumber(e.KeyChar) OrElse e.KeyChar = ControlChars.Back Then
 
@@ -286,7 +368,7 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Private Sub txtLTExecutionHours_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLTExecutionHours.LostFocus
+    Private Sub txtLTExecutionHours_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLTExecutionHours.LostFocus, txtLTTextExecutionSeconds.LostFocus
         Try
             If Not PresenterObject Is Nothing Then
                 '0022156: Minimum tests durationare differents for FPA and GFA

@@ -389,8 +389,9 @@ Partial Public Class FullScreenViewMenuView
             IsRecordStart = True
             IsRecordStopped = False
             IsRecordStartFirst = True
-            ' waveformRecordDataObj must be set through CloneWaveFormRecordData before recording
-            ' starts. Otherwise this line throws.
+            ' The handlers of BeforeStartRecordOption hand waveformRecordDataObj on through
+            ' CloneWaveFormRecordData.
+            RaiseEvent BeforeStartRecordOption()
             Me.waveformRecordDataObj.IsRecordStopped = False
             UCXcmiInfo.Visible = True
             UCXcmiInfo.BringToFront()
@@ -403,7 +404,6 @@ Partial Public Class FullScreenViewMenuView
             LblRecordOption.ForeColor = System.Drawing.Color.DarkRed
             LblRecordOption.Visible = True
             LblRecordOption.BringToFront()
-            RaiseEvent BeforeStartRecordOption()
         Catch ex As Exception
             LogClass.LogMessages(Me, "Exception when loading Recordoption ." + DateTime.Now.ToString(CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.ErrorMsg)
             Throw

@@ -282,4 +282,11 @@ Partial Public Class PreferenceView
     Private Sub VT305GasTypeView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles VT305GasTypeView.Load
 
     End Sub
+
+    ''' <summary>
+    ''' A view shown before anything initialized it loads its preference values here.
+    ''' </summary>
+    Private Sub PreferenceView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        If preferencePresenterObject Is Nothing Then Initialize(Nothing)
+    End Sub
 End Class

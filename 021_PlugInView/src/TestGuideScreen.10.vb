@@ -16,7 +16,7 @@ Partial Public Class TestGuideScreen
     ''' </summary>
     ''' <param name="iCurrentX">Start of Record option range in viewport</param>
     ''' <remarks></remarks>
-    Private Sub UCFullScreen_RecordOption(ByVal iCurrentX As Integer, ByVal triggerdFrom As String)
+    Private Sub UCFullScreen_RecordOption(ByVal iCurrentX As Integer, ByVal triggerdFrom As String) Handles UCFullScreen.StartRecordOPtion
         Try
             Dim resultObj As Object = ITestElementobj.Result
             If StopCheck Then
@@ -36,6 +36,31 @@ Partial Public Class TestGuideScreen
             End If
             resultObj = Nothing
             EnableManualZeroTools()
+        Catch ex As Exception
+            Throw
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A snapshot requested from the full-screen view is made by the test element's result, which
+    ''' tells whether this waveform was captured already.
+    ''' </summary>
+    Private Sub UCFullScreen_CreateSnapshot(ByVal iCurrentX As Integer) Handles UCFullScreen.CreateSnapshot
+        Try
+            Dim resultObj As Object = ITestElementobj.Result
+            resultObj.CreateSnapshot(iCurrentX)
+            UCFullScreen.IsSnapShotExists = resultObj.IsSnapShotExists
+        Catch ex As Exception
+            Throw
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Before a record starts, the full-screen view takes the result's record data to record into.
+    ''' </summary>
+    Private Sub UCFullScreen_BeforeStartRecordOPtion() Handles UCFullScreen.BeforeStartRecordOPtion
+        Try
+            UCFullScreen.InitialWaverecordData(CObj(ITestElementobj.Result).WaveformDataRecord)
         Catch ex As Exception
             Throw
         End Try

@@ -219,7 +219,7 @@ Partial Public Class TestGuideScreen
     ''' </summary>
     ''' <param name="Milliseconds"></param>
     ''' <remarks></remarks>
-    Private Sub mccrpTimer_Timer(ByVal Milliseconds As Integer)
+    Private Sub mccrpTimer_Timer(ByVal Milliseconds As Integer) Handles Timer_MccrpTimer.Timer
         ' Each tick either finishes the test when its duration is reached or advances the elapsed
         ' time and the zeroing reminder.
         Try
