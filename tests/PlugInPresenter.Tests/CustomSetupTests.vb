@@ -28,19 +28,8 @@ Public Class CustomSetupTests
         Return Nothing
     End Function
 
-    ' A test's setup as the master file (008) gives it. That file names its predefined setting and
-    ' parameter view where the presenter keys them by number, and lists one item for continuous flow,
-    ' whose parameter tab reads the second: the test fills those in.
     Private Function Stored(ByVal testId As Long) As Object
-        Dim test As Object = service.LoadCustomControl(testId)
-        If testId = 1000 Then
-            test.ParameterSetting.PredefinedSetting.PrefTypeID(0).ParamID = "1"
-            test.ParameterSetting.ParameterView.ParameterType(0).ParamID = "1"
-            test.ParameterSetting.ParameterView.ParameterType(0).MapParamID = "1"
-        ElseIf testId = 3000 Then
-            test.ListItems = New PlugInDTO.ContinuousFlowTestListItem() {test.ListItems(0), New PlugInDTO.ContinuousFlowTestListItem With {.ID = "3001", .DisplayName = "Parameter Setting"}}
-        End If
-        Return test
+        Return service.LoadCustomControl(testId)
     End Function
 
     ' No message box may stop an unattended run: each counts as already shown.
