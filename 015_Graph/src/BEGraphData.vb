@@ -21,8 +21,6 @@ Public Class BEGraphData
     Private graphPipeline As IGraphPipeline
     Private hasConversion As Boolean
     Private printReport As Boolean
-    Private testElementID As Integer
-    Private isStacked As Boolean
     Private valueRecieved(13) As Double
     Private yMinValue As Double
     Private yMaxValue As Double
@@ -135,8 +133,6 @@ Public Class BEGraphData
             cpdDefinition = cpdList(key)
             hasConversion = Not (cpdDefinition.Converter Is Nothing)
             Parent = parentWaveformData
-            testElementID = testElement
-            isStacked = stackedValue
             graphSetting = New GraphSettings
             If Not previousTable Is Nothing Then
                 dataValuesTemp = New List(Of Double)(previousTable.dataValues)
@@ -338,7 +334,8 @@ Public Class BEGraphData
     End Sub
 
     ''' <summary>
-    ''' Draws the samples not yet drawn in this pipeline, then sets the Y scale from the settings.
+    ''' Draws the samples not yet drawn in this pipeline, then sets the Y scale from the settings. A
+    ''' finished recording is replayed as a whole; one still recording sweeps like a live trace.
     ''' </summary>
     Private Sub DrawStoredValues()
         If drawnCount = dataValues.Count Then Exit Sub
@@ -346,7 +343,7 @@ Public Class BEGraphData
         RecordOptionPipeline.CurrentYMaxValue = ConvertValue(yMaxValue)
         graphPipeline.BeginUpdate()
         For i As Integer = drawnCount To dataValues.Count - 1
-            If TypeOf graphPipeline Is RecordOptionPipeline Then
+            If TypeOf graphPipeline Is RecordOptionPipeline AndAlso parentData.IsRecordStopped Then
                 CType(graphPipeline, RecordOptionPipeline).DrawValueAfter(ConvertValue(dataValues(i)), 0, False, False, False, dataXValues(i))
             Else
                 graphPipeline.DrawValue(ConvertValue(dataValues(i)), 0, False, False, False, dataXValues(i))
