@@ -159,6 +159,15 @@ Partial Public Class TestGuideScreen
 
     End Sub
 
+    ' What ParameterValues leaves in the batch formed no whole packet, and is dropped with the batch:
+    ' a communication error, logged, and its source handed back.
+    Private Sub CommunicationError(ByVal deviceConfig As Object, ByRef errorSource As Object, ByVal unparsed As List(Of Byte))
+        If unparsed.Count > 0 Then
+            errorSource = deviceConfig
+            Common.LogClass.LogMessages(Me, "Communication error: " & unparsed.Count & " bytes from the device formed no whole packet.", Common.EnumMessageType.Error)
+        End If
+    End Sub
+
     Public Sub SetItc(ByVal iteowner As Object, ByVal itsSetup As ITestSetup, ByVal LImitValuesLi As List(Of KeyValuePair(Of Object, String)))
 
         ' The toolbar is initialised before the owner is stored. TestID is Shared, so every
