@@ -1023,8 +1023,8 @@ Public Class RecordOptionPipeline
             With Me.ipxYAxis
                 Dim Span, Min As Single
                 ' Span and Min come from the shared CurrentYMinValue and CurrentYMaxValue, which
-                ' this class never assigns; autoScaleYMin and autoScaleYMax are only recorded here
-                ' and do not feed the axis.
+                ' the recording's data sets before it draws; autoScaleYMin and autoScaleYMax are only
+                ' recorded here and do not feed the axis.
                 If Value < CurrentYMinValue Then Me.autoScaleYMin = Value Else If Value > CurrentYMaxValue Then Me.autoScaleYMax = Value
                 'Add 20 percent span padding
                 Span = CSng(CurrentYMaxValue - CurrentYMinValue)
