@@ -415,7 +415,8 @@ Partial Public Class CustomSetupView
 
                 If e.ColumnIndex = dgvFBStandardParameters.Columns("Unit").Index Then
                     If Not dgvFBStandardParameters.Columns("Unit").ReadOnly Then
-                        dgvFBStandardParameters.Rows(e.RowIndex).Cells("UnitSelected").Value = dgvFBStandardParameters.Rows(e.RowIndex).Cells("Unit").Value
+                        ' Mono's grid pushes a value into its bound String property unconverted.
+                        dgvFBStandardParameters.Rows(e.RowIndex).Cells("UnitSelected").Value = CStr(dgvFBStandardParameters.Rows(e.RowIndex).Cells("Unit").Value)
 
                         If Not PresenterObject Is Nothing Then
                             If Not initialized And Not loadingFromFile Then

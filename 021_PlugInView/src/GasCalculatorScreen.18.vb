@@ -52,6 +52,8 @@ Partial Public Class GasCalculatorScreen
         gasCalculatorPresenterObject = New PlugInPresenter.GasCalculatorPresenter(Me)
         gasCalculatorPresenterObject.LoadUserGases(preferenceObject)
         gasCalculatorPresenterObject.LoadBlendItems()
+        ' From here on the controls' handlers store what the user enters.
+        initialized = True
     End Sub
 
 #End Region

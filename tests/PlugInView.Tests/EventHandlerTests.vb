@@ -1,0 +1,101 @@
+Imports System.Windows.Forms
+Imports PlugInDTO
+Imports Xunit
+
+' The views' events raised as a user raises them, each reaching the handler that hands it on.
+Public Class EventHandlerTests
+    Inherits PastTheLicence
+
+    ' The setup a test element hands its setup view (001's ConfigPresenter holds these).
+    Public Class Setup
+        Implements AnsurTypeLib.IConfigData
+        Public Property FullBreathObject As IFullBreathParameterTest
+        Public Property LeakTestObject As ILeakTest
+        Public Property ContinuousFlowTestObject As IContinuousFlowTest
+        Public Property PreferenceObject As IPreference
+        Public ReadOnly Property HasDialog As Boolean Implements AnsurTypeLib.IConfigData.HasDialog
+        Public Function Clone() As AnsurTypeLib.IConfigData Implements AnsurTypeLib.IConfigData.Clone
+            Return Me
+        End Function
+        Public Function CreateDialog() As AnsurTypeLib.IDialog Implements AnsurTypeLib.IConfigData.CreateDialog
+            Return Nothing
+        End Function
+        Public Sub Load(ixeIn As AnsurTypeLib.IXmlElement, iprLog As AnsurTypeLib.IProgress) Implements AnsurTypeLib.IConfigData.Load
+        End Sub
+        Public Function Save(ixdOwner As AnsurTypeLib.IXmlDocument) As AnsurTypeLib.IXmlElement Implements AnsurTypeLib.IConfigData.Save
+            Return Nothing
+        End Function
+        Public Sub PrintReport(imrReport As AnsurTypeLib.IAnsurReport) Implements AnsurTypeLib.IConfigData.PrintReport
+        End Sub
+    End Class
+
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(Assert.Single(parent.Controls.Find(name, True)), T)
+    End Function
+
+    Private Shared Function Shown(ByVal view As Control) As Form
+        Dim form As New Form
+        form.Controls.Add(view)
+        form.Show()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub TypedDurationReachesTheSetupPresenter()
+        Dim setup As New Setup With {.FullBreathObject = service.LoadCustomControl(1000), .PreferenceObject = service.LoadPreference()}
+        Dim view As New PlugInView.CustomSetupView(1000)
+        view.CustomControl = view
+        view.Initialize(setup)
+        Using Shown(view)
+            Find(Of TextBox)(view, "txtFBTestExecutionMinutes").Text = "7"
+            Find(Of TextBox)(view, "txtFBTestExecutionSeconds").Text = "30"
+            With view.PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration
+                Assert.Equal(7, CInt(.Minutes.SetValue))
+                Assert.Equal(30, CInt(.Seconds.SetValue))
+            End With
+            Assert.Equal(30, CInt(setup.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UserGasValuesAndOkReachTheCalculatorsResult()
+        Dim advanced As New PlugInView.AdvanceView()
+        Dim screen As New PlugInView.GasCalculatorScreen(advanced)
+        screen.initialize(Nothing)
+        screen.Show()
+        ' User gas 1's second gas renamed: Edit, the name typed, Save.
+        Dim userGas As ComboBox = Find(Of ComboBox)(screen, "CboSelectGasUserGas1")
+        Dim edit As Button = Find(Of Button)(screen, "btnUserGas1")
+        Find(Of TabControl)(screen, "tbGasCalculator").SelectedTab = Find(Of TabPage)(screen, "tpCustomGases")
+        userGas.SelectedIndex = 1
+        edit.PerformClick()
+        ' Typing sets the text and raises TextUpdate.
+        userGas.Text = "Argon"
+        GetType(ComboBox).GetMethod("OnTextUpdate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(userGas, {EventArgs.Empty})
+        Assert.True(edit.Enabled)
+        edit.PerformClick()
+        ' The blend breathed in at 30 degrees: its viscosity is calculated again.
+        Find(Of NumericUpDown)(screen, "nudInspiratoryTemperature").Value = 30D
+        Find(Of Button)(screen, "btnOk").PerformClick()
+
+        Dim stored As IPreference = service.LoadPreference()
+        Assert.Equal("Argon", stored.GasCalculator.CustomGases.UserGas1.GasType.ListValue(1).DisplayName)
+        Dim viscosity As String = Find(Of TextBox)(screen, "txtInspiratoryViscosity").Text
+        Assert.NotEmpty(viscosity)
+        Assert.Equal(viscosity, advanced.InspiratoryViscosityTextBox)
+        screen.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PreferenceViewLoadsItsValuesOnLoad()
+        Dim view As New PlugInView.PreferenceView()
+        Using Shown(view)
+            Dim preference As IPreference = service.LoadPreference()
+            Dim units = preference.UnitSettingsField.FlowUnit.UnitName
+            Dim flowUnit As ComboBox = Find(Of ComboBox)(view, "cboFlowUnit")
+            Assert.Equal(units.Length, flowUnit.Items.Count)
+            Assert.Equal(Array.FindIndex(units, Function(u) u.UnitNameID = preference.UnitSettingsField.FlowUnit.SetValue), flowUnit.SelectedIndex)
+        End Using
+    End Sub
+
+End Class
