@@ -1,8 +1,8 @@
 ' Stand-in for the Windows Forms wrapper of the ActiveX plot control (AxiPlotLibrary.AxiPlotX over
 ' iPlotLibrary): a plain control on the ActiveX stand-in base. It keeps channels 0 to 10, one X and
-' one Y axis, two data cursors, and the annotations and limits it is asked to add; it paints its
-' visible channels as lines on its axes, UpdateFrameRate times a second, and raises the events the
-' plot raises for clicks, mouse presses, axis labels and axis minimum changes.
+' one Y axis, two data cursors, and the annotations and limits it is asked to add; it fits each
+' tracking axis to its visible channels' data as the axis's TrackingStyle says, paints its visible
+' channels as lines on its axes, UpdateFrameRate times a second, and raises the events the plot raises for clicks, mouse presses, axis labels and axis minimum changes.
 Imports System.Drawing.Drawing2D
 
 Public Class AxiPlotX
@@ -145,6 +145,8 @@ Public Class AxiPlotX
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
+        Track(xAxes(0), Function(ch) ch.xValues)
+        Track(yAxes(0), Function(ch) ch.yValues)
         Dim g As Graphics = e.Graphics
         Dim area As New Rectangle(60, 10, Width - 75, Height - 50)
         If area.Width <= 0 OrElse area.Height <= 0 Then Return
@@ -195,6 +197,25 @@ Public Class AxiPlotX
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing Then frameTimer.Dispose()
         MyBase.Dispose(disposing)
+    End Sub
+
+    ''' <summary>Moves a tracking axis onto the non-null values its visible channels hold on it: both
+    ''' ends fit the data, or only the end its style names, or the window keeps its span and scrolls
+    ''' (smoothly or a page at a time) once the data passes Max. A single value sits mid-span.</summary>
+    Private Sub Track(ByVal axis As PlotAxis, ByVal values As Func(Of iPlotChannelXClass, List(Of Double)))
+        If Not axis.TrackingEnabled Then Return
+        Dim data As List(Of Double) = channels.Where(Function(ch) ch.Visible).SelectMany(Function(ch) values(ch).Where(Function(v, i) Not ch.nulls(i))).ToList()
+        If data.Count = 0 Then Return
+        Dim lo As Double = data.Min(), hi As Double = data.Max()
+        Select Case axis.TrackingStyle
+            Case TxiPlotTrackingStyle.iptsScaleMax : lo = axis.Min
+            Case TxiPlotTrackingStyle.iptsScaleMin : hi = axis.Max
+            Case TxiPlotTrackingStyle.iptsScrollSmooth : lo = If(hi > axis.Max, hi - axis.Span, axis.Min) : hi = lo + axis.Span
+            Case TxiPlotTrackingStyle.iptsScrollPage : lo = axis.Min + axis.Span * Math.Ceiling(Math.Max(0, hi - axis.Max) / axis.Span) : hi = lo + axis.Span
+        End Select
+        If hi <= lo Then lo -= axis.Span / 2 : hi = lo + axis.Span
+        axis.Span = hi - lo
+        axis.Min = lo
     End Sub
 
     ''' <summary>The pixel offset of an axis value on a length of pixels, held to a range GDI+ can draw.</summary>
