@@ -82,8 +82,7 @@ Public Class TestResultView
             Me.mirdResultObj = objResult.Result
             objResult = Nothing
             Me.LImitValuesListStandards = LImitValuesListdefault
-            ' commonClassObject is assigned only in BindResultSet. This method reads it without
-            ' assigning it.
+            commonClassObject = New Common.PlugInConstants()
             LimitsTitle = commonClassObject.LanguageSet.Translate("VTPlus", "20326::Limits")
             MeasurementTitle = commonClassObject.LanguageSet.Translate("VTPlus", "20325::Measurements")
             VentilatorTitle = commonClassObject.LanguageSet.Translate("VTPlus", "20324::Ventilator")
