@@ -18,7 +18,7 @@ namespace VTPlusDevice
             bool trace = args.Contains("--trace");
             string link = args.Where((a, i) => !a.StartsWith("--") && (i == 0 || args[i - 1] != "--garble")).FirstOrDefault() ?? "/tmp/ttyVTPlus";
 
-            var line = new PseudoTerminal();
+            var line = new PseudoTerminal(lineRoom: 3000);
             line.Link(link);
             var breathing = new Breathing(line, garbleAt >= 0 ? int.Parse(args[garbleAt + 1]) : 0, trace);
             var device = new VTPlus(breathing);

@@ -1,8 +1,9 @@
-// Part of the VT Plus device stand-in: a pseudo-terminal from the C library (as the VT Mobile
-// stand-in's). The stand-in keeps the master end; the slave end is the "serial port" the plug-in
-// opens, reached through a symbolic link. The stand-in holds one slave descriptor open itself, so the
-// line stays up between the plug-in's opens and closes; through it, it also sees how many bytes wait
-// unread, and drops what it would send into a full line (a UART overrun) instead of blocking.
+// Part of the VT Plus and the VT Mobile device stand-ins (VTMobileDevice.csproj compiles this file
+// too): a pseudo-terminal from the C library. The stand-in keeps the master end; the slave end is the
+// "serial port" the plug-in or the download program opens, reached through a symbolic link. The
+// stand-in holds one slave descriptor open itself, so the line stays up between the program's opens
+// and closes; through it, a stand-in that gives the line a room (the VT Plus one) also sees how many
+// bytes wait unread, and drops what it would send into a full line (a UART overrun) instead of blocking.
 using System;
 using System.Runtime.InteropServices;
 
@@ -10,7 +11,7 @@ namespace VTPlusDevice
 {
     internal sealed class PseudoTerminal
     {
-        private const int O_RDWR = 2, O_NOCTTY = 0x100, TCSANOW = 0, FIONREAD = 0x541B, LineRoom = 3000;
+        private const int O_RDWR = 2, O_NOCTTY = 0x100, TCSANOW = 0, FIONREAD = 0x541B;
 
         [DllImport("libc", SetLastError = true)] private static extern int posix_openpt(int flags);
         [DllImport("libc", SetLastError = true)] private static extern int grantpt(int fd);
@@ -28,12 +29,15 @@ namespace VTPlusDevice
 
         private readonly int master;
         private readonly int slave;
+        private readonly int lineRoom;
         private readonly object writing = new object();
 
         public string SlavePath { get; }
 
-        public PseudoTerminal()
+        /// <param name="lineRoom">How many unread bytes the line holds before Write drops data; 0 never drops.</param>
+        public PseudoTerminal(int lineRoom = 0)
         {
+            this.lineRoom = lineRoom;
             master = posix_openpt(O_RDWR | O_NOCTTY);
             if (master < 0 || grantpt(master) != 0 || unlockpt(master) != 0)
                 throw new InvalidOperationException("no pseudo-terminal: errno " + Marshal.GetLastWin32Error());
@@ -54,15 +58,15 @@ namespace VTPlusDevice
                 throw new InvalidOperationException("cannot link " + link + ": errno " + Marshal.GetLastWin32Error());
         }
 
-        /// <summary>Waits for bytes from the plug-in; returns how many were read.</summary>
+        /// <summary>Waits for bytes from the program; returns how many were read.</summary>
         public int Read(byte[] buffer) => (int)read(master, buffer, (IntPtr)buffer.Length);
 
-        /// <summary>Sends <paramref name="data"/> whole, or drops it when the plug-in leaves the line unread.</summary>
+        /// <summary>Sends <paramref name="data"/> whole, or drops it when the program leaves more than the line's room unread.</summary>
         public bool Write(byte[] data)
         {
             lock (writing)
             {
-                if (ioctl(slave, FIONREAD, out int waiting) == 0 && waiting + data.Length > LineRoom)
+                if (lineRoom > 0 && ioctl(slave, FIONREAD, out int waiting) == 0 && waiting + data.Length > lineRoom)
                     return false;
                 write(master, data, (IntPtr)data.Length);
                 return true;
