@@ -3,10 +3,10 @@
 // half-sine flow, PEEP 5 and peak 20 cmH2O plus the airway resistance's share).
 // Signal packet 's' (23 bytes): 3 signs (64 flow, 32 volume, 16 airway, 8 low, 4 high pressure,
 // 1 oxygen), 4 states (64 a breath starts), 5-6 flow in 1/100 L/min, 7-8 volume in 1/10 mL,
-// 9-10 oxygen in 1/10 %, 11-12 airway, 13-14 low, 15-16 high pressure in 1/10, 17-18 free,
-// 19-20 the sample counter. Parameter packet 'j' (43 bytes), after each breath: two bytes each for
+// 9-10 oxygen in 1/10 %, 11-12 airway, 13-14 low, 15-16 high pressure in 1/10, 17-18 barometric
+// pressure in 1/10 mmHg, 19-20 the sample counter. Parameter packet 'j' (41 bytes), after each breath: two bytes each for
 // ET, IT (1/100 s), TVI, TVE (1/10 mL), IE, BR (1/10 /min), MV (mL/min), PIF, PEF (1/100 L/min),
-// PIP, PEEP, MAP, IPP (1/10 cmH2O), IHT, EHT, OL, TEMP, RELHUM, BP (1/10) at bytes 3 to 40.
+// PIP, PEEP, MAP, IPP (1/10 cmH2O), IHT, EHT, OL, TEMP, RELHUM (1/10) at bytes 3 to 38.
 // With --garble N every Nth signal packet leaves with a wrong checksum, as line noise would leave it;
 // with --trace each signal packet is printed (counter, flow, volume, airway pressure as sent).
 using System;
@@ -20,7 +20,7 @@ namespace VTPlusDevice
     internal sealed class Breathing
     {
         private const int Rate = 50, Period = 200, Inspiration = 60;
-        private const double TidalVolume = 500, Peep = 5, Peak = 20, Resistance = 0.1;
+        private const double TidalVolume = 500, Peep = 5, Peak = 20, Resistance = 0.1, Barometric = 760;
 
         private readonly PseudoTerminal line;
         private readonly int garble;
@@ -81,7 +81,7 @@ namespace VTPlusDevice
             int pressureRaw = (int)Math.Round(Math.Abs(pressure) * 10);
             byte signs = (byte)((flow < 0 ? 64 : 0) | (pressure < 0 ? 16 : 0));
             byte[] packet = VTPlus.Packet('s', signs, (byte)(phase == 0 ? 64 : 0), Half(flowRaw), Half(volumeRaw), Half(210),
-                                          Half(pressureRaw), Half(0), Half(0), Half(0), Half(counter));
+                                          Half(pressureRaw), Half(0), Half(0), Half((int)(Barometric * 10)), Half(counter));
             bool garbled = garble > 0 && ++signals % garble == 0;
             if (garbled) packet[packet.Length - 2]++;
             if (line.Write(packet) && trace)
@@ -96,7 +96,7 @@ namespace VTPlusDevice
             {
                 te, ti, (int)(TidalVolume * 10), (int)(TidalVolume * 10), te * 100 / ti, rate * 10, (int)TidalVolume * rate,
                 (int)Math.Round(flowMax * 100), (int)Math.Round(-flowMin * 100), (int)Math.Round(pressureMax * 10), (int)(Peep * 10),
-                (int)Math.Round(pressureSum / Period * 10), (int)Math.Round(pressureMax * 10), 0, 0, 210, AmbientCelsius() * 10, 0, 7600,
+                (int)Math.Round(pressureSum / Period * 10), (int)Math.Round(pressureMax * 10), 0, 0, 210, AmbientCelsius() * 10, 0,
             };
             flowMax = flowMin = pressureMax = pressureSum = 0;
             return VTPlus.Packet('j', values.Select(v => (object)Half(v)).ToArray());

@@ -34,6 +34,7 @@ Public Class DeviceCommunicationTests
     Private ReadOnly trace As New List(Of String)
     Private ReadOnly communication As New DeviceCommunication()
     Private config As DeviceConfiguration
+    Private ReadOnly results As New List(Of TestGuideResults) From {New TestGuideResults With {.KeyName = "BP"}}
 
     ''' <summary>The master file as the plug-in reads it after the licence check (a copy, as the plug-in writes to it).</summary>
     Shared Sub New()
@@ -87,7 +88,7 @@ Public Class DeviceCommunicationTests
             .FullBreathObject = CType(XmlParser.ReadFromXml(PlugInConstants.FullBreathNodeName, New FullBreathParameterTest), FullBreathParameterTest),
             .PreferenceObject = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/Preference", New Preference), Preference)}
         AddHandler communication.GetDeviceData, Sub(deviceConfig) config = deviceConfig
-        Within(60, Sub() communication.StartRemote(setup, New List(Of TestGuideResults), link))
+        Within(60, Sub() communication.StartRemote(setup, results, link))
         Assert.True(communication.SelectComCheck)
         Assert.NotNull(config)
     End Sub
@@ -131,6 +132,7 @@ Public Class DeviceCommunicationTests
         Next
         Assert.Contains(graphs, Function(graph) graph(1) > 0)
         Assert.Contains(graphs, Function(graph) graph(1) < 0)
+        Assert.Equal(760.0, Double.Parse(results(0).Current, CultureInfo.InvariantCulture)) ' the signal packet's BP, 760 mmHg
     End Sub
 
     <Fact>
