@@ -5,26 +5,31 @@ Imports System.Linq
 Imports System.Reflection
 Imports System.Threading
 Imports System.Xml
+Imports Microsoft.Win32
 Imports VTMDataDownloadPresenter
 Imports VTMobileDataDownLoad
 Imports Xunit
 
 ''' <summary>
 ''' The download program's jobs through its presenter and model, against the VT Mobile stand-in
-''' (stubs/VTMobileDevice, recordings in slots 1, 11 and 16). Each test starts its own device.
+''' (stubs/VTMobileDevice, recordings in slots 1, 11 and 16). Each test starts its own device on its
+''' own pseudo-terminal, named in its own copy of VTPlusMaster.xml (the shipped file stays untouched).
 ''' </summary>
 Public Class VTMobileDownloadTests
+    Implements IDisposable
 
-    Private Shared ReadOnly Link As String = Path.Combine(Path.GetTempPath(), "ttyVTM-tests")
+    Private ReadOnly Link As String = Path.Combine(Path.GetTempPath(), "ttyVTM-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
-    ''' <summary>Starts the device on a pseudo-terminal and stores its port in VTPlusMaster.xml.</summary>
-    Private Shared Function StartDevice(ParamArray options As String()) As Process
-        Dim folder As String = AppDomain.CurrentDomain.BaseDirectory
+    ''' <summary>Starts the device on a pseudo-terminal and stores its port in a copy of VTPlusMaster.xml, in a
+    ''' folder the registry names as a user's setting would (read up to its last backslash; MONO_IOMAP maps it).</summary>
+    Private Function StartDevice(ParamArray options As String()) As Process
         Dim master As New XmlDocument()
-        master.Load(Path.Combine(folder, "VTPlusMaster.xml"))
+        master.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VTPlusMaster.xml"))
         CType(master.SelectSingleNode("//PortSettings"), XmlElement).SetAttribute("DefaultPort", Link)
-        master.Save(Path.Combine(folder, "VTPlusMaster.xml"))
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(folder, "VTMobileDevice.exe") & """ " & Link & " " & String.Join(" ", options))
+        master.Save(Path.Combine(Folder, "VTPlusMaster.xml"))
+        Registry.LocalMachine.CreateSubKey("Software\Fluke\ansur\VTPlus").SetValue("Configuration", Folder & "\VTPlusMaster.xml")
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VTMobileDevice.exe") & """ " & Link & " " & String.Join(" ", options))
         start.UseShellExecute = False
         start.RedirectStandardOutput = True
         Dim device As Process = Process.Start(start)
@@ -84,7 +89,7 @@ Public Class VTMobileDownloadTests
             Assert.True(presenter.IsParsed)
             Assert.Equal("NEONATE-TEST", view.FileName)
             Dim mtr As XmlDocument = CType(GetType(VTMobileDataDisplay).GetField("mtrFIle", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view.Form), XmlDocument)
-            Dim file As String = Path.Combine(Path.GetTempPath(), "VTMobile.Tests.mtr")
+            Dim file As String = Path.Combine(Folder, "VTMobile.Tests.mtr")
             mtr.Save(file)
             Dim saved As New XmlDocument()
             saved.Load(file)
@@ -126,5 +131,10 @@ Public Class VTMobileDownloadTests
         Finally
             device.Kill()
         End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        File.Delete(Link)
+        Directory.Delete(Folder, True)
     End Sub
 End Class
