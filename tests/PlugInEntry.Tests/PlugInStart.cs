@@ -71,6 +71,9 @@ namespace PlugInEntry.Tests
                 if (id == 3000) Assert.Equal(60, configuration.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.TestDurationValue);
             }
             Assert.Null(plugIn.CreateTest(4000));
+            // The first clone's setup view is built on a thread of its own; wait for it as
+            // ConfigPresenter.CreateDialog does, before other views are drawn.
+            while (!ConfigPresenter.IsCustomSetupInitializeFinished) System.Threading.Thread.Sleep(5);
         }
 
         [Fact]
