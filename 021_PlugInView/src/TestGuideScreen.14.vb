@@ -174,6 +174,8 @@ Partial Public Class TestGuideScreen
         ' instance of this form sees the last value set.
         AxXTgToolbar.initialize(itsSetup.SelectedStandards, LImitValuesLi)
         ITestElementobj = iteowner
+        ' The owner's result, whose waveform titles the graph selector lists.
+        Result = ITestElementobj.Result
         TestID = ITestElementobj.TestID
 
     End Sub

@@ -1079,10 +1079,11 @@ Public Class TestResultView
             Me.GrdTestResults.Refresh()
             Common.PlugInConstants.StartUpdating = False
             For iCounter = 0 To GrdTestResults.Rows.Count - 1
-                GrdTestResults.Rows(iCounter).Cells(2).Value = 0
-                GrdTestResults.Rows(iCounter).Cells(4).Value = 0
-                GrdTestResults.Rows(iCounter).Cells(5).Value = 0
-                GrdTestResults.Rows(iCounter).Cells(6).Value = 0
+                ' The cells are bound to text properties; Mono's grid stores a value without converting it.
+                GrdTestResults.Rows(iCounter).Cells(2).Value = "0"
+                GrdTestResults.Rows(iCounter).Cells(4).Value = "0"
+                GrdTestResults.Rows(iCounter).Cells(5).Value = "0"
+                GrdTestResults.Rows(iCounter).Cells(6).Value = "0"
                 ' The last cell is the Status column. Setting it to Nothing clears a Fail that
                 ' would otherwise persist, and the colouring passes skip the row until a new
                 ' status is written.
