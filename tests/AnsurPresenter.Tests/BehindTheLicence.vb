@@ -54,4 +54,30 @@ Friend Module BehindTheLicence
         Return test
     End Function
 
+    ' A full-breath result as TestElementPresenter's DefineParameters and CreateResultObject make
+    ' it: the test's standard parameters as waveform parameters, its checked ones as trend
+    ' parameters, and the predefined trend of its graph settings.
+    Public Function NewResult(ByVal test As ITestElement) As ResultPresenter
+        Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
+        Dim parameters As New Graph.BEParameterList
+        parameters.TestID = test.TestID
+        For Each parameter As Object In configuration.FullBreathObject.ParameterSetting.StandardList
+            parameters.AddParameter(parameter.DisplayName, parameter.KeyName, parameter.UnitSelected, Graph.BEParameterDetails.VTParameterType.Waveform)
+        Next
+        ' The waveform also keeps an oxygen channel, which the master file's standard list lacks
+        ' (reported to 008).
+        parameters.AddParameter("20265::Oxygen", "OXY", "%", Graph.BEParameterDetails.VTParameterType.Waveform)
+        For Each parameter As Object In configuration.FullBreathObject.ParameterSetting.ParameterList
+            If parameter.Checked Then
+                parameters.AddParameter(parameter.DisplayName, parameter.KeyName, parameter.UnitSelected, Graph.BEParameterDetails.VTParameterType.Trend)
+            End If
+        Next
+        parameters.TrendPreDefinedSettings = New Graph.BEPreDefinedTrendSettings()
+        parameters.TrendPreDefinedSettings.InitializeTrendSettings(test.TestID, configuration.FullBreathObject.GraphSettings.TrendGraphSetting)
+        Dim result As New ResultPresenter()
+        result.Initialize(configuration, CType(test.Limits, LimitPresenter), parameters)
+        result.CommentVisible = True
+        Return result
+    End Function
+
 End Module

@@ -1,0 +1,51 @@
+Imports AnsurTypeLib
+Imports ansurCore
+Imports Xunit
+
+Public Class ResultTests
+
+    ' A passed result as the host's file holds it.
+    Private Shared Function PassedResult(ByVal document As IXmlDocument) As IXmlElement
+        Dim item As IXmlElement = document.createElement("ResultItem")
+        item.setAttribute("MTI", "7")
+        item.appendChild(New GMetronXMLClass().XmlSaveStatus(document, EResultStatus.RESULT_STATUS_PASS, ""))
+        Dim settings As IXmlElement = document.createElement("Settings")
+        settings.setAttribute("Duration", "00:01:00")
+        settings.setAttribute("StartTime", "10:00:00")
+        settings.setAttribute("ProcedureStartTime", "09:59:00")
+        settings.setAttribute("ProcedureEndTime", "10:01:00")
+        item.appendChild(settings)
+        item.AppendTextElement("Comment", "checked")
+        Return item
+    End Function
+
+    <Fact>
+    Public Sub AResultSavedAndLoadedKeepsItsStatusTimesAndComment()
+        Dim document As New MetronXmlFile()
+        Dim result As ResultPresenter = NewResult(NewTest(1000))
+        result.Load(PassedResult(document), Nothing)
+        Dim loaded As ResultPresenter = NewResult(NewTest(1000))
+        loaded.Load(result.Save(document), Nothing)
+        Assert.Equal(EResultStatus.RESULT_STATUS_PASS, loaded.Status)
+        Assert.Equal(7L, loaded.LocalMtiId)
+        Assert.Equal("00:01:00", loaded.DurationValue)
+        Assert.Equal("10:00:00", loaded.StartTime)
+        Assert.Equal("checked", loaded.get_Comment())
+    End Sub
+
+    <Fact>
+    Public Sub APrintedResultDrawsItsTablesAndTrendOnTheReport()
+        Dim result As ResultPresenter = NewResult(NewTest(1000))
+        result.Load(PassedResult(New MetronXmlFile()), Nothing)
+        ' A trend as the full-screen view starts one.
+        result.Trends.AddNew("T1", result.ParamsList).StoreTrendData("Trend", 1, 0)
+        Dim report As New ExampleHost.HostReport() With {.IncludeFlag = EAnsurReportOption.aroSnapshot}
+        result.PrintReport(report, New CTestSetup())
+        Assert.Contains("Test Settings:", report.Texts)
+        Assert.Contains("Parameters", report.Texts)
+        Assert.Contains("Start Time:10:00:00", report.Texts)
+        Assert.Contains("BR", report.Texts)
+        Assert.Contains("Trend waveforms", report.Texts)
+    End Sub
+
+End Class
