@@ -62,6 +62,9 @@ namespace PlugInEntry.Tests
             foreach (int id in new[] { 1000, 2000, 3000 })
             {
                 ITestElement test = plugIn.CreateTest(id);
+                // A clone's setup view is built on a thread of its own, and views are drawn one
+                // at a time: wait for it as ConfigPresenter.CreateDialog does.
+                while (!ConfigPresenter.IsCustomSetupInitializeFinished) System.Threading.Thread.Sleep(5);
                 Assert.Equal(id, test.TestID);
                 Assert.NotSame(plugIn.Tests.FindElement(id), test);
                 ConfigPresenter configuration = (ConfigPresenter)test.Configuration;
@@ -71,9 +74,6 @@ namespace PlugInEntry.Tests
                 if (id == 3000) Assert.Equal(60, configuration.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.TestDurationValue);
             }
             Assert.Null(plugIn.CreateTest(4000));
-            // The first clone's setup view is built on a thread of its own; wait for it as
-            // ConfigPresenter.CreateDialog does, before other views are drawn.
-            while (!ConfigPresenter.IsCustomSetupInitializeFinished) System.Threading.Thread.Sleep(5);
         }
 
         [Fact]
