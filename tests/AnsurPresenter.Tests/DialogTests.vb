@@ -4,7 +4,7 @@ Imports Xunit
 Public Class DialogTests
 
     <Fact>
-    Public Sub TheDialogsOpenInTheHostsWindowAndATestsSetupStoresAChange()
+    Public Sub TheDialogsOpenInTheHostsWindowAndBothSetupsStoreAChange()
         Container()
         ' The preferences the plug-in's Setup hands its setup presenter.
         Setup.PreferenceData = CType(Common.XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/Preference", New PlugInDTO.Preference), PlugInDTO.Preference)
@@ -12,6 +12,11 @@ Public Class DialogTests
             Dim setupDialog As IDialog = Setup.CreateDialog()
             setupDialog.Dock(window.HWnd)
             Assert.Same(setupDialog, Setup.CreateDialog())
+            Dim port As Object = CType(Setup.PreferenceData, PlugInDTO.IPreference).VentilatorTestSettingsField.VTPlus.PressurePort
+            Dim shownPort As Integer = CInt(port.SetValue)
+            Dim preferenceView As PlugInView.PreferenceView = CType(setupDialog, PlugInView.PreferenceView)
+            preferenceView.VTPlusPressurePortSelectedIndex = If(preferenceView.VTPlusPressurePortSelectedIndex = 0, 1, 0)
+            Assert.NotEqual(shownPort, CInt(port.SetValue))
 
             Dim test As ITestElement = NewTest(1000)
             Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
