@@ -308,13 +308,24 @@ Partial Public Class TestGuideScreen
         If UCWaveform.GraphData IsNot Nothing AndAlso UCWaveform.GraphData.GraphType = GraphType.WaveformGraph Then
             counter = UCWaveform.CurrentX
         End If
-        UCWaveform.CreatePipeLine(resultObject.WaveformData, counter, previousData)
+        UCWaveform.CreatePipeLine(SelectedWaveform(resultObject.WaveformData), counter, previousData)
     End Sub
+
+    ''' <summary>
+    ''' The display copy of the graph chosen in cmbSelectGraph (the flow's while none is), the one
+    ''' BEWaveformData.Display draws; the pipeline takes one graph, not the whole waveform data.
+    ''' </summary>
+    Private Shared Function SelectedWaveform(ByVal data As BEWaveformData) As IGraphData
+        For Each copy As BEGraphData In {data.waveFormAirwayPressureDataClone, data.waveFormLowPressureDataClone, data.waveFormHighPressureDataClone, data.waveFormVolumeDataClone, data.waveFormoxygenDataClone}
+            If copy IsNot Nothing AndAlso copy.Key IsNot Nothing AndAlso copy.Title = BEWaveformData.SelectedGraph Then Return copy
+        Next
+        Return data.waveFormDataClone
+    End Function
 
     ''' <summary>
     ''' As SyncWaveForm, after the calculation was reset: the waveform starts again at the left.
     ''' </summary>
     Public Sub SyncWaveFormAfterResetCalc(ByVal resultObject As Object, ByVal previousData As Boolean)
-        UCWaveform.CreatePipeLine(resultObject.WaveformData, 0, previousData)
+        UCWaveform.CreatePipeLine(SelectedWaveform(resultObject.WaveformData), 0, previousData)
     End Sub
 End Class

@@ -250,7 +250,8 @@ Partial Public Class TestGuideScreen
     Private Const HTML_START As String = "<"
     Private Const HTML_END As String = ">"
 
-    Public ShowPreviousData As String
+    ' Whether the waveform shows the previous test's data too (SyncWaveForm's previousData); a flag, not text.
+    Public ShowPreviousData As Boolean
 
     'BEGIN:17019
     Private vtmAutoReminderStarTime As System.TimeSpan
