@@ -125,7 +125,7 @@ Public Class PerformTestTests
         Return table(CType(test.Result, ResultPresenter).WaveFormData).GetAsVariantArray(False)
     End Function
 
-    <Fact(Skip:="The master file's full-breath standard list has no OXY channel, which the result's waveform reads (BEGraphData.Initialize: key OXY)")>
+    <Fact(Skip:="Waits for an OXY channel in the master file's full-breath standard list (the result's waveform reads it: BEGraphData.Initialize) and for 001's testGuide_TestGuide_StopTest joined to TestGuide_StopTest (it sets the result's status)")>
     Public Sub FullBreathTestFillsItsResultFromTheStream()
         Dim test As ITestElement = NewTest(1000, 5)
         Assert.True(Perform(test, 90) >= 5, "the test stopped before its duration")
@@ -149,7 +149,7 @@ Public Class PerformTestTests
         Assert.InRange(airway.Max(), 15.0F, 30.0F)
     End Sub
 
-    <Fact(Skip:="The master file's continuous-flow lists have no OXY channel, which the result's waveform reads (BEGraphData.Initialize: key OXY)")>
+    <Fact(Skip:="Waits for an OXY channel in the master file's continuous-flow parameter list (the result's waveform reads it: BEGraphData.Initialize)")>
     Public Sub ContinuousFlowTestFillsItsResultFromTheStream()
         Dim test As ITestElement = NewTest(3000, 5)
         Assert.True(Perform(test, 90) >= 5, "the test stopped before its duration")
