@@ -21,9 +21,11 @@ Public Class GasCalculatorTests
             .Settings.Temperature.Inspiratory.Value.BG1 = 20
             .Settings.Humidity.Inspiratory.Value.BG1 = 0
         End With
-        calculator.LoadCalculatorControls("BG1", False)
+        ' The screen hands on the selected blend's key, as the master file lists it.
+        Dim blend As String = CType(screen.CallsOf("set_BlendGasCombo")(CInt(screen.Values("BlendGasSelectedIndex")))(0), KeyValuePair(Of String, String)).Key
+        calculator.LoadCalculatorControls(blend, False)
         Assert.Equal(79.0, CDbl(screen.Values("InspiratoryN2NumericUpDown")))
-        calculator.CalculateValuesOfViscosityAndMolecularWeight("BG1")
+        calculator.CalculateValuesOfViscosityAndMolecularWeight(blend)
         Assert.Equal(18.2, CDbl(screen.Values("InspiratoryViscosityTextBox")))
         Assert.Equal(28.85, CDbl(screen.Values("InspiratoryMolecularWeightTextBox")))
 
