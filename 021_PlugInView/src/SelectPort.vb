@@ -28,11 +28,11 @@ Public Class SelectPort
             list = New List(Of KeyValuePair(Of String, String))()
 
             'Collect all ports present in device manager to the list
-            Dim searcher As New Management.ManagementObjectSearcher("root\CIMV2", _
-            "SELECT * FROM Win32_PnPEntity WHERE Caption like '%(COM%'")
-
             Dim collection As Object = New Object() {}
             Try
+                Dim searcher As New Management.ManagementObjectSearcher("root\CIMV2", _
+                "SELECT * FROM Win32_PnPEntity WHERE Caption like '%(COM%'")
+
                 collection = searcher.Get()
             Catch ex As NotImplementedException
                 ' Mono has no WMI: the serial ports Mono finds and the master file's port (the analyzer's link) while they exist.

@@ -159,6 +159,19 @@ Public Class PerformTestTests
         Assert.True(flow.Max() > 10.0F)
     End Sub
 
+    <Fact>
+    Public Sub SelectPortListsTheDevicesPortAndHandsItOn()
+        ' Where the start fails, the guide asks for a port: the device's link is listed and chosen.
+        DeviceAccess.DeviceCommunication.IBEDeviceSettings = TestElementPresenter.DeviceSettingsData
+        Using dialog As New SelectPort
+            dialog.Show()
+            Dim row As DataGridViewRow = Assert.Single(CType(Find(dialog, "DgvComportList"), DataGridView).Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(1).Value) = link)
+            row.Cells(0).Value = True
+            Click(Find(dialog, "btnOk"))
+        End Using
+        Assert.Equal(link, TestGuideScreen.SelectedPortName)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not device.HasExited Then device.Kill()
         File.Delete(link)
