@@ -6,11 +6,12 @@ Imports PlugInDTO
 Partial Public Class CustomSetupPresenter
 
     ''' <summary>
-    ''' Seconds in one minute, the step of the view's duration sliders.
+    ''' Seconds in one step of the view's duration sliders: they run in seconds, as UpdateDuration
+    ''' sets them (TestDuration / 1) and the full-breath slider reads them (Value * 1).
     ''' </summary>
     Public ReadOnly Property OneMinute() As Integer
         Get
-            Return PlugInConstants.OneMinute
+            Return 1
         End Get
     End Property
 

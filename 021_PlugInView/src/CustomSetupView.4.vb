@@ -285,8 +285,8 @@ Partial Public Class CustomSetupView
 
     Private Sub tbLTExecutionSlider_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles tbLTExecutionSlider.Scroll
         If Not PresenterObject Is Nothing Then
-            ' Each slider step is one OneMinute, so TestDuration = Value * OneMinute, e.g. 10 * 60
-            ' = 600 if OneMinute is 60. Setting Value in the branches below raises ValueChanged,
+            ' Each slider step is one OneMinute, one second as on the full-breath slider, so
+            ' TestDuration = Value * OneMinute. Setting Value in the branches below raises ValueChanged,
             ' which recomputes TestDuration from the new position.
             PresenterObject.TestDuration = tbLTExecutionSlider.Value * PresenterObject.OneMinute
             ' Snapping applies only when indefinite is unchecked and the matching period box is
@@ -306,8 +306,8 @@ Partial Public Class CustomSetupView
         Try
             If Not initialized Then
                 If Not PresenterObject Is Nothing Then
-                    ' Zero is not kept: the slider is set back from the presenter's duration, e.g.
-                    ' 600 / 60 = 10. The quotient is a Double and is rounded on assignment. A
+                    ' Zero is not kept: the slider is set back from the presenter's duration in
+                    ' seconds. The quotient is a Double and is rounded on assignment. A
                     ' result outside Minimum..Maximum makes TrackBar throw
                     ' ArgumentOutOfRangeException. The assignment raises ValueChanged again with
                     ' the new value.

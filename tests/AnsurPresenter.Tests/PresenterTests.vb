@@ -16,9 +16,7 @@ Public Class PresenterTests
 
     <Fact>
     Public Sub AConfigurationSavedAndLoadedKeepsItsDuration()
-        ' The leak test (2000) loads back 23 hours for 2 minutes, in its setup view's duration
-        ' update (020/021), so it is left out here.
-        For Each id As Integer In {1000, 3000}
+        For Each id As Integer In {1000, 2000, 3000}
             Dim changed As ConfigPresenter = CType(NewTest(id).Configuration, ConfigPresenter)
             Duration(changed).Minutes.SetValue = 2
             Duration(changed).TestDurationValue = 120
