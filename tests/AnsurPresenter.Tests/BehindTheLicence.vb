@@ -64,9 +64,6 @@ Friend Module BehindTheLicence
         For Each parameter As Object In configuration.FullBreathObject.ParameterSetting.StandardList
             parameters.AddParameter(parameter.DisplayName, parameter.KeyName, parameter.UnitSelected, Graph.BEParameterDetails.VTParameterType.Waveform)
         Next
-        ' The waveform also keeps an oxygen channel, which the master file's standard list lacks
-        ' (reported to 008).
-        parameters.AddParameter("20265::Oxygen", "OXY", "%", Graph.BEParameterDetails.VTParameterType.Waveform)
         For Each parameter As Object In configuration.FullBreathObject.ParameterSetting.ParameterList
             If parameter.Checked Then
                 parameters.AddParameter(parameter.DisplayName, parameter.KeyName, parameter.UnitSelected, Graph.BEParameterDetails.VTParameterType.Trend)
