@@ -7,259 +7,112 @@ Partial Public Class GasCalculatorScreen
     Private Sub btnUserGas1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGas1.Click
         Static editSelectedIndex As Integer
         Static editSelectedItemKey As String
-        Try
-            If commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas1.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") Then
-                CboSelectGasUserGas1.DropDownStyle = ComboBoxStyle.DropDown
-                btnUserGas1.Enabled = False
-                CboSelectGasUserGas1.Focus()
-                editSelectedIndex = Me.userGas1SelectedIndex
-                editSelectedItemKey = Me.userGas1SelectedItemKey
-            ElseIf commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas1.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "Save") Then
-                Dim i As Integer
-                Dim itemKeys(CboSelectGasUserGas1.Items.Count - 1) As String
-                Dim itemDisplayNames(CboSelectGasUserGas1.Items.Count - 1) As String
-                For i = 0 To CboSelectGasUserGas1.Items.Count - 1
-                    itemKeys(i) = CboSelectGasUserGas1.Items(i).key
-                    If i = editSelectedIndex Then
-                        itemDisplayNames(i) = CboSelectGasUserGas1.Text
-                    Else
-                        itemDisplayNames(i) = CboSelectGasUserGas1.Items(i).value
-                    End If
-                Next
-                CboSelectGasUserGas1.Items.Clear()
-                For i = 0 To itemDisplayNames.Length - 1
-                    Me.SelectUserGas1Combo = New KeyValuePair(Of String, String)(itemKeys(i), itemDisplayNames(i))
-                Next
-                btnUserGas1.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")
-                btnUserGas1.Enabled = True
-                If editSelectedItemKey = gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.ListValue(editSelectedIndex).ListValueID Then
-                    gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.ListValue(editSelectedIndex).DisplayName = CboSelectGasUserGas1.Text
-                End If
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas1 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas1 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas1 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
+        EditOrSaveUserGasName(1, btnUserGas1, CboSelectGasUserGas1, Me.userGas1SelectedIndex, Me.userGas1SelectedItemKey, editSelectedIndex, editSelectedItemKey, Sub(item) Me.SelectUserGas1Combo = item, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType)
     End Sub
 
     Private Sub CboSelectGasUserGas1_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas1.TextUpdate
-        Try
-            ToolTip1.SetToolTip(Me.CboSelectGasUserGas1, Me.CboSelectGasUserGas1.Text)
-            Me.CboSelectGasUserGas1.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.UserGas1NameLength)
-            Static userGas1LastSelectedIndex As Integer = Me.CboSelectGasUserGas1.SelectedIndex
-            If userGas1LastSelectedIndex.Equals(1) Then
-                btnUserGas1.Enabled = True
-                btnUserGas1.Text = "Save"
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas1 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas1 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas1 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
+        Static userGas1LastSelectedIndex As Integer = Me.CboSelectGasUserGas1.SelectedIndex
+        UpdateUserGasName(1, btnUserGas1, CboSelectGasUserGas1, userGas1LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.UserGas1NameLength)
     End Sub
 
     Private Sub btnUserGas2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGas2.Click
         Static editSelectedIndex As Integer
         Static editSelectedItemKey As String
-        Try
-            If commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas2.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") Then
-                CboSelectGasUserGas2.DropDownStyle = ComboBoxStyle.DropDown
-                btnUserGas2.Enabled = False
-                CboSelectGasUserGas2.Focus()
-                editSelectedIndex = Me.userGas2SelectedIndex
-                editSelectedItemKey = Me.userGas2SelectedItemKey
-            ElseIf commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas2.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "Save") Then
-                Dim i As Integer
-                Dim itemKeys(CboSelectGasUserGas2.Items.Count - 1) As String
-                Dim itemDisplayNames(CboSelectGasUserGas2.Items.Count - 1) As String
-                For i = 0 To CboSelectGasUserGas2.Items.Count - 1
-                    itemKeys(i) = CboSelectGasUserGas2.Items(i).key
-                    If i = editSelectedIndex Then
-                        itemDisplayNames(i) = CboSelectGasUserGas2.Text
-                    Else
-                        itemDisplayNames(i) = CboSelectGasUserGas2.Items(i).value
-                    End If
-                Next
-                CboSelectGasUserGas2.Items.Clear()
-                For i = 0 To itemDisplayNames.Length - 1
-                    Me.SelectUserGas2Combo = New KeyValuePair(Of String, String)(itemKeys(i), itemDisplayNames(i))
-                Next
-                btnUserGas2.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")
-                btnUserGas2.Enabled = True
-                If editSelectedItemKey = gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas2.GasType.ListValue(editSelectedIndex).ListValueID Then
-                    gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas2.GasType.ListValue(editSelectedIndex).DisplayName = CboSelectGasUserGas2.Text
-                End If
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas2 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas2 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas2 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
+        EditOrSaveUserGasName(2, btnUserGas2, CboSelectGasUserGas2, Me.userGas2SelectedIndex, Me.userGas2SelectedItemKey, editSelectedIndex, editSelectedItemKey, Sub(item) Me.SelectUserGas2Combo = item, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas2.GasType)
     End Sub
 
     Private Sub CboSelectGasUserGas2_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas2.TextUpdate
-        Try
-            ToolTip1.SetToolTip(Me.CboSelectGasUserGas2, Me.CboSelectGasUserGas2.Text)
-            Me.CboSelectGasUserGas2.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas2.GasType.UserGas2NameLength)
-            Static userGas2LastSelectedIndex As Integer = Me.CboSelectGasUserGas2.SelectedIndex
-            If userGas2LastSelectedIndex.Equals(1) Then
-                btnUserGas2.Enabled = True
-                btnUserGas2.Text = "Save"
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas2 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas2 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas2 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
+        Static userGas2LastSelectedIndex As Integer = Me.CboSelectGasUserGas2.SelectedIndex
+        UpdateUserGasName(2, btnUserGas2, CboSelectGasUserGas2, userGas2LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas2.GasType.UserGas2NameLength)
     End Sub
 
     Private Sub btnUserGas3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGas3.Click
         Static editSelectedIndex As Integer
         Static editSelectedItemKey As String
-        Try
-            If commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas3.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") Then
-                CboSelectGasUserGas3.DropDownStyle = ComboBoxStyle.DropDown
-                btnUserGas3.Enabled = False
-                CboSelectGasUserGas3.Focus()
-                editSelectedIndex = Me.userGas3SelectedIndex
-                editSelectedItemKey = Me.userGas3SelectedItemKey
-            ElseIf commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas3.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "Save") Then
-                Dim i As Integer
-                Dim itemKeys(CboSelectGasUserGas3.Items.Count - 1) As String
-                Dim itemDisplayNames(CboSelectGasUserGas3.Items.Count - 1) As String
-                For i = 0 To CboSelectGasUserGas3.Items.Count - 1
-                    itemKeys(i) = CboSelectGasUserGas3.Items(i).key
-                    If i = editSelectedIndex Then
-                        itemDisplayNames(i) = CboSelectGasUserGas3.Text
-                    Else
-                        itemDisplayNames(i) = CboSelectGasUserGas3.Items(i).value
-                    End If
-                Next
-                CboSelectGasUserGas3.Items.Clear()
-                For i = 0 To itemDisplayNames.Length - 1
-                    Me.SelectUserGas3Combo = New KeyValuePair(Of String, String)(itemKeys(i), itemDisplayNames(i))
-                Next
-                btnUserGas3.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")
-                btnUserGas3.Enabled = True
-                If editSelectedItemKey = gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.GasType.ListValue(editSelectedIndex).ListValueID Then
-                    gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.GasType.ListValue(editSelectedIndex).DisplayName = CboSelectGasUserGas3.Text
-                End If
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas3 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas3 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas3 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
+        EditOrSaveUserGasName(3, btnUserGas3, CboSelectGasUserGas3, Me.userGas3SelectedIndex, Me.userGas3SelectedItemKey, editSelectedIndex, editSelectedItemKey, Sub(item) Me.SelectUserGas3Combo = item, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.GasType)
     End Sub
 
     Private Sub CboSelectGasUserGas3_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas3.TextUpdate
-        Try
-            ToolTip1.SetToolTip(Me.CboSelectGasUserGas3, Me.CboSelectGasUserGas3.Text)
-            Me.CboSelectGasUserGas3.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.GasType.UserGas3NameLength)
-            Static userGas3LastSelectedIndex As Integer = Me.CboSelectGasUserGas3.SelectedIndex
-            If userGas3LastSelectedIndex.Equals(1) Then
-                btnUserGas3.Enabled = True
-                btnUserGas3.Text = "Save"
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas3 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas3 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas3 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
+        Static userGas3LastSelectedIndex As Integer = Me.CboSelectGasUserGas3.SelectedIndex
+        UpdateUserGasName(3, btnUserGas3, CboSelectGasUserGas3, userGas3LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.GasType.UserGas3NameLength)
     End Sub
 
     Private Sub btnUserGas4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGas4.Click
         Static editSelectedIndex As Integer
         Static editSelectedItemKey As String
+        EditOrSaveUserGasName(4, btnUserGas4, CboSelectGasUserGas4, Me.userGas4SelectedIndex, Me.userGas4SelectedItemKey, editSelectedIndex, editSelectedItemKey, Sub(item) Me.SelectUserGas4Combo = item, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas4.GasType)
+    End Sub
+
+    Private Sub CboSelectGasUserGas4_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas4.TextUpdate
+        Static userGas4LastSelectedIndex As Integer = Me.CboSelectGasUserGas4.SelectedIndex
+        UpdateUserGasName(4, btnUserGas4, CboSelectGasUserGas4, userGas4LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas4.GasType.UserGas4NameLength)
+    End Sub
+
+    ''' <summary>
+    ''' Edit, then Save, of a user gas's name (user gases 1 to 4): Edit lets the gas-type box be typed in;
+    ''' Save puts the typed name in the box's list and, for the entry being edited, in the gas type's list.
+    ''' </summary>
+    Private Sub EditOrSaveUserGasName(ByVal gas As Integer, ByVal button As Button, ByVal combo As ComboBox, ByVal selectedIndex As Integer, ByVal selectedItemKey As String, ByRef editSelectedIndex As Integer, ByRef editSelectedItemKey As String, ByVal addItem As Action(Of KeyValuePair(Of String, String)), ByVal gasType As Func(Of Object))
         Try
-            If commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas4.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") Then
-                CboSelectGasUserGas4.DropDownStyle = ComboBoxStyle.DropDown
-                btnUserGas4.Enabled = False
-                CboSelectGasUserGas4.Focus()
-                editSelectedIndex = Me.userGas4SelectedIndex
-                editSelectedItemKey = Me.userGas4SelectedItemKey
-            ElseIf commonClassObject.LanguageSet.Translate("VTPlus", btnUserGas4.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "Save") Then
+            If commonClassObject.LanguageSet.Translate("VTPlus", button.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") Then
+                combo.DropDownStyle = ComboBoxStyle.DropDown
+                button.Enabled = False
+                combo.Focus()
+                editSelectedIndex = selectedIndex
+                editSelectedItemKey = selectedItemKey
+            ElseIf commonClassObject.LanguageSet.Translate("VTPlus", button.Text) = commonClassObject.LanguageSet.Translate("VTPlus", "Save") Then
                 Dim i As Integer
-                Dim itemKeys(CboSelectGasUserGas4.Items.Count - 1) As String
-                Dim itemDisplayNames(CboSelectGasUserGas4.Items.Count - 1) As String
-                For i = 0 To CboSelectGasUserGas4.Items.Count - 1
-                    itemKeys(i) = CboSelectGasUserGas4.Items(i).key
+                Dim itemKeys(combo.Items.Count - 1) As String
+                Dim itemDisplayNames(combo.Items.Count - 1) As String
+                For i = 0 To combo.Items.Count - 1
+                    itemKeys(i) = combo.Items(i).key
                     If i = editSelectedIndex Then
-                        itemDisplayNames(i) = CboSelectGasUserGas4.Text
+                        itemDisplayNames(i) = combo.Text
                     Else
-                        itemDisplayNames(i) = CboSelectGasUserGas4.Items(i).value
+                        itemDisplayNames(i) = combo.Items(i).value
                     End If
                 Next
-                CboSelectGasUserGas4.Items.Clear()
+                combo.Items.Clear()
                 For i = 0 To itemDisplayNames.Length - 1
-                    Me.SelectUserGas4Combo = New KeyValuePair(Of String, String)(itemKeys(i), itemDisplayNames(i))
+                    addItem(New KeyValuePair(Of String, String)(itemKeys(i), itemDisplayNames(i)))
                 Next
-                btnUserGas4.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")
-                btnUserGas4.Enabled = True
-                If editSelectedItemKey = gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas4.GasType.ListValue(editSelectedIndex).ListValueID Then
-                    gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas4.GasType.ListValue(editSelectedIndex).DisplayName = CboSelectGasUserGas4.Text
+                button.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")
+                button.Enabled = True
+                If editSelectedItemKey = gasType().ListValue(editSelectedIndex).ListValueID Then
+                    gasType().ListValue(editSelectedIndex).DisplayName = combo.Text
                 End If
             End If
         Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas4 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas" & gas & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas4 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas" & gas & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas4 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while editing/ saving the text in SelectGas" & gas & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
 
-    Private Sub CboSelectGasUserGas4_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas4.TextUpdate
+    ''' <summary>
+    ''' A user gas's name being typed (user gases 1 to 4): its tooltip, its length limit, and Save offered.
+    ''' </summary>
+    Private Sub UpdateUserGasName(ByVal gas As Integer, ByVal button As Button, ByVal combo As ComboBox, ByVal lastSelectedIndex As Integer, ByVal nameLength As Func(Of Object))
         Try
-            ToolTip1.SetToolTip(Me.CboSelectGasUserGas4, Me.CboSelectGasUserGas4.Text)
-            Me.CboSelectGasUserGas4.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas4.GasType.UserGas4NameLength)
-            Static userGas4LastSelectedIndex As Integer = Me.CboSelectGasUserGas4.SelectedIndex
-            If userGas4LastSelectedIndex.Equals(1) Then
-                btnUserGas4.Enabled = True
-                btnUserGas4.Text = "Save"
+            ToolTip1.SetToolTip(combo, combo.Text)
+            combo.MaxLength = CInt(nameLength())
+            If lastSelectedIndex.Equals(1) Then
+                button.Enabled = True
+                button.Text = "Save"
             End If
         Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas4 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas" & gas & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas4 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas" & gas & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas4 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while updating the text of SelectGas" & gas & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
@@ -301,374 +154,84 @@ Partial Public Class GasCalculatorScreen
         End Try
     End Sub
 
-    Private Sub rdoCustom7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoCustom7.CheckedChanged
+    ''' <summary>
+    ''' The calculator's entry for custom gas 7, 8, 9 or 10 (index 0 to 3), whose controls the handlers below share.
+    ''' </summary>
+    Private Function CalculatorCustom7To10(ByVal index As Integer) As Object
+        With gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator
+            Return New Object() {.Custom7, .Custom8, .Custom9, .Custom10}(index)
+        End With
+    End Function
+
+    Private Sub rdoCustom7To10_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoCustom7.CheckedChanged, rdoCustom8.CheckedChanged, rdoCustom9.CheckedChanged, rdoCustom10.CheckedChanged
+        Dim index As Integer = Array.IndexOf(New RadioButton() {rdoCustom7, rdoCustom8, rdoCustom9, rdoCustom10}, sender)
+        Dim radio As RadioButton = CType(sender, RadioButton)
         Try
             If initialized Then
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.BalanceGas.SetPropertyValue(blendSelectedItemKey) = rdoCustom7.Checked
+                CalculatorCustom7To10(index).BalanceGas.SetPropertyValue(blendSelectedItemKey) = radio.Checked
             End If
-            nudInspiratoryCustom7.Enabled = Not rdoCustom7.Checked
-            nudExpiratoryCustom7.Enabled = Not rdoCustom7.Checked
+            Dim inspiratory As NumericUpDown = New NumericUpDown() {nudInspiratoryCustom7, nudInspiratoryCustom8, nudInspiratoryCustom9, nudInspiratoryCustom10}(index)
+            Dim expiratory As NumericUpDown = New NumericUpDown() {nudExpiratoryCustom7, nudExpiratoryCustom8, nudExpiratoryCustom9, nudExpiratoryCustom10}(index)
+            inspiratory.Enabled = Not radio.Checked
+            expiratory.Enabled = Not radio.Checked
         Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
 
-    Private Sub nudExpiratoryCustom7_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom7.Leave
+    Private Sub nudCustom7To10_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom7.Leave, nudInspiratoryCustom8.Leave, nudInspiratoryCustom9.Leave, nudInspiratoryCustom10.Leave, nudExpiratoryCustom7.Leave, nudExpiratoryCustom8.Leave, nudExpiratoryCustom9.Leave, nudExpiratoryCustom10.Leave
+        Dim inspiratoryIndex As Integer = Array.IndexOf(New NumericUpDown() {nudInspiratoryCustom7, nudInspiratoryCustom8, nudInspiratoryCustom9, nudInspiratoryCustom10}, sender)
+        Dim index As Integer = If(inspiratoryIndex >= 0, inspiratoryIndex, Array.IndexOf(New NumericUpDown() {nudExpiratoryCustom7, nudExpiratoryCustom8, nudExpiratoryCustom9, nudExpiratoryCustom10}, sender))
+        Dim numeric As NumericUpDown = CType(sender, NumericUpDown)
         Try
             If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudExpiratoryCustom7, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Expiratory.NoofDecimals, Me.nudExpiratoryCustom7.Value)
+                Dim custom As Object = CalculatorCustom7To10(index)
+                validateControlsClassObject.UpDownControlLeave(numeric, If(inspiratoryIndex >= 0, custom.Inspiratory, custom.Expiratory).NoofDecimals, numeric.Value)
             End If
         Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of " & If(inspiratoryIndex >= 0, "Inspiratory", "Expiratory") & " Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of " & If(inspiratoryIndex >= 0, "Inspiratory", "Expiratory") & " Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of " & If(inspiratoryIndex >= 0, "Inspiratory", "Expiratory") & " Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
 
-    Private Sub nudExpiratoryCustom7_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom7.ValueChanged
+    Private Sub nudCustom7To10_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom7.ValueChanged, nudInspiratoryCustom8.ValueChanged, nudInspiratoryCustom9.ValueChanged, nudInspiratoryCustom10.ValueChanged, nudExpiratoryCustom7.ValueChanged, nudExpiratoryCustom8.ValueChanged, nudExpiratoryCustom9.ValueChanged, nudExpiratoryCustom10.ValueChanged
+        Dim inspiratoryIndex As Integer = Array.IndexOf(New NumericUpDown() {nudInspiratoryCustom7, nudInspiratoryCustom8, nudInspiratoryCustom9, nudInspiratoryCustom10}, sender)
+        Dim index As Integer = If(inspiratoryIndex >= 0, inspiratoryIndex, Array.IndexOf(New NumericUpDown() {nudExpiratoryCustom7, nudExpiratoryCustom8, nudExpiratoryCustom9, nudExpiratoryCustom10}, sender))
+        Dim numeric As NumericUpDown = CType(sender, NumericUpDown)
         Try
             If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudExpiratoryCustom7, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Expiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Expiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Expiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudExpiratoryCustom7.Value)
+                Dim custom As Object = CalculatorCustom7To10(index)
+                Dim entry As Object = If(inspiratoryIndex >= 0, custom.Inspiratory, custom.Expiratory)
+                validateControlsClassObject.UpDownConfigure(numeric, entry.MinValue, entry.MaxValue)
+                entry.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(numeric.Value)
             End If
             gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateExpiratoryBalanceGas(Me.nudExpiratoryCustom7)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom7_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom7.Leave
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudInspiratoryCustom7, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Inspiratory.NoofDecimals, Me.nudInspiratoryCustom7.Value)
+            If inspiratoryIndex >= 0 Then
+                CalculateInspiratoryBalanceGas(numeric)
+            Else
+                CalculateExpiratoryBalanceGas(numeric)
             End If
         Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of " & If(inspiratoryIndex >= 0, "Inspiratory", "Expiratory") & " Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of " & If(inspiratoryIndex >= 0, "Inspiratory", "Expiratory") & " Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom7_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom7.ValueChanged
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudInspiratoryCustom7, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Inspiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Inspiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom7.Inspiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudInspiratoryCustom7.Value)
-            End If
-            gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateInspiratoryBalanceGas(Me.nudInspiratoryCustom7)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom7 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub rdoCustom8_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoCustom8.CheckedChanged
-        Try
-            If initialized Then
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.BalanceGas.SetPropertyValue(blendSelectedItemKey) = rdoCustom8.Checked
-            End If
-            nudInspiratoryCustom8.Enabled = Not rdoCustom8.Checked
-            nudExpiratoryCustom8.Enabled = Not rdoCustom8.Checked
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudExpiratoryCustom8_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom8.Leave
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudExpiratoryCustom8, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Expiratory.NoofDecimals, Me.nudExpiratoryCustom8.Value)
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudExpiratoryCustom8_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom8.ValueChanged
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudExpiratoryCustom8, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Expiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Expiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Expiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudExpiratoryCustom8.Value)
-            End If
-            gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateExpiratoryBalanceGas(Me.nudExpiratoryCustom8)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom8_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom8.Leave
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudInspiratoryCustom8, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Inspiratory.NoofDecimals, Me.nudInspiratoryCustom8.Value)
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom8_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom8.ValueChanged
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudInspiratoryCustom8, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Inspiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Inspiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom8.Inspiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudInspiratoryCustom8.Value)
-            End If
-            gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateInspiratoryBalanceGas(Me.nudInspiratoryCustom8)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom8 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub rdoCustom9_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoCustom9.CheckedChanged
-        Try
-            If initialized Then
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.BalanceGas.SetPropertyValue(blendSelectedItemKey) = rdoCustom9.Checked
-            End If
-            nudInspiratoryCustom9.Enabled = Not rdoCustom9.Checked
-            nudExpiratoryCustom9.Enabled = Not rdoCustom9.Checked
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudExpiratoryCustom9_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom9.Leave
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudExpiratoryCustom9, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Expiratory.NoofDecimals, Me.nudExpiratoryCustom9.Value)
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudExpiratoryCustom9_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom9.ValueChanged
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudExpiratoryCustom9, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Expiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Expiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Expiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudExpiratoryCustom9.Value)
-            End If
-            gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateExpiratoryBalanceGas(Me.nudExpiratoryCustom9)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom9_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom9.Leave
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudInspiratoryCustom9, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Inspiratory.NoofDecimals, Me.nudInspiratoryCustom9.Value)
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom9_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom9.ValueChanged
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudInspiratoryCustom9, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Inspiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Inspiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom9.Inspiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudInspiratoryCustom9.Value)
-            End If
-            gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateInspiratoryBalanceGas(Me.nudInspiratoryCustom9)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom9 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub rdoCustom10_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdoCustom10.CheckedChanged
-        Try
-            If initialized Then
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.BalanceGas.SetPropertyValue(blendSelectedItemKey) = rdoCustom10.Checked
-            End If
-            nudInspiratoryCustom10.Enabled = Not rdoCustom10.Checked
-            nudExpiratoryCustom10.Enabled = Not rdoCustom10.Checked
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudExpiratoryCustom10_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom10.Leave
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudExpiratoryCustom10, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Expiratory.NoofDecimals, Me.nudExpiratoryCustom10.Value)
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudExpiratoryCustom10_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudExpiratoryCustom10.ValueChanged
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudExpiratoryCustom10, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Expiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Expiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Expiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudExpiratoryCustom10.Value)
-            End If
-            gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateExpiratoryBalanceGas(Me.nudExpiratoryCustom10)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Expiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom10_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom10.Leave
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownControlLeave(nudInspiratoryCustom10, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Inspiratory.NoofDecimals, Me.nudInspiratoryCustom10.Value)
-            End If
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub nudInspiratoryCustom10_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudInspiratoryCustom10.ValueChanged
-        Try
-            If initialized Then
-                validateControlsClassObject.UpDownConfigure(Me.nudInspiratoryCustom10, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Inspiratory.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Inspiratory.MaxValue)
-                gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.Custom10.Inspiratory.Value.SetPropertyValue(blendSelectedItemKey) = Convert.ToDouble(Me.nudInspiratoryCustom10.Value)
-            End If
-            gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
-            CalculateInspiratoryBalanceGas(Me.nudInspiratoryCustom10)
-        Catch cfaExp As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch comExp As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExp.StackTrace, EnumMessageType.Error)
-            Throw
-        Catch exp As System.Exception
-            LogClass.LogMessages(Me, "Exception while changing the value of Inspiratory Custom10 control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while changing the value of " & If(inspiratoryIndex >= 0, "Inspiratory", "Expiratory") & " Custom" & (index + 7) & " control." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
