@@ -13,11 +13,6 @@ Partial Public Class CustomSetupView
     'Shared form data fields that are provided from the base form
     Private m_testId As Long
 
-    ''' <summary>
-    ''' While this is True, a flow port selection is still stored in the DTO, but the presenter's
-    ''' FlowPortChanged is not called.
-    ''' </summary>
-
 #End Region
 
 #End Region
