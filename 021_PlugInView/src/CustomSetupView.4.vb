@@ -126,22 +126,30 @@ Partial Public Class CustomSetupView
         End Try
     End Sub
 
-    Private Sub txtFBTestExecutionHours_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtFBTestExecutionHours.TextChanged
+    Private Sub txtFBTestExecutionHours_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtFBTestExecutionHours.TextChanged, txtFBTestExecutionMinutes.TextChanged, txtFBTestExecutionSeconds.TextChanged
+        ' The hours, minutes and seconds boxes alike: each stores its own part of the duration.
+        Dim box As TextBox = CType(sender, TextBox)
         Try
             If Not initialized Then
                 If Not PresenterObject Is Nothing Then
                     ' Unlike the leak test handlers, the text is reset only when a presenter
                     ' exists.
-                    If Not IsNumeric(txtFBTestExecutionHours.Text) Then
-                        txtFBTestExecutionHours.Text = 0
+                    If Not IsNumeric(box.Text) Then
+                        box.Text = 0
                     End If
 
-                    If txtFBTestExecutionHours.Text < 0 Then
-                        txtFBTestExecutionHours.Text = 0
+                    If box.Text < 0 Then
+                        box.Text = 0
                     End If
 
                     If Not PresenterObject Is Nothing Then
-                        PresenterObject.UpdateTestHours()
+                        If box Is txtFBTestExecutionHours Then
+                            PresenterObject.UpdateTestHours()
+                        ElseIf box Is txtFBTestExecutionMinutes Then
+                            PresenterObject.UpdateTestMinutes()
+                        Else
+                            PresenterObject.UpdateTestSeconds()
+                        End If
                         PresenterObject.UpdateDuration()
                         ' TestId picks which stored test receives the duration. Any other TestId
                         ' still updates the presenter but leaves configObject unchanged.
@@ -173,88 +181,6 @@ Partial Public Class CustomSetupView
             LogError("Exception when executing event.", comEx.StackTrace, EnumMessageType.Exception)
             Throw
 
-        Catch ex As Exception
-            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub txtFBTestExecutionMinutes_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtFBTestExecutionMinutes.TextChanged
-        Try
-            If Not initialized Then
-                If Not PresenterObject Is Nothing Then
-                    If Not IsNumeric(txtFBTestExecutionMinutes.Text) Then
-                        txtFBTestExecutionMinutes.Text = 0
-                    End If
-
-                    If txtFBTestExecutionMinutes.Text < 0 Then
-                        txtFBTestExecutionMinutes.Text = 0
-                    End If
-
-                    PresenterObject.UpdateTestMinutes()
-                    PresenterObject.UpdateDuration()
-                    If Me.TestId = 1000 Then
-                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
-                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
-                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
-                    ElseIf Me.TestId = 3000 Then
-                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
-                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
-                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
-                    End If
-
-                    PresenterObject.DurationMessage = PresenterObject.DurationUpdating
-                    PresenterObject.ValidateDurationTimer()
-                End If
-                SendChangeEvent()
-            End If
-        Catch ex As GasFlowAnalyzerException
-            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
-            Throw
-        Catch comEx As System.Runtime.InteropServices.COMException
-            LogError("Exception when executing event.", comEx.StackTrace, EnumMessageType.Exception)
-            Throw
-        Catch ex As Exception
-            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
-            Throw
-        End Try
-    End Sub
-
-    Private Sub txtFBTestExecutionSeconds_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtFBTestExecutionSeconds.TextChanged
-        Try
-            If Not initialized Then
-                If Not PresenterObject Is Nothing Then
-                    If Not IsNumeric(txtFBTestExecutionSeconds.Text) Then
-                        txtFBTestExecutionSeconds.Text = 0
-                    End If
-
-                    If txtFBTestExecutionSeconds.Text < 0 Then
-                        txtFBTestExecutionSeconds.Text = 0
-                    End If
-
-                    PresenterObject.UpdateTestSeconds()
-                    PresenterObject.UpdateDuration()
-                    If Me.TestId = 1000 Then
-                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
-                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
-                        configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
-                    ElseIf Me.TestId = 3000 Then
-                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
-                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
-                        configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
-                    End If
-
-                    PresenterObject.DurationMessage = PresenterObject.DurationUpdating
-                    PresenterObject.ValidateDurationTimer()
-                End If
-                SendChangeEvent()
-            End If
-        Catch ex As GasFlowAnalyzerException
-            LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
-            Throw
-        Catch comEx As System.Runtime.InteropServices.COMException
-            LogError("Exception when executing event.", comEx.StackTrace, EnumMessageType.Exception)
-            Throw
         Catch ex As Exception
             LogError("Exception when executing event.", ex.StackTrace, EnumMessageType.Exception)
             Throw
