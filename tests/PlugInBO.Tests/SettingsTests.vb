@@ -1,7 +1,5 @@
-Imports System.IO
 Imports AnsurTypeLib
 Imports ansurCore
-Imports Microsoft.Win32
 Imports PlugInBO
 Imports PlugInDTO
 Imports Xunit
@@ -10,14 +8,7 @@ Imports Xunit
 ' does, XmlParser.ValidateXml restores the master file into the folder the registry names (a new
 ' temporary folder for each test; MONO_IOMAP in test.runsettings reads the host's backslashes).
 Public Class SettingsTests
-
-    Private ReadOnly service As DataService = DataService.DataServiceObject
-
-    Public Sub New()
-        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-        Registry.CurrentUser.CreateSubKey("Software\Fluke\ansur\VTPlus").SetValue("Configuration", folder & "\ansur.ini")
-        Assert.True(New Common.XmlParser().ValidateXml())
-    End Sub
+    Inherits PastTheLicence
 
     <Fact>
     Public Sub LoadPreferenceReadsTheMasterFileAndSeesAWrittenChange()

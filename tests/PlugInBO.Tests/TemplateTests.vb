@@ -6,9 +6,6 @@ Imports Common
 Imports PlugInBO
 Imports Xunit
 
-' DataService is one shared object over shared files: its tests run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ' The licence check, and the plug-in's tests as BasePlugInPresenter.Initialize reads them past it.
 Public Class TemplateTests
 

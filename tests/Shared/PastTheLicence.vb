@@ -3,7 +3,7 @@ Imports Microsoft.Win32
 Imports PlugInBO
 Imports Xunit
 
-' The presenters and views share one DataService over shared files: their tests run one at a time.
+' DataService is one shared object over shared files: its tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Past the licence check, as BasePlugInPresenter.Initialize goes on: the master file restored into
