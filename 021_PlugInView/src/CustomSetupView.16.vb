@@ -16,7 +16,8 @@ Partial Public Class CustomSetupView
     ''' True, Load the control values from file
     ''' False, Set the control values from user
     ''' </summary>
-    ''' <remarks></remarks>
+    ''' <remarks>While this is True, a flow port selection is still stored in the DTO, but the presenter's
+    ''' FlowPortChanged is not called.</remarks>
     Private m_loadingFromFile As Boolean
 
 

@@ -216,10 +216,6 @@ Partial Public Class CustomSetupView
     ''' Nothing.
     ''' </summary>
     Private keyValuePairObject As KeyValuePair(Of Integer, String)
-    ''' <summary>
-    ''' While this is True, a flow port selection is still stored in the DTO, but the presenter's
-    ''' FlowPortChanged is not called.
-    ''' </summary>
     Private loadingFromFile As Boolean
     Private validateControlsClassObject As Common.ValidateControlsClass
     ''' <summary>
