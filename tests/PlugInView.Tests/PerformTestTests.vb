@@ -114,6 +114,8 @@ Public Class PerformTestTests
         Finally
             driver.Stop()
             RemoveHandler Application.ThreadException, onException
+            ' The guide's timers end with it, before the next test.
+            If screen IsNot Nothing Then screen.Dispose()
         End Try
         Assert.True(failures.Count = 0, String.Join(vbLf, failures) & vbLf & "message boxes: " & String.Join(" | ", boxes))
         Assert.True(DateTime.Now <= deadline, "the test did not end within " & seconds & " s; message boxes: " & String.Join(" | ", boxes))
