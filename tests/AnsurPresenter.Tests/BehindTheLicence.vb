@@ -18,7 +18,7 @@ Friend Module BehindTheLicence
 
     Public Function Container() As ITestContainer
         If builtContainer Is Nothing Then
-            ExampleHost.HostRegistry.Write(Path.Combine(folder, "Master"), Path.Combine(folder, "VTPlus.mpc"), "English")
+            ExampleHost.HostRegistry.Write(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "Master"), Path.Combine(folder, "VTPlus.mpc"), "English")
             Assert.True(New Common.XmlParser().ValidateXml())
             Setup = New SetupPresenter()
             Setup.Initialize()

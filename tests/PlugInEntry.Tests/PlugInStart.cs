@@ -21,7 +21,7 @@ namespace PlugInEntry.Tests
 
         private static IPlugIn StartThroughTheHost()
         {
-            HostRegistry.Write(Path.Combine(Folder, "Master"), Path.Combine(Folder, "VTPlus.mpc"), "English");
+            HostRegistry.Write(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName(), "Master"), Path.Combine(Folder, "VTPlus.mpc"), "English");
             return (IPlugIn)Interaction.CreateObject("PlugInEntry.BasePlugIn");
         }
 
