@@ -18,7 +18,7 @@ Public Class FormsShowTests
     <InlineData("frmGasSettings")> <InlineData("HelpForm")> <InlineData("VT305FilteringOption")>
     <InlineData("VTMobileZeroingMode")> <InlineData("WaitScreen")> <InlineData("frmManualZeroing")>
     <InlineData("frmInvalidParameter")> <InlineData("ResultViewForm")> <InlineData("QueryView")>
-    <InlineData("ResultView")>
+    <InlineData("ResultView")> <InlineData("SelectPort")>
     Public Sub OpensAndCloses(ByVal name As String)
         Dim failures As New List(Of Exception)
         Dim handler As ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception)
@@ -29,6 +29,10 @@ Public Class FormsShowTests
                 Case "GasCalculatorScreen" : shown = New PlugInView.GasCalculatorScreen(New PlugInView.AdvanceView())
                 Case "VTMobileZeroingMode" : shown = New PlugInView.VTMobileZeroingMode("Manual")
                 Case "CustomSetupView" : shown = New Form : shown.Controls.Add(New PlugInView.CustomSetupView(1000))
+                Case "SelectPort"
+                    ' Opened by a running test, which has handed the device access the master file's device settings.
+                    DeviceAccess.DeviceCommunication.IBEDeviceSettings = CType(Common.XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/DeviceSettings", New PlugInDTO.DeviceSettings), PlugInDTO.DeviceSettings)
+                    shown = New PlugInView.SelectPort()
                 Case "frmExpectedResultView"
                     ' LimitPresenter.CreateDialog's dialog, docked into the host's window.
                     Dim limits As New PlugInView.frmExpectedResultView()
