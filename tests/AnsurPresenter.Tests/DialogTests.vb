@@ -4,7 +4,7 @@ Imports Xunit
 Public Class DialogTests
 
     <Fact>
-    Public Sub TheDialogsOpenInTheHostsWindowAndBothSetupsStoreAChange()
+    Public Sub TheDialogsOpenInTheHostsWindowAndStoreAChange()
         Container()
         ' The preferences the plug-in's Setup hands its setup presenter.
         Setup.PreferenceData = CType(Common.XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/Preference", New PlugInDTO.Preference), PlugInDTO.Preference)
@@ -25,9 +25,21 @@ Public Class DialogTests
             setupView.FBTestExecutionMinute = "3"
             Assert.Equal(3, CInt(configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue))
 
+            ' The template's expected results: a custom standard whose limits are still to be set.
+            Dim expected As New ansurCore.MetronXmlFile
+            expected.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExpectedResult.xml"))
+            test.Limits.Load(expected.documentElement, Nothing)
             Dim limitsDialog As IDialog = test.Limits.CreateDialog()
             limitsDialog.Dock(window.HWnd)
-            Assert.IsType(Of PlugInView.frmExpectedResultView)(limitsDialog)
+            ' The limit view stores the standard picked in it through the limit data it was shown:
+            ' the test's limits then hold a limit for each one the dialog defined.
+            Dim limitView As ansurView.XLimitViewStandIn = CType(CType(limitsDialog, PlugInView.frmExpectedResultView).CustomControl, ansurView.XLimitViewStandIn)
+            limitView.LimitData.CreateStandard("CUSTOM", "Custom standard")
+            Dim stored As IStandard = test.Limits.Standards.Item(0, "CUSTOM", "Custom standard")
+            Assert.NotEqual(0, stored.Limits.Count)
+            For index As Integer = 1 To stored.Limits.Count
+                Assert.NotNull(limitView.DefinedLimit(stored.Limits.Item(index).Key))
+            Next
         End Using
     End Sub
 
