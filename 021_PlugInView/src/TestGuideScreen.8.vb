@@ -83,6 +83,10 @@ Partial Public Class TestGuideScreen
             ' timer and progress UI are only set up if it is still true.
             If isRunning Then
                 WaveformPipeline.IsStarted = True
+                ' The full-screen view shows this run live: its menu lists the result's data, and its
+                ' snapshots and records are made on the result (and its trends started below).
+                UCFullScreen.Initialize(ITestElementobj, Me, True, CObj(ITestElementobj.Result).ParamsList)
+                UCFullScreen.StartTest()
                 UCFullScreen.TestGuideResultObj = Me
                 If (IsAutomaticTrendEnabled) Then
                     UCFullScreen.IsAutomaticTrendEnabled = True

@@ -1,0 +1,119 @@
+Imports System.Collections.ObjectModel
+Imports System.IO
+Imports System.Linq
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Microsoft.Win32
+Imports AnsurPresenter
+Imports AnsurTypeLib
+Imports Common
+Imports PlugInDTO
+Imports PlugInView
+Imports Xunit
+
+' The full-screen view of a running test, used as a user uses it: a snapshot and a recording
+' requested with its menu's buttons reach the test element's result.
+Public Class FullScreenTests
+    Inherits PastTheLicence
+
+    Private Shared Function Find(ByVal parent As Control, ByVal name As String) As Control
+        Return parent.Controls.Find(name, True).First()
+    End Function
+
+    Private Shared Sub Click(ByVal control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub SnapshotAndRecordingFromTheFullScreenViewReachTheResult()
+        Using device As New VTPlusStandIn
+            device.Start()
+            ' Past the licence as BasePlugInPresenter.Initialize goes on, the master file's port naming the device.
+            Registry.LocalMachine.CreateSubKey("Software\Fluke\ansur\VTPlus").SetValue("Configuration", AppDomain.CurrentDomain.BaseDirectory & "VTPlus.mpc")
+            Dim settings As DeviceSettings = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/DeviceSettings", New DeviceSettings), DeviceSettings)
+            settings.SerialPortSettings.PortSettings.DefaultPort = device.Link
+            TestElementPresenter.DeviceSettingsData = settings
+            TestElementPresenter.IsDeviceSettingsFinished = True
+            TestElementPresenter.GraphValuesData = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/GraphValues", New GraphValues), GraphValues)
+            TestElementPresenter.IsGraphValuesFinished = True
+            Dim setup As New SetupPresenter()
+            setup.Initialize()
+            service.LoadXml(setup.FileName)
+            Dim elements As New Collection(Of ITestElement)
+            For index As Integer = 0 To service.GetTestCount - 1
+                elements.Add(New TestElementPresenter())
+            Next
+            ' A full-breath test of the master file's defaults, running 6 seconds.
+            Dim test As ITestElement = service.ReadConfigFile(elements).FindElement(1000).Clone()
+            Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
+            configuration.LoadDefaultSetting(service.LoadPreference(), service.LoadCustomControl(1000))
+            CType(test.Limits, LimitPresenter).LoadDefaultSetting(configuration)
+            Dim expected As New ansurCore.MetronXmlFile
+            expected.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExpectedResult.xml"))
+            test.Limits.Load(expected.documentElement, Nothing)
+            test.Info.Description = "<html><body>Connect the analyzer and press Start.</body></html>"
+            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
+            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 6
+
+            ' Start; 2 s into the run full screen, a snapshot, a record started and stopped at 4 s; Next once the test
+            ' stopped (unless it advanced by itself). Message boxes and exceptions of its events fail the test.
+            Dim failures As New List(Of String)
+            Dim screen As TestGuideScreen = Nothing
+            Dim startedAt As DateTime = DateTime.MaxValue
+            Dim deadline As DateTime = DateTime.Now.AddSeconds(90)
+            Dim stepDone As Integer
+            Dim driver As New Timer With {.Interval = 100}
+            AddHandler driver.Tick,
+                Sub()
+                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                        failures.Add("message box: " & box.Text)
+                        box.Close()
+                        Return
+                    Next
+                    screen = Application.OpenForms.OfType(Of TestGuideScreen)().FirstOrDefault()
+                    If screen Is Nothing OrElse Not screen.Visible Then Return
+                    Dim menu As Control = screen.UCFullScreen.UCxfvmMenu
+                    Dim elapsed As Double = (DateTime.Now - startedAt).TotalSeconds
+                    If DateTime.Now > deadline Then
+                        failures.Add("the test did not end in time")
+                        screen.Hide()
+                    ElseIf stepDone = 0 AndAlso Find(screen, "TBarBtnStart").Enabled Then
+                        stepDone = 1
+                        Click(Find(screen, "TBarBtnStart"))
+                        startedAt = DateTime.Now
+                    ElseIf stepDone = 1 AndAlso elapsed >= 2 Then
+                        stepDone = 2
+                        Click(Find(screen, "btnFullScreenView"))
+                    ElseIf stepDone = 2 Then
+                        stepDone = 3
+                        Click(Find(menu, "btnSnapShotCreate"))
+                    ElseIf stepDone = 3 Then
+                        stepDone = 4
+                        Click(Find(menu, "btnRecordStart"))
+                    ElseIf stepDone = 4 AndAlso elapsed >= 4 Then
+                        stepDone = 5
+                        Click(Find(menu, "btnRecordStop"))
+                    ElseIf stepDone = 5 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
+                        stepDone = 6
+                        Click(Find(screen, "TBarBTnNext"))
+                    End If
+                End Sub
+            Dim onException As Threading.ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception.ToString())
+            AddHandler Application.ThreadException, onException
+            driver.Start()
+            Try
+                test.Perform(New ansurCore.CTestSetup())
+            Finally
+                driver.Stop()
+                RemoveHandler Application.ThreadException, onException
+                If screen IsNot Nothing Then screen.Dispose()
+            End Try
+            Assert.True(failures.Count = 0, String.Join(vbLf, failures))
+            Assert.True(stepDone >= 5, "the test ended before the record stopped")
+            Dim result As ResultPresenter = CType(test.Result, ResultPresenter)
+            Assert.Equal(1, result.Snapshots.Count)
+            Assert.Equal(1, result.RecordOption.Count)
+        End Using
+    End Sub
+
+End Class
