@@ -284,9 +284,10 @@ Partial Public Class PreferenceView
     End Sub
 
     ''' <summary>
-    ''' A view shown before anything initialized it loads its preference values here.
+    ''' A view shown before anything initialized it loads its preference values here (its own flag:
+    ''' the presenter is Shared, and set already by any view made before).
     ''' </summary>
     Private Sub PreferenceView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        If preferencePresenterObject Is Nothing Then Initialize(Nothing)
+        If Not initialized Then Initialize(Nothing)
     End Sub
 End Class
