@@ -414,7 +414,7 @@ Partial Public Class TestElementPresenter
     ''' <returns>stop the test</returns>
     ''' <remarks>Whenever the Test and Preference button is clicked from Test guide screen,
     '''  it will take care of logging the messages.</remarks>
-    Private Function testGuide_TestGuide_StopTest(ByVal status As String) As Boolean
+    Private Function testGuide_TestGuide_StopTest(ByVal status As String) As Boolean Handles frmTestGuide.TestGuide_StopTest
         ' Stops the running test and sets its result status. The status text must convert to an
         ' EResultStatus value; text that does not convert raises an error that is logged and
         ' rethrown.

@@ -48,6 +48,8 @@ Partial Public Class TestElementPresenter
                 DefaultLimitValues()
                 DefaultKeyName = "D"
             End If
+            ' The parameters of all shown standards are those the device's parameter packets fill.
+            DeviceConfiguration.totalParametersselected = totalParameters
         Catch err As GasFlowAnalyzerException
             LogError("20971::Exception while sending or receiving data.", err.StackTrace)
             Throw
