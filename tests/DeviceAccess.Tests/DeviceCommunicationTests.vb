@@ -18,7 +18,7 @@ Public Class DeviceCommunicationTests
     Private ReadOnly device As New VTPlusStandIn
     Private ReadOnly communication As New DeviceCommunication()
     Private config As DeviceConfiguration
-    Private ReadOnly results As New List(Of TestGuideResults) From {New TestGuideResults With {.KeyName = "BP"}}
+    Private ReadOnly results As New List(Of TestGuideResults) From {New TestGuideResults With {.KeyName = "BP"}, New TestGuideResults With {.KeyName = "TVe"}}
 
     ''' <summary>The master file as the plug-in reads it after the licence check (a copy, as the plug-in writes to it).</summary>
     Shared Sub New()
@@ -72,7 +72,8 @@ Public Class DeviceCommunicationTests
     Public Sub StartRemoteStreamsTheFlowPressureAndVolumeTheDeviceSent()
         device.Start()
         StartTest()
-        Dim graphs As List(Of Double()) = ReadGraphs(100) ' two seconds: expiration and inspiration
+        DeviceConfiguration.totalParametersselected = results ' the parameters the guide shows, as 001 hands them on
+        Dim graphs As List(Of Double()) = ReadGraphs(120) ' over two seconds: expiration, the breath's parameter packet, inspiration
         Dim sent As Dictionary(Of Double, String()) = SentPackets()
         For Each graph As Double() In graphs
             Assert.True(sent.ContainsKey(graph(0)), "no packet with counter " & graph(0))
@@ -82,6 +83,7 @@ Public Class DeviceCommunicationTests
         Assert.Contains(graphs, Function(graph) graph(1) > 0)
         Assert.Contains(graphs, Function(graph) graph(1) < 0)
         Assert.Equal(760.0, Double.Parse(results(0).Current, CultureInfo.InvariantCulture)) ' the signal packet's BP, 760 mmHg
+        Assert.Equal(500.0, Double.Parse(results(1).Current, CultureInfo.InvariantCulture)) ' the parameter packet's TVe, 500 mL
     End Sub
 
     <Fact>
