@@ -136,6 +136,13 @@ Public Class PerformTestTests
         Assert.InRange(airway.Length, 150, 400)
         Assert.InRange(airway.Min(), 4.0F, 6.0F)
         Assert.InRange(airway.Max(), 15.0F, 30.0F)
+        ' Each breath's parameter packet: 500 mL in and out, PIP up to about 21, PEEP 5 cmH2O.
+        Dim calculations As Graph.BECalculationSet = CType(test.Result, ResultPresenter).Calculations
+        Assert.Equal({500.0, 500.0}, {CDbl(calculations.Item("TVi").value), CDbl(calculations.Item("TVe").value)})
+        Assert.InRange(CDbl(calculations.Item("PIP").value), 15.0, 22.0)
+        Assert.Equal(5.0, CDbl(calculations.Item("PEEP").value))
+        ' Stopped, the result takes the status its limits give (the custom standard sets none).
+        Assert.Equal(EResultStatus.RESULT_STATUS_PASS, test.Result.Status)
     End Sub
 
     <Fact>
