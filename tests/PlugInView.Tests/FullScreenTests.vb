@@ -43,7 +43,7 @@ Public Class FullScreenTests
             For index As Integer = 0 To service.GetTestCount - 1
                 elements.Add(New TestElementPresenter())
             Next
-            ' A full-breath test of the master file's defaults, running 6 seconds.
+            ' A full-breath test of the master file's defaults, running 12 seconds (the steps below take 4).
             Dim test As ITestElement = service.ReadConfigFile(elements).FindElement(1000).Clone()
             Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
             configuration.LoadDefaultSetting(service.LoadPreference(), service.LoadCustomControl(1000))
@@ -53,7 +53,7 @@ Public Class FullScreenTests
             test.Limits.Load(expected.documentElement, Nothing)
             test.Info.Description = "<html><body>Connect the analyzer and press Start.</body></html>"
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
-            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 6
+            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 12
 
             ' Start; 2 s into the run full screen, a snapshot, a record started and stopped at 4 s; Next once the test
             ' stopped (unless it advanced by itself). Message boxes and exceptions of its events fail the test.
@@ -100,6 +100,8 @@ Public Class FullScreenTests
                 End Sub
             Dim onException As Threading.ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception.ToString())
             AddHandler Application.ThreadException, onException
+            ' As a plug-in starts: a test run before in this process may have left the guide auto-advancing (it then starts by itself).
+            TestGuideScreen.autoAdv = False
             driver.Start()
             Try
                 test.Perform(New ansurCore.CTestSetup())
