@@ -12,8 +12,8 @@ namespace ExampleHost
     public static class HostRegistry
     {
         public const string PlugInKey = @"Software\Fluke\ansur\VTPlus";
-        public const string LanguageKey = @"Software\Selmetra\ansur\Executive\Language";
-        public const string LogKey = @"Software\Selmetra\ansur\VTPlus";
+        public const string LanguageKey = Common.PlugInConstants.LanguagePath;
+        public const string LogKey = Common.PlugInConstants.PlugInPath;
 
         public static void Write(string masterFolder, string templateFile, string language)
         {
