@@ -460,7 +460,7 @@ Public Class VTMobileDataParser
                     Return InvalidValue
                 Else
                     If sign Then
-                        value = Convert.ToDouble(doubleWordValue)
+                        value = Convert.ToDouble(doubleWordValue) - If(doubleWordValue > Int32.MaxValue, 4294967296.0, 0)
                     Else
                         value = doubleWordValue
                     End If
@@ -471,7 +471,7 @@ Public Class VTMobileDataParser
                     Return InvalidValue
                 Else
                     If sign Then
-                        value = Convert.ToDouble(wordValue)
+                        value = Convert.ToDouble(wordValue) - If(wordValue > Int16.MaxValue, 65536, 0)
                     Else
                         value = wordValue
                     End If

@@ -894,9 +894,9 @@ Start:
             Dim secondApressList As String = ""
 
 
-            ' The upper bound is inclusive, so SignalCount + 1 samples are read. SignalBuffer must
-            ' therefore hold an entry at index SignalCount.
-            For Counter As Integer = 0 To CInt(vtmDataParser.SignalCount)
+            ' The upper bound is inclusive, so the loop ends at SignalCount - 1: the SignalCount
+            ' samples the parser read.
+            For Counter As Integer = 0 To CInt(vtmDataParser.SignalCount) - 1
                 Dim condition As Boolean = Not (String.IsNullOrEmpty(flowlist))
                 Dim isStatement As String = flowlist + ","
 

@@ -81,7 +81,12 @@ Public Class VTMobileDownloadTests
 
     <Fact>
     Public Sub DownloadMakesAnMtrFromTheRecording()
-        Dim device As Process = StartDevice()
+        ' Recording 16 with its second sample's flow and volume negative (two's complement, hundredths).
+        Dim record As Byte() = File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "recordings", "16.rec"))
+        BitConverter.GetBytes(CShort(-400)).CopyTo(record, 1010)
+        BitConverter.GetBytes(-300).CopyTo(record, 1012)
+        File.WriteAllBytes(Path.Combine(Folder, "16.rec"), record)
+        Dim device As Process = StartDevice(Folder)
         Try
             Dim view As New RecordingView()
             Dim presenter As New VTMDataDisplayPresenter(view)
@@ -97,10 +102,11 @@ Public Class VTMobileDownloadTests
             Assert.Equal({"2026", "12", "1", "23", "59", "59"}, {"Year", "Month", "Day", "Hour", "Minute", "Seconds"}.Select(Function(name) taken.GetAttribute(name)).ToArray())
             Dim rate As Double = Double.Parse(saved.SelectSingleNode("//Measurement[Description='Breath Rate']/Value").InnerText, CultureInfo.CurrentCulture)
             Assert.Equal(15.21, rate, 4)
-            ' 50 samples and the closing zero sample; the first flow sample is 3000 hundredths.
+            ' The record's 50 samples in each signal; the first flow sample is 3000 hundredths.
             Dim flow As String() = saved.SelectSingleNode("//Signal/Samples").InnerText.Split(","c)
-            Assert.Equal(51, flow.Length)
-            Assert.Equal("30", flow(0))
+            Dim volume As String() = saved.SelectSingleNode("//Signal[Stats/Description='Volume']/Samples").InnerText.Split(","c)
+            Assert.Equal({50, 50}, {flow.Length, volume.Length})
+            Assert.Equal({"30", "-4", "-3"}, {flow(0), flow(1), volume(1)})
         Finally
             device.Kill()
         End Try
