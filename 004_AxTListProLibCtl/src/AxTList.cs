@@ -53,6 +53,109 @@ namespace AxTListProLibCtl {
         
         private _DTList7Events_ItemEditingChangeEventHandler itemEditingChangeEventHandler;
         
+        private _DTList7Events_OLEStartDragEventHandler oleStartDragEventHandler;
+        
+        private _DTList7Events_OLECompleteDragEventHandler oleCompleteDragEventHandler;
+        
+        private _DTList7Events_OLEGiveFeedbackEventHandler oleGiveFeedbackEventHandler;
+        
+        private _DTList7Events_OLESetDataEventHandler oleSetDataEventHandler;
+        
+        private _DTList7Events_ItemActivateEventHandler itemActivateEventHandler;
+        
+        private _DTList7Events_ItemDeactivateEventHandler itemDeactivateEventHandler;
+        
+        private _DTList7Events_GridCellActivateEventHandler gridCellActivateEventHandler;
+        
+        private _DTList7Events_GridCellDeactivateEventHandler gridCellDeactivateEventHandler;
+        
+        private _DTList7Events_GridRowActivateEventHandler gridRowActivateEventHandler;
+        
+        private _DTList7Events_GridRowDeactivateEventHandler gridRowDeactivateEventHandler;
+        
+        private _DTList7Events_DragOverExEventHandler dragOverExEventHandler;
+        
+        private _DTList7Events_DragDropExEventHandler dragDropExEventHandler;
+        
+        private _DTList7Events_GridColumnTitleClickEventHandler gridColumnTitleClickEventHandler;
+        
+        private _DTList7Events_GridRowTitleClickEventHandler gridRowTitleClickEventHandler;
+        
+        private _DTList7Events_GridCornerTitleClickEventHandler gridCornerTitleClickEventHandler;
+        
+        private _DTList7Events_MouseDownEventHandler mouseDownEventHandler;
+        
+        private _DTList7Events_MouseMoveEventHandler mouseMoveEventHandler;
+        
+        private _DTList7Events_MouseUpEventHandler mouseUpEventHandler;
+        
+        private _DTList7Events_KeyDownEventHandler keyDownEventHandler;
+        
+        private _DTList7Events_KeyPressEventHandler keyPressEventHandler;
+        
+        private _DTList7Events_KeyUpEventHandler keyUpEventHandler;
+        
+        /// <summary>
+        /// These four share the plain System.EventHandler type, so they carry no event data beyond
+        /// sender and EventArgs. Their names do not say which event each one serves, so match them
+        /// by use, not by number.
+        /// </summary>
+        private System.EventHandler simpleEventHandler1;
+        
+        private System.EventHandler simpleEventHandler2;
+        
+        private System.EventHandler simpleEventHandler3;
+        
+        private System.EventHandler simpleEventHandler4;
+        
+        /// <summary>
+        /// The scroll handlers below are typed for the control's own scroll events, kept apart from
+        /// the plain handler slots above.
+        /// </summary>
+        private _DTList7Events_HScrollEventHandler hScrollEventHandler;
+        
+        private _DTList7Events_VScrollEventHandler vScrollEventHandler;
+        
+        private _DTList7Events_AfterEditingEventHandler afterEditingEventHandler;
+        
+        private _DTList7Events_EditingKeyDownEventHandler editingKeyDownEventHandler;
+        
+        private _DTList7Events_EditingKeyPressEventHandler editingKeyPressEventHandler;
+        
+        private _DTList7Events_EditingKeyUpEventHandler editingKeyUpEventHandler;
+        
+        private _DTList7Events_CollapseEventHandler collapseEventHandler;
+        
+        private _DTList7Events_ExpandEventHandler expandEventHandler;
+        
+        private _DTList7Events_MarkClickEventHandler markClickEventHandler;
+        
+        private _DTList7Events_MarkDblClickEventHandler markDblClickEventHandler;
+        
+        private _DTList7Events_PlusMinusClickEventHandler plusMinusClickEventHandler;
+        
+        private _DTList7Events_PlusMinusDblClickEventHandler plusMinusDblClickEventHandler;
+        
+        private _DTList7Events_RequestEditingEventHandler requestEditingEventHandler;
+        
+        private _DTList7Events_GridCellClickEventHandler gridCellClickEventHandler;
+        
+        private _DTList7Events_ItemClickEventHandler itemClickEventHandler;
+        
+        private _DTList7Events_ItemQueryDataEventHandler itemQueryDataEventHandler;
+        
+        private _DTList7Events_OLEDragDropEventHandler oleDragDropEventHandler;
+        
+        private _DTList7Events_OLEDragOverEventHandler oleDragOverEventHandler;
+        
+        private _DTList7Events_GridCellDblClickEventHandler gridCellDblClickEventHandler;
+        
+        private _DTList7Events_ItemDblClickEventHandler itemDblClickEventHandler;
+        
+        private _DTList7Events_BeginPageEventHandler beginPageEventHandler;
+        
+        private _DTList7Events_EndPageEventHandler endPageEventHandler;
+        
         /// <summary>
         /// The GUID string here must match the ClsidAttribute on the class. The base class creates
         /// the control from it, and until that happens the ocx field stays unusable for property

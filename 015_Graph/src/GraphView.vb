@@ -1321,7 +1321,7 @@ Private Sub xglLegend4_Click() Handles xglLegend4.Clicks
     End Try
 End Sub
 
-Private Sub xgsScaleX_ScaleAction(ByVal egsAction As EGraphScaleAction) Handles xgsScaleX.ScaleAction
+Private Sub xgsScaleX_ScaleAction(ByVal egsAction As ScaleXView.EGraphScaleAction) Handles xgsScaleX.ScaleAction
     Try
         If gphPipeline Is Nothing Then Exit Sub
 
@@ -1360,17 +1360,17 @@ Private Sub xgsScaleX_ScaleAction(ByVal egsAction As EGraphScaleAction) Handles 
         End With
 
         Select Case egsAction
-            Case EGraphScaleAction.ZoomIn
+            Case ScaleXView.EGraphScaleAction.ZoomIn
                 ' A span of 30 becomes 33 on ZoomIn and 27 on ZoomOut. Pans move the minimum
                 ' by one full span, for example from 0..30 to 30..60.
                 span = CLng(span * 1.1)
-            Case EGraphScaleAction.ZoomOut
+            Case ScaleXView.EGraphScaleAction.ZoomOut
                 span = CLng(span * 0.9)
-            Case EGraphScaleAction.ScaleRight
+            Case ScaleXView.EGraphScaleAction.ScaleRight
                 minimum += span
-            Case EGraphScaleAction.ScaleLeft
+            Case ScaleXView.EGraphScaleAction.ScaleLeft
                 minimum -= span
-            Case EGraphScaleAction.ToggleAutoScale
+            Case ScaleXView.EGraphScaleAction.ToggleAutoScale
                 ' auto is True only for ToggleAutoScale when the button already reports auto.
                 ' Every zoom or pan leaves it False, which turns auto scale off at the end.
                 auto = xgsScaleX.AutoScale
@@ -1379,7 +1379,7 @@ Private Sub xgsScaleX_ScaleAction(ByVal egsAction As EGraphScaleAction) Handles 
             ' A waveform auto-scale toggle on the 0..30 window changes only the span and
             ' leaves the minimum as it is. Every other waveform action sets minimum, span and
             ' auto.
-            enableSetXSpan = (bWaveformEnable Or egsAction <> EGraphScaleAction.ToggleAutoScale)
+            enableSetXSpan = (bWaveformEnable Or egsAction <> ScaleXView.EGraphScaleAction.ToggleAutoScale)
             If enableSetXSpan Then
                 gphPipeline.SetXScale(minimum, span, auto)
             Else
@@ -1400,7 +1400,7 @@ Private Sub xgsScaleX_ScaleAction(ByVal egsAction As EGraphScaleAction) Handles 
     End Try
 End Sub
 
-Private Sub xgsScaleY_ScaleAction(ByVal egsAction As EGraphScaleAction) Handles xgsScaleY.ScaleAction
+Private Sub xgsScaleY_ScaleAction(ByVal egsAction As ScaleYView.EGraphScaleAction) Handles xgsScaleY.ScaleAction
     Try
 
         If gphPipeline Is Nothing Then Exit Sub
@@ -1416,22 +1416,22 @@ Private Sub xgsScaleY_ScaleAction(ByVal egsAction As EGraphScaleAction) Handles 
 
             Dim incr As Double = span * 0.1
             Select Case egsAction
-                Case EGraphScaleAction.ZoomIn
+                Case ScaleYView.EGraphScaleAction.ZoomIn
                     ' Y zoom keeps the centre. A span of 10 from 0 becomes 12 from -1 on
                     ' ZoomIn (range -1..11) and 8 from 1 on ZoomOut (range 1..9); both stay
                     ' centred on 5.
                     span *= 1.2
                     minimum -= incr
-                Case EGraphScaleAction.ZoomOut
+                Case ScaleYView.EGraphScaleAction.ZoomOut
                     span *= 0.8
                     minimum += incr
-                Case EGraphScaleAction.ScaleDown
+                Case ScaleYView.EGraphScaleAction.ScaleDown
                     ' Pans move by a whole span. As on X, any action other than
                     ' ToggleAutoScale ends with auto scale off.
                     minimum -= span
-                Case EGraphScaleAction.ScaleUp
+                Case ScaleYView.EGraphScaleAction.ScaleUp
                     minimum += span
-                Case EGraphScaleAction.ToggleAutoScale
+                Case ScaleYView.EGraphScaleAction.ToggleAutoScale
                     auto = xgsScaleY.AutoScale
             End Select
 

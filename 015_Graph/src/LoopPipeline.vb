@@ -484,8 +484,8 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
 
                 'reset control back to normal
                 With ucGraphView
-                    .ScaleButtonX(EGraphScaleAction.ShiftViewPointDown) = False
-                    .ScaleButtonX(EGraphScaleAction.ShiftViewPointUp) = False
+                    .ScaleButtonX(ScaleXView.EGraphScaleAction.ShiftViewPointDown) = False
+                    .ScaleButtonX(ScaleXView.EGraphScaleAction.ShiftViewPointUp) = False
                     ucGraphView(0).Visible = False
                     ucGraphView(1).Visible = False
                     ucGraphView(2).Visible = False

@@ -16,6 +16,13 @@ Public Class RecordOptionPipeline
     ''' Enumeration for adjusting the viewpoint of the graph
     ''' </remarks>
     ''' ----------------------------------------------------------------------------
+    Public Enum EGraphScaleAction
+        IncreaseScale
+        ShiftViewPointUp
+        ToggleAutoScale
+        ShiftViewPointDown
+        DecreaseScale
+    End Enum
 
 #Region "RecordOptionPipeLine Declarations"
 

@@ -116,6 +116,17 @@ Public Class ScaleXView
     ''' Keep this order. Each value's number (0 to 4) matches the imgScale index and the image list
     ''' index used by ToggleAutoScale.
     ''' </summary>
+    Enum EGraphScaleAction
+        IncreaseScale
+        ShiftViewPointUp
+        ToggleAutoScale
+        ShiftViewPointDown
+        DecreaseScale
+        ZoomIn = IncreaseScale
+        ZoomOut = DecreaseScale
+        ScaleRight = ShiftViewPointUp
+        ScaleLeft = ShiftViewPointDown
+    End Enum
 
     ' resize and shift images. Resize component accordingly
     Private Sub ScaleXView_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize

@@ -30,6 +30,17 @@ Public Class ScaleYView
 	''' Member order 0 to 4 is the order of imgScale0 to imgScale4 and of the images in both image
 	''' lists.
 	''' </summary>
+	Enum EGraphScaleAction
+		IncreaseScale
+		ShiftViewPointUp
+		ToggleAutoScale
+		ShiftViewPointDown
+		DecreaseScale
+		ZoomIn = IncreaseScale
+		ZoomOut = DecreaseScale
+		ScaleUp = ShiftViewPointUp
+		ScaleDown = ShiftViewPointDown
+	End Enum
 
 	''' <summary>
 	''' Values equal those of System.Windows.Forms.BorderStyle, so Style can cast in both

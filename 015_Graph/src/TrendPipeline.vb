@@ -581,6 +581,13 @@ Public Class TrendPipeline
             Throw
         End Try
     End Sub
+    Public Enum EGraphScaleAction
+        IncreaseScale
+        ShiftViewPointUp
+        ToggleAutoScale
+        ShiftViewPointDown
+        DecreaseScale
+    End Enum
 
     ''' <summary>
     ''' Responsible for Showing Or Hiding Items On The General Graph

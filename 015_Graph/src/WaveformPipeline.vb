@@ -90,6 +90,28 @@ Public Class WaveformPipeline
     Private isUpdateAutoscale As Boolean = True
     Private lastDrawnValue As Double
     Public Shared isDataCloneCalled As Boolean
+    Public Enum EGraphScaleAction As Integer
+        ''' <summary>
+        ''' Increases scale (scaleX)
+        ''' </summary>
+        IncreaseScale = 0
+        ''' <summary>
+        ''' Shifts graph viewing axis up (scaleY)
+        ''' </summary>
+        ShiftViewPointUp = 1
+        ''' <summary>
+        ''' Toggles auto scale.
+        ''' </summary>
+        ToggleAutoScale = 2
+        ''' <summary>
+        ''' Shifts graph viewing axis down (scaleY)
+        ''' </summary>
+        ShiftViewPointDown = 3
+        ''' <summary>
+        ''' Decreases horizontal scale (scaleX)
+        ''' </summary>
+        DecreaseScale = 4
+    End Enum
 
     Public Property DisplayValue() As Boolean
         Get

@@ -564,6 +564,14 @@ Public Class SnapshotPipeline
         MyBase.New()
         Me.commonObject = New PlugInConstants
     End Sub
+    Public Enum EGraphScaleAction
+        IncreaseScale = 0
+        ShiftViewPointUp = 1
+        ToggleAutoScale = 2
+        ShiftViewPointDown = 3
+        DecreaseScale = 4
+
+    End Enum
 
     Public Sub SetXSpan(ByVal span As Integer) Implements IGraphPipeline.SetXSpan
 

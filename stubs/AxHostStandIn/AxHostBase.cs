@@ -31,6 +31,7 @@ namespace AxHostStandIn
     using System.Reflection;
     using System.Runtime.InteropServices;
     using System.Windows.Forms;
+    using Microsoft.VisualBasic.Compatibility.VB6;
 
     public abstract class AxHostBase : Control, ISupportInitialize
     {
@@ -90,14 +91,6 @@ namespace AxHostStandIn
         {
         }
 
-        public void ShowAboutBox()
-        {
-            if (aboutBoxDelegate != null)
-            {
-                aboutBoxDelegate();
-            }
-        }
-
         protected virtual void AttachInterfaces()
         {
         }
@@ -136,12 +129,12 @@ namespace AxHostStandIn
 
         protected static object GetIPictureFromPicture(Image image)
         {
-            return image == null ? null : new PictureStandIn(image);
+            return image == null ? null : new ImagePicture(image, ImagePicture.PictureTypeBitmap);
         }
 
         protected static Image GetPictureFromIPicture(object picture)
         {
-            PictureStandIn standIn = picture as PictureStandIn;
+            ImagePicture standIn = picture as ImagePicture;
             return standIn == null ? null : standIn.Image;
         }
 

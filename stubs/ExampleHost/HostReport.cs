@@ -2,7 +2,7 @@
 // in twips (1440 an inch) at 96 dots an inch. Tables come as the plug-in writes them: a column
 // format "<+560|<3000|>+1000|^+!900;" (alignment < ^ >, width in twips, '|' between columns) and rows
 // of '|'-separated cells ending in ';', whose {\i\b ...} markup sets italic and bold. Every text drawn
-// is kept in Texts and every line counted, so a try can see what was printed.
+// is kept in Texts and every line counted in LineCount, beside the page images in Pages.
 using System;
 using System.Collections.Generic;
 using System.Drawing;

@@ -1,5 +1,5 @@
-// Stand-in for the host core's licence check (GRegistration). The licence stays in force
-// (DESIGN.md): ValidateLicense always refuses, whatever it is given. It answers 0,
+// Stand-in for the host core's licence check (GRegistration). The licence stays in force:
+// ValidateLicense always refuses, whatever it is given. It answers 0,
 // EAnsurLicenseStatus.ealLicenseCancelled, never a licensed or demo status.
 namespace ansurCore
 {

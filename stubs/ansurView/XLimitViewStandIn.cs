@@ -38,12 +38,6 @@ namespace ansurView
         /// <summary>The limit data last shown or given to Initialize.</summary>
         public AnsurTypeLib.ILimitData LimitData { get; private set; }
 
-        public bool HighLimitEnabled { get; private set; } = true;
-
-        public bool LowLimitEnabled { get; private set; } = true;
-
-        public bool MenuDisplayed { get; private set; }
-
         public AnsurTypeLib.ICallBack CallBack { get; set; }
 
         public bool Locked { get; set; }
@@ -81,8 +75,6 @@ namespace ansurView
 
         public void EnableLimits(bool fHighLimit = true, bool fLowLimit = true)
         {
-            HighLimitEnabled = fHighLimit;
-            LowLimitEnabled = fLowLimit;
         }
 
         public void ClearKeys()
@@ -92,7 +84,6 @@ namespace ansurView
 
         public void DisplayMenu(bool fDisplayMenu = false)
         {
-            MenuDisplayed = fDisplayMenu;
         }
 
         public AnsurTypeLib.ICustomControl GetICustom()

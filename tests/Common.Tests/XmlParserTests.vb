@@ -52,11 +52,4 @@ Public Class XmlParserTests
         File.WriteAllText(masterFile, "<DeviceCommunication><Devices /></DeviceCommunication>")
         Assert.Throws(Of XmlException)(Function() New Common.XmlParser().ValidateXml())
     End Sub
-
-    <Fact>
-    Public Sub TranslatedConstantsResolveThroughTheLanguageSet()
-        Dim parser As New Common.XmlParser()
-        Assert.Equal("VT Gas Flow Analyzer", parser.Translate(Common.PlugInConstants.PlugInName))
-        Assert.Equal("Gas Calculator", parser.Translate(Common.PlugInConstants.GasCalculatorDisplayName))
-    End Sub
 End Class

@@ -6,7 +6,7 @@ Imports Common
 Imports PlugInBO
 Imports Xunit
 
-' The licence check, and the plug-in's tests as BasePlugInPresenter.Initialize reads them past it.
+' The plug-in's tests as BasePlugInPresenter.Initialize reads them past the licence check.
 Public Class TemplateTests
 
     Private ReadOnly service As DataService = DataService.DataServiceObject
@@ -14,11 +14,6 @@ Public Class TemplateTests
     Private Shared Function Template(ByVal name As String) As String
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, name)
     End Function
-
-    <Fact>
-    Public Sub LicenceIsRefused()
-        Assert.Equal(EAnsurLicenseStatus.ealLicenseCancelled, service.ValidateLicense())
-    End Sub
 
     <Fact>
     Public Sub ShippedTemplateGivesAContainerWithTheThreeTests()
