@@ -21,11 +21,13 @@ Friend NotInheritable Class NativeMethods
                               ByVal parentHandler As IntPtr) _
         As IntPtr
         ' No User32 under Mono: both windows are managed controls, so the child control moves into the parent's.
+        ' As User32, a parent that is the child itself or lies inside it changes nothing.
         Dim child As Control = Control.FromHandle(childHandler)
-        If child Is Nothing Then Return IntPtr.Zero
+        Dim parent As Control = Control.FromHandle(parentHandler)
+        If child Is Nothing OrElse parent Is child OrElse child.Contains(parent) Then Return IntPtr.Zero
         Dim previous As Control = child.Parent
         If TypeOf child Is Form Then CType(child, Form).TopLevel = False
-        child.Parent = Control.FromHandle(parentHandler)
+        child.Parent = parent
         Return If(previous Is Nothing, IntPtr.Zero, previous.Handle)
     End Function
 

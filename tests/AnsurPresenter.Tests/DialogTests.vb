@@ -16,6 +16,8 @@ Public Class DialogTests
             Dim shownPort As Integer = CInt(port.SetValue)
             Dim preferenceView As PlugInView.PreferenceView = CType(setupDialog, PlugInView.PreferenceView)
             preferenceView.VTPlusPressurePortSelectedIndex = If(preferenceView.VTPlusPressurePortSelectedIndex = 0, 1, 0)
+            ' Closed as the host closes a docked dialog: the change stays stored.
+            setupDialog.Unload()
             Assert.NotEqual(shownPort, CInt(port.SetValue))
 
             Dim test As ITestElement = NewTest(1000)
@@ -23,6 +25,7 @@ Public Class DialogTests
             Dim setupView As PlugInView.CustomSetupView = CType(CType(configuration, IConfigData).CreateDialog(), PlugInView.CustomSetupView)
             CType(setupView, IDialog).Dock(window.HWnd)
             setupView.FBTestExecutionMinute = "3"
+            CType(setupView, IDialog).Unload()
             Assert.Equal(3, CInt(configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue))
 
             ' The template's expected results: a custom standard whose limits are still to be set.
