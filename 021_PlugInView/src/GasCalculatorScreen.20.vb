@@ -373,6 +373,7 @@ Partial Public Class GasCalculatorScreen
             IAdvancedViewObject.InspiratoryMolecularWeightTextBox = txtInspiratoryMolecularWeight.Text
             IAdvancedViewObject.ExpiratoryViscosityTextBox = txtExpiratoryViscosity.Text
             IAdvancedViewObject.ExpiratoryMolecularWeightTextBox = txtExpiratoryMolecularWeight.Text
+            IAdvancedViewObject.SaveValue()
         Catch cfaExp As GasFlowAnalyzerException
             LogClass.LogMessages(Me, "Exception while handing on the values of the Gas Calculator." & System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & cfaExp.StackTrace, EnumMessageType.Error)
             Throw

@@ -59,7 +59,10 @@ Public Class EventHandlerTests
 
     <Fact>
     Public Sub UserGasValuesAndOkReachTheCalculatorsResult()
-        Dim advanced As New PlugInView.AdvanceView()
+        ' The calculator opened from the preferences' advanced tab.
+        Dim view As New PlugInView.PreferenceView()
+        Shown(view)
+        Dim advanced As PlugInView.AdvanceView = Find(Of PlugInView.AdvanceView)(view, "UcAdvanceView1")
         Dim screen As New PlugInView.GasCalculatorScreen(advanced)
         screen.initialize(Nothing)
         screen.Show()
@@ -74,7 +77,9 @@ Public Class EventHandlerTests
         GetType(ComboBox).GetMethod("OnTextUpdate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(userGas, {EventArgs.Empty})
         Assert.True(edit.Enabled)
         edit.PerformClick()
-        ' The blend breathed in at 30 degrees: its viscosity is calculated again.
+        ' Nitrogen breathed in at 30 degrees and out: the blend's viscosity and weight are calculated again.
+        Find(Of NumericUpDown)(screen, "nudInspiratoryN2").Value = 100D
+        Find(Of NumericUpDown)(screen, "nudExpiratoryN2").Value = 100D
         Find(Of NumericUpDown)(screen, "nudInspiratoryTemperature").Value = 30D
         Find(Of Button)(screen, "btnOk").PerformClick()
 
@@ -83,7 +88,16 @@ Public Class EventHandlerTests
         Dim viscosity As String = Find(Of TextBox)(screen, "txtInspiratoryViscosity").Text
         Assert.NotEmpty(viscosity)
         Assert.Equal(viscosity, advanced.InspiratoryViscosityTextBox)
+        ' The four values handed on are stored, and RegSave (SetViewControls) writes them to the master file.
+        view.SetViewControls()
+        With CType(service.LoadPreference(), IPreference).AdvanceGasSettingsField
+            Assert.Equal(CDbl(viscosity), CDbl(.InspiratoryGasSettings.InspiratoryViscosity.SetValue))
+            Assert.Equal(CDbl(Find(Of TextBox)(screen, "txtInspiratoryMolecularWeight").Text), CDbl(.InspiratoryGasSettings.InspiratoryMolecularWeight.SetValue))
+            Assert.Equal(CDbl(Find(Of TextBox)(screen, "txtExpiratoryViscosity").Text), CDbl(.ExpiratoryGasSettings.ExpiratoryViscosity.SetValue))
+            Assert.Equal(CDbl(Find(Of TextBox)(screen, "txtExpiratoryMolecularWeight").Text), CDbl(.ExpiratoryGasSettings.ExpiratoryMolecularWeight.SetValue))
+        End With
         screen.Dispose()
+        view.FindForm().Dispose()
     End Sub
 
     <Fact>
