@@ -191,7 +191,7 @@ Partial Public Class LimitPresenter
             If Not Owner Is Nothing Then
                 ' The existing standard is looked up by its names in the owner's standards. Edits
                 ' below go to the object returned by Clone, not to the one found.
-                standardItem = Owner.Limits.Standards.Item(0, alphaName, completeName)
+                standardItem = If(Owner.Limits.Standards Is Nothing, Nothing, Owner.Limits.Standards.Item(0, alphaName, completeName))
                 ' StoreLimit increments limitCounter once per call, including calls that skip a
                 ' duplicate key. After this method it equals the number of limits attempted.
                 limitCounter = 0

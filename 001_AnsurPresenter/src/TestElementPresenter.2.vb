@@ -584,7 +584,7 @@ Partial Public Class TestElementPresenter
 
                         ' Limit i of standard i is added to selected standard i. With 3 standards
                         ' and 2 selected, only the first two receive a limit.
-                        If (Limits.Standards.Count > 0) Then
+                        If (Limits.Standards IsNot Nothing AndAlso Limits.Standards.Count > 0) Then
 
                             For i = 1 To Limits.Standards.Count
                                 If i <= testSetUpObj.SelectedStandards.Count Then

@@ -46,7 +46,7 @@ Partial Public Class TestGuideScreen
             ' The Standards collection is indexed from 1. If several standards share the complete
             ' name, the last match wins, and if none matches, alphaStandard stays empty for the
             ' lookup below.
-            For i = 1 To iStandard_coll.Standards.Count
+            For i = 1 To If(iStandard_coll.Standards Is Nothing, 0, iStandard_coll.Standards.Count)
                 If iStandard_coll.Standards.Item(i).CompleteName = TestResultView.selectedStandard Then
                     alphaStandard = iStandard_coll.Standards.Item(i).AlphaName
                 End If
@@ -55,7 +55,7 @@ Partial Public Class TestGuideScreen
             For count As Integer = 0 To defaultresultobj.Count - 1
                 defaultresultobj(count).Status = Nothing
             Next
-            standardSelected = iStandard_coll.Standards.Item(0, alphaStandard, TestResultView.selectedStandard)
+            standardSelected = If(iStandard_coll.Standards Is Nothing, Nothing, iStandard_coll.Standards.Item(0, alphaStandard, TestResultView.selectedStandard))
             UCFullScreen.SelectStandard(standardSelected)
             UcTestResult1.ClearGrid()
             UcMinMAxAvg1.Initialize(iTestDuration)

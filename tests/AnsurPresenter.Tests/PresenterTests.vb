@@ -62,4 +62,17 @@ Public Class PresenterTests
         Assert.Equal(10.0F, loaded.Standards.Item(1).Limits.Item(1).value(ELimitValueType.lvLow))
     End Sub
 
+    <Fact>
+    Public Sub AFreshTestsFirstStandardsTakeItsLimits()
+        ' A test made without expected results has no standards: each one defined gets its limits.
+        For Each id As Integer In {1000, 2000}
+            Dim limits As ILimitData = NewTest(id).Limits
+            limits.CreateStandard("GFA-1000", "Ward standard")
+            limits.CreateStandard("ICU", "Intensive care")
+            Assert.Equal(2, limits.Standards.Count)
+            Assert.Equal(If(id = 1000, 19, 6), limits.Standards.Item(0, "GFA-1000", "Ward standard").Limits.Count)
+            Assert.Equal(If(id = 1000, 19, 6), limits.Standards.Item(0, "ICU", "Intensive care").Limits.Count)
+        Next
+    End Sub
+
 End Class

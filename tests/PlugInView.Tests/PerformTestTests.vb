@@ -130,6 +130,8 @@ Public Class PerformTestTests
     <Fact>
     Public Sub FullBreathTestFillsItsResultFromTheStream()
         Dim test As ITestElement = NewTest(1000, 5)
+        ' Loaded without expected results, as a test made fresh: it has no standards.
+        test.Limits.Load(New ansurCore.MetronXmlFile().createElement("ExpectedResult"), Nothing)
         Assert.True(Perform(test, 90) >= 5, "the test stopped before its duration")
         ' The stand-in breathes 12 times a minute with a PEEP of 5 and a peak of 20 cmH2O, about 50 samples a second.
         Dim airway As Single() = Samples(test, Function(w) w.AirwayPressure)
@@ -141,7 +143,7 @@ Public Class PerformTestTests
         Assert.Equal({500.0, 500.0}, {CDbl(calculations.Item("TVi").value), CDbl(calculations.Item("TVe").value)})
         Assert.InRange(CDbl(calculations.Item("PIP").value), 15.0, 22.0)
         Assert.Equal(5.0, CDbl(calculations.Item("PEEP").value))
-        ' Stopped, the result takes the status its limits give (the custom standard sets none).
+        ' Stopped, the result takes the status its limits give (it has no standards to fail).
         Assert.Equal(EResultStatus.RESULT_STATUS_PASS, test.Result.Status)
     End Sub
 
