@@ -1,5 +1,5 @@
 // Stand-in for the host core's description of a test element (IElementInfo): its name and its
-// description.
+// description (empty until the host sets one, as a test element's saved XML holds it).
 using AnsurTypeLib;
 
 namespace ansurCore
@@ -7,6 +7,6 @@ namespace ansurCore
     public class ElementInfoStandIn : IElementInfo
     {
         public string Name { get; set; }
-        public string Description { get; set; }
+        public string Description { get; set; } = "";
     }
 }
