@@ -431,9 +431,10 @@ Partial Public Class TestElementPresenter
 
             frmTestGuide.isSuccessiveAutoAdvanceTestStarted = False
 
-            ' These shared breath and stacking counters are reset here so the next test starts
-            ' from zero.
+            ' These shared breath, stacking and leak first-pressure counters are reset here so
+            ' the next test starts from zero.
             DeviceConfiguration.noofBreaths = 0
+            DeviceConfiguration.actualPressureValuecounter = 0
             DeviceConfiguration.incrementStackedIndex = 0
             DeviceConfiguration.paramName = ""
             DeviceConfiguration.countBreathDetected = 0

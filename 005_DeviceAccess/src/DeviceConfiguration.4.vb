@@ -1177,7 +1177,7 @@ Partial Public Class DeviceConfiguration
 
                                                                 ' These keys are divided by 10 once more, and
                                                                 ' endPressure keeps the result.
-                                                                If testGuideObj.KeyName = "AC" OrElse testGuideObj.KeyName = "AP" OrElse testGuideObj.KeyName = "VL" OrElse testGuideObj.KeyName = "LR" Then
+                                                                If testGuideObj.KeyName = "AC" OrElse testGuideObj.KeyName = "AP" OrElse testGuideObj.KeyName = "VL" OrElse testGuideObj.KeyName = "LR" OrElse testGuideObj.KeyName = "LC" OrElse testGuideObj.KeyName = "MP" Then
 
                                                                     testGuideObj.Current = CStr(tempKValue / 10)
                                                                     tempKValue = tempKValue / 10
@@ -1248,7 +1248,7 @@ Partial Public Class DeviceConfiguration
 
                                                                     End If
                                                                 Else
-                                                                    testGuideObj.Current = CStr(tempKValue / 10)
+                                                                    testGuideObj.Current = CStr(tempKValue)
 
                                                                 End If
 

@@ -150,11 +150,26 @@ Public Class PerformTestTests
         Dim test As ITestElement = NewTest(2000, 5)
         ' The leak measured on the airway port, as the preference dialog sets it.
         CType(test.Configuration, ConfigPresenter).PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = EnumProximal.PROXIMAL_AIRWAYPRESSURE
+        CType(test.Configuration, ConfigPresenter).LeakTestObject.TestSettings.DeviceSetting.Compliance.Value = 2
         Assert.True(Perform(test, 90) >= 5, "the test stopped before its duration")
         Dim airway As Single() = Samples(test, Function(w) w.AirwayPressure)
         Assert.InRange(airway.Length, 150, 400)
         Assert.InRange(airway.Min(), 4.0F, 6.0F)
         Assert.InRange(airway.Max(), 15.0F, 30.0F)
+        ' The pressures in cmH2O, current, min, max and average alike.
+        Dim calculations As Graph.BECalculationSet = CType(test.Result, ResultPresenter).Calculations
+        For Each key As String In {"LC", "AP", "MP"}
+            Dim pressure As Graph.BEMeasurement = calculations.Item(key)
+            Assert.InRange(CDbl(pressure.MinValue), 4.0, 6.0)
+            Assert.InRange(CDbl(pressure.MaxValue), 15.0, 30.0)
+            Assert.InRange(CDbl(pressure.CurrentValue), CDbl(pressure.MinValue), CDbl(pressure.MaxValue))
+            Assert.InRange(CDbl(pressure.AvgValue), CDbl(pressure.MinValue), CDbl(pressure.MaxValue))
+        Next
+        ' The drop from the first pressure to the last: times the compliance (2 mL/cmH2O) the volume
+        ' lost, over the 5 s the leak rate.
+        Dim lost As Double = (airway(0) - CDbl(calculations.Item("AP").CurrentValue)) * 2
+        Assert.InRange(CDbl(calculations.Item("VL").CurrentValue), lost - 1, lost + 1)
+        Assert.InRange(CDbl(calculations.Item("LR").CurrentValue), CDbl(calculations.Item("VL").CurrentValue) / 10 - 0.011, CDbl(calculations.Item("VL").CurrentValue) / 10 + 0.011)
     End Sub
 
     <Fact>
