@@ -183,6 +183,23 @@ Public Class PerformTestTests
     End Sub
 
     <Fact>
+    Public Sub PerformedResultsPrintOneAfterTheOther()
+        Dim fullBreath As ITestElement = NewTest(1000, 3)
+        Perform(fullBreath, 90)
+        Dim leak As ITestElement = NewTest(2000, 3)
+        Perform(leak, 90)
+        Dim report As New ExampleHost.HostReport()
+        CType(fullBreath.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
+        ' The setting column: None (the master file's parameters set none).
+        Assert.Contains("TVE", report.Texts)
+        Assert.Contains("None", report.Texts)
+        ' The leak table leaves the setting column out.
+        report = New ExampleHost.HostReport()
+        CType(leak.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
+        Assert.Contains("Volume Lost", report.Texts)
+    End Sub
+
+    <Fact>
     Public Sub SelectPortListsTheDevicesPortAndHandsItOn()
         ' Where the start fails, the guide asks for a port: the device's link is listed and chosen.
         DeviceAccess.DeviceCommunication.IBEDeviceSettings = TestElementPresenter.DeviceSettingsData
