@@ -56,7 +56,7 @@ Public Class FullScreenTests
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 12
 
             ' Start; 2 s into the run full screen, a snapshot, a record started and stopped at 4 s; Next once the test
-            ' stopped (unless it advanced by itself). Message boxes and exceptions of its events fail the test.
+            ' stopped. Message boxes (but the guide's "Test completed.") and exceptions of its events fail the test.
             Dim failures As New List(Of String)
             Dim screen As TestGuideScreen = Nothing
             Dim startedAt As DateTime = DateTime.MaxValue
@@ -66,7 +66,8 @@ Public Class FullScreenTests
             AddHandler driver.Tick,
                 Sub()
                     For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                        failures.Add("message box: " & box.Text)
+                        Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                        If text <> "Test completed." Then failures.Add("message box: " & text)
                         box.Close()
                         Return
                     Next
@@ -100,8 +101,6 @@ Public Class FullScreenTests
                 End Sub
             Dim onException As Threading.ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception.ToString())
             AddHandler Application.ThreadException, onException
-            ' As a plug-in starts: a test run before in this process may have left the guide auto-advancing (it then starts by itself).
-            TestGuideScreen.autoAdv = False
             driver.Start()
             Try
                 test.Perform(New ansurCore.CTestSetup())

@@ -77,7 +77,7 @@ Public Class PerformTestTests
     End Sub
 
     ' Performs the test as a user does, within a bounded time: Start once the guide is shown, every
-    ' message box answered OK, Next once the test has stopped (unless it advanced by itself).
+    ' message box answered OK, Next once the test has stopped.
     ' Returns the seconds from Start until the guide handed the test on.
     Private Function Perform(ByVal test As ITestElement, ByVal seconds As Integer) As Double
         Dim screen As TestGuideScreen = Nothing
@@ -119,6 +119,7 @@ Public Class PerformTestTests
         End Try
         Assert.True(failures.Count = 0, String.Join(vbLf, failures) & vbLf & "message boxes: " & String.Join(" | ", boxes))
         Assert.True(DateTime.Now <= deadline, "the test did not end within " & seconds & " s; message boxes: " & String.Join(" | ", boxes))
+        Assert.True(started, "the test started without Start")
         Return (DateTime.Now - startedAt).TotalSeconds
     End Function
 
@@ -184,6 +185,7 @@ Public Class PerformTestTests
 
     <Fact>
     Public Sub PerformedResultsPrintOneAfterTheOther()
+        ' As in one session: the second test too waits for Start (Perform checks it).
         Dim fullBreath As ITestElement = NewTest(1000, 3)
         Perform(fullBreath, 90)
         Dim leak As ITestElement = NewTest(2000, 3)
