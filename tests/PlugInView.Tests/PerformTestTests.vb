@@ -77,7 +77,7 @@ Public Class PerformTestTests
     End Sub
 
     ' Performs the test as a user does, within a bounded time: Start once the guide is shown, every
-    ' message box answered OK, Next once the test has stopped (unless it advanced by itself).
+    ' message box answered OK, Next once the test has stopped.
     ' Returns the seconds from Start until the guide handed the test on.
     Private Function Perform(ByVal test As ITestElement, ByVal seconds As Integer) As Double
         Dim screen As TestGuideScreen = Nothing
@@ -119,6 +119,7 @@ Public Class PerformTestTests
         End Try
         Assert.True(failures.Count = 0, String.Join(vbLf, failures) & vbLf & "message boxes: " & String.Join(" | ", boxes))
         Assert.True(DateTime.Now <= deadline, "the test did not end within " & seconds & " s; message boxes: " & String.Join(" | ", boxes))
+        Assert.True(started, "the test started without Start")
         Return (DateTime.Now - startedAt).TotalSeconds
     End Function
 
@@ -152,11 +153,26 @@ Public Class PerformTestTests
         Dim test As ITestElement = NewTest(2000, 5)
         ' The leak measured on the airway port, as the preference dialog sets it.
         CType(test.Configuration, ConfigPresenter).PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = EnumProximal.PROXIMAL_AIRWAYPRESSURE
+        CType(test.Configuration, ConfigPresenter).LeakTestObject.TestSettings.DeviceSetting.Compliance.Value = 2
         Assert.True(Perform(test, 90) >= 5, "the test stopped before its duration")
         Dim airway As Single() = Samples(test, Function(w) w.AirwayPressure)
         Assert.InRange(airway.Length, 150, 400)
         Assert.InRange(airway.Min(), 4.0F, 6.0F)
         Assert.InRange(airway.Max(), 15.0F, 30.0F)
+        ' The pressures in cmH2O, current, min, max and average alike.
+        Dim calculations As Graph.BECalculationSet = CType(test.Result, ResultPresenter).Calculations
+        For Each key As String In {"LC", "AP", "MP"}
+            Dim pressure As Graph.BEMeasurement = calculations.Item(key)
+            Assert.InRange(CDbl(pressure.MinValue), 4.0, 6.0)
+            Assert.InRange(CDbl(pressure.MaxValue), 15.0, 30.0)
+            Assert.InRange(CDbl(pressure.CurrentValue), CDbl(pressure.MinValue), CDbl(pressure.MaxValue))
+            Assert.InRange(CDbl(pressure.AvgValue), CDbl(pressure.MinValue), CDbl(pressure.MaxValue))
+        Next
+        ' The drop from the first pressure to the last: times the compliance (2 mL/cmH2O) the volume
+        ' lost, over the 5 s the leak rate.
+        Dim lost As Double = (airway(0) - CDbl(calculations.Item("AP").CurrentValue)) * 2
+        Assert.InRange(CDbl(calculations.Item("VL").CurrentValue), lost - 1, lost + 1)
+        Assert.InRange(CDbl(calculations.Item("LR").CurrentValue), CDbl(calculations.Item("VL").CurrentValue) / 10 - 0.011, CDbl(calculations.Item("VL").CurrentValue) / 10 + 0.011)
     End Sub
 
     <Fact>
@@ -167,6 +183,24 @@ Public Class PerformTestTests
         Dim flow As Single() = Samples(test, Function(w) w.FlowTable)
         Assert.InRange(flow.Length, 150, 400)
         Assert.True(flow.Max() > 10.0F)
+    End Sub
+
+    <Fact>
+    Public Sub PerformedResultsPrintOneAfterTheOther()
+        ' As in one session: the second test too waits for Start (Perform checks it).
+        Dim fullBreath As ITestElement = NewTest(1000, 3)
+        Perform(fullBreath, 90)
+        Dim leak As ITestElement = NewTest(2000, 3)
+        Perform(leak, 90)
+        Dim report As New ExampleHost.HostReport()
+        CType(fullBreath.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
+        ' The setting column: None (the master file's parameters set none).
+        Assert.Contains("TVE", report.Texts)
+        Assert.Contains("None", report.Texts)
+        ' The leak table leaves the setting column out.
+        report = New ExampleHost.HostReport()
+        CType(leak.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
+        Assert.Contains("Volume Lost", report.Texts)
     End Sub
 
     <Fact>
