@@ -71,12 +71,14 @@ Public Class ResultView
     End Property
 
     ''' <summary>
-    ''' ResultViewForm disposes itself when it closes, so a new one is made for the next graph.
+    ''' ResultViewForm disposes itself when it closes, so a new one is made, and shown, for the
+    ''' next graph.
     ''' </summary>
     Public Property ResultForm() As Object Implements IResultView.ResultForm
         Get
             If resultFormObject Is Nothing OrElse resultFormObject.IsDisposed Then
                 resultFormObject = New ResultViewForm()
+                resultFormObject.Show()
             End If
             Return resultFormObject
         End Get

@@ -411,7 +411,7 @@ Partial Public Class TestGuideScreen
                         Me.UCFullScreen.BringToFront()
                         Me.UCFullScreen.Visible = True
                         ' Stretch the form to fill the screen.
-                        Me.SetBounds(0, 0, Microsoft.VisualBasic.Compatibility.VB6.Support.PixelsToTwipsX(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width), Microsoft.VisualBasic.Compatibility.VB6.Support.PixelsToTwipsY(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height))
+                        Me.SetBounds(0, 0, System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width, System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height)
                         ' The pixel-to-twips-to-pixel round trip gives the full-screen control the
                         ' form's own width and height.
                         Me.UCFullScreen.SetBounds(0, 0, Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsX(Microsoft.VisualBasic.Compatibility.VB6.Support.PixelsToTwipsX(Me.Width)), Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsY(Microsoft.VisualBasic.Compatibility.VB6.Support.PixelsToTwipsY(Me.Height)))
@@ -435,10 +435,10 @@ Partial Public Class TestGuideScreen
                                               Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsY(Microsoft.VisualBasic.Compatibility.VB6.Support.PixelsToTwipsY(Me.rectObj.iHeight)) - Me.rectObj.iTop - 10)
 
                         'Position the Form accordingly
-                        Me.SetBounds(Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsX(Me.rectObj.iTop), _
-                                                  Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsX(Me.rectObj.iLeft), _
-                                             Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsX(Me.rectObj.iWidth) - Me.rectObj.iLeft - 10, _
-                                            Microsoft.VisualBasic.Compatibility.VB6.Support.TwipsToPixelsX(Me.rectObj.iHeight) - Me.rectObj.iTop - 10)
+                        Me.SetBounds(Me.rectObj.iTop, _
+                                                  Me.rectObj.iLeft, _
+                                             Me.rectObj.iWidth - Me.rectObj.iLeft - 10, _
+                                            Me.rectObj.iHeight - Me.rectObj.iTop - 10)
 
 
                         ' CenterToScreen runs after SetBounds, so only the restored size is kept

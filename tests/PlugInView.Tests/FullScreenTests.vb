@@ -11,8 +11,9 @@ Imports PlugInDTO
 Imports PlugInView
 Imports Xunit
 
-' The full-screen view of a running test, used as a user uses it: a snapshot and a recording
-' requested with its menu's buttons reach the test element's result.
+' The full-screen view of a running test, used as a user uses it: it fills the screen and draws the
+' waveform chosen in its menu; a snapshot, a recording and a trend requested with its menu's buttons
+' reach the test element's result, and the result's view shows the snapshot's graph.
 Public Class FullScreenTests
     Inherits PastTheLicence
 
@@ -43,7 +44,8 @@ Public Class FullScreenTests
             For index As Integer = 0 To service.GetTestCount - 1
                 elements.Add(New TestElementPresenter())
             Next
-            ' A full-breath test of the master file's defaults, running 12 seconds (the steps below take 4).
+            ' A full-breath test of the master file's defaults, running 18 seconds (the steps below take 4; a
+            ' trend takes its first sample at 15).
             Dim test As ITestElement = service.ReadConfigFile(elements).FindElement(1000).Clone()
             Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
             configuration.LoadDefaultSetting(service.LoadPreference(), service.LoadCustomControl(1000))
@@ -53,15 +55,17 @@ Public Class FullScreenTests
             test.Limits.Load(expected.documentElement, Nothing)
             test.Info.Description = "<html><body>Connect the analyzer and press Start.</body></html>"
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
-            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 12
+            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 18
 
-            ' Start; 2 s into the run full screen, a snapshot, a record started and stopped at 4 s; Next once the test
-            ' stopped (unless it advanced by itself). Message boxes and exceptions of its events fail the test.
+            ' Start; 2 s into the run full screen, a snapshot, a record started and stopped at 4 s, a trend started (OK
+            ' on its panel) and the flow waveform chosen in the menu; Next once the test stopped (unless it advanced by
+            ' itself). Message boxes and exceptions of its events and paints fail the test.
             Dim failures As New List(Of String)
             Dim screen As TestGuideScreen = Nothing
             Dim startedAt As DateTime = DateTime.MaxValue
             Dim deadline As DateTime = DateTime.Now.AddSeconds(90)
             Dim stepDone As Integer
+            Dim fullScreenSize As Drawing.Size
             Dim driver As New Timer With {.Interval = 100}
             AddHandler driver.Tick,
                 Sub()
@@ -84,6 +88,7 @@ Public Class FullScreenTests
                     ElseIf stepDone = 1 AndAlso elapsed >= 2 Then
                         stepDone = 2
                         Click(Find(screen, "btnFullScreenView"))
+                        fullScreenSize = screen.UCFullScreen.Size
                     ElseIf stepDone = 2 Then
                         stepDone = 3
                         Click(Find(menu, "btnSnapShotCreate"))
@@ -93,6 +98,9 @@ Public Class FullScreenTests
                     ElseIf stepDone = 4 AndAlso elapsed >= 4 Then
                         stepDone = 5
                         Click(Find(menu, "btnRecordStop"))
+                        Click(Find(menu, "btnTrendNew"))
+                        Click(Find(Find(screen, "UcxstStartTrend"), "btnOk"))
+                        screen.UCFullScreen.UCxfvmMenu.AxtliList_ItemClick(Nothing, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
                     ElseIf stepDone = 5 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
                         stepDone = 6
                         Click(Find(screen, "TBarBTnNext"))
@@ -115,6 +123,20 @@ Public Class FullScreenTests
             Dim result As ResultPresenter = CType(test.Result, ResultPresenter)
             Assert.Equal(1, result.Snapshots.Count)
             Assert.Equal(1, result.RecordOption.Count)
+            Assert.Equal(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Size, fullScreenSize)
+            Assert.Equal(1, result.Trends.Count)
+            Assert.True(result.Trends.LastItem.Count > 0, "the trend took no sample")
+            ' The result's view lists the trend; a double-click on the snapshot's flow shows its graph window.
+            Using view As ResultView = CType(result.CreateDialog(), ResultView)
+                Dim tree As TreeView = CType(Find(view, "tvResult"), TreeView)
+                Assert.NotEmpty(tree.Nodes.Find(result.Trends.LastItem.Key, True))
+                tree.SelectedNode = tree.Nodes.Find(result.Snapshots.LastItem.Key & ";FLOW", True).First()
+                GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tree, {EventArgs.Empty})
+                Using graphWindow As ResultViewForm = Application.OpenForms.OfType(Of ResultViewForm)().Single()
+                    Assert.True(graphWindow.Visible)
+                    Assert.True(CType(graphWindow.GraphControl(), Graph.GraphView).PlotObject.Channel(Graph.GraphChannel.Waveform).Count > 0)
+                End Using
+            End Using
         End Using
     End Sub
 
