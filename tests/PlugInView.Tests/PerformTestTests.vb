@@ -119,6 +119,7 @@ Public Class PerformTestTests
         End Try
         Assert.True(failures.Count = 0, String.Join(vbLf, failures) & vbLf & "message boxes: " & String.Join(" | ", boxes))
         Assert.True(DateTime.Now <= deadline, "the test did not end within " & seconds & " s; message boxes: " & String.Join(" | ", boxes))
+        ' A test performed before in this process must not leave the guide starting by itself.
         Assert.True(started, "the test started without Start")
         Return (DateTime.Now - startedAt).TotalSeconds
     End Function
@@ -146,6 +147,11 @@ Public Class PerformTestTests
         Assert.Equal(5.0, CDbl(calculations.Item("PEEP").value))
         ' Stopped, the result takes the status its limits give (it has no standards to fail).
         Assert.Equal(EResultStatus.RESULT_STATUS_PASS, test.Result.Status)
+        ' Printed through the host's report, the setting column reads None (the master file's parameters set none).
+        Dim report As New ExampleHost.HostReport()
+        CType(test.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
+        Assert.Contains("TVE", report.Texts)
+        Assert.Contains("None", report.Texts)
     End Sub
 
     <Fact>
@@ -173,6 +179,10 @@ Public Class PerformTestTests
         Dim lost As Double = (airway(0) - CDbl(calculations.Item("AP").CurrentValue)) * 2
         Assert.InRange(CDbl(calculations.Item("VL").CurrentValue), lost - 1, lost + 1)
         Assert.InRange(CDbl(calculations.Item("LR").CurrentValue), CDbl(calculations.Item("VL").CurrentValue) / 10 - 0.011, CDbl(calculations.Item("VL").CurrentValue) / 10 + 0.011)
+        ' Printed through the host's report (the leak table leaves the setting column out).
+        Dim report As New ExampleHost.HostReport()
+        CType(test.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
+        Assert.Contains("Volume Lost", report.Texts)
     End Sub
 
     <Fact>
@@ -183,24 +193,6 @@ Public Class PerformTestTests
         Dim flow As Single() = Samples(test, Function(w) w.FlowTable)
         Assert.InRange(flow.Length, 150, 400)
         Assert.True(flow.Max() > 10.0F)
-    End Sub
-
-    <Fact>
-    Public Sub PerformedResultsPrintOneAfterTheOther()
-        ' As in one session: the second test too waits for Start (Perform checks it).
-        Dim fullBreath As ITestElement = NewTest(1000, 3)
-        Perform(fullBreath, 90)
-        Dim leak As ITestElement = NewTest(2000, 3)
-        Perform(leak, 90)
-        Dim report As New ExampleHost.HostReport()
-        CType(fullBreath.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
-        ' The setting column: None (the master file's parameters set none).
-        Assert.Contains("TVE", report.Texts)
-        Assert.Contains("None", report.Texts)
-        ' The leak table leaves the setting column out.
-        report = New ExampleHost.HostReport()
-        CType(leak.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
-        Assert.Contains("Volume Lost", report.Texts)
     End Sub
 
     <Fact>
