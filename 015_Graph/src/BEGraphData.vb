@@ -5,7 +5,8 @@ Imports AnsurTypeLib
 ''' The samples of one waveform channel (flow, a pressure, volume or oxygen) of a BEWaveformData:
 ''' each sample's value, its elapsed time and its x (device counter) time. A live table draws its
 ''' latest sample on Display; snapshot and record tables replay all their samples once a pipeline
-''' is hooked. Values stay in internal units and are converted only for display and print.
+''' is hooked, a snapshot with the readouts of its own samples. Values stay in internal units and
+''' are converted only for display and print.
 ''' dataValuesTemp and its siblings hold the samples of the table this one was initialized from.
 ''' </summary>
 Public Class BEGraphData
@@ -104,6 +105,8 @@ Public Class BEGraphData
 
     ''' <summary>
     ''' The latest packet: 0 current, 1 max, 2 min, 3 average, 4 stacked, 7 leak rate, 8 volume lost.
+    ''' A snapshot's 0 to 3 are those of its own samples (InitSnapshot, Load): the last, the
+    ''' largest, the smallest and the mean.
     ''' </summary>
     Public ReadOnly Property ValueReceived(ByVal index As Integer) As Double
         Get
@@ -159,6 +162,16 @@ Public Class BEGraphData
     Public Sub InitSnapshot(ByVal startTime As Long)
         SnapShotStartTime = startTime
         SnapShotEndTime = parentData.EndTime
+        StoreSnapshotReadouts()
+    End Sub
+
+    Private Sub StoreSnapshotReadouts()
+        Dim validValues As List(Of Double) = dataValues.FindAll(Function(value) value <> ERROR_VALUE)
+        If validValues.Count = 0 Then Exit Sub
+        valueRecieved(0) = dataValues(dataValues.Count - 1)
+        valueRecieved(1) = validValues.Max()
+        valueRecieved(2) = validValues.Min()
+        valueRecieved(3) = validValues.Average()
     End Sub
 
     Public Sub InitRecordOption(ByVal startTime As Long)
@@ -266,6 +279,7 @@ Public Class BEGraphData
                     graphPipeline.SetGraphSettings(CInt(SnapShotStartTime), CInt(SnapShotEndTime), 0)
                     SnapshotPipeline.isStarted = False
                     DrawStoredValues()
+                    ShowReadouts()
                 Case Graph.GraphType.RecordOption
                     RecordOptionPipeline.RecordStartTime = CInt(SnapShotStartTime)
                     RecordOptionPipeline.RecordEndTime = CInt(SnapShotEndTime)
@@ -322,15 +336,19 @@ Public Class BEGraphData
                 WaveformPipeline.CurrentYMinValue = ConvertValue(yMinValue)
                 WaveformPipeline.CurrentYMaxValue = ConvertValue(yMaxValue)
                 graphPipeline.DrawValue(ConvertValue(dataValues(dataValues.Count - 1)), 0, showpreviousData, flowZero, o2Calibration, xAxisTime)
-                Dim shownValues() As Double = CType(valueRecieved.Clone(), Double())
-                For i As Integer = 0 To 3
-                    shownValues(i) = ConvertValue(shownValues(i))
-                Next
-                graphPipeline.ShowValue(shownValues)
+                ShowReadouts()
             End If
         Catch ex As Exception
             Throw
         End Try
+    End Sub
+
+    Private Sub ShowReadouts()
+        Dim shownValues() As Double = CType(valueRecieved.Clone(), Double())
+        For i As Integer = 0 To 3
+            shownValues(i) = ConvertValue(shownValues(i))
+        Next
+        graphPipeline.ShowValue(shownValues)
     End Sub
 
     ''' <summary>
@@ -434,6 +452,7 @@ Public Class BEGraphData
                         Next
                     Next
                 End If
+                If tag = "Snapshots" Then StoreSnapshotReadouts()
             End If
         Catch ex As Exception
             LogError("Exception when loading XML file.", ex.StackTrace)
