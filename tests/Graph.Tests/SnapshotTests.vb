@@ -60,7 +60,7 @@ Public Class SnapshotTests
 
         Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
             Dim view As GraphView = CType(form.Controls(0), GraphView)
-            view.CreatePipeLine(live.VolumeTable, 0)
+            view.CreatePipeLine(live.FlowTable, 0)
             Assert.Equal({"270", "300", "260", "280"}, {"Current", "Max", "Min", "Avg"}.Select(Function(name) view.Controls.Find("lbl" & name & "Value", True)(0).Text))
         End Using
         For Each printed As BESnapshotColl In {snapshots, loaded}
