@@ -56,6 +56,8 @@ Public Class FullScreenTests
             test.Info.Description = "<html><body>Connect the analyzer and press Start.</body></html>"
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 18
+            ' Its automatic trend unchecked, as its setup dialog writes it: the trend is the menu's.
+            configuration.FullBreathObject.GraphSettings.TrendGraphSetting.TrendGraph.Enable = CStr(False)
 
             ' Start; 2 s into the run full screen, a snapshot, a record started and stopped at 4 s, a trend started (OK
             ' on its panel) and the flow waveform chosen in the menu; Next once the test stopped. Message boxes (but the

@@ -147,6 +147,8 @@ Public Class PerformTestTests
         Assert.Equal(5.0, CDbl(calculations.Item("PEEP").value))
         ' Stopped, the result takes the status its limits give (it has no standards to fail).
         Assert.Equal(EResultStatus.RESULT_STATUS_PASS, test.Result.Status)
+        ' The master file's trend setting on: Start started the trend by itself.
+        Assert.Equal(1, CType(test.Result, ResultPresenter).Trends.Count)
         ' Printed through the host's report, the setting column reads None (the master file's parameters set none).
         Dim report As New ExampleHost.HostReport()
         CType(test.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
@@ -179,10 +181,13 @@ Public Class PerformTestTests
         Dim lost As Double = (airway(0) - CDbl(calculations.Item("AP").CurrentValue)) * 2
         Assert.InRange(CDbl(calculations.Item("VL").CurrentValue), lost - 1, lost + 1)
         Assert.InRange(CDbl(calculations.Item("LR").CurrentValue), CDbl(calculations.Item("VL").CurrentValue) / 10 - 0.011, CDbl(calculations.Item("VL").CurrentValue) / 10 + 0.011)
-        ' Printed through the host's report (the leak table leaves the setting column out).
+        ' Printed through the host's report (the leak table leaves the setting column out), each in
+        ' its unit: LC in the pressure unit, the leak rate in it per second, the volume lost in mL.
         Dim report As New ExampleHost.HostReport()
         CType(test.Result, ResultPresenter).PrintReport(report, New ansurCore.CTestSetup())
         Assert.Contains("Volume Lost", report.Texts)
+        Assert.Equal({"cmH2O", "cmH2O/s", "ml"}, {"LC", "LR", "VL"}.Select(Function(key) calculations.Item(key).Unit))
+        Assert.Contains("cmH2O/s", report.Texts)
     End Sub
 
     <Fact>
