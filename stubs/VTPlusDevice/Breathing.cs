@@ -1,10 +1,13 @@
 // Part of the VT Plus device stand-in: the measurement it streams in serial mode, 50 samples a second
 // from a simple breathing pattern (15 breaths a minute, 1.2 s inspiration, 500 mL tidal volume,
-// half-sine flow, PEEP 5 and peak 20 cmH2O plus the airway resistance's share).
+// half-sine flow, PEEP 5 and peak 20 cmH2O plus the airway resistance's share). The low and the high
+// pressure port each show a closed circuit that leaks slowly: from the start of the stream, 40 cmH2O on
+// the low and 50 psi on the high port, falling with a time constant of 300 s (about 0.13 cmH2O and
+// 0.17 psi in the first second), so a leak test on either port measures a pressure drop.
 // Signal packet 's' (23 bytes): 3 signs (64 flow, 32 volume, 16 airway, 8 low, 4 high pressure,
 // 1 oxygen), 4 states (64 a breath starts), 5-6 flow in 1/100 L/min, 7-8 volume in 1/10 mL,
-// 9-10 oxygen in 1/10 %, 11-12 airway, 13-14 low, 15-16 high pressure in 1/10, 17-18 barometric
-// pressure in 1/10 mmHg, 19-20 the sample counter. Parameter packet 'j' (41 bytes), after each breath: two bytes each for
+// 9-10 oxygen in 1/10 %, 11-12 airway, 13-14 low pressure in 1/10 cmH2O, 15-16 high pressure in
+// 1/10 psi, 17-18 barometric pressure in 1/10 mmHg, 19-20 the sample counter. Parameter packet 'j' (41 bytes), after each breath: two bytes each for
 // ET, IT (1/100 s), TVI, TVE (1/10 mL), IE, BR (1/10 /min), MV (mL/min), PIF, PEF (1/100 L/min),
 // PIP, PEEP, MAP, IPP (1/10 cmH2O), IHT, EHT, OL, TEMP, RELHUM (1/10) at bytes 3 to 38.
 // With --garble N every Nth signal packet leaves with a wrong checksum, as line noise would leave it;
@@ -21,6 +24,7 @@ namespace VTPlusDevice
     {
         private const int Rate = 50, Period = 200, Inspiration = 60;
         private const double TidalVolume = 500, Peep = 5, Peak = 20, Resistance = 0.1, Barometric = 760;
+        private const double LowPressure = 40, HighPressure = 50, LeakTime = 300;
 
         private readonly PseudoTerminal line;
         private readonly int garble;
@@ -45,19 +49,22 @@ namespace VTPlusDevice
         private void Run()
         {
             var clock = Stopwatch.StartNew();
+            long closedAt = -1;
             for (long sample = 1; ; sample++)
             {
                 int wait = (int)(sample * 1000 / Rate - clock.ElapsedMilliseconds);
                 if (wait > 0) Thread.Sleep(wait);
-                if (mode != '1' && mode != '2' && mode != '3') continue;
+                if (mode != '1' && mode != '2' && mode != '3') { closedAt = -1; continue; }
+                if (closedAt < 0) closedAt = sample;
                 int phase = counter % Period;
                 if (phase == 0 && counter > 100 && mode != '1') line.Write(Parameters());
-                if (mode != '2') Signal(phase);
+                if (mode != '2') Signal(phase, Math.Exp(-(double)(sample - closedAt) / Rate / LeakTime));
                 counter = counter == ushort.MaxValue ? 2 : counter + 1;
             }
         }
 
-        private void Signal(int phase)
+        /// <param name="held">The share of its first pressure the leaking circuit still holds.</param>
+        private void Signal(int phase, double held)
         {
             double t = (double)phase / Rate, ti = (double)Inspiration / Rate, te = (double)(Period - Inspiration) / Rate;
             double flow, volume;
@@ -81,7 +88,8 @@ namespace VTPlusDevice
             int pressureRaw = (int)Math.Round(Math.Abs(pressure) * 10);
             byte signs = (byte)((flow < 0 ? 64 : 0) | (pressure < 0 ? 16 : 0));
             byte[] packet = VTPlus.Packet('s', signs, (byte)(phase == 0 ? 64 : 0), Half(flowRaw), Half(volumeRaw), Half(210),
-                                          Half(pressureRaw), Half(0), Half(0), Half((int)(Barometric * 10)), Half(counter));
+                                          Half(pressureRaw), Half((int)Math.Round(LowPressure * held * 10)),
+                                          Half((int)Math.Round(HighPressure * held * 10)), Half((int)(Barometric * 10)), Half(counter));
             bool garbled = garble > 0 && ++signals % garble == 0;
             if (garbled) packet[packet.Length - 2]++;
             if (line.Write(packet) && trace)

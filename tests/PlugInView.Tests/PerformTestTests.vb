@@ -186,6 +186,21 @@ Public Class PerformTestTests
     End Sub
 
     <Fact>
+    Public Sub LeakTestOnTheHighPressurePortMeasuresTheDrop()
+        ' The master file's port, the high pressure one, where the stand-in's closed circuit leaks.
+        Dim test As ITestElement = NewTest(2000, 5)
+        CType(test.Configuration, ConfigPresenter).LeakTestObject.TestSettings.DeviceSetting.Compliance.Value = 2
+        Assert.True(Perform(test, 90) >= 5, "the test stopped before its duration")
+        Dim high As Single() = Samples(test, Function(w) w.HighPressure)
+        Dim drop As Double = high(0) - high(high.Length - 1)
+        Assert.True(drop > 0, "no pressure drop: " & high(0) & " to " & high(high.Length - 1))
+        ' The volume lost, the drop times the compliance (2 mL/cmH2O); the leak rate, the drop over the 5 s.
+        Dim calculations As Graph.BECalculationSet = CType(test.Result, ResultPresenter).Calculations
+        Assert.InRange(CDbl(calculations.Item("VL").CurrentValue), 2 * drop - 0.25, 2 * drop + 0.25)
+        Assert.InRange(CDbl(calculations.Item("LR").CurrentValue), drop / 5 - 0.05, drop / 5 + 0.05)
+    End Sub
+
+    <Fact>
     Public Sub ContinuousFlowTestFillsItsResultFromTheStream()
         Dim test As ITestElement = NewTest(3000, 5)
         Assert.True(Perform(test, 90) >= 5, "the test stopped before its duration")
