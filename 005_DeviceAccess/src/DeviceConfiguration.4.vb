@@ -1162,11 +1162,13 @@ Partial Public Class DeviceConfiguration
                                                                 Select Case portSelection
                                                                     Case 0
                                                                         ' Only bVTMobile divides the high pressure port by
-                                                                        ' 10 here.
+                                                                        ' 10 here. Its psi go into the pressure unit of LC
+                                                                        ' (as the high pressure graph) for every entry, so
+                                                                        ' LR and VL take their drop in that unit too.
                                                                         If bVTMobile = True Then
                                                                             tempKValue = tempKValue / 10
                                                                         End If
-                                                                        tempKValue = unitConverterObj.ValueOfTheParameterConversion("HIGHPRESS", tempKValue, Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(k).UnitSelected)
+                                                                        tempKValue = unitConverterObj.ValueOfTheParameterConversion("HIGHPRESS", tempKValue, Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected)
                                                                     Case 1
                                                                         tempKValue = unitConverterObj.ValueOfTheParameterConversion("LOWPRESS", tempKValue, Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(k).UnitSelected)
                                                                     Case 2
@@ -1187,10 +1189,12 @@ Partial Public Class DeviceConfiguration
                                                                 ' The first pressure of the test is kept as the
                                                                 ' starting point for the leak rate and the volume
                                                                 ' lost. It is taken only while
-                                                                ' actualPressureValuecounter is 0.
+                                                                ' actualPressureValuecounter is 0; the leak rate then
+                                                                ' starts at 0, not at an earlier test's or none.
                                                                 If actualPressureValuecounter = 0 Then
 
                                                                     actualPressureFirstValue = testGuideObj.Current
+                                                                    leakRate = 0
 
                                                                     actualPressureValuecounter += 1
 

@@ -203,6 +203,8 @@ Public Class PerformTestTests
         Dim calculations As Graph.BECalculationSet = CType(test.Result, ResultPresenter).Calculations
         Assert.InRange(CDbl(calculations.Item("VL").CurrentValue), 2 * drop - 0.25, 2 * drop + 0.25)
         Assert.InRange(CDbl(calculations.Item("LR").CurrentValue), drop / 5 - 0.05, drop / 5 + 0.05)
+        ' From the first packet on, no leak rate above the whole drop (none is the pressure itself).
+        Assert.InRange(CDbl(calculations.Item("LR").MaxValue), 0, drop)
     End Sub
 
     <Fact>
