@@ -1,8 +1,9 @@
 ' Stand-in for the Windows Forms wrapper of the ActiveX plot control (AxiPlotLibrary.AxiPlotX over
 ' iPlotLibrary): a plain control on the ActiveX stand-in base. It keeps channels 0 to 10, one X and
-' one Y axis, two data cursors, and the annotations and limits it is asked to add; it fits each
-' tracking axis to its visible channels' data as the axis's TrackingStyle says, paints its visible
-' channels as lines on its axes, UpdateFrameRate times a second, and raises the events the plot raises for clicks, mouse presses, axis labels and axis minimum changes.
+' one Y axis, two data cursors, and the annotations and limits it is asked to add; it moves each
+' tracking axis onto its visible channels' data as the axis's TrackingStyle says, paints its visible
+' channels as lines on its axes, at most UpdateFrameRate times a second and only when its points,
+' channels or axes changed, and raises the events the plot raises for clicks, mouse presses, axis labels and axis minimum changes.
 Imports System.Drawing.Drawing2D
 
 Public Class AxiPlotX
@@ -19,6 +20,7 @@ Public Class AxiPlotX
     Private ReadOnly frameTimer As New Timer()
     Private frameRate As Integer
     Private updateDepth As Integer
+    Private painted As String
 
     Public Shadows Event OnClick As EventHandler
     Public Shadows Event OnMouseDown(ByVal sender As Object, ByVal e As IiPlotXEvents_OnMouseDownEvent)
@@ -41,7 +43,7 @@ Public Class AxiPlotX
         AddHandler yAxes(0).MinChanged, Sub() RaiseEvent OnYAxisMinChange(Me, New IiPlotXEvents_OnYAxisMinChangeEvent())
         dataCursors.Add(New PlotDataCursor(xAxes(0), yAxes(0)))
         dataCursors.Add(New PlotDataCursor(xAxes(0), yAxes(0)))
-        AddHandler frameTimer.Tick, Sub() If updateDepth = 0 Then Invalidate()
+        AddHandler frameTimer.Tick, Sub() If updateDepth = 0 AndAlso Drawn() <> painted Then Invalidate()
         UpdateFrameRate = 20
         frameTimer.Start()
     End Sub
@@ -110,7 +112,7 @@ Public Class AxiPlotX
         Return limits.Count - 1
     End Function
 
-    ''' <summary>How many times a second the plot is repainted.</summary>
+    ''' <summary>How many times a second at most the plot is repainted when what it draws has changed.</summary>
     Public Property UpdateFrameRate() As Integer
         Get
             Return frameRate
@@ -147,6 +149,7 @@ Public Class AxiPlotX
         MyBase.OnPaint(e)
         Track(xAxes(0), Function(ch) ch.xValues)
         Track(yAxes(0), Function(ch) ch.yValues)
+        painted = Drawn()
         Dim g As Graphics = e.Graphics
         Dim area As New Rectangle(60, 10, Width - 75, Height - 50)
         If area.Width <= 0 OrElse area.Height <= 0 Then Return
@@ -200,16 +203,19 @@ Public Class AxiPlotX
     End Sub
 
     ''' <summary>Moves a tracking axis onto the non-null values its visible channels hold on it: both
-    ''' ends fit the data, or only the end its style names, or the window keeps its span and scrolls
-    ''' (smoothly or a page at a time) once the data passes Max. A single value sits mid-span.</summary>
+    ''' ends widen to take in the data, or only the end its style names (ExpandCollapse also narrows
+    ''' both to it), or the window keeps its span and scrolls (smoothly or a page at a time) once the
+    ''' data passes Max; where the ends meet (one value), the value sits mid-span. An axis that
+    ''' already holds the data keeps its range, so the view's own margins stand.</summary>
     Private Sub Track(ByVal axis As PlotAxis, ByVal values As Func(Of iPlotChannelXClass, List(Of Double)))
         If Not axis.TrackingEnabled Then Return
         Dim data As List(Of Double) = channels.Where(Function(ch) ch.Visible).SelectMany(Function(ch) values(ch).Where(Function(v, i) Not ch.nulls(i))).ToList()
         If data.Count = 0 Then Return
         Dim lo As Double = data.Min(), hi As Double = data.Max()
         Select Case axis.TrackingStyle
-            Case TxiPlotTrackingStyle.iptsScaleMax : lo = axis.Min
-            Case TxiPlotTrackingStyle.iptsScaleMin : hi = axis.Max
+            Case TxiPlotTrackingStyle.iptsScaleMinMax : lo = Math.Min(lo, axis.Min) : hi = Math.Max(hi, axis.Max)
+            Case TxiPlotTrackingStyle.iptsScaleMax : lo = axis.Min : hi = Math.Max(hi, axis.Max)
+            Case TxiPlotTrackingStyle.iptsScaleMin : lo = Math.Min(lo, axis.Min) : hi = axis.Max
             Case TxiPlotTrackingStyle.iptsScrollSmooth : lo = If(hi > axis.Max, hi - axis.Span, axis.Min) : hi = lo + axis.Span
             Case TxiPlotTrackingStyle.iptsScrollPage : lo = axis.Min + axis.Span * Math.Ceiling(Math.Max(0, hi - axis.Max) / axis.Span) : hi = lo + axis.Span
         End Select
@@ -217,6 +223,12 @@ Public Class AxiPlotX
         axis.Span = hi - lo
         axis.Min = lo
     End Sub
+
+    ''' <summary>What a paint draws from: the channels' points and looks, the axes' ranges and labels.</summary>
+    Private Function Drawn() As String
+        Return String.Join(";", channels.Select(Function(ch) String.Join(",", ch.changes, ch.Visible, ch.Color, ch.TraceLineStyle)).Concat(
+                                xAxes.Concat(yAxes).Select(Function(a) String.Join(",", a.Min, a.Span, a.Title, a.DesiredIncrement, a.DesiredStart, a.TrackingEnabled, a.TrackingStyle))))
+    End Function
 
     ''' <summary>The pixel offset of an axis value on a length of pixels, held to a range GDI+ can draw.</summary>
     Private Shared Function ToPixel(ByVal value As Double, ByVal axis As PlotAxis, ByVal start As Integer, ByVal length As Integer) As Double

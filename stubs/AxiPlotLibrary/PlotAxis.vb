@@ -1,5 +1,6 @@
 ' Stand-in for an axis of the ActiveX plot control (iPlotLibrary's axis object): it keeps its
-' range, tracking, scroll range, labelling and title, and tells AxiPlotX when its Min changes.
+' range, tracking, scroll range, labelling and title, and tells AxiPlotX when its Min changes. A new
+' axis runs from 0 over 100 with a label increment of 1 (a plot's axis has one before it is set).
 Public Class PlotAxis
     Implements iPlotAxisX
 
@@ -46,7 +47,7 @@ Public Class PlotAxis
     Public Property ScrollMax As Double Implements iPlotAxisX.ScrollMax
     Public Property ScrollMinMaxEnabled As Boolean Implements iPlotAxisX.ScrollMinMaxEnabled
     Public Property Title As String = "" Implements iPlotAxisX.Title
-    Public Property DesiredIncrement As Double Implements iPlotAxisX.DesiredIncrement
+    Public Property DesiredIncrement As Double = 1 Implements iPlotAxisX.DesiredIncrement
     Public Property DesiredStart As Double Implements iPlotAxisX.DesiredStart
     Public Property LabelSeparation As Integer Implements iPlotAxisX.LabelSeparation
     Public Property Enabled As Boolean = True Implements iPlotAxisX.Enabled

@@ -10,6 +10,8 @@ Namespace Global.iPlotLibrary
         Friend ReadOnly xValues As New List(Of Double)
         Friend ReadOnly yValues As New List(Of Double)
         Friend ReadOnly nulls As New List(Of Boolean)
+        ' How many times the points were added to or cleared (AxiPlotX repaints when it moves).
+        Friend changes As Integer
 
         Public Property Name As String = "" Implements iPlotChannelX.Name
         Public Property Color As UInteger = &HFFFFFFUI Implements iPlotChannelX.Color
@@ -29,6 +31,7 @@ Namespace Global.iPlotLibrary
             xValues.Add(X)
             yValues.Add(Y)
             nulls.Add(False)
+            changes += 1
             Return xValues.Count - 1
         End Function
 
@@ -49,6 +52,7 @@ Namespace Global.iPlotLibrary
             xValues.Clear()
             yValues.Clear()
             nulls.Clear()
+            changes += 1
         End Sub
 
         Public Function DataNull(ByVal Index As Integer) As Boolean Implements iPlotChannelX.DataNull

@@ -32,4 +32,41 @@ Public Class TrendTests
             Assert.Equal(0.0F, pip.OverallMin)
         End Using
     End Sub
+
+    ' A taken trend's parameter opened in a graph window as the result view opens it: the plot paints
+    ' its samples and then rests (no paint while nothing changes).
+    <Fact>
+    Public Sub TrendWindowOfTheResultRestsOncePainted()
+        Dim parameters As BEParameterList = FullBreathParameters()
+        Dim trend As New BETrendData
+        trend.Initialize("T0", parameters)
+        trend.StoreTrendData("Trend", 1, 0)
+        trend.StartTrend()
+        Dim results As New BECalculationSet
+        results.Initialize(parameters)
+        For i As Integer = 0 To 2
+            results.StoreResult("PIP", New Double() {3 + i, 5 + i, 1 + i, 3 + i, 0, Double.MaxValue, Double.MaxValue}, 1 + i, 5 + i, 3 + i)
+            trend.CreateSample(results, i + 1)
+        Next
+        Dim view As GraphView = OpenGraphView()
+        Dim form As System.Windows.Forms.Form = view.FindForm()
+        view.CreatePipeLine(trend("PIP"), 0, False, False, True)
+        ' Paints counted in the first second after showing and from then to 3 s; at 3 s the window is
+        ' hidden (so that a plot painting without pause lets DoEvents return).
+        Dim shown As DateTime = DateTime.Now
+        Dim paints(1) As Integer
+        AddHandler view.PlotObject.Paint,
+            Sub()
+                paints(If(DateTime.Now > shown.AddSeconds(1), 1, 0)) += 1
+                If DateTime.Now > shown.AddSeconds(3) Then form.Hide()
+            End Sub
+        Using form
+            While DateTime.Now < shown.AddSeconds(3)
+                System.Windows.Forms.Application.DoEvents()
+                System.Threading.Thread.Sleep(10)
+            End While
+        End Using
+        Assert.True(paints(0) > 0, "the window did not paint")
+        Assert.InRange(paints(1), 0, 2)
+    End Sub
 End Class

@@ -13,7 +13,8 @@ Imports Xunit
 
 ' The full-screen view of a running test, used as a user uses it: it fills the screen and draws the
 ' waveform chosen in its menu; a snapshot, a recording and a trend requested with its menu's buttons
-' reach the test element's result, and the result's view shows the snapshot's graph.
+' reach the test element's result, and the result's view shows the snapshot's graph; a continuous-flow
+' test's panes paint in it without error.
 Public Class FullScreenTests
     Inherits PastTheLicence
 
@@ -25,35 +26,41 @@ Public Class FullScreenTests
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    ' Past the licence as BasePlugInPresenter.Initialize goes on, the master file's port naming the device: a
+    ' test of the master file's defaults, with its expected results under one standard.
+    Private Function NewTest(ByVal device As VTPlusStandIn, ByVal id As Integer) As ITestElement
+        Registry.LocalMachine.CreateSubKey("Software\Fluke\ansur\VTPlus").SetValue("Configuration", AppDomain.CurrentDomain.BaseDirectory & "VTPlus.mpc")
+        Dim settings As DeviceSettings = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/DeviceSettings", New DeviceSettings), DeviceSettings)
+        settings.SerialPortSettings.PortSettings.DefaultPort = device.Link
+        TestElementPresenter.DeviceSettingsData = settings
+        TestElementPresenter.IsDeviceSettingsFinished = True
+        TestElementPresenter.GraphValuesData = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/GraphValues", New GraphValues), GraphValues)
+        TestElementPresenter.IsGraphValuesFinished = True
+        Dim setup As New SetupPresenter()
+        setup.Initialize()
+        service.LoadXml(setup.FileName)
+        Dim elements As New Collection(Of ITestElement)
+        For index As Integer = 0 To service.GetTestCount - 1
+            elements.Add(New TestElementPresenter())
+        Next
+        Dim test As ITestElement = service.ReadConfigFile(elements).FindElement(id).Clone()
+        Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
+        configuration.LoadDefaultSetting(service.LoadPreference(), service.LoadCustomControl(id))
+        CType(test.Limits, LimitPresenter).LoadDefaultSetting(configuration)
+        Dim expected As New ansurCore.MetronXmlFile
+        expected.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExpectedResult.xml"))
+        test.Limits.Load(expected.documentElement, Nothing)
+        test.Info.Description = "<html><body>Connect the analyzer and press Start.</body></html>"
+        Return test
+    End Function
+
     <Fact>
     Public Sub SnapshotAndRecordingFromTheFullScreenViewReachTheResult()
         Using device As New VTPlusStandIn
             device.Start()
-            ' Past the licence as BasePlugInPresenter.Initialize goes on, the master file's port naming the device.
-            Registry.LocalMachine.CreateSubKey("Software\Fluke\ansur\VTPlus").SetValue("Configuration", AppDomain.CurrentDomain.BaseDirectory & "VTPlus.mpc")
-            Dim settings As DeviceSettings = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/DeviceSettings", New DeviceSettings), DeviceSettings)
-            settings.SerialPortSettings.PortSettings.DefaultPort = device.Link
-            TestElementPresenter.DeviceSettingsData = settings
-            TestElementPresenter.IsDeviceSettingsFinished = True
-            TestElementPresenter.GraphValuesData = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/GraphValues", New GraphValues), GraphValues)
-            TestElementPresenter.IsGraphValuesFinished = True
-            Dim setup As New SetupPresenter()
-            setup.Initialize()
-            service.LoadXml(setup.FileName)
-            Dim elements As New Collection(Of ITestElement)
-            For index As Integer = 0 To service.GetTestCount - 1
-                elements.Add(New TestElementPresenter())
-            Next
-            ' A full-breath test of the master file's defaults, running 18 seconds (the steps below take 4; a
-            ' trend takes its first sample at 15).
-            Dim test As ITestElement = service.ReadConfigFile(elements).FindElement(1000).Clone()
+            ' A full-breath test running 18 seconds (the steps below take 4; a trend takes its first sample at 15).
+            Dim test As ITestElement = NewTest(device, 1000)
             Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
-            configuration.LoadDefaultSetting(service.LoadPreference(), service.LoadCustomControl(1000))
-            CType(test.Limits, LimitPresenter).LoadDefaultSetting(configuration)
-            Dim expected As New ansurCore.MetronXmlFile
-            expected.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ExpectedResult.xml"))
-            test.Limits.Load(expected.documentElement, Nothing)
-            test.Info.Description = "<html><body>Connect the analyzer and press Start.</body></html>"
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 18
 
@@ -136,6 +143,62 @@ Public Class FullScreenTests
                     Assert.True(CType(graphWindow.GraphControl(), Graph.GraphView).PlotObject.Channel(Graph.GraphChannel.Waveform).Count > 0)
                 End Using
             End Using
+        End Using
+    End Sub
+
+    ' A continuous-flow test of 5 s: Start, 1 s into the run full screen, Next once it stopped. Its panes paint
+    ' without errors (message boxes but the guide's "Test completed." and exceptions of events and paints fail).
+    <Fact>
+    Public Sub ContinuousFlowTestInFullScreenPaintsWithoutError()
+        Using device As New VTPlusStandIn
+            device.Start()
+            Dim test As ITestElement = NewTest(device, 3000)
+            Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
+            configuration.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
+            configuration.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 5
+            Dim failures As New List(Of String)
+            Dim screen As TestGuideScreen = Nothing
+            Dim startedAt As DateTime = DateTime.MaxValue
+            Dim deadline As DateTime = DateTime.Now.AddSeconds(60)
+            Dim stepDone As Integer
+            Dim driver As New Timer With {.Interval = 100}
+            AddHandler driver.Tick,
+                Sub()
+                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                        Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                        If text <> "Test completed." Then failures.Add("message box: " & text)
+                        box.Close()
+                        Return
+                    Next
+                    screen = Application.OpenForms.OfType(Of TestGuideScreen)().FirstOrDefault()
+                    If screen Is Nothing OrElse Not screen.Visible Then Return
+                    If DateTime.Now > deadline Then
+                        failures.Add("the test did not end in time")
+                        screen.Hide()
+                    ElseIf stepDone = 0 AndAlso Find(screen, "TBarBtnStart").Enabled Then
+                        stepDone = 1
+                        Click(Find(screen, "TBarBtnStart"))
+                        startedAt = DateTime.Now
+                    ElseIf stepDone = 1 AndAlso (DateTime.Now - startedAt).TotalSeconds >= 1 Then
+                        stepDone = 2
+                        Click(Find(screen, "btnFullScreenView"))
+                    ElseIf stepDone = 2 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
+                        stepDone = 3
+                        Click(Find(screen, "TBarBTnNext"))
+                    End If
+                End Sub
+            Dim onException As Threading.ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception.ToString())
+            AddHandler Application.ThreadException, onException
+            driver.Start()
+            Try
+                test.Perform(New ansurCore.CTestSetup())
+            Finally
+                driver.Stop()
+                RemoveHandler Application.ThreadException, onException
+                If screen IsNot Nothing Then screen.Dispose()
+            End Try
+            Assert.True(failures.Count = 0, String.Join(vbLf, failures))
+            Assert.Equal(3, stepDone)
         End Using
     End Sub
 
