@@ -973,37 +973,9 @@ Public Class FullScreenView
                     If (Not UcGraphsTop.gphPipeline Is Nothing) Then
                         If (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 0) Or (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 2) Then
                             Me.activeGraphIndex = 0
-                            If Not UcGraphsTop.GraphData Is Nothing Then
-                                ' Titles are compared with translated text, so they match in
-                                ' whatever language is loaded. Each title maps to its own item
-                                ' number in the replayed click.
-                                If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20262::AirwayPressure") Then
-                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
-                                ElseIf Not UcGraphsTop.GraphData Is Nothing Then
-                                    If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") Then
-                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
-                                    ElseIf Not UcGraphsTop.GraphData Is Nothing Then
-                                        If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") Then
-                                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(3, 1))
-                                        ElseIf Not UcGraphsTop.GraphData Is Nothing Then
-                                            If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20264::HighPressure") Then
-                                                UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
-                                            ElseIf Not UcGraphsTop.GraphData Is Nothing Then
-                                                If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20263::LowPressure") Then
-                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
-                                                ElseIf Not UcGraphsTop.GraphData Is Nothing Then
-                                                    If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
-                                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(6, 1))
-                                                    End If
-
-                                                End If
-                                            End If
-
-                                        End If
-                                    End If
-
-                                End If
-                            End If
+                            ' The pane's curve is chosen again by its title: the menu's first entry of
+                            ' that title is the live waveform's (its snapshot's entries come after it).
+                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(UCxfvmMenu.AxtliList.FindItem(UcGraphsTop.GraphData.Title, 0, 0, UCxfvmMenu.AxtliList.ListCount), 1))
                         End If
 
                     End If
@@ -1014,34 +986,7 @@ Public Class FullScreenView
                     If (Not UcGraphsMiddle.gphPipeline Is Nothing) Then
                         If (UcGraphsMiddle.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsMiddle.GraphData.GraphType = 0) Or (UcGraphsMiddle.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsMiddle.GraphData.GraphType = 2) Then
                             Me.activeGraphIndex = 1
-                            If Not UcGraphsMiddle.GraphData Is Nothing Then
-                                If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20262::AirwayPressure") Then
-                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
-                                ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
-                                    If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") Then
-                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
-                                    ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
-                                        If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") Then
-                                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(3, 1))
-                                        ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
-                                            If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20264::HighPressure") Then
-                                                UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
-                                            ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
-                                                If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20263::LowPressure") Then
-                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
-                                                ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
-                                                    If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
-                                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(6, 1))
-                                                    End If
-
-                                                End If
-                                            End If
-
-                                        End If
-                                    End If
-
-                                End If
-                            End If
+                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(UCxfvmMenu.AxtliList.FindItem(UcGraphsMiddle.GraphData.Title, 0, 0, UCxfvmMenu.AxtliList.ListCount), 1))
                         End If
 
 
@@ -1053,35 +998,7 @@ Public Class FullScreenView
                     If (Not UcGraphsBottom.gphPipeline Is Nothing) Then
                         If (UcGraphsBottom.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsBottom.GraphData.GraphType = 0) Or (UcGraphsBottom.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsBottom.GraphData.GraphType = 2) Then
                             Me.activeGraphIndex = 2
-                            If Not UcGraphsBottom.GraphData Is Nothing Then
-
-                                If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20262::AirwayPressure") Then
-                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
-                                ElseIf Not UcGraphsBottom.GraphData Is Nothing Then
-                                    If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") Then
-                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
-                                    Else
-                                        If Not UcGraphsBottom.GraphData Is Nothing AndAlso Not UcGraphsBottom.GraphData Is Nothing Then
-                                            If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20261::Volume") Then
-                                                UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(3, 1))
-                                            ElseIf Not UcGraphsBottom.GraphData Is Nothing Then
-                                                If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20264::HighPressure") Then
-                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
-                                                ElseIf Not UcGraphsBottom.GraphData Is Nothing Then
-                                                    If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20263::LowPressure") Then
-                                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
-                                                    ElseIf Not UcGraphsBottom.GraphData Is Nothing Then
-                                                        If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
-                                                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(6, 1))
-                                                        End If
-
-                                                    End If
-                                                End If
-                                            End If
-                                        End If
-                                    End If
-                                End If
-                            End If
+                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(UCxfvmMenu.AxtliList.FindItem(UcGraphsBottom.GraphData.Title, 0, 0, UCxfvmMenu.AxtliList.ListCount), 1))
                         End If
                     End If
 
@@ -1091,19 +1008,7 @@ Public Class FullScreenView
                     If (Not UcGraphsTop.gphPipeline Is Nothing) Then
                         If (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 0) Or (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 2) Then
                             Me.activeGraphIndex = 0
-                            If Not UcGraphsTop.GraphData Is Nothing Then
-                                If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") Then
-                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
-                                Else
-                                    If Not UcGraphsTop.GraphData Is Nothing Then
-                                        If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
-                                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
-                                        End If
-
-                                    End If
-                                End If
-
-                            End If
+                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(UCxfvmMenu.AxtliList.FindItem(UcGraphsTop.GraphData.Title, 0, 0, UCxfvmMenu.AxtliList.ListCount), 1))
                         End If
                     End If
 
@@ -1113,19 +1018,7 @@ Public Class FullScreenView
                     If (Not UcGraphsMiddle.gphPipeline Is Nothing) Then
                         If (UcGraphsMiddle.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsMiddle.GraphData.GraphType = 0) Or (UcGraphsMiddle.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsMiddle.GraphData.GraphType = 2) Then
                             Me.activeGraphIndex = 1
-                            If Not UcGraphsMiddle.GraphData Is Nothing Then
-                                If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") Then
-                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
-                                Else
-                                    If Not UcGraphsMiddle.GraphData Is Nothing Then
-                                        If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
-                                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
-                                        End If
-
-                                    End If
-                                End If
-
-                            End If
+                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(UCxfvmMenu.AxtliList.FindItem(UcGraphsMiddle.GraphData.Title, 0, 0, UCxfvmMenu.AxtliList.ListCount), 1))
                         End If
 
 
@@ -1137,19 +1030,7 @@ Public Class FullScreenView
                     If (Not UcGraphsBottom.gphPipeline Is Nothing) Then
                         If (UcGraphsBottom.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsBottom.GraphData.GraphType = 0) Or (UcGraphsBottom.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsBottom.GraphData.GraphType = 2) Then
                             Me.activeGraphIndex = 2
-                            If Not UcGraphsBottom.GraphData Is Nothing Then
-                                If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20260::Flow") Then
-                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
-                                Else
-                                    If Not UcGraphsBottom.GraphData Is Nothing Then
-                                        If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
-                                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
-                                        End If
-
-                                    End If
-                                End If
-
-                            End If
+                            UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(UCxfvmMenu.AxtliList.FindItem(UcGraphsBottom.GraphData.Title, 0, 0, UCxfvmMenu.AxtliList.ListCount), 1))
                         End If
 
 

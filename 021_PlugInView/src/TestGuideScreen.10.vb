@@ -43,13 +43,19 @@ Partial Public Class TestGuideScreen
 
     ''' <summary>
     ''' A snapshot requested from the full-screen view is made by the test element's result, which
-    ''' tells whether this waveform was captured already.
+    ''' tells whether this waveform was captured already. A new snapshot is added to the view, and
+    ''' the view takes the live waveform the result goes on with.
     ''' </summary>
     Private Sub UCFullScreen_CreateSnapshot(ByVal iCurrentX As Integer) Handles UCFullScreen.CreateSnapshot
         Try
             Dim resultObj As Object = ITestElementobj.Result
+            Dim snapshotCount As Integer = resultObj.Snapshots.Count
             resultObj.CreateSnapshot(iCurrentX)
             UCFullScreen.IsSnapShotExists = resultObj.IsSnapShotExists
+            If resultObj.Snapshots.Count > snapshotCount Then
+                UCFullScreen.AddSnapshot(resultObj.Snapshots.LastItem)
+                UCFullScreen.UpdateWaveformReferences(resultObj.WaveformData)
+            End If
         Catch ex As Exception
             Throw
         End Try

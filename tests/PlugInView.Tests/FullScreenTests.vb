@@ -13,7 +13,8 @@ Imports Xunit
 
 ' The full-screen view of a running test, used as a user uses it: it fills the screen and draws the
 ' waveform chosen in its menu; a snapshot, a recording and a trend requested with its menu's buttons
-' reach the test element's result, and the result's view shows the snapshot's graph.
+' reach the test element's result, the snapshot listed in the menu while the panes go on with the live
+' curve, and the result's view shows the snapshot's graph.
 Public Class FullScreenTests
     Inherits PastTheLicence
 
@@ -57,15 +58,19 @@ Public Class FullScreenTests
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 18
 
-            ' Start; 2 s into the run full screen, a snapshot, a record started and stopped at 4 s, a trend started (OK
-            ' on its panel) and the flow waveform chosen in the menu; Next once the test stopped. Message boxes (but the
-            ' guide's "Test completed.") and exceptions of its events and paints fail the test.
+            ' Start; 2 s into the run full screen, the flow waveform chosen in the menu and a snapshot; at 3 s the
+            ' snapshot's entry in the menu and the flow pane's points since the snapshot taken, a record started and
+            ' stopped at 4 s, a trend started (OK on its panel) and the flow waveform chosen in the menu; Next once the
+            ' test stopped. Message boxes (but the guide's "Test completed.") and exceptions of its events and paints
+            ' fail the test.
             Dim failures As New List(Of String)
             Dim screen As TestGuideScreen = Nothing
             Dim startedAt As DateTime = DateTime.MaxValue
             Dim deadline As DateTime = DateTime.Now.AddSeconds(90)
             Dim stepDone As Integer
             Dim fullScreenSize As Drawing.Size
+            Dim pointsAtSnapshot, pointsAfterSnapshot As Integer
+            Dim listedSnapshot As Object = Nothing
             Dim driver As New Timer With {.Interval = 100}
             AddHandler driver.Tick,
                 Sub()
@@ -90,11 +95,16 @@ Public Class FullScreenTests
                         stepDone = 2
                         Click(Find(screen, "btnFullScreenView"))
                         fullScreenSize = screen.UCFullScreen.Size
+                        screen.UCFullScreen.UCxfvmMenu.AxtliList_ItemClick(Nothing, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
                     ElseIf stepDone = 2 Then
                         stepDone = 3
                         Click(Find(menu, "btnSnapShotCreate"))
-                    ElseIf stepDone = 3 Then
+                        pointsAtSnapshot = screen.UCFullScreen.UcGraphsTop.PlotObject.Channel(Graph.GraphChannel.Waveform).Count
+                    ElseIf stepDone = 3 AndAlso elapsed >= 3 Then
                         stepDone = 4
+                        pointsAfterSnapshot = screen.UCFullScreen.UcGraphsTop.PlotObject.Channel(Graph.GraphChannel.Waveform).Count
+                        Dim list As AxTListProLibCtl.AxTList = screen.UCFullScreen.UCxfvmMenu.AxtliList
+                        listedSnapshot = Enumerable.Range(0, list.ListCount).Select(Function(i) list.get_ItemCell(i).Tag).LastOrDefault(Function(tag) TypeOf tag Is Graph.BEWaveformData)
                         Click(Find(menu, "btnRecordStart"))
                     ElseIf stepDone = 4 AndAlso elapsed >= 4 Then
                         stepDone = 5
@@ -121,6 +131,9 @@ Public Class FullScreenTests
             Assert.True(stepDone >= 5, "the test ended before the record stopped")
             Dim result As ResultPresenter = CType(test.Result, ResultPresenter)
             Assert.Equal(1, result.Snapshots.Count)
+            ' The snapshot is listed in the full-screen menu, and the flow pane went on with the live curve after it.
+            Assert.Same(result.Snapshots.LastItem, listedSnapshot)
+            Assert.True(pointsAfterSnapshot > pointsAtSnapshot, "the flow pane stopped at the snapshot")
             Assert.Equal(1, result.RecordOption.Count)
             Assert.Equal(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Size, fullScreenSize)
             Assert.Equal(1, result.Trends.Count)
