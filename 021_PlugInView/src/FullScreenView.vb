@@ -976,7 +976,8 @@ Public Class FullScreenView
                             If Not UcGraphsTop.GraphData Is Nothing Then
                                 ' Titles are compared with translated text, so they match in
                                 ' whatever language is loaded. Each title maps to its own item
-                                ' number in the replayed click.
+                                ' number in the replayed click, in the menu's order (1 flow, 2
+                                ' airway, 3 volume, 4 low, 5 high pressure, 6 oxygen).
                                 If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20262::AirwayPressure") Then
                                     UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
                                 ElseIf Not UcGraphsTop.GraphData Is Nothing Then
@@ -987,10 +988,10 @@ Public Class FullScreenView
                                             UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(3, 1))
                                         ElseIf Not UcGraphsTop.GraphData Is Nothing Then
                                             If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20264::HighPressure") Then
-                                                UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
+                                                UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
                                             ElseIf Not UcGraphsTop.GraphData Is Nothing Then
                                                 If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20263::LowPressure") Then
-                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
+                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
                                                 ElseIf Not UcGraphsTop.GraphData Is Nothing Then
                                                     If UcGraphsTop.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
                                                         UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(6, 1))
@@ -1025,10 +1026,10 @@ Public Class FullScreenView
                                             UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(3, 1))
                                         ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
                                             If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20264::HighPressure") Then
-                                                UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
+                                                UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
                                             ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
                                                 If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20263::LowPressure") Then
-                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
+                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
                                                 ElseIf Not UcGraphsMiddle.GraphData Is Nothing Then
                                                     If UcGraphsMiddle.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
                                                         UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(6, 1))
@@ -1066,10 +1067,10 @@ Public Class FullScreenView
                                                 UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(3, 1))
                                             ElseIf Not UcGraphsBottom.GraphData Is Nothing Then
                                                 If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20264::HighPressure") Then
-                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
+                                                    UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
                                                 ElseIf Not UcGraphsBottom.GraphData Is Nothing Then
                                                     If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20263::LowPressure") Then
-                                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(5, 1))
+                                                        UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
                                                     ElseIf Not UcGraphsBottom.GraphData Is Nothing Then
                                                         If UcGraphsBottom.GraphData.Title = commonClassObj.LanguageSet.Translate("VTPlus", "20265::Oxygen") Then
                                                             UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(6, 1))
