@@ -1,5 +1,5 @@
 // Stand-in for the host's language set. No language data ships here, so Translate answers the
-// text after "NNNNN::" (the text itself when it has no "::").
+// text after "NNNNN::", spaces kept (the text itself when it has no "::").
 namespace AnsurLng
 {
     public class CLanguageSetClass : CLanguageSet
@@ -15,7 +15,7 @@ namespace AnsurLng
         {
             if (text == null) return null;
             int index = text.IndexOf("::", System.StringComparison.Ordinal);
-            return index < 0 ? text : text.Substring(index + 2).Trim();
+            return index < 0 ? text : text.Substring(index + 2);
         }
     }
 }

@@ -199,6 +199,8 @@ Public Class PerformTestTests
         Dim high As Single() = Samples(test, Function(w) w.HighPressure)
         Dim drop As Double = high(0) - high(high.Length - 1)
         Assert.True(drop > 0, "no pressure drop: " & high(0) & " to " & high(high.Length - 1))
+        ' Its graph titled by the port's name and the translated " Pressure".
+        Assert.Equal("High Pressure", CType(test.Result, ResultPresenter).WaveFormData.HighPressure.Title)
         ' The volume lost, the drop times the compliance (2 mL/cmH2O); the leak rate, the drop over the 5 s.
         Dim calculations As Graph.BECalculationSet = CType(test.Result, ResultPresenter).Calculations
         Assert.InRange(CDbl(calculations.Item("VL").CurrentValue), 2 * drop - 0.25, 2 * drop + 0.25)
