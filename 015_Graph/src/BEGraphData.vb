@@ -5,8 +5,8 @@ Imports AnsurTypeLib
 ''' The samples of one waveform channel (flow, a pressure, volume or oxygen) of a BEWaveformData:
 ''' each sample's value, its elapsed time and its x (device counter) time. A live table draws its
 ''' latest sample on Display; snapshot and record tables replay all their samples once a pipeline
-''' is hooked, a snapshot with the readouts of its own samples. Values stay in internal units and
-''' are converted only for display and print.
+''' is hooked, with the readouts of their own samples. Values stay in internal units and are
+''' converted only for display and print.
 ''' dataValuesTemp and its siblings hold the samples of the table this one was initialized from.
 ''' </summary>
 Public Class BEGraphData
@@ -105,8 +105,8 @@ Public Class BEGraphData
 
     ''' <summary>
     ''' The latest packet: 0 current, 1 max, 2 min, 3 average, 4 stacked, 7 leak rate, 8 volume lost.
-    ''' A snapshot's 0 to 3 are those of its own samples (InitSnapshot, Load): the last, the
-    ''' largest, the smallest and the mean.
+    ''' A snapshot's or recording's 0 to 3 are those of its own samples (InitSnapshot,
+    ''' InitRecordOption, Load): the last, the largest, the smallest and the mean.
     ''' </summary>
     Public ReadOnly Property ValueReceived(ByVal index As Integer) As Double
         Get
@@ -177,6 +177,7 @@ Public Class BEGraphData
     Public Sub InitRecordOption(ByVal startTime As Long)
         SnapShotStartTime = startTime
         SnapShotEndTime = parentData.EndTime
+        StoreSnapshotReadouts()
     End Sub
 #End Region
 
@@ -285,6 +286,7 @@ Public Class BEGraphData
                     RecordOptionPipeline.RecordEndTime = CInt(SnapShotEndTime)
                     RecordOptionPipeline.isStarted = False
                     DrawStoredValues()
+                    ShowReadouts()
                     recordTimer = New System.Windows.Forms.Timer
                     recordTimer.Interval = 200
                     recordTimer.Start()
@@ -452,7 +454,7 @@ Public Class BEGraphData
                         Next
                     Next
                 End If
-                If tag = "Snapshots" Then StoreSnapshotReadouts()
+                StoreSnapshotReadouts()
             End If
         Catch ex As Exception
             LogError("Exception when loading XML file.", ex.StackTrace)

@@ -38,32 +38,39 @@ Public Class SnapshotTests
         End Using
     End Sub
 
-    ' The live waveform taken as a snapshot within the first minute, as the result presenter takes it:
-    ' its packets' readouts run since the start of the test, yet its graph window and its printed
-    ' legend (current, min, max, average), before saving and after loading, are its own samples'.
-    <Fact>
-    Public Sub ASnapshotShowsAndPrintsTheReadoutsOfItsOwnSamples()
+    ' The live waveform taken as a snapshot within the first minute, or recorded from its start, as the
+    ' result presenter takes them: its packets' readouts run since the start of the test, yet its graph
+    ' window and its printed legend (current, min, max, average), before saving and after loading, are
+    ' its own samples'.
+    <Theory>
+    <InlineData("S0")> <InlineData("R0")>
+    Public Sub ASnapshotOrRecordingShowsAndPrintsTheReadoutsOfItsOwnSamples(ByVal key As String)
         Dim parameters As BEParameterList = FullBreathParameters()
         Dim live As New BEWaveformData
-        live.Initialize("S0", parameters)
+        live.Initialize(key, parameters)
         For Each table As BEGraphData In {live.FlowTable, live.AirwayPressure, live.VolumeTable, live.LowPressure, live.HighPressure, live.OxygenTable}
             For Each value As Double In {260, 280, 300, 290, 270}
                 table.StoreResult(New Double() {value, 500, 0.3, 257.07, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0}, table.Count, table.Count)
             Next
         Next
         live.EndTime = 4
-        live.InitSnapshot(live.EndTime, 0, False)
-        Dim snapshots As New BESnapshotColl
-        snapshots.Add(live)
-        Dim loaded As New BESnapshotColl
-        loaded.Load(snapshots.Save(New ansurCore.MetronXmlFile), parameters)
+        Dim made, loaded As Object
+        If key = "S0" Then
+            live.InitSnapshot(live.EndTime, 0, False)
+            made = New BESnapshotColl : loaded = New BESnapshotColl
+        Else
+            live.InitRecordOption(live.EndTime, 0)
+            made = New BERecordOptionData : loaded = New BERecordOptionData
+        End If
+        made.Add(live)
+        loaded.Load(made.Save(New ansurCore.MetronXmlFile), parameters)
 
         Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
             Dim view As GraphView = CType(form.Controls(0), GraphView)
             view.CreatePipeLine(live.FlowTable, 0)
             Assert.Equal({"270", "300", "260", "280"}, {"Current", "Max", "Min", "Avg"}.Select(Function(name) view.Controls.Find("lbl" & name & "Value", True)(0).Text))
         End Using
-        For Each printed As BESnapshotColl In {snapshots, loaded}
+        For Each printed As Object In {made, loaded}
             Dim report As New ExampleHost.HostReport
             printed.PrintReport(report)
             Assert.Contains("270" & vbCrLf & "260" & vbCrLf & "300" & vbCrLf & "280", report.Texts)
