@@ -304,6 +304,7 @@ Partial Public Class CustomSetupView
                 ' The grid must contain a column named "Unit" after this add. Otherwise
                 ' Columns.Item returns Nothing and the width step below fails with
                 ' NullReferenceException.
+                listItem.CellTemplate = New UnitComboBoxCell
                 dgvFBParameterView.Columns.Add(listItem)
 
                 If PresenterObject IsNot Nothing Then
@@ -498,6 +499,7 @@ Partial Public Class CustomSetupView
             If PresenterObject IsNot Nothing Then
                 ' Without a presenter there is no column and no combo fill. The grid also needs a
                 ' "Unit" column for the width step below.
+                listItem.CellTemplate = New UnitComboBoxCell
                 dgvFBStandardParameters.Columns.Add(listItem)
                 'add unit to datagrid combo box
                 PresenterObject.LoadFBDataGridComboBox(dgvFBStandardParameters)
@@ -573,6 +575,7 @@ Partial Public Class CustomSetupView
             If PresenterObject IsNot Nothing Then
                 ' The column is added before the presenter loads the unit combo box. This
                 ' presenter call takes no grid, unlike the Flow By one.
+                listItem.CellTemplate = New UnitComboBoxCell
                 dgvLTParametergrid.Columns.Add(listItem)
 
                 ' add units to datagrid combo box

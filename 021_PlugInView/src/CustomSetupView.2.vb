@@ -413,6 +413,10 @@ Partial Public Class CustomSetupView
             ' is cleared before LoadCFControl. The three sub-views are given True and this method
             ' never sets them back to False.
             Me.initialized = True
+            ' The grids get their windows before the presenter binds and fills them: Mono's
+            ' DataGridView binds its rows anew when its window is made, dropping each Unit cell's
+            ' choices.
+            Me.CreateControl()
             ' CType gives Nothing when vInData is Nothing, which the check below turns into
             ' GasFlowAnalyzerException. A non-null object that is not IConfigData raises
             ' InvalidCastException, which is logged and rethrown by the last handler.

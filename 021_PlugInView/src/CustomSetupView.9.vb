@@ -387,8 +387,9 @@ Partial Public Class CustomSetupView
             If customSetupPresenterObject.ContinuousFlowTestInterface Is Nothing Then
                 If dgvLTParametergrid.CurrentCell.RowIndex = CInt("1") - 1 Then
                     ' A unit chosen in the first row is copied into the second row too, so
-                    ' Rows(1) must exist whenever the first row's unit changes.
-                    dgvLTParametergrid.Rows(CInt("1")).Cells("Unit").Value = sender.selectedindex
+                    ' Rows(1) must exist whenever the first row's unit changes. The second row
+                    ' is not being edited: it takes the chosen item's key, not its position.
+                    dgvLTParametergrid.Rows(CInt("1")).Cells("Unit").Value = sender.SelectedItem.Key
                     dgvLTParametergrid.CurrentCell.Value = sender.selectedindex
                     If PresenterObject IsNot Nothing Then
                         ' SelectedItem is read late-bound, so its item type must expose a

@@ -46,4 +46,26 @@ Public Class DialogTests
         End Using
     End Sub
 
+    ' The leak test's setup dialog docked in the host's window: LC's Unit list offers the pressure
+    ' units by name, and the one chosen there goes into the test for LC and, per second, Leak Rate.
+    <Fact>
+    Public Sub AUnitChosenInTheDockedSetupDialogGoesIntoTheTest()
+        Dim test As ITestElement = NewTest(2000)
+        Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
+        Using window As New ExampleHost.HostWindow()
+            Dim setupView As PlugInView.CustomSetupView = CType(CType(configuration, IConfigData).CreateDialog(), PlugInView.CustomSetupView)
+            CType(setupView, IDialog).Dock(window.HWnd)
+            Dim grid As Windows.Forms.DataGridView = setupView.LTDataGrid
+            grid.CurrentCell = grid.Rows(0).Cells("Unit")
+            grid.BeginEdit(True)
+            Dim list As Windows.Forms.ComboBox = CType(grid.EditingControl, Windows.Forms.ComboBox)
+            Assert.Equal("cmH2O", list.Text)
+            list.SelectedIndex = list.FindStringExact("mmHg")
+            grid.CurrentCell = grid.Rows(2).Cells("DisplayName")
+            CType(setupView, IDialog).Unload()
+        End Using
+        Dim parameters = configuration.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails
+        Assert.Equal({"mmHg", "mmHg/s"}, {parameters(0).UnitSelected, parameters(1).UnitSelected})
+    End Sub
+
 End Class
