@@ -285,9 +285,10 @@ Partial Public Class PreferenceView
 
     ''' <summary>
     ''' A view shown before anything initialized it loads its preference values here (its own flag:
-    ''' the presenter is Shared, and set already by any view made before).
+    ''' the presenter is Shared, and set already by any view made before). Not on Load: the help
+    ''' text's ActiveX control creates the view's handle inside InitializeComponent, raising Load there.
     ''' </summary>
-    Private Sub PreferenceView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        If Not initialized Then Initialize(Nothing)
+    Private Sub PreferenceView_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Visible AndAlso Not initialized Then Initialize(Nothing)
     End Sub
 End Class

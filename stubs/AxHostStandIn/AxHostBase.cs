@@ -21,7 +21,8 @@
 // then AttachInterfaces and CreateSink run, so the wrapper works at once. Where no such class is found,
 // GetOcx() gives null and the wrapper's members throw InvalidActiveXStateException, as for an
 // unregistered control. A stand-in that is a Control is shown filling this control. A stand-in that
-// raises events implements IStandInEventSource.
+// raises events implements IStandInEventSource. EndInit, as AxHost's, creates the parent's handle: a
+// parent UserControl raises its Load there, inside its InitializeComponent.
 namespace AxHostStandIn
 {
     using System;
@@ -87,8 +88,39 @@ namespace AxHostStandIn
         {
         }
 
+        /// <summary>
+        /// As AxHost's: creates the parent's handle, so a parent UserControl raises its Load here, inside its
+        /// InitializeComponent (on Windows the control is in-place active when this returns).
+        /// </summary>
         public void EndInit()
         {
+            Control host = Parent;
+            if (host != null && !host.IsHandleCreated)
+            {
+                host.CreateControl();
+                host.ParentChanged += delegate
+                {
+                    if (host.Parent != null && !host.Parent.IsHandleCreated)
+                    {
+                        host.Parent.HandleCreated += delegate { MoveIntoParentWindow(host); };
+                    }
+                };
+            }
+        }
+
+        /// <summary>
+        /// Mono moves a window made before its control was added into the parent's window only for the controls
+        /// visible when the parent is shown (a panel hidden then, shown later, stayed out of sight): the parent's
+        /// window takes it when made, as on Windows.
+        /// </summary>
+        private static void MoveIntoParentWindow(Control host)
+        {
+            Type xplat = typeof(Control).Assembly.GetType("System.Windows.Forms.XplatUI");
+            if (xplat != null && host.Parent != null && host.Parent.IsHandleCreated && host.IsHandleCreated)
+            {
+                const BindingFlags Internal = BindingFlags.NonPublic | BindingFlags.Static;
+                xplat.GetMethod("SetParent", Internal).Invoke(null, new object[] { host.Handle, host.Parent.Handle });
+            }
         }
 
         protected virtual void AttachInterfaces()

@@ -14,7 +14,7 @@ Imports Xunit
 ' The full-screen view of a running test, used as a user uses it: it fills the screen and draws the
 ' waveform chosen in its menu; a snapshot, a recording and a trend requested with its menu's buttons
 ' reach the test element's result, and the result's view shows the snapshot's graph; a continuous-flow
-' test's panes paint in it without error.
+' test's panes paint in it without error, its flow on the axes its pipeline sets.
 Public Class FullScreenTests
     Inherits PastTheLicence
 
@@ -149,7 +149,8 @@ Public Class FullScreenTests
     End Sub
 
     ' A continuous-flow test of 5 s: Start, 1 s into the run full screen, Next once it stopped. Its panes paint
-    ' without errors (message boxes but the guide's "Test completed." and exceptions of events and paints fail).
+    ' without errors (message boxes but the guide's "Test completed." and exceptions of events and paints fail);
+    ' at 3 s its FLOW pane shows the curve on its pipeline's axes: a sweep of 30 s, a Y axis holding the curve.
     <Fact>
     Public Sub ContinuousFlowTestInFullScreenPaintsWithoutError()
         Using device As New VTPlusStandIn
@@ -163,6 +164,8 @@ Public Class FullScreenTests
             Dim startedAt As DateTime = DateTime.MaxValue
             Dim deadline As DateTime = DateTime.Now.AddSeconds(60)
             Dim stepDone As Integer
+            Dim flowPane As String = Nothing
+            Dim xSpan, yMin, yMax, flowMin, flowMax As Double
             Dim driver As New Timer With {.Interval = 100}
             AddHandler driver.Tick,
                 Sub()
@@ -184,8 +187,17 @@ Public Class FullScreenTests
                     ElseIf stepDone = 1 AndAlso (DateTime.Now - startedAt).TotalSeconds >= 1 Then
                         stepDone = 2
                         Click(Find(screen, "btnFullScreenView"))
-                    ElseIf stepDone = 2 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
+                    ElseIf stepDone = 2 AndAlso (DateTime.Now - startedAt).TotalSeconds >= 3 Then
                         stepDone = 3
+                        flowPane = screen.UCFullScreen.UcGraphsTop.GraphData.Title
+                        Dim plot As AxiPlotLibrary.AxiPlotX = screen.UCFullScreen.UcGraphsTop.PlotObject
+                        xSpan = plot.XAxis(0).Span
+                        yMin = plot.YAxis(0).Min
+                        yMax = yMin + plot.YAxis(0).Span
+                        flowMin = plot.Channel(Graph.GraphChannel.Waveform).GetYMin()
+                        flowMax = plot.Channel(Graph.GraphChannel.Waveform).GetYMax()
+                    ElseIf stepDone = 3 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
+                        stepDone = 4
                         Click(Find(screen, "TBarBTnNext"))
                     End If
                 End Sub
@@ -200,7 +212,11 @@ Public Class FullScreenTests
                 If screen IsNot Nothing Then screen.Dispose()
             End Try
             Assert.True(failures.Count = 0, String.Join(vbLf, failures))
-            Assert.Equal(3, stepDone)
+            Assert.Equal(4, stepDone)
+            Assert.Equal("FLOW", flowPane)
+            Assert.Equal(30.0, xSpan)
+            Assert.True(flowMin < flowMax, "no flow curve")
+            Assert.True(yMin <= flowMin AndAlso flowMax <= yMax, String.Format("the Y axis {0} .. {1} leaves out the flow {2} .. {3}", yMin, yMax, flowMin, flowMax))
         End Using
     End Sub
 
