@@ -84,8 +84,11 @@ Partial Public Class TestGuideScreen
             If isRunning Then
                 WaveformPipeline.IsStarted = True
                 ' The full-screen view shows this run live: its menu lists the result's data, and its
-                ' snapshots and records are made on the result (and its trends started below).
-                UCFullScreen.Initialize(ITestElementobj, Me, True, CObj(ITestElementobj.Result).ParamsList)
+                ' snapshots and records are made on the result (and its trends started below). A
+                ' full-breath test's panes start with the waveforms its predefined setting names.
+                Dim preDefinedTest As String = ""
+                If ITestElementobj.TestID = 1000 Then preDefinedTest = CStr(CObj(ITestElementobj.Configuration).FullBreathObject.ParameterSetting.PredefinedSetting.DefaultValue)
+                UCFullScreen.Initialize(ITestElementobj, Me, True, CObj(ITestElementobj.Result).ParamsList, preDefinedTest:=preDefinedTest)
                 UCFullScreen.StartTest()
                 UCFullScreen.TestGuideResultObj = Me
                 If (IsAutomaticTrendEnabled) Then

@@ -80,7 +80,7 @@ Public Class FullScreenTests
             Dim fullScreenSize As Drawing.Size
             Dim pointsAtSnapshot, pointsAfterSnapshot As Integer
             Dim listedSnapshot As Object = Nothing
-            Dim emptyPaneTitle As String = Nothing
+            Dim paneTitles As String() = Nothing
             Dim driver As New Timer With {.Interval = 100}
             AddHandler driver.Tick,
                 Sub()
@@ -105,7 +105,7 @@ Public Class FullScreenTests
                         stepDone = 2
                         Click(Find(screen, "btnFullScreenView"))
                         fullScreenSize = screen.UCFullScreen.Size
-                        emptyPaneTitle = Find(screen.UCFullScreen.UcGraphsBottom, "lblGraphTitle").Text
+                        paneTitles = {screen.UCFullScreen.UcGraphsTop, screen.UCFullScreen.UcGraphsMiddle, screen.UCFullScreen.UcGraphsBottom}.Select(Function(pane) Find(pane, "lblGraphTitle").Text).ToArray()
                         screen.UCFullScreen.UCxfvmMenu.AxtliList_ItemClick(Nothing, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
                     ElseIf stepDone = 2 Then
                         stepDone = 3
@@ -147,7 +147,8 @@ Public Class FullScreenTests
             Assert.True(pointsAfterSnapshot > pointsAtSnapshot, "the flow pane stopped at the snapshot")
             Assert.Equal(1, result.RecordOption.Count)
             Assert.Equal(System.Windows.Forms.Screen.PrimaryScreen.Bounds.Size, fullScreenSize)
-            Assert.Equal("(No Items Selected)", emptyPaneTitle)
+            ' The panes started with the waveforms of the test's predefined setting (the master file's 1).
+            Assert.Equal({"Flow", "AirwayPressure", "Volume"}, paneTitles)
             Assert.Equal(1, result.Trends.Count)
             Assert.True(result.Trends.LastItem.Count > 0, "the trend took no sample")
             ' The result's view lists the trend; a double-click on the snapshot's flow shows its graph window.
