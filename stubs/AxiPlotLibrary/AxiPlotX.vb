@@ -3,7 +3,7 @@
 ' one Y axis, two data cursors, and the annotations and limits it is asked to add; it moves each
 ' tracking axis onto its visible channels' data as the axis's TrackingStyle says, paints its visible
 ' channels as lines on its axes, at most UpdateFrameRate times a second and only when its points,
-' channels or axes changed, and raises the events the plot raises for clicks, mouse presses, axis labels and axis minimum changes.
+' channels or axes changed (an X label that would overlap the one before left out), and raises the events the plot raises for clicks, mouse presses, axis labels and axis minimum changes.
 Imports System.Drawing.Drawing2D
 
 Public Class AxiPlotX
@@ -157,13 +157,16 @@ Public Class AxiPlotX
         Dim yAxis As PlotAxis = yAxes(0)
         Using axisPen As New Pen(System.Drawing.Color.Gray), textBrush As New SolidBrush(ForeColor)
             g.DrawRectangle(axisPen, area)
+            Dim labelsRight As Single = Single.MinValue ' a label that would overlap the one before is left out
             For Each value As Double In Ticks(xAxis)
                 Dim px As Single = CSng(ToPixel(value, xAxis, area.Left, area.Width))
                 Dim label As New IiPlotXEvents_OnXAxisCustomizeLabelEvent(value, value.ToString("0.###"))
                 RaiseEvent OnXAxisCustomizeLabel(Me, label)
                 g.DrawLine(axisPen, px, area.Bottom, px, area.Bottom + 4)
                 Dim size As SizeF = g.MeasureString(label.aLabel, Font)
+                If px - size.Width / 2 < labelsRight Then Continue For
                 g.DrawString(label.aLabel, Font, textBrush, px - size.Width / 2, area.Bottom + 5)
+                labelsRight = px + size.Width / 2 + 4
             Next
             For Each value As Double In Ticks(yAxis)
                 Dim py As Single = CSng(area.Bottom - ToPixel(value, yAxis, 0, area.Height))
