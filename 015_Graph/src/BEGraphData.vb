@@ -285,6 +285,9 @@ Public Class BEGraphData
                     RecordOptionPipeline.RecordStartTime = CInt(SnapShotStartTime)
                     RecordOptionPipeline.RecordEndTime = CInt(SnapShotEndTime)
                     RecordOptionPipeline.isStarted = False
+                    ' Initialize chose the X axis before these were set: again, a finished recording on its own span.
+                    RecordOptionPipeline.isRecordStartAfter = parentData.IsRecordStopped
+                    graphPipeline.Initialize(Nothing, Me, 0)
                     DrawStoredValues()
                     ShowReadouts()
                     recordTimer = New System.Windows.Forms.Timer
@@ -372,7 +375,13 @@ Public Class BEGraphData
         drawnCount = dataValues.Count
         graphPipeline.EndUpdate()
         With graphSetting
-            graphPipeline.SetYScale(.MinY, .MaxY - .MinY, .AutoScaleY)
+            If TypeOf graphPipeline Is RecordOptionPipeline AndAlso parentData.IsRecordStopped AndAlso .AutoScaleY Then
+                ' DrawValueAfter does not auto scale: the replayed samples' range, with the live auto scale's margins.
+                Dim span As Double = Math.Max(ConvertValue(yMaxValue) - ConvertValue(yMinValue), 1) * 1.2
+                graphPipeline.SetYScale(ConvertValue(yMinValue) - span * 0.1, span, False)
+            Else
+                graphPipeline.SetYScale(.MinY, .MaxY - .MinY, .AutoScaleY)
+            End If
         End With
     End Sub
 #End Region

@@ -69,6 +69,8 @@ Public Class SnapshotTests
             Dim view As GraphView = CType(form.Controls(0), GraphView)
             view.CreatePipeLine(live.FlowTable, 0)
             Assert.Equal({"270", "300", "260", "280"}, {"Current", "Max", "Min", "Avg"}.Select(Function(name) view.Controls.Find("lbl" & name & "Value", True)(0).Text))
+            ' Its Y axis fits its samples, 260 to 300, with the auto scale's margins (not the plot's 0 to 100).
+            Assert.Equal({255.2, 48.0}, {Math.Round(view.PlotObject.YAxis(0).Min, 1), Math.Round(view.PlotObject.YAxis(0).Span, 1)})
         End Using
         For Each printed As Object In {made, loaded}
             Dim report As New ExampleHost.HostReport
