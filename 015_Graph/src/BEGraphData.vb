@@ -162,10 +162,10 @@ Public Class BEGraphData
     Public Sub InitSnapshot(ByVal startTime As Long)
         SnapShotStartTime = startTime
         SnapShotEndTime = parentData.EndTime
-        StoreSnapshotReadouts()
+        StoreOwnReadouts()
     End Sub
 
-    Private Sub StoreSnapshotReadouts()
+    Private Sub StoreOwnReadouts()
         Dim validValues As List(Of Double) = dataValues.FindAll(Function(value) value <> ERROR_VALUE)
         If validValues.Count = 0 Then Exit Sub
         valueRecieved(0) = dataValues(dataValues.Count - 1)
@@ -177,7 +177,7 @@ Public Class BEGraphData
     Public Sub InitRecordOption(ByVal startTime As Long)
         SnapShotStartTime = startTime
         SnapShotEndTime = parentData.EndTime
-        StoreSnapshotReadouts()
+        StoreOwnReadouts()
     End Sub
 #End Region
 
@@ -463,7 +463,7 @@ Public Class BEGraphData
                         Next
                     Next
                 End If
-                StoreSnapshotReadouts()
+                StoreOwnReadouts()
             End If
         Catch ex As Exception
             LogError("Exception when loading XML file.", ex.StackTrace)

@@ -55,6 +55,43 @@ Public Class FullScreenTests
         Return test
     End Function
 
+    ' Performs the test, the driver's steps run every 100 ms on the guide once it shows. The failures: message
+    ' boxes (but the guide's "Test completed."), exceptions of its events and paints, no end by the deadline.
+    Private Shared Function PerformDriven(ByVal test As ITestElement, ByVal seconds As Integer, ByVal steps As Action(Of TestGuideScreen)) As List(Of String)
+        Dim failures As New List(Of String)
+        Dim screen As TestGuideScreen = Nothing
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
+        Dim driver As New Timer With {.Interval = 100}
+        AddHandler driver.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                    Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                    If text <> "Test completed." Then failures.Add("message box: " & text)
+                    box.Close()
+                    Return
+                Next
+                screen = Application.OpenForms.OfType(Of TestGuideScreen)().FirstOrDefault()
+                If screen Is Nothing OrElse Not screen.Visible Then Return
+                If DateTime.Now > deadline Then
+                    failures.Add("the test did not end in time")
+                    screen.Hide()
+                Else
+                    steps(screen)
+                End If
+            End Sub
+        Dim onException As Threading.ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception.ToString())
+        AddHandler Application.ThreadException, onException
+        driver.Start()
+        Try
+            test.Perform(New ansurCore.CTestSetup())
+        Finally
+            driver.Stop()
+            RemoveHandler Application.ThreadException, onException
+            If screen IsNot Nothing Then screen.Dispose()
+        End Try
+        Return failures
+    End Function
+
     <Fact>
     Public Sub SnapshotAndRecordingFromTheFullScreenViewReachTheResult()
         Using device As New VTPlusStandIn
@@ -72,32 +109,17 @@ Public Class FullScreenTests
             ' stopped at 4 s, a trend started (OK on its panel) and the flow waveform chosen in the menu; Next once the
             ' test stopped. Message boxes (but the guide's "Test completed.") and exceptions of its events and paints
             ' fail the test.
-            Dim failures As New List(Of String)
-            Dim screen As TestGuideScreen = Nothing
             Dim startedAt As DateTime = DateTime.MaxValue
-            Dim deadline As DateTime = DateTime.Now.AddSeconds(90)
             Dim stepDone As Integer
             Dim fullScreenSize As Drawing.Size
             Dim pointsAtSnapshot, pointsAfterSnapshot As Integer
             Dim listedSnapshot As Object = Nothing
             Dim paneTitles As String() = Nothing
-            Dim driver As New Timer With {.Interval = 100}
-            AddHandler driver.Tick,
-                Sub()
-                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                        Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                        If text <> "Test completed." Then failures.Add("message box: " & text)
-                        box.Close()
-                        Return
-                    Next
-                    screen = Application.OpenForms.OfType(Of TestGuideScreen)().FirstOrDefault()
-                    If screen Is Nothing OrElse Not screen.Visible Then Return
+            Dim steps As Action(Of TestGuideScreen) =
+                Sub(screen)
                     Dim menu As Control = screen.UCFullScreen.UCxfvmMenu
                     Dim elapsed As Double = (DateTime.Now - startedAt).TotalSeconds
-                    If DateTime.Now > deadline Then
-                        failures.Add("the test did not end in time")
-                        screen.Hide()
-                    ElseIf stepDone = 0 AndAlso Find(screen, "TBarBtnStart").Enabled Then
+                    If stepDone = 0 AndAlso Find(screen, "TBarBtnStart").Enabled Then
                         stepDone = 1
                         Click(Find(screen, "TBarBtnStart"))
                         startedAt = DateTime.Now
@@ -128,16 +150,7 @@ Public Class FullScreenTests
                         Click(Find(screen, "TBarBTnNext"))
                     End If
                 End Sub
-            Dim onException As Threading.ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception.ToString())
-            AddHandler Application.ThreadException, onException
-            driver.Start()
-            Try
-                test.Perform(New ansurCore.CTestSetup())
-            Finally
-                driver.Stop()
-                RemoveHandler Application.ThreadException, onException
-                If screen IsNot Nothing Then screen.Dispose()
-            End Try
+            Dim failures As List(Of String) = PerformDriven(test, 90, steps)
             Assert.True(failures.Count = 0, String.Join(vbLf, failures))
             Assert.True(stepDone >= 5, "the test ended before the record stopped")
             Dim result As ResultPresenter = CType(test.Result, ResultPresenter)
@@ -176,28 +189,13 @@ Public Class FullScreenTests
             Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
             configuration.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
             configuration.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 5
-            Dim failures As New List(Of String)
-            Dim screen As TestGuideScreen = Nothing
             Dim startedAt As DateTime = DateTime.MaxValue
-            Dim deadline As DateTime = DateTime.Now.AddSeconds(60)
             Dim stepDone As Integer
             Dim flowPane As String = Nothing
             Dim xSpan, yMin, yMax, flowMin, flowMax As Double
-            Dim driver As New Timer With {.Interval = 100}
-            AddHandler driver.Tick,
-                Sub()
-                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                        Dim text As String = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                        If text <> "Test completed." Then failures.Add("message box: " & text)
-                        box.Close()
-                        Return
-                    Next
-                    screen = Application.OpenForms.OfType(Of TestGuideScreen)().FirstOrDefault()
-                    If screen Is Nothing OrElse Not screen.Visible Then Return
-                    If DateTime.Now > deadline Then
-                        failures.Add("the test did not end in time")
-                        screen.Hide()
-                    ElseIf stepDone = 0 AndAlso Find(screen, "TBarBtnStart").Enabled Then
+            Dim steps As Action(Of TestGuideScreen) =
+                Sub(screen)
+                    If stepDone = 0 AndAlso Find(screen, "TBarBtnStart").Enabled Then
                         stepDone = 1
                         Click(Find(screen, "TBarBtnStart"))
                         startedAt = DateTime.Now
@@ -218,16 +216,7 @@ Public Class FullScreenTests
                         Click(Find(screen, "TBarBTnNext"))
                     End If
                 End Sub
-            Dim onException As Threading.ThreadExceptionEventHandler = Sub(sender, e) failures.Add(e.Exception.ToString())
-            AddHandler Application.ThreadException, onException
-            driver.Start()
-            Try
-                test.Perform(New ansurCore.CTestSetup())
-            Finally
-                driver.Stop()
-                RemoveHandler Application.ThreadException, onException
-                If screen IsNot Nothing Then screen.Dispose()
-            End Try
+            Dim failures As List(Of String) = PerformDriven(test, 60, steps)
             Assert.True(failures.Count = 0, String.Join(vbLf, failures))
             Assert.Equal(4, stepDone)
             Assert.Equal("Flow", flowPane)
