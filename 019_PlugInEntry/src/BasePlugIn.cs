@@ -491,7 +491,7 @@ namespace PlugInEntry
             }
             catch (Exception _exception)
             {
-                LogError("Exception when writing to log file.", _exception.StackTrace, EnumMessageType.MessageError);
+                System.Diagnostics.Trace.WriteLine("Exception when writing to log file." + _exception.StackTrace);
                 throw;
             }
         }
