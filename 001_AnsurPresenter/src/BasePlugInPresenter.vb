@@ -192,7 +192,7 @@ Public Class BasePlugInPresenter
             End If
             LogClass.LogMessages(Me, messageText.ToString, messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

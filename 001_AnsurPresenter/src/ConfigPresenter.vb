@@ -552,7 +552,7 @@ Public Class ConfigPresenter
             logBuilder.Append(exception)
             Common.LogClass.LogMessages(Me, logBuilder.ToString(), messageType)
         Catch exceptionObject As Exception
-            LogError("Exception when writing to log file.", exceptionObject.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exceptionObject.StackTrace)
             Throw
         End Try
     End Sub

@@ -1239,7 +1239,7 @@ Partial Public Class LimitPresenter
             Common.LogClass.LogMessages(Me, messageBuilderObject.ToString, messageType)
 
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
 

@@ -107,7 +107,7 @@ Partial Public Class ResultPresenter
             ' with its own punctuation or space.
             LogClass.LogMessages(Me, stExceptionStackTrace.ToString(), messagetype)
         Catch ex As System.Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

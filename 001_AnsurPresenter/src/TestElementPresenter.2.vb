@@ -217,7 +217,7 @@ Partial Public Class TestElementPresenter
             LogClass.LogMessages(Me, sb.ToString, EnumMessageType.ErrorMessage)
         Catch ex As Exception
             'Catch all the exceptions from TestElementPresenter class.
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
 
         End Try

@@ -120,7 +120,7 @@ Partial Public Class DeviceConfiguration
             errorMessage.AppendLine(exception)
             LogClass.LogMessages(Me, errorMessage.ToString(), EnumMessageType.Error)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

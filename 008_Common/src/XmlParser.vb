@@ -331,7 +331,7 @@ Public Class XmlParser
             sb.AppendLine(exception)
             LogClass.LogMessages(Me, sb.ToString, EnumMessageType.ErrorType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -251,7 +251,7 @@ Public Class BEGraphLoopData
             Common.LogClass.LogMessages(Me, text + DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) _
             + "\n " + exception, Common.EnumMessageType.Error)
         Catch exException As System.Exception
-            LogError("Exception when writing to log file.", exException.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exException.StackTrace)
             Throw
         End Try
     End Sub

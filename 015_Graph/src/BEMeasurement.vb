@@ -613,7 +613,7 @@ Public Class BEMeasurement : Implements IMeasurement
             Call LogClass.LogMessages(Me, errorText.ToString, EnumMessageType.EXCEPTION)
 
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

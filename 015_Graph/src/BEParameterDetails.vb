@@ -176,7 +176,7 @@ Public Class BEParameterDetails
 
             Common.LogClass.LogMessages(Me, exceptionMessage.ToString, messageType)
         Catch exException As System.Exception
-            LogError("Exception when writing to log file.", exException.StackTrace, Common.EnumMessageType.Error)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exException.StackTrace)
             Throw
         End Try
     End Sub

@@ -267,7 +267,7 @@ Public Class BESnapshotColl
             ' its format depends on the machine settings.
             Common.LogClass.LogMessages(Me, text & System.DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & exception, Common.EnumMessageType.Error)
         Catch exp As Exception
-            LogError("Exception when writing to log file.", exp.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exp.StackTrace)
             Throw
         End Try
     End Sub

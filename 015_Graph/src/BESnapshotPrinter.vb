@@ -274,7 +274,7 @@ Public Class BESnapshotPrinter
             innerText.Append(exception)
             Common.LogClass.LogMessages(Me, innerText.ToString(), messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -261,7 +261,7 @@ Public Class BETrendCollection
             ' The message is the text, then a current-culture timestamp, then the stack trace.
             Common.LogClass.LogMessages(Me, text & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exception, EnumMessageType.exceptionMessage)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

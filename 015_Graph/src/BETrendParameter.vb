@@ -652,7 +652,7 @@ Public Class BETrendParameter
             LogClass.LogMessages(Me, stbTemp.ToString, messagetype)
 
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace, EnumMessageType.Error)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -1069,7 +1069,7 @@ Sub LogError(ByVal text As String, ByVal exception As String)
     Try
         Common.LogClass.LogMessages(Me, text & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & exception, Common.EnumMessageType.LogOnly)
     Catch ex As Exception
-        LogError("Exception when writing to log file.", ex.StackTrace)
+        System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
         Throw
     End Try
 End Sub

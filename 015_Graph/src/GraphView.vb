@@ -1483,7 +1483,7 @@ Public Sub LogError(ByVal text As String, ByVal exception As String)
     Try
         Common.LogClass.LogMessages(Me, text & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exception, Common.EnumMessageType.Error)
     Catch exp As Exception
-        LogError("Exception when writing to log file.", exp.StackTrace)
+        System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exp.StackTrace)
         Throw
     End Try
 End Sub

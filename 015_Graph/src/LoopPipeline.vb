@@ -142,7 +142,7 @@ Public Class LoopPipeline
             msg.Append(exception)
             LogClass.LogMessages(Me, msg.ToString, messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
 

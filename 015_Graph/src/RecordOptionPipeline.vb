@@ -1093,7 +1093,7 @@ Public Class RecordOptionPipeline
             ' backslash and n. The time directly follows the text with no separator.
             LogClass.LogMessages(Me, text + System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + exception, EnumMessageType.kMsgError)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

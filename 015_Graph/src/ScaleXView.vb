@@ -304,7 +304,7 @@ Public Class ScaleXView
                                         text & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & _
                                                 "\n " & exception, Common.EnumMessageType.Appication)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -351,7 +351,7 @@ Public Class ScaleYView
 			' line break.
 			Common.LogClass.LogMessages(Me, text + Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + exception, Common.EnumMessageType.Error)
 		Catch ex As Exception
-			LogError("Exception when writing to log file.", ex.StackTrace)
+			System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
 			Throw
 		End Try
 	End Sub

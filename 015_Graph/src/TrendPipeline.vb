@@ -74,7 +74,7 @@ Public Class TrendPipeline
             stringBuilder.Append(exception)
             LogClass.LogMessages(Me, stringBuilder.ToString, messageType)
         Catch exp As Exception
-            LogError("Exception when writing to log file.", exp.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exp.StackTrace)
             Throw
         End Try
     End Sub

@@ -54,7 +54,7 @@ Public Class TrendPrinter
             exceptionMessage.Append(exception)
             Common.LogClass.LogMessages(Me, exceptionMessage.ToString, messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

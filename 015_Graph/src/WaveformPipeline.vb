@@ -1073,7 +1073,7 @@ Public Class WaveformPipeline
             ' stack trace text.
             LogClass.LogMessages(Me, text & (System.DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + exception), EnumMessageType.Exception)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
 

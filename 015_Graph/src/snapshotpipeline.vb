@@ -36,7 +36,7 @@ Public Class SnapshotPipeline
             sb.Append([exception])
             LogClass.LogMessages(Me, sb.ToString(), messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

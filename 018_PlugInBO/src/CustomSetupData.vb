@@ -1576,10 +1576,8 @@ Friend Class CustomSetupData
             ' Me is passed as the source of the log entry.
             Common.LogClass.LogMessages(Me, sbException.ToString(), messageType)
         Catch exp As System.Exception
-            ' A failure while writing the log is itself passed back into LogError with the
-            ' same message type, and then rethrown.
-            LogError("Exception when writing to log file.", _
-                   exp.StackTrace, messageType)
+            ' A failure while writing the log is traced, and then rethrown.
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exp.StackTrace)
             Throw
         End Try
     End Sub

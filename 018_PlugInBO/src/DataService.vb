@@ -98,7 +98,7 @@ Public Class DataService
             errorMessage.Append(exception)
             Common.LogClass.LogMessages(Me, errorMessage.ToString(), messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

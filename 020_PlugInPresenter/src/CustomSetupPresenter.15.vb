@@ -159,7 +159,7 @@ Partial Public Class CustomSetupPresenter
             logString.Append(exception)
             LogClass.LogMessages(Me, logString.ToString, messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -211,7 +211,7 @@ Public Class ExpectedResultPresenter
             LogClass.LogMessages(Me, sb.ToString, messageType)
         Catch ex As Exception
             'throw an exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -516,7 +516,7 @@ Public Class ResultViewPresenter
             stringBuilder.AppendLine(exception)
             LogClass.LogMessages(Me, stringBuilder.ToString(), EnumMessageType.exception)
         Catch exObject As System.Exception
-            LogError("Exception when writing to log file.", exObject.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & exObject.StackTrace)
             Throw
         End Try
     End Sub

@@ -907,7 +907,7 @@ Public Class AdvanceView
             MessageBuilder.Append(exception)
             LogMessages(Me, MessageBuilder.ToString(), messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace, EnumMessageType.Error)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -204,7 +204,7 @@ Partial Public Class CustomSetupView
             errorMessages.Append(exception)
             LogClass.LogMessages(Me, errorMessages.ToString(), messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -1297,7 +1297,7 @@ Public Class FullScreenView
             strBuilder.Append(exception)
             Common.LogClass.LogMessages(Me, strBuilder.ToString(), messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -130,7 +130,7 @@ Partial Public Class FullScreenViewMenuView
 
             LogClass.LogMessages(Me, sText.ToString, messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

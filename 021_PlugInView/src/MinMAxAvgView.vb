@@ -177,7 +177,7 @@ Public Class MinMAxAvgView
             LogClass.LogMessages(Me, message.ToString, messageType)
 
         Catch ex As System.Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             'Throw back to top layer 
             Throw
         End Try

@@ -74,7 +74,7 @@ Public Class NonObtrusiveMsgView
 
         Catch ex As Exception
 
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
 
             Throw
         End Try

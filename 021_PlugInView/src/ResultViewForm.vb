@@ -98,7 +98,7 @@ Public Class ResultViewForm
             msg.AppendLine(exception)
             LogClass.LogMessages(Me, msg.ToString(), EnumMessageType.Error)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

@@ -1121,7 +1121,7 @@ Public Class TestResultView
             errString.Append(exception)
             Common.LogClass.LogMessages(Me, errString.ToString, messageType)
         Catch ex As Exception
-            LogError("Exception when writing to log file.", ex.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & ex.StackTrace)
             Throw
         End Try
     End Sub

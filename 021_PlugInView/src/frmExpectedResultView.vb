@@ -139,7 +139,7 @@ Public Class frmExpectedResultView
             LogClass.LogMessages(Me, errorMessage.ToString, messageType)
 
         Catch generalException As Exception
-            LogError("Exception when writing to log file.", generalException.StackTrace)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & generalException.StackTrace)
             Throw
         End Try
 

@@ -229,7 +229,7 @@ Public Class frmGasSettings
             Common.LogClass.LogMessages(Me, builder.ToString, messageType)
         Catch excep As Exception
 
-            LogError("Exception when writing to log file.", excep.StackTrace(), 1)
+            System.Diagnostics.Trace.WriteLine("Exception when writing to log file." & excep.StackTrace())
             Throw
 
         End Try
