@@ -1295,7 +1295,7 @@ Partial Public Class DeviceConfiguration
                                                         For k As Integer = 0 To Me.deviceCommuncationObj.ContinuousFlowTestObject.ParameterSetting.ParameterList.Count - 1 Step 1
                                                             If Me.deviceCommuncationObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).Checked = True Then
                                                                 testGuideObj.KeyName = Me.deviceCommuncationObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).KeyName
-                                                                If testGuideObj.KeyName.ToString.ToUpper = "FLOW" Then 'To fix TCR#6321
+                                                                If testGuideObj.KeyName.ToString.ToUpper = "FLOW" Then
                                                                     If Not IGraphValues.FLow Is Nothing Then
                                                                         tempDisplayValue = String.Empty
                                                                         ValueFlag = String.Empty
@@ -1360,7 +1360,7 @@ Partial Public Class DeviceConfiguration
                                                                         tempKValue = 0
                                                                     End If
                                                                 ElseIf testGuideObj.KeyName.ToString.ToUpper = "OXY" Then
-                                                                    'NEWLY ADDED FOR TCR#14479-10.:VT_BPT_Graph Parameter : O2 value shows mis-match
+                                                                    'VT_BPT_Graph Parameter : O2 value shows mis-match
                                                                     tempDisplayValue = String.Empty
                                                                     ' On bVT305 the oxygen reading is divided by a
                                                                     ' reference value taken from packet bytes 17 and 18.

@@ -22,7 +22,7 @@ Public Class LoopPipeline
 
     Private autoScaleX As Boolean
     Private autoScaleY As Boolean
-    Private xLength As Integer              'MTPD-5; 08-Jun-2016; Issue-20160608-03; Length of X-Plot value to be displayed.
+    Private xLength As Integer              'Length of X-Plot value to be displayed.
     Private scaleBoundMin As Single
     Private scaleBoundSpan As Single
     Private autoScaleYMin As Single
@@ -74,9 +74,7 @@ Public Class LoopPipeline
     Private brdetectglbl As Boolean
     Private tmpcount As Long = 0
 
-    'Eclipse - DVPLUS-900 - start
     Private volAirwayBreathCount As Double = 0
-    'Eclipse - DVPLUS-900 - end
 
     '************************************ Public Properties ****************************************************
 
@@ -171,7 +169,6 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
 
             brdetectglbl = breathDetect
 
-            'Eclipse - DVPLUS-900 - start
 
             If (breathDetect) Then
                 ' These counters only go up on a breath. volAirwayBreathCount is reset by
@@ -293,7 +290,6 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
                     End If
                 End If
             End If
-            'Eclipse - DVPLUS-900 - end
             countBreathDetect = countBreathDetect + 1
 
             ' Scaling is recalculated after every point, including breath points.
@@ -530,9 +526,7 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
                 ucGraphView.HandleEvents = True
 
             End If
-            'Eclipse - DVPLUS-900 - start
             volAirwayBreathCount = 0
-            'Eclipse - DVPLUS-900 - end
 
             GraphType = "LoopGraph"
 
@@ -570,7 +564,7 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
     End Sub
 
     Public Sub SetScaleBoundaries(ByVal min As Single, ByVal span As Single) Implements IGraphPipeline.SetScaleBoundaries
-        '' Added below 2 lines for Display E-Curve review issue found by 23FEB2013_GV3 test build
+        '' Added below 2 lines for Display E-Curve review issue
         countBreathOccuredFV = 0
         countBreathOccuredVP = 0
         scaleBoundMin = min
@@ -586,12 +580,11 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
     ''' <param name="span">The X span width.</param>
     ''' <history>
     ''' 03-Apr-09  Initial version.
-    ''' 12-Mar-14  SPR-3299 : slider moves to the end when an amount is entered into set value
+    ''' 12-Mar-14  slider moves to the end when an amount is entered into set value
     ''' </history>
 
     Public Sub SetXScale(ByVal min As Double, ByVal span As Double, ByVal autoScale As Boolean) Implements IGraphPipeline.SetXScale
         Try
-            '++// SPR-3299
 
             autoScaleX = autoScale
             ucGraphView.ScaleButtonX.AutoScale = autoScale
@@ -607,8 +600,8 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
 
                 Else
                     ' In manual mode the span is never narrower than xLength.
-                    If span < xLength Then 'MTPD-13 : Changes for Wrong Y-Axis Min. and Max.
-                        span = xLength 'MTPD-13 : Changes for Wrong Y-Axis Min. and Max.
+                    If span < xLength Then 'Changes for Wrong Y-Axis Min. and Max.
+                        span = xLength 'Changes for Wrong Y-Axis Min. and Max.
                     Else
 
                         ' A ScrollMax of 1.0E-300 is taken to mean that it has not been set, so it
@@ -661,7 +654,6 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
             ' This method calls the plot's EndUpdate itself after changing the axis.
             ucGraphView.PlotObject.EndUpdate()
 
-            '++ SPR-3299 
         Catch ex As Exception
             Throw
         End Try
@@ -748,10 +740,9 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
                 .LabelSeparation = 0
                 .Enabled = True
 
-                'SPR-2602 : Scroll Min Change
+                'Scroll Min Change
                 .ScrollMin = 0.0
 
-                'SPR-2708
                 .ScrollMinMaxEnabled = True
 
             End With
@@ -790,9 +781,9 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
     End Sub
 
     ''' <history>
-    ''' 04-Sep-2013  SPR-2708 - flowning X axis when auto scale is enabled
+    ''' 04-Sep-2013  flowning X axis when auto scale is enabled
     ''' </history>
-    'SPR-2708 - adding X axis moves by clicking the auto scale button for data passed more than 4.5 sec
+    'adding X axis moves by clicking the auto scale button for data passed more than 4.5 sec
     Private Sub UpdateAutoScaleFV(ByVal value2 As Single, ByVal value1 As Single)
         Try
             ucGraphView.ScaleButtonX.AutoScale = autoScaleX
@@ -816,9 +807,8 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
             With ipxXAxis
                 If (autoScaleX = True) Then
 
-                    'SPR-2602 : When span is infinity then minimum value of x axis is reset as 0.Therefore x axis min does not become infinity (-∞). If it is -∞ , no problem : Added below "If" condition
+                    'When span is infinity then minimum value of x axis is reset as 0.Therefore x axis min does not become infinity (-∞). If it is -∞ , no problem : Added below "If" condition
                     If Single.IsInfinity(XMin) Then XMin = 0.0
-                    'End of SPR-2602
                     .Min = XMin
                     .Span = XMax - XMin
 

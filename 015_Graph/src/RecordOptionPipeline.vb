@@ -153,7 +153,7 @@ Public Class RecordOptionPipeline
         End Try
     End Sub
     ''' <summary>
-    ''' draws new values in the after session screen (8555)
+    ''' draws new values in the after session screen
     ''' </summary>
     ''' <param name="value1"></param>
     ''' <param name="value2"></param>
@@ -165,7 +165,7 @@ Public Class RecordOptionPipeline
     ''' <param name="typeOfGraph"></param>
     ''' <remarks></remarks>
     Public Sub DrawValueAfter(ByVal value1 As Single, ByVal value2 As Single, Optional ByVal showpreviousData As Boolean = False, Optional ByVal flowZero As Boolean = False, Optional ByVal o2Calibration As Boolean = False, Optional ByVal xAxisTime As Double = 0.0, Optional ByVal breathDetect As Boolean = False, Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0.0, Optional ByVal rMaxDraw As Double = 0.0, Optional ByVal rAvgDraw As Double = 0.0)
-        '8935-To maintain x axis timings properly in after screen
+        'To maintain x axis timings properly in after screen
         'on resume all the values are drawn into graph so the graph gets refreshed and task completes at a time 
         'so that custom event is not invoked to see the updated timings in after test
         On Error Resume Next
@@ -225,7 +225,7 @@ Public Class RecordOptionPipeline
     ''' ----------------------------------------------------------------------------
     Public Sub DrawValue(ByVal value1 As Single, ByVal value2 As Single, Optional ByVal showpreviousData As Boolean = False, Optional ByVal flowZero As Boolean = False, Optional ByVal o2Calibration As Boolean = False, Optional ByVal xAxisTime As Double = 0.0, Optional ByVal breathDetect As Boolean = False, Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0.0, Optional ByVal rMaxDraw As Double = 0.0, Optional ByVal rAvgDraw As Double = 0.0) Implements IGraphPipeline.DrawValue
 
-        'AType-8028: start drawing values on graph from left
+        'start drawing values on graph from left
         Try
 
             With ipcWaveform
@@ -389,7 +389,7 @@ Public Class RecordOptionPipeline
                         .Clear()
                         .Visible = False
                     End With
-                    'bug id 285: refresh rate of 10 makes the graph smoother
+                    'refresh rate of 10 makes the graph smoother
                     .UpdateFrameRate = 10
                     .AutoFrameRate = True
                 End With
@@ -465,7 +465,7 @@ Public Class RecordOptionPipeline
                         ' hasDetectLevel is set only by SetDetectLevel, so the legend shows here
                         ' only if that ran first. CInt(True) is -1 in VB, so True gives 1 and maps
                         ' back to True, while False gives 0 and stays False.
-                        .Visible = Me.hasDetectLevel 'AT6023
+                        .Visible = Me.hasDetectLevel
                         .Value = CBool(CInt(graphData.Settings.ShowDetectLevel) * -1)
                     End With
                     With .Legend(3)
@@ -509,7 +509,6 @@ Public Class RecordOptionPipeline
                 .Settings.AutoScaleX = True
                 .Settings.AutoScaleY = True
 
-                'AtypeId-6236
                 If RecordOptionPipeline.isRecordStartAfter Then
                     InitXAxisAfter(.Settings)
                 Else
@@ -671,9 +670,8 @@ Public Class RecordOptionPipeline
     Public Sub SetXScale(ByVal min As Double, ByVal span As Double, ByVal autoScale As Boolean) Implements IGraphPipeline.SetXScale
         Try
             AutoScaleTrue = autoScale
-            'AtypeId-6236
             If RecordOptionPipeline.isRecordStartAfter Then
-                'AType-7160: adjust the window properly when scale buttons clicked
+                'adjust the window properly when scale buttons clicked
                 maxSpan = RecordOptionPipeline.RecordEndTime - RecordOptionPipeline.RecordStartTime
                 With ipxXAxis
                     If (autoScale) Then
@@ -723,7 +721,7 @@ Public Class RecordOptionPipeline
 
                 End With
             Else
-                'AType-7160: adjust the window properly when scale buttons clicked
+                'adjust the window properly when scale buttons clicked
                 If (autoScale) Then
                     ' The live window holds 30 seconds under auto scale. A manual span is kept
                     ' between 1 and 60, and it only steps by 1 when it is 5 or less. For example,
@@ -908,7 +906,6 @@ Public Class RecordOptionPipeline
                 End If
                 .DesiredIncrement = 1
                 .DesiredStart = 0
-                'AtypeId-5857
                 .Enabled = False
             End With
         Catch ex As Exception
@@ -918,7 +915,7 @@ Public Class RecordOptionPipeline
 
     End Sub
     ''' <summary>
-    ''' Init x axis for after screen (AtypeId-6236)
+    ''' Init x axis for after screen
     ''' </summary>
     ''' <param name="igsSettings"></param>
     ''' <remarks></remarks>
@@ -941,7 +938,6 @@ Public Class RecordOptionPipeline
                 End If
                 .DesiredIncrement = 1
                 .DesiredStart = 0
-                'AtypeId-5857
                 .Enabled = False
                 'To not complete grab whole data to start graph set Scroll min  and max properly
                 .ScrollMin = RecordOptionPipeline.RecordStartTime
