@@ -147,7 +147,7 @@ Partial Public Class DeviceConfiguration
         If StopCheck Then
             comReadstatus = True
             Dim intReadIndex As Integer = 0
-            Dim variable = New List(Of Byte)()
+            Dim receivedBytes = New List(Of Byte)()
             Dim byteReadValues As Byte()
             ' Takes exactly the count buffered at this moment. When it is zero, ParameterValues is
             ' not called.
@@ -155,8 +155,8 @@ Partial Public Class DeviceConfiguration
             If intReadIndex > 0 Then
                 byteReadValues = New Byte(intReadIndex - 1) {}
                 commPortObj.Read(byteReadValues, 0, intReadIndex)
-                variable.AddRange(byteReadValues)
-                ParameterValues(variable)
+                receivedBytes.AddRange(byteReadValues)
+                ParameterValues(receivedBytes)
             End If
             comReadstatus = False
         End If

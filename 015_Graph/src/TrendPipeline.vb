@@ -643,17 +643,17 @@ Public Class TrendPipeline
                                             ' is then negated to -2.5.
                                             If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Contains("1:") Then
                                                 Dim lowafterTrim As Char()
-                                                Dim istrue As Boolean = False
+                                                Dim isNegativeLow As Boolean = False
                                                 Dim newVal As String
                                                 If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Contains("-") Then
                                                     newVal = "-1:"
-                                                    istrue = True
+                                                    isNegativeLow = True
                                                 Else
                                                     newVal = "1:"
                                                 End If
                                                 lowafterTrim = newVal.ToCharArray
                                                 Igdata.LowValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Trim(lowafterTrim), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
-                                                If istrue = True Then
+                                                If isNegativeLow = True Then
                                                     Igdata.LowValue = -Igdata.LowValue
                                                 End If
                                             Else
@@ -677,17 +677,17 @@ Public Class TrendPipeline
                                         If Not String.IsNullOrEmpty(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).[high]) Then
                                             If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Contains("1:") Then
                                                 Dim highafterTrim As Char()
-                                                Dim istrueHigh As Boolean = False
+                                                Dim isNegativeHigh As Boolean = False
                                                 Dim newValHigh As String
                                                 If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Contains("-") Then
                                                     newValHigh = "-1:"
-                                                    istrueHigh = True
+                                                    isNegativeHigh = True
                                                 Else
                                                     newValHigh = "1:"
                                                 End If
                                                 highafterTrim = newValHigh.ToCharArray
                                                 Igdata.HighValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Trim(highafterTrim), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
-                                                If istrueHigh = True Then
+                                                If isNegativeHigh = True Then
                                                     Igdata.HighValue = -Igdata.HighValue
                                                 End If
 
