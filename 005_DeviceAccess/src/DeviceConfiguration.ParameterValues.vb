@@ -525,7 +525,7 @@ Partial Public Class DeviceConfiguration
                                                             ' The average is rounded to two places through text.
                                                             ' For example, a sum of 15.5 over 3 readings gives
                                                             ' 5.17.
-                                                            MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                            MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
                                                             If UCase(testGuideObj.KeyName) = "IE" Then
                                                                 ' The direction of the ratio is chosen from this
                                                                 ' packet's ITime and ETime and then applied to Max,
@@ -659,7 +659,7 @@ Partial Public Class DeviceConfiguration
                                                             If stackedValueCalculated <> 0 Then
                                                                 MaxMinAvg(k).Current = MaxMinAvg(k).Current + stackedValueCalculated
                                                                 MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
                                                             Else
                                                                 MaxMinAvg(k).Current = 0
                                                                 MaxMinAvg(k).IncrementIndex = 0
@@ -901,7 +901,7 @@ Partial Public Class DeviceConfiguration
 
                                                                         MaxMinAvg(k).Current = MaxMinAvg(k).Current + tempKValue
                                                                         MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
 
                                                                         testGuideObj.ParameterName = Me.deviceCommuncationObj.FullBreathObject.ParameterSetting.ParameterList(k).DisplayName
                                                                         testGuideObj.KeyName = Me.deviceCommuncationObj.FullBreathObject.ParameterSetting.ParameterList(k).KeyName
@@ -975,7 +975,7 @@ Partial Public Class DeviceConfiguration
 
                                                                         MaxMinAvg(k).Current = MaxMinAvg(k).Current + tempKValue
                                                                         MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
 
                                                                         testGuideObj.ParameterName = Me.deviceCommuncationObj.FullBreathObject.ParameterSetting.ParameterList(k).DisplayName
                                                                         testGuideObj.KeyName = Me.deviceCommuncationObj.FullBreathObject.ParameterSetting.ParameterList(k).KeyName
@@ -1004,7 +1004,7 @@ Partial Public Class DeviceConfiguration
 
                                                                         MaxMinAvg(k).Current = MaxMinAvg(k).Current + tempKValue
                                                                         MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
 
                                                                         testGuideObj.ParameterName = Me.deviceCommuncationObj.FullBreathObject.ParameterSetting.ParameterList(k).DisplayName
                                                                         testGuideObj.KeyName = Me.deviceCommuncationObj.FullBreathObject.ParameterSetting.ParameterList(k).KeyName
@@ -1119,7 +1119,7 @@ Partial Public Class DeviceConfiguration
 
                                                                     MaxMinAvg(k).Current = MaxMinAvg(k).Current + tempKValue
                                                                     MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                    MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                    MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
 
 
                                                                     testGuideObj.Max = MaxMinAvg(k).Max
@@ -1270,7 +1270,7 @@ Partial Public Class DeviceConfiguration
 
                                                                 MaxMinAvg(k).Current = MaxMinAvg(k).Current + tempKValue
                                                                 MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
                                                                 testGuideObj.Max = MaxMinAvg(k).Max
                                                                 testGuideObj.Min = MaxMinAvg(k).Min
                                                                 testGuideObj.Average = MaxMinAvg(k).Avg
@@ -1340,7 +1340,7 @@ Partial Public Class DeviceConfiguration
 
                                                                         MaxMinAvg(k).Current = MaxMinAvg(k).Current + tempDoubleValue
                                                                         MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
 
                                                                         testGuideObj.ParameterName = Me.deviceCommuncationObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).DisplayName
                                                                         testGuideObj.Current = tempDoubleValue
@@ -1396,7 +1396,7 @@ Partial Public Class DeviceConfiguration
                                                                         Else
                                                                             tempDvalue = tempDvalue / 10
                                                                         End If
-                                                                        tempDoubleValue = CDbl(tempDvalue)
+                                                                        tempDoubleValue = tempDvalue
                                                                         If commandBytes.Count >= 3 Then
                                                                             ' Bit 1 of byte 3 is the oxygen sign.
                                                                             If (commandBytes(3) And 1) Then
@@ -1423,7 +1423,7 @@ Partial Public Class DeviceConfiguration
                                                                         End If
                                                                         MaxMinAvg(k).Current = MaxMinAvg(k).Current + tempDoubleValue
                                                                         MaxMinAvg(k).IncrementIndex = MaxMinAvg(k).IncrementIndex + 1
-                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (CDbl(MaxMinAvg(k).IncrementIndex))))
+                                                                        MaxMinAvg(k).Avg = CDbl(String.Format("{0:0.00}", (MaxMinAvg(k).Current) / (MaxMinAvg(k).IncrementIndex)))
 
                                                                         testGuideObj.ParameterName = Me.deviceCommuncationObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).DisplayName
                                                                         testGuideObj.Current = tempDoubleValue
@@ -1509,7 +1509,7 @@ Partial Public Class DeviceConfiguration
 
                                                         GMaxMinAvg(1).GCurrent = GMaxMinAvg(1).GCurrent + tempDoubleValue
                                                         GMaxMinAvg(1).GIncrementIndex = GMaxMinAvg(1).GIncrementIndex + 1
-                                                        GMaxMinAvg(1).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(1).GCurrent) / (CDbl(GMaxMinAvg(1).GIncrementIndex))))
+                                                        GMaxMinAvg(1).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(1).GCurrent) / (GMaxMinAvg(1).GIncrementIndex)))
 
 
                                                         ' Index 0 is the current value, 1 the maximum, 2 the
@@ -1548,7 +1548,7 @@ Partial Public Class DeviceConfiguration
                                                         End If
                                                         tempDvalue = Int("&H" & tempDisplayValue)
                                                         tempDvalue = tempDvalue / 10
-                                                        tempDoubleValue = CDbl(tempDvalue)
+                                                        tempDoubleValue = tempDvalue
                                                         If commandBytes.Count >= 3 Then
                                                             If (commandBytes(3) And 16) Then
                                                                 tempDoubleValue = -tempDoubleValue
@@ -1568,7 +1568,7 @@ Partial Public Class DeviceConfiguration
 
                                                         GMaxMinAvg(2).GCurrent = GMaxMinAvg(2).GCurrent + tempDoubleValue
                                                         GMaxMinAvg(2).GIncrementIndex = GMaxMinAvg(2).GIncrementIndex + 1
-                                                        GMaxMinAvg(2).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(2).GCurrent) / (CDbl(GMaxMinAvg(2).GIncrementIndex))))
+                                                        GMaxMinAvg(2).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(2).GCurrent) / (GMaxMinAvg(2).GIncrementIndex)))
 
                                                         graphParametersObj.AirwayPressure(0) = tempDoubleValue
                                                         graphParametersObj.AirwayPressure(1) = GMaxMinAvg(2).GMax
@@ -1600,7 +1600,7 @@ Partial Public Class DeviceConfiguration
                                                         End If
                                                         tempDvalue = Int("&H" & tempDisplayValue)
                                                         tempDvalue = tempDvalue / 10
-                                                        tempDoubleValue = CDbl(tempDvalue)
+                                                        tempDoubleValue = tempDvalue
                                                         If commandBytes.Count >= 3 Then
                                                             If (commandBytes(3) And 4) Then
                                                                 tempDoubleValue = -tempDoubleValue
@@ -1620,7 +1620,7 @@ Partial Public Class DeviceConfiguration
 
                                                         GMaxMinAvg(3).GCurrent = GMaxMinAvg(3).GCurrent + tempDoubleValue
                                                         GMaxMinAvg(3).GIncrementIndex = GMaxMinAvg(3).GIncrementIndex + 1
-                                                        GMaxMinAvg(3).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(3).GCurrent) / (CDbl(GMaxMinAvg(3).GIncrementIndex))))
+                                                        GMaxMinAvg(3).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(3).GCurrent) / (GMaxMinAvg(3).GIncrementIndex)))
 
                                                         graphParametersObj.HighPressure(0) = tempDoubleValue
                                                         graphParametersObj.HighPressure(1) = GMaxMinAvg(3).GMax
@@ -1654,7 +1654,7 @@ Partial Public Class DeviceConfiguration
                                                         tempDvalue = Int("&H" & tempDisplayValue)
                                                         tempDvalue = tempDvalue / 10
 
-                                                        tempDoubleValue = CDbl(tempDvalue)
+                                                        tempDoubleValue = tempDvalue
                                                         If commandBytes.Count >= 3 Then
                                                             If (commandBytes(3) And 8) Then
                                                                 tempDoubleValue = -tempDoubleValue
@@ -1676,7 +1676,7 @@ Partial Public Class DeviceConfiguration
 
                                                         GMaxMinAvg(4).GCurrent = GMaxMinAvg(4).GCurrent + tempDoubleValue
                                                         GMaxMinAvg(4).GIncrementIndex = GMaxMinAvg(4).GIncrementIndex + 1
-                                                        GMaxMinAvg(4).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(4).GCurrent) / (CDbl(GMaxMinAvg(4).GIncrementIndex))))
+                                                        GMaxMinAvg(4).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(4).GCurrent) / (GMaxMinAvg(4).GIncrementIndex)))
 
 
                                                         graphParametersObj.LowPressure(0) = tempDoubleValue
@@ -1728,7 +1728,7 @@ Partial Public Class DeviceConfiguration
                                                         Else
                                                             tempDvalue = tempDvalue / 10
                                                         End If
-                                                        tempDoubleValue = CDbl(tempDvalue)
+                                                        tempDoubleValue = tempDvalue
                                                         If commandBytes.Count >= 3 Then
                                                             If (commandBytes(3) And 1) Then
                                                                 tempDoubleValue = -tempDoubleValue
@@ -1750,7 +1750,7 @@ Partial Public Class DeviceConfiguration
 
                                                         GMaxMinAvg(5).GCurrent = GMaxMinAvg(5).GCurrent + tempDoubleValue
                                                         GMaxMinAvg(5).GIncrementIndex = GMaxMinAvg(5).GIncrementIndex + 1
-                                                        GMaxMinAvg(5).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(5).GCurrent) / (CDbl(GMaxMinAvg(5).GIncrementIndex))))
+                                                        GMaxMinAvg(5).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(5).GCurrent) / (GMaxMinAvg(5).GIncrementIndex)))
                                                         graphParametersObj.Oxygen(0) = tempDoubleValue
                                                         graphParametersObj.Oxygen(1) = GMaxMinAvg(5).GMax
                                                         graphParametersObj.Oxygen(2) = GMaxMinAvg(5).GMin
@@ -1781,7 +1781,7 @@ Partial Public Class DeviceConfiguration
                                                         End If
                                                         tempDvalue = Int("&H" & tempDisplayValue)
                                                         tempDvalue = tempDvalue / 10
-                                                        tempDoubleValue = CDbl(tempDvalue)
+                                                        tempDoubleValue = tempDvalue
                                                         If commandBytes.Count >= 3 Then
                                                             If (commandBytes(3) And 32) Then
                                                                 tempDoubleValue = -tempDoubleValue
@@ -1804,7 +1804,7 @@ Partial Public Class DeviceConfiguration
 
                                                         GMaxMinAvg(6).GCurrent = GMaxMinAvg(6).GCurrent + tempDoubleValue
                                                         GMaxMinAvg(6).GIncrementIndex = GMaxMinAvg(6).GIncrementIndex + 1
-                                                        GMaxMinAvg(6).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(6).GCurrent) / (CDbl(GMaxMinAvg(6).GIncrementIndex))))
+                                                        GMaxMinAvg(6).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(6).GCurrent) / (GMaxMinAvg(6).GIncrementIndex)))
 
                                                         graphParametersObj.Volume(0) = tempDoubleValue
                                                         graphParametersObj.Volume(1) = GMaxMinAvg(6).GMax
@@ -1868,7 +1868,7 @@ Partial Public Class DeviceConfiguration
                                                                 Else
                                                                     tempDvalue = tempDvalue / 10
                                                                 End If
-                                                                tempDoubleValue = CDbl(tempDvalue)
+                                                                tempDoubleValue = tempDvalue
                                                                 tempDoubleValue = unitConverterObj.ValueOfTheParameterConversion("HIGHPRESS", tempDoubleValue, Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected)
                                                                 If commandBytes.Count >= 3 Then
                                                                     If (commandBytes(3) And 4) Then
@@ -1886,7 +1886,7 @@ Partial Public Class DeviceConfiguration
 
                                                                 GMaxMinAvg(3).GCurrent = GMaxMinAvg(3).GCurrent + tempDoubleValue
                                                                 GMaxMinAvg(3).GIncrementIndex = GMaxMinAvg(3).GIncrementIndex + 1
-                                                                GMaxMinAvg(3).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(3).GCurrent) / (CDbl(GMaxMinAvg(3).GIncrementIndex))))
+                                                                GMaxMinAvg(3).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(3).GCurrent) / (GMaxMinAvg(3).GIncrementIndex)))
 
                                                                 graphParametersObj.HighPressure(0) = tempDoubleValue
                                                                 graphParametersObj.HighPressure(1) = GMaxMinAvg(3).GMax
@@ -1936,7 +1936,7 @@ Partial Public Class DeviceConfiguration
                                                                 tempDvalue = Int("&H" & tempDisplayValue)
                                                                 tempDvalue = tempDvalue / 10
 
-                                                                tempDoubleValue = CDbl(tempDvalue)
+                                                                tempDoubleValue = tempDvalue
                                                                 If Not Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected Is Nothing Then
                                                                     tempDoubleValue = unitConverterObj.ValueOfTheParameterConversion("LOWPRESS", tempDoubleValue, Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected)
                                                                 End If
@@ -1957,7 +1957,7 @@ Partial Public Class DeviceConfiguration
 
                                                                 GMaxMinAvg(4).GCurrent = GMaxMinAvg(4).GCurrent + tempDoubleValue
                                                                 GMaxMinAvg(4).GIncrementIndex = GMaxMinAvg(4).GIncrementIndex + 1
-                                                                GMaxMinAvg(4).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(4).GCurrent) / (CDbl(GMaxMinAvg(4).GIncrementIndex))))
+                                                                GMaxMinAvg(4).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(4).GCurrent) / (GMaxMinAvg(4).GIncrementIndex)))
 
                                                                 graphParametersObj.LowPressure(0) = tempDoubleValue
                                                                 graphParametersObj.LowPressure(1) = GMaxMinAvg(4).GMax
@@ -2003,7 +2003,7 @@ Partial Public Class DeviceConfiguration
                                                                 End If
                                                                 tempDvalue = Int("&H" & tempDisplayValue)
                                                                 tempDvalue = tempDvalue / 10
-                                                                tempDoubleValue = CDbl(tempDvalue)
+                                                                tempDoubleValue = tempDvalue
                                                                 If Not Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected Is Nothing Then
                                                                     tempDoubleValue = unitConverterObj.ValueOfTheParameterConversion("AIRPRESS", tempDoubleValue, Me.deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected)
                                                                 End If
@@ -2024,7 +2024,7 @@ Partial Public Class DeviceConfiguration
 
                                                                 GMaxMinAvg(2).GCurrent = GMaxMinAvg(2).GCurrent + tempDoubleValue
                                                                 GMaxMinAvg(2).GIncrementIndex = GMaxMinAvg(2).GIncrementIndex + 1
-                                                                GMaxMinAvg(2).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(2).GCurrent) / (CDbl(GMaxMinAvg(2).GIncrementIndex))))
+                                                                GMaxMinAvg(2).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(2).GCurrent) / (GMaxMinAvg(2).GIncrementIndex)))
 
                                                                 graphParametersObj.AirwayPressure(0) = tempDoubleValue
                                                                 graphParametersObj.AirwayPressure(1) = GMaxMinAvg(2).GMax
@@ -2103,7 +2103,7 @@ Partial Public Class DeviceConfiguration
 
                                                                 GMaxMinAvg(1).GCurrent = GMaxMinAvg(1).GCurrent + tempDoubleValue
                                                                 GMaxMinAvg(1).GIncrementIndex = GMaxMinAvg(1).GIncrementIndex + 1
-                                                                GMaxMinAvg(1).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(1).GCurrent) / (CDbl(GMaxMinAvg(1).GIncrementIndex))))
+                                                                GMaxMinAvg(1).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(1).GCurrent) / (GMaxMinAvg(1).GIncrementIndex)))
 
                                                                 graphParametersObj.Flow(0) = tempDoubleValue
                                                                 graphParametersObj.Flow(1) = GMaxMinAvg(1).GMax
@@ -2156,7 +2156,7 @@ Partial Public Class DeviceConfiguration
                                                                 Else
                                                                     tempDvalue = tempDvalue / 10
                                                                 End If
-                                                                tempDoubleValue = CDbl(tempDvalue)
+                                                                tempDoubleValue = tempDvalue
 
                                                                 If commandBytes.Count >= 3 Then
                                                                     If (commandBytes(3) And 1) Then
@@ -2180,7 +2180,7 @@ Partial Public Class DeviceConfiguration
 
                                                                 GMaxMinAvg(5).GCurrent = GMaxMinAvg(5).GCurrent + tempDoubleValue
                                                                 GMaxMinAvg(5).GIncrementIndex = GMaxMinAvg(5).GIncrementIndex + 1
-                                                                GMaxMinAvg(5).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(5).GCurrent) / (CDbl(GMaxMinAvg(5).GIncrementIndex))))
+                                                                GMaxMinAvg(5).GAvg = CDbl(String.Format("{0:0.00}", (GMaxMinAvg(5).GCurrent) / (GMaxMinAvg(5).GIncrementIndex)))
 
                                                                 graphParametersObj.Oxygen(0) = tempDoubleValue
                                                                 graphParametersObj.Oxygen(1) = GMaxMinAvg(5).GMax

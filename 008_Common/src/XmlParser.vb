@@ -89,7 +89,7 @@ Public Class XmlParser
             ' Serialize the ENTITY object to a string
             Dim stringWriter As New StringWriter(New System.Text.StringBuilder, System.Globalization.CultureInfo.InvariantCulture)
             Dim xmlSerializer As New XmlSerializer(entityData.GetType)
-            xmlSerializer.Serialize(CType(stringWriter, TextWriter), entityData)
+            xmlSerializer.Serialize(stringWriter, entityData)
 
             Dim data As String = stringWriter.ToString()
             'Service pack 8 log item: 222 category:Enhancement

@@ -82,9 +82,9 @@ Public Class BESnapshotColl
             ' Manual and automatic snapshots share one collection and differ only in which counter
             ' is raised.
             If isAutoTrue Then
-                AutoSnapCount = CLng(autoSnapshotCount + 1)
+                AutoSnapCount = autoSnapshotCount + 1
             Else
-                SnapCount = CLng(snapshotCount + 1)
+                SnapCount = snapshotCount + 1
             End If
 
             keyIndex = keyIndex + 1

@@ -944,7 +944,7 @@ Public Class BESnapshotPrinter
             If noTickNeeded <> 0 Then
                 ' Ticks run in resolution units by TickStep; both position and label divide by
                 ' Resolution to get the value.
-                For y As Integer = CInt(.FirstTick) To CInt(intLastTick) Step CInt(.TickStep)
+                For y As Integer = CInt(.FirstTick) To intLastTick Step CInt(.TickStep)
                     yNext = cpc.YPos(y / .Resolution)
                     mia2Report.DrawLine(x1 - 60, yNext, x1 + 60, yNext)
                     cmtText = VB6.Format(y / .Resolution, convert)

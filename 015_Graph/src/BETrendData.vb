@@ -251,9 +251,9 @@ Public Class BETrendData
             Dim bePs As BEParameterDetails
             ' The parameter list is read by 1-based position, and only Trend-type parameters get
             ' an entry. Calling this again on a filled object throws on the duplicate keys.
-            For i = 1 To CInt(cplParamList.Count)
+            For i = 1 To cplParamList.Count
 
-                bePs = CType(cplParamList.Index(i), BEParameterDetails)
+                bePs = cplParamList.Index(i)
                 'Check if parameter is a trend parameter
                 If bePs.ParameterType = BEParameterDetails.VTParameterType.Trend Then
 
@@ -337,7 +337,7 @@ Public Class BETrendData
 
                         btp.AddValue(CSng(biParam.MinValue), CSng(biParam.MaxValue), CSng(biParam.AvgValue), _
                         biParam.StackedValue, ccsCalc.Item(i).HighLimitValue, ccsCalc.Item(i).LowLimitValue, _
-                        elapsedTime, CStr(biParam.Key), CDbl(biParam.rMinDrawValue), _
+                        elapsedTime, biParam.Key, CDbl(biParam.rMinDrawValue), _
                         CDbl(biParam.rMaxDrawValue), CDbl(biParam.rAvgDrawValue), parameterUnitName)
 
                         biParam = Nothing

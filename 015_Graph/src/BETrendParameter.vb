@@ -183,13 +183,13 @@ Public Class BETrendParameter
                                     arrValues(i) = mattvValues(i).low
                                 Else
                                     If MaxMinAvg = MinMax.sMaxDraw Then
-                                        arrValues(i) = CSng(mattvValues(i).sMaxDraw)
+                                        arrValues(i) = mattvValues(i).sMaxDraw
                                     Else
                                         If MaxMinAvg = MinMax.sMinDraw Then
-                                            arrValues(i) = CSng(mattvValues(i).sMinDraw)
+                                            arrValues(i) = mattvValues(i).sMinDraw
                                         Else
                                             If MaxMinAvg = MinMax.sAvgDraw Then
-                                                arrValues(i) = CSng(mattvValues(i).sAvgDraw)
+                                                arrValues(i) = mattvValues(i).sAvgDraw
                                             End If
                                         End If
                                     End If

@@ -1239,7 +1239,7 @@ Private Sub GraphView_Resize(ByVal sender As Object, ByVal e As EventArgs) Handl
             .Left = ctlHMargin
             .Top = ctlTopEdge
             .Width = ctlWidth
-            .Height = CSng(ctlShapeHeight - ctlHMargin)
+            .Height = ctlShapeHeight - ctlHMargin
         End With
 
         ctlTopEdge = lblshape.Top

@@ -270,7 +270,7 @@ Private Const YTICKS_MAXCOUNT As Short = 11
 
         mtgaXAxis.FirstTick = iStart
         mtgaXAxis.LastTick = iFinish
-        mtgaXAxis.TickStep = CInt(iFinish - iStart) \ i
+        mtgaXAxis.TickStep = (iFinish - iStart) \ i
         mtgaXAxis.Resolution = iPPS
     End Sub
     Private Sub FindOptimalYTicks(ByVal rYMin As Single, ByVal rYMax As Single, ByVal iPPS As Integer)

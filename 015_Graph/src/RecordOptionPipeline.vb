@@ -185,11 +185,11 @@ Public Class RecordOptionPipeline
         'Store first x Value till iPlot refresh complete then graph redraws to center of the graph
         If Not RecordOptionPipeline.isStarted Then
             previousXAxisTime = 0.0
-            firstXAxisTime = CDbl(xAxisTime)
+            firstXAxisTime = xAxisTime
             If firstXAxisTime > RecordOptionPipeline.RecordStartTime Then
-                firstXAxisTime = CDbl(xAxisTime) - RecordOptionPipeline.RecordStartTime
+                firstXAxisTime = xAxisTime - RecordOptionPipeline.RecordStartTime
             ElseIf firstXAxisTime < RecordOptionPipeline.RecordStartTime Then
-                firstXAxisTime = RecordOptionPipeline.RecordStartTime - CDbl(xAxisTime)
+                firstXAxisTime = RecordOptionPipeline.RecordStartTime - xAxisTime
             End If
 
         End If

@@ -506,7 +506,7 @@ Public Class SnapshotPipeline
                 .Span = CDbl(Me.snapshotLength - Me.snapshotStartTime)
                 ucGraphView.ScaleButtonX.AutoScale = True
             Else
-                .Min = CDbl(igsSettings.MinX)
+                .Min = igsSettings.MinX
                 .Span = igsSettings.MaxX - igsSettings.MinX
                 ucGraphView.ScaleButtonX.AutoScale = False
             End If
@@ -542,7 +542,7 @@ Public Class SnapshotPipeline
                 End If
             Else
                 .TrackingEnabled = False
-                .Min = CDbl(igsSettings.MinY)
+                .Min = igsSettings.MinY
                 .Span = igsSettings.MaxY - .Min
                 ucGraphView.ScaleButtonY.AutoScale = False
             End If
