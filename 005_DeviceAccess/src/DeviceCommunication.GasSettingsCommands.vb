@@ -112,7 +112,7 @@ Partial Public Class DeviceCommunication
             Case "3" 'set gas temperature commands(Insp,Exp,Amb)
 
                 ' This step is skipped for TestID 2000 and for the VT Mobile and VT305 analyzers.
-                If configDataObj.TestElement.TestID <> 2000 And bVTMobile = False And bVT305 = False Then
+                If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId And bVTMobile = False And bVT305 = False Then
 
                     deviceConfigurationObject.commPortObj.BaudRate = "38400"
                     Dim AdvanceGasSettings As String
@@ -244,7 +244,7 @@ Partial Public Class DeviceCommunication
                 ' TestID is 2000.
                 If bVT305 = False Then
 
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         deviceConfigurationObject.commPortObj.BaudRate = "38400"
                         Dim GasCorrectionMode As String = configDataObj.PreferenceObject.GasSettings.VTPlusMobile.GasCorrection.CorrectionMode.SetValue
 
@@ -282,7 +282,7 @@ Partial Public Class DeviceCommunication
                 End If
             Case "5" ' Relative humidity(Insp,Exp)
 
-                If configDataObj.TestElement.TestID <> 2000 And bVTMobile = False And bVT305 = False Then
+                If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId And bVTMobile = False And bVT305 = False Then
                     deviceConfigurationObject.commPortObj.BaudRate = "38400"
                     ' Relative humidity values are sent without conversion. They are split into
                     ' high and low bytes in the same way as the temperatures. For example, 50 is

@@ -190,7 +190,7 @@ Partial Public Class DeviceCommunication
                     'Status
                 Case "7"
                     ' For test 2000 nothing is built and CommandType stays empty.
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         deviceConfigurationObject.commPortObj.BaudRate = 38400
 
                         'Set Flow Range
@@ -224,7 +224,7 @@ Partial Public Class DeviceCommunication
 
                     'Set Gas Temperature
                 Case "8"
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         deviceConfigurationObject.commPortObj.BaudRate = 38400
                         If Not VT305G2 Then
                             ' Adds 273 to each set value, so a setting of 20 is sent as 293. Text
@@ -361,7 +361,7 @@ Partial Public Class DeviceCommunication
 
                     'Set Gas Viscosity
                 Case "9"
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         If Not VT305G2 Then
                             deviceConfigurationObject.commPortObj.BaudRate = 38400
 
@@ -550,7 +550,7 @@ Partial Public Class DeviceCommunication
                     End If
                     'Set Gas Molecular Weight
                 Case "10"
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         deviceConfigurationObject.commPortObj.BaudRate = 38400
                         If Not VT305G2 Then
                             'code to calculate MW value for inspiratory gas.
@@ -728,7 +728,7 @@ Partial Public Class DeviceCommunication
                     End If
                     'Set Correction Mode
                 Case "11"
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         deviceConfigurationObject.commPortObj.BaudRate = 38400
 
                         'condition to checks whether it is VT305G2.
@@ -785,7 +785,7 @@ Partial Public Class DeviceCommunication
                 Case "12"
                     ' For VT305G2 this block is skipped, and the branch below sends one humidity
                     ' frame instead of two.
-                    If configDataObj.TestElement.TestID <> 2000 And Not VT305G2 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId And Not VT305G2 Then
                         deviceConfigurationObject.commPortObj.BaudRate = 38400
                         Dim InspRelHumidity As String = configDataObj.PreferenceObject.AdvanceGasSettings.InspiratoryGasSettings.InspiratoryRelativeHumidity.SetValue
                         Dim ExpRelHumidity As String = configDataObj.PreferenceObject.AdvanceGasSettings.ExpiratoryGasSettings.ExpiratoryRelativeHumidity.SetValue
@@ -911,7 +911,7 @@ Partial Public Class DeviceCommunication
                     'Set Breath detection mode
                 Case "13"
                     Dim BreathDetectMode As String
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         If Not VTPlus Then
                             ' Runs only after the device has reported a breath detect mode.
                             ' Otherwise no frame is built and no delay is set.
@@ -951,7 +951,7 @@ Partial Public Class DeviceCommunication
 
                 Case "14"
                     Dim BreathDetectThreshold As String
-                    If configDataObj.testelement.TestID <> 2000 Then
+                    If configDataObj.testelement.TestID <> PlugInConstants.LeakTestId Then
                         If Not VT305G2 Then
                             deviceConfigurationObject.commPortObj.BaudRate = 38400
                             CkHexString = Hex(Asc(CommandList.SetBreathDetectTHCmd.Cmd))
@@ -1062,7 +1062,7 @@ Partial Public Class DeviceCommunication
                     CommandType = "BreathDetectThreshold"
 
                 Case "15" 'GasType
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         ' When the device has not reported a gas type, no frame, delay or
                         ' CommandType is set.
                         If Not deviceConfigurationObject.iGasType Is Nothing Then
@@ -1125,7 +1125,7 @@ Partial Public Class DeviceCommunication
                     End If
 
                 Case "16"
-                    If configDataObj.TestElement.TestID <> 2000 Then
+                    If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                         'set Zero Mode
                         If Not VTPlus Then
                             deviceConfigurationObject.commPortObj.BaudRate = 38400
@@ -1165,7 +1165,7 @@ Partial Public Class DeviceCommunication
 
                     ' Test 2000 skips every other setting step but still gets a zero mode frame
                     ' here.
-                    If (configDataObj.TestElement.TestID = 2000) Then
+                    If (configDataObj.TestElement.TestID = PlugInConstants.LeakTestId) Then
                         If Not VTPlus Then
                             deviceConfigurationObject.commPortObj.BaudRate = 38400
                             CkHexString = Hex(Asc(CommandList.SetZeroModeCmd.Cmd))

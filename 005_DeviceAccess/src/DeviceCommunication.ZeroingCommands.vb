@@ -86,7 +86,7 @@ Partial Public Class DeviceCommunication
 
                 ' Both test-ID branches build the same frame, and the two conditions exclude each
                 ' other.
-                If configDataObj.TestElement.TestID <> 2000 Then
+                If configDataObj.TestElement.TestID <> PlugInConstants.LeakTestId Then
                     If Not VTMobile And Not VT305 Then
                         deviceConfigurationObject.commPortObj.BaudRate = "38400"
                         start_cmd_string = Hex(Asc(CommandList.SetZeroModeCmd.Cmd))
@@ -112,7 +112,7 @@ Partial Public Class DeviceCommunication
                         iWriteTimeOut = CommandList.SetBreathDetectModeCmd.Commanddelay
                     End If
                 End If
-                If configDataObj.TestElement.TestID = 2000 Then
+                If configDataObj.TestElement.TestID = PlugInConstants.LeakTestId Then
                     If Not VTMobile And Not VT305 Then
                         deviceConfigurationObject.commPortObj.BaudRate = "38400"
                         start_cmd_string = Hex(Asc(CommandList.SetZeroModeCmd.Cmd))

@@ -254,7 +254,7 @@ Partial Public Class DeviceConfiguration
                 ' configDataObj is typed Object, so these member accesses are resolved at run
                 ' time. A missing member throws, and the Catch below throws it again to the
                 ' caller.
-                If configDataObj.testelement.testid = 1000 Then
+                If configDataObj.testelement.testid = PlugInConstants.FullBreadthParameterTestId Then
                     deviceCommuncationObj.FullBreathObject = configDataObj.FullBreathObject
                     ArrayIndex = deviceCommuncationObj.FullBreathObject.ParameterSetting.ParameterList.Count
                     ' ReDim Preserve gives ArrayIndex + 1 slots and keeps the old values. With
@@ -276,7 +276,7 @@ Partial Public Class DeviceConfiguration
                         GMaxMinAvg(j).GIncrementIndex = 0
                     Next
                     deviceCommuncationObj.PreferenceObject = configDataObj.PreferenceObject
-                ElseIf configDataObj.testelement.testid = 2000 Then
+                ElseIf configDataObj.testelement.testid = PlugInConstants.LeakTestId Then
                     deviceCommuncationObj.LeakTestObject = configDataObj.LeakTestObject
                     ArrayIndex = deviceCommuncationObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails.Count
                     ReDim Preserve MaxMinAvg(ArrayIndex)
@@ -292,7 +292,7 @@ Partial Public Class DeviceConfiguration
                     Next
 
                     deviceCommuncationObj.PreferenceObject = configDataObj.PreferenceObject
-                ElseIf configDataObj.testelement.testid = 3000 Then
+                ElseIf configDataObj.testelement.testid = PlugInConstants.ContinuosFlowTestId Then
                     deviceCommuncationObj.ContinuousFlowTestObject = configDataObj.ContinuousFlowTestObject
                     ArrayIndex = deviceCommuncationObj.ContinuousFlowTestObject.ParameterSetting.ParameterList.Count
                     ReDim Preserve MaxMinAvg(ArrayIndex)

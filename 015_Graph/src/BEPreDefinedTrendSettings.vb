@@ -24,7 +24,7 @@ Public Class BEPreDefinedTrendSettings
 
             ' 1000 reads full-breath settings. iObj must be of that type, or CType throws
             ' InvalidCastException.
-            If iTestId = 1000 Then
+            If iTestId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 FullTrendObj = CType(iObj, PlugInDTO.FullBreathTrendGraphSetting)
                 mTrendGraphEnabled = FullTrendObj.TrendGraph.Enable
                 mSamplingPeriodChecked = FullTrendObj.SamplingPeriod.Checked
@@ -34,7 +34,7 @@ Public Class BEPreDefinedTrendSettings
                 miInterval = FullTrendObj.SamplingPeriod.SetValue
                 mNoofBreadth = FullTrendObj.NoOfBreath.Value
                 mTrendPeriod = FullTrendObj.TrendPeriod.SetValue
-            ElseIf iTestId = 2000 Then
+            ElseIf iTestId = Common.PlugInConstants.LeakTestId Then
                 LeakTrendObj = CType(iObj, PlugInDTO.LeakTestTrendGraphSetting)
                 mTrendGraphEnabled = LeakTrendObj.TrendGraph.Enable
                 ' Leak tests always sample by period and never count breaths, so the breath
@@ -47,7 +47,7 @@ Public Class BEPreDefinedTrendSettings
                 mTrendPeriod = LeakTrendObj.TrendPeriod.SetValue
                 mNoofBreadth = 0
 
-            ElseIf iTestId = 3000 Then
+            ElseIf iTestId = Common.PlugInConstants.ContinuosFlowTestId Then
                 ContinuousTrendObj = CType(iObj, PlugInDTO.ContinuousFlowTestGraphSettingsTrendGraphSetting)
                 mTrendGraphEnabled = ContinuousTrendObj.TrendGraph.Enable
                 ' Same fixed options as the leak test.

@@ -392,14 +392,14 @@ End Property
 ''' pressure table picked by PressurePort (0 high, 1 low, 2 airway).
 ''' </summary>
 Public Sub Truncate()
-    If iTestElement = 1000 Then
+    If iTestElement = PlugInConstants.FullBreadthParameterTestId Then
         flowTableData.Truncate()
         airwayPressureTable.Truncate()
         LowPressure.Truncate()
         HighPressure.Truncate()
         VolumeTable.Truncate()
         OxygenTable.Truncate()
-    ElseIf iTestElement = 2000 Then
+    ElseIf iTestElement = PlugInConstants.LeakTestId Then
         If ParamDefList.PressurePort = 0 Then
             HighPressure.Truncate()
         ElseIf ParamDefList.PressurePort = 1 Then
@@ -407,7 +407,7 @@ Public Sub Truncate()
         ElseIf ParamDefList.PressurePort = 2 Then
             AirwayPressure.Truncate()
         End If
-    ElseIf iTestElement = 3000 Then
+    ElseIf iTestElement = PlugInConstants.ContinuosFlowTestId Then
         ' The flow table must be truncated first, so that its last time value below is the
         ' trimmed one.
         flowTableData.Truncate()
@@ -428,7 +428,7 @@ End Sub
 ''' before the loops are drawn.
 ''' </summary>
 Public Sub Display(Optional ByVal showpreviousData As Boolean = False, Optional ByVal flowZero As Boolean = False, Optional ByVal o2Calibration As Boolean = False, Optional ByVal xAxisTime As Double = 0, Optional ByVal brDetect As Boolean = False)
-    If iTestElement = 1000 Then
+    If iTestElement = PlugInConstants.FullBreadthParameterTestId Then
         WaveformPipeline.isDataCloneCalled = False
         FlowTable.Display(showpreviousData, flowZero, o2Calibration, xAxisTime)
         airwayPressureTable.Display(showpreviousData, flowZero, o2Calibration, xAxisTime)
@@ -467,7 +467,7 @@ Public Sub Display(Optional ByVal showpreviousData As Boolean = False, Optional 
         WaveformPipeline.isDataCloneCalled = False
         VolumeAirway.Display("VolumeAirway", brDetect)
         FlowVolume.Display("FlowVolume", brDetect)
-    ElseIf iTestElement = 2000 Then
+    ElseIf iTestElement = PlugInConstants.LeakTestId Then
 
         ' Here the flag is raised around the main table and lowered for its display copy. This
         ' order is the reverse of the 1000 and 3000 branches.
@@ -489,7 +489,7 @@ Public Sub Display(Optional ByVal showpreviousData As Boolean = False, Optional 
             WaveformPipeline.isDataCloneCalled = False
             waveFormAirwayPressureDataClone.Display(showpreviousData, flowZero, o2Calibration, xAxisTime)
         End If
-    ElseIf iTestElement = 3000 Then
+    ElseIf iTestElement = PlugInConstants.ContinuosFlowTestId Then
         WaveformPipeline.isDataCloneCalled = False
         FlowTable.Display(showpreviousData, flowZero, o2Calibration, xAxisTime)
         OxygenTable.Display(showpreviousData, flowZero, o2Calibration, xAxisTime)
@@ -546,7 +546,7 @@ Public Sub Initialize(ByVal Key As String, ByVal cpdList As BEParameterList, Opt
         ' TestID selects the branch below. Every later call also branches on iTestElement, so
         ' it must be set before any of them.
         iTestElement = cpdList.TestID 'This iTestElement value will be available from the global set up object
-        If iTestElement = 1000 Then
+        If iTestElement = PlugInConstants.FullBreadthParameterTestId Then
             If Not cwdPrevious Is Nothing Then
                 flowTableData.Initialize("FLOW", ParamDefList, Me, iTestElement, False, cwdPrevious.FlowTable)
                 waveFormDataClone.Initialize("FLOW", ParamDefList, Me, iTestElement, False, cwdPrevious.waveFormDataClone)
@@ -597,7 +597,7 @@ Public Sub Initialize(ByVal Key As String, ByVal cpdList As BEParameterList, Opt
             ' VOL with AIRPRESS.
             loopFlowVolumeData.Initialize("FLOW", "VOL", Me, ParamDefList)
             loopVolumeAirwayData.Initialize("VOL", "AIRPRESS", Me, ParamDefList)
-        ElseIf iTestElement = 2000 Then
+        ElseIf iTestElement = PlugInConstants.LeakTestId Then
             ' For 2000, cwdPrevious is not passed to Initialize. Only waveform settings are
             ' carried over, and only for the port in use.
             If ParamDefList.PressurePort = 0 Then
@@ -623,7 +623,7 @@ Public Sub Initialize(ByVal Key As String, ByVal cpdList As BEParameterList, Opt
                 End If
 
             End If
-        ElseIf iTestElement = 3000 Then
+        ElseIf iTestElement = PlugInConstants.ContinuosFlowTestId Then
             If Not cwdPrevious Is Nothing Then
                 flowTableData.Initialize("FLOW", ParamDefList, Me, iTestElement, False, cwdPrevious.FlowTable)
                 waveFormDataClone.Initialize("FLOW", ParamDefList, Me, iTestElement, False, cwdPrevious.waveFormDataClone)
@@ -987,7 +987,7 @@ Public Sub InitSnapshot(ByVal iSecondsElapsed As Long, ByVal currentX As Long, B
         titleValue = titleValue & " (" & commonClassObject.LanguageSet.Translate("VTPlus", "20344::Auto") & ")"
 
     End If
-    If iTestElement = 1000 Then
+    If iTestElement = PlugInConstants.FullBreadthParameterTestId Then
         flowTableData.InitSnapshot(currentX)
         airwayPressureTable.InitSnapshot(currentX)
         VolumeTable.InitSnapshot(currentX)
@@ -995,7 +995,7 @@ Public Sub InitSnapshot(ByVal iSecondsElapsed As Long, ByVal currentX As Long, B
         HighPressure.InitSnapshot(currentX)
         OxygenTable.InitSnapshot(currentX)
 
-    ElseIf iTestElement = 2000 Then
+    ElseIf iTestElement = PlugInConstants.LeakTestId Then
         If ParamDefList.PressurePort = 0 Then
             HighPressure.InitSnapshot(currentX)
         ElseIf ParamDefList.PressurePort = 1 Then
@@ -1003,7 +1003,7 @@ Public Sub InitSnapshot(ByVal iSecondsElapsed As Long, ByVal currentX As Long, B
         ElseIf ParamDefList.PressurePort = 2 Then
             airwayPressureTable.InitSnapshot(currentX)
         End If
-    ElseIf iTestElement = 3000 Then
+    ElseIf iTestElement = PlugInConstants.ContinuosFlowTestId Then
         flowTableData.InitSnapshot(currentX)
         OxygenTable.InitSnapshot(currentX)
     End If
@@ -1016,7 +1016,7 @@ Public Sub InitRecordOption(ByVal iSecondsElapsed As Long, ByVal currentX As Lon
     endTimeValue = iSecondsElapsed
     titleValue = BaseConverter.SecondsToTimeString(CInt(currentX)) & " - " & BaseConverter.SecondsToTimeString(CInt(EndTime))
 
-    If iTestElement = 1000 Then
+    If iTestElement = PlugInConstants.FullBreadthParameterTestId Then
         flowTableData.InitRecordOption(currentX)
         airwayPressureTable.InitRecordOption(currentX)
         VolumeTable.InitRecordOption(currentX)
@@ -1024,7 +1024,7 @@ Public Sub InitRecordOption(ByVal iSecondsElapsed As Long, ByVal currentX As Lon
         HighPressure.InitRecordOption(currentX)
         OxygenTable.InitRecordOption(currentX)
 
-    ElseIf iTestElement = 2000 Then
+    ElseIf iTestElement = PlugInConstants.LeakTestId Then
         ' For test type 2000, only tables that have a Key are prepared.
         If Not flowTableData.Key Is Nothing Then
             flowTableData.InitRecordOption(currentX)
@@ -1047,7 +1047,7 @@ Public Sub InitRecordOption(ByVal iSecondsElapsed As Long, ByVal currentX As Lon
         If Not OxygenTable.Key Is Nothing Then
             OxygenTable.InitRecordOption(currentX)
         End If
-    ElseIf iTestElement = 3000 Then
+    ElseIf iTestElement = PlugInConstants.ContinuosFlowTestId Then
         flowTableData.InitRecordOption(currentX)
         OxygenTable.InitRecordOption(currentX)
     End If

@@ -580,7 +580,7 @@ Public Sub CreatePipeLine(ByVal igdData As IGraphData, ByRef StartPositionX As I
 
         ' For test ID 2000 only, waveform, record and snapshot pipelines get DisplayValue set
         ' before Initialize. Trend and loop pipelines are left as created.
-        If TestIDExecuting = 2000 Then
+        If TestIDExecuting = Common.PlugInConstants.LeakTestId Then
             If TypeOf gphPipeline Is WaveformPipeline Then
                 Dim iplWaveform As WaveformPipeline
                 iplWaveform = CType(gphPipeline, WaveformPipeline)
