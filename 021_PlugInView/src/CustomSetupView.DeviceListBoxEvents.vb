@@ -119,7 +119,7 @@ Partial Public Class CustomSetupView
     ''' mouse selection, where the handlers below keep one item locked.
     ''' </summary>
     Private Sub chkFBVTMTidalVolume_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkFBVTMTidalVolume.KeyDown
-        If e.KeyValue.Equals(Keys.Space) Then 'CS2360
+        If e.KeyValue.Equals(Keys.Space) Then
             e.Handled = True
             e.SuppressKeyPress = True
         End If
@@ -133,7 +133,6 @@ Partial Public Class CustomSetupView
         Try
 
             If Not initialized Then
-                'CS2360
                 If chkFBVTMTidalVolume.CheckedItems.Count = 0 Then
                     'Setting the CheckedLocked Index when nothing is Checked
                     chkFBVTMTidalVolume.SetItemChecked(chkFBVTMTidalVolume.SelectedIndex, True)
@@ -156,7 +155,6 @@ Partial Public Class CustomSetupView
     Private Sub chkFBVTMTidalVolume_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkFBVTMTidalVolume.SelectedIndexChanged
         Try
             If Not initialized Then
-                'CS2360
                 If chkFBVTMTidalVolume.CheckedItems.Count = 0 Then
                     'Setting the Checked Locked Index when nothing is Checked
                     chkFBVTMTidalVolume.SetItemChecked(chkFBVTMTidalVolume.SelectedIndex, True)
@@ -210,7 +208,7 @@ Partial Public Class CustomSetupView
     End Sub
 
     Private Sub chkFBVTTidalVolume_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkFBVTTidalVolume.KeyDown
-        If e.KeyValue.Equals(Keys.Space) Then 'CS2360
+        If e.KeyValue.Equals(Keys.Space) Then
             e.Handled = True
             e.SuppressKeyPress = True
         End If
@@ -219,7 +217,6 @@ Partial Public Class CustomSetupView
     Private Sub chkFBVTTidalVolume_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles chkFBVTTidalVolume.MouseDoubleClick
         Try
             If Not initialized Then
-                'CS2360
                 If chkFBVTTidalVolume.CheckedItems.Count = 0 Then
                     'Setting the CheckedLocked Index when nothing is Checked
                     chkFBVTTidalVolume.SetItemChecked(chkFBVTTidalVolume.SelectedIndex, True)
@@ -243,16 +240,15 @@ Partial Public Class CustomSetupView
 
             If Not initialized Then
 
-                'bug 7241(parts 3 & 4) - was added where Tidal Volume -> Selection Index occurs.
                 If chkFBVTTidalVolume.CheckedItems.Count = 0 Then
                     'Setting the Checked Locked Index when nothing is Checked
-                    If chkFBVTTidalVolume.SelectedIndex <> -1 Then 'Bug bng7241_1
+                    If chkFBVTTidalVolume.SelectedIndex <> -1 Then
                         ' SelectedIndex is -1 when no item is selected, and SetItemChecked rejects
                         ' -1. So the lock is only applied when there is a real selection.
                         chkFBVTTidalVolume.SetItemChecked(chkFBVTTidalVolume.SelectedIndex, True)
                     End If
                 End If
-                'bug 7241(part 4) - If BME is NOT selected within the combo Box; there is no object to store within KeyValuePairObject;
+                'If BME is NOT selected within the combo Box; there is no object to store within KeyValuePairObject;
                 ' thus the If statement. The ELSE statement exists within the OEM Default File; allowing the combo box Selected Index to be an empty field.
                 If chkFBVTTidalVolume.SelectedItem IsNot Nothing Then
                     ' With no selected item, the stored tidal volume is left unchanged instead of
@@ -292,7 +288,6 @@ Partial Public Class CustomSetupView
         Try
 
             If Not initialized Then
-                'CS2360
                 If chkFBListBoxPressurePort.CheckedItems.Count = 0 Then
                     'Setting the CheckedLocked Index when nothing is Checked
                     chkFBListBoxPressurePort.SetItemChecked(chkFBListBoxPressurePort.SelectedIndex, True)
@@ -315,7 +310,6 @@ Partial Public Class CustomSetupView
 
             If Not initialized Then
 
-                'CS2360
                 If chkFBListBoxPressurePort.CheckedItems.Count = 0 Then
                     'Setting the Checked Locked Index when nothing is Checked
                     chkFBListBoxPressurePort.SetItemChecked(chkFBListBoxPressurePort.SelectedIndex, True)
@@ -359,7 +353,6 @@ Partial Public Class CustomSetupView
         Try
 
             If Not initialized Then
-                'CS2360
                 If chkFBListBoxBreathDetectionMode.CheckedItems.Count = 0 Then
                     'Setting the Checked Locked Index when nothing is Checked
                     chkFBListBoxBreathDetectionMode.SetItemChecked(chkFBListBoxBreathDetectionMode.SelectedIndex, True)
@@ -378,7 +371,6 @@ Partial Public Class CustomSetupView
         Try
             If Not initialized Then
 
-                'CS2360
                 If chkFBListBoxBreathDetectionMode.CheckedItems.Count = 0 Then
                     'Setting the Checked Locked Index when nothing is Checked
                     chkFBListBoxBreathDetectionMode.SetItemChecked(chkFBListBoxBreathDetectionMode.SelectedIndex, True)
@@ -420,7 +412,6 @@ Partial Public Class CustomSetupView
         Try
 
             If Not initialized Then
-                'CS2360
                 If chkFBListBoxFlowPort.CheckedItems.Count = 0 Then
                     'Setting the Checked Locked Index when nothing is Checked
                     chkFBListBoxFlowPort.SetItemChecked(chkFBListBoxFlowPort.SelectedIndex, True)
@@ -439,7 +430,6 @@ Partial Public Class CustomSetupView
         Try
             If Not initialized Then
 
-                'CS2360
                 If chkFBListBoxFlowPort.CheckedItems.Count = 0 Then
                     'Setting the Checked Locked Index when nothing is Checked
                     chkFBListBoxFlowPort.SetItemChecked(chkFBListBoxFlowPort.SelectedIndex, True)

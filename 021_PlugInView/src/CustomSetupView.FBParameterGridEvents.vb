@@ -153,7 +153,6 @@ Partial Public Class CustomSetupView
                 If e.RowIndex <> -1 Then
                     If e.ColumnIndex = dgvFBParameterView.Columns("Unit").Index Then
                         If Not dgvFBParameterView.Columns("Unit").ReadOnly Then
-                            'BUG 796
                             'attach a handle so when the users only clicks once in the cell, the dropdown starts showing, otherwise needs to click the cell content.
                             If CBool(dgvFBParameterView.CurrentRow.Cells("Checked").Value) Then
                                 If TypeOf dgvFBParameterView.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn Then

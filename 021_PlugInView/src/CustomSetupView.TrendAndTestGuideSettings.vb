@@ -485,7 +485,6 @@ Partial Public Class CustomSetupView
 
     ''' <summary>
     ''' Breath detection threshold unit
-    ''' Taskid 2972
     ''' </summary>
     ''' <value>Name of the Breath detection threshold unit </value>
     Public Property FBBreathDetectThresholdUnitName() As String Implements ICustomSetupView.FBBreathDetectThresholdUnitName

@@ -293,9 +293,9 @@ Public Class ResultViewForm
 
             resultGraphView.LoadUsercontrols()
 
-            'EC0132 - Change to traslate information in Graph Control dialog
+            'Change to traslate information in Graph Control dialog
             resultGraphView.RefreshTitle()
-            'EC0132 - Change to traslate information in Graph Control dialog
+            'Change to traslate information in Graph Control dialog
             resultGraphView.LoadButtonText(graphData.Settings.ShowCursor)
         Catch ex As COMException
             LogError("Exception when loading the user control.", ex.StackTrace)

@@ -182,13 +182,13 @@ Partial Public Class TestGuideScreen
     ''' This event is used to check the Device is connected after the completion of the test
     ''' </summary>
     ''' <remarks></remarks>
-    Public Event StopTest As StopTestEventHandler   'IGH779
+    Public Event StopTest As StopTestEventHandler
 
     ''' <summary>
     ''' This event shares StopTest's delegate type, so a handler written for one can be attached to
     ''' either.
     ''' </summary>
-    Public Event StopTest_Auto As StopTestEventHandler   'IGH779
+    Public Event StopTest_Auto As StopTestEventHandler
 
     Public Shared IsReminderVisible As Boolean
 
@@ -253,13 +253,11 @@ Partial Public Class TestGuideScreen
     ' Whether the waveform shows the previous test's data too (SyncWaveForm's previousData); a flag, not text.
     Public ShowPreviousData As Boolean
 
-    'BEGIN:17019
     Private vtmAutoReminderStarTime As System.TimeSpan
 
     Private mrctWndPos As AnsurTypeLib.__MIDL___MIDL_itf_Ansur_TypeLib_0161_0001
 
     Public isStartTest As Boolean
-    'END:17019
 #End Region
 
 #Region "Display Form"
