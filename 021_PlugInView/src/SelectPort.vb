@@ -149,7 +149,7 @@ Public Class SelectPort
     ''' </summary>
     Private Function CheckIfTheCOMExistInRegistry(ByVal COMPort As String) As Boolean
         Try
-            Dim BolFlag As Boolean = False
+            Dim portFound As Boolean = False
             'using the HKEY_LOCAL_MACHINE/Hardware/DeviceMap/SerialComm
 
             Dim BaseKey As String = "HARDWARE\\DEVICEMAP\\SERIALCOMM"
@@ -162,11 +162,11 @@ Public Class SelectPort
             For Each ValueName In ValueNames
                 Dim ValueObject As Object = Key.GetValue(ValueName)
                 If COMPort = ValueObject.ToString() Then
-                    BolFlag = True
+                    portFound = True
                 End If
             Next
 
-            Return BolFlag
+            Return portFound
         Catch ex As Exception
             Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Error)
         End Try

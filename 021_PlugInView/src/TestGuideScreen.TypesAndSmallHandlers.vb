@@ -134,7 +134,7 @@ Partial Public Class TestGuideScreen
         ' still reset at the end of every tick.
         On Error Resume Next
 
-        Dim REf As Object
+        Dim errorSource As Object
 
         ' The timer is switched off first and nothing here turns it back on, so each tick moves at
         ' most one batch until other code enables it again.
@@ -152,7 +152,7 @@ Partial Public Class TestGuideScreen
             ' shared buffer after the copy stay for a later tick.
             deviceConfigObj.RefStByteList.RemoveRange(0, byteList.Count)
             deviceConfigObj.ParameterValues(byteList)
-            CommunicationError(deviceConfigObj, REf, byteList)
+            CommunicationError(deviceConfigObj, errorSource, byteList)
             byteList.Clear()
         End If
         timerStatus = False

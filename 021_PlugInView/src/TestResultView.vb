@@ -945,15 +945,15 @@ Public Class TestResultView
             sb = Nothing
 
             'Checking if limitvalues  applied to the current method running in the Application
-            For Ies As Integer = 0 To LImitValuesListStandards.Count - 1
-                For index As Integer = 0 To CInt(LImitValuesListStandards.Item(Ies).Key.count - 1)
+            For standardIndex As Integer = 0 To LImitValuesListStandards.Count - 1
+                For index As Integer = 0 To CInt(LImitValuesListStandards.Item(standardIndex).Key.count - 1)
                     If (totalParamlist IsNot Nothing) Then
                         For paramIndex As Integer = 0 To totalParamlist.Count - 1
-                            If (LImitValuesListStandards.Item(Ies).Key(index).KeyName = totalParamlist(paramIndex).KeyName) Then
-                                Low = LImitValuesListStandards.Item(Ies).Key(index).Low
-                                High = LImitValuesListStandards.Item(Ies).Key(index).High
+                            If (LImitValuesListStandards.Item(standardIndex).Key(index).KeyName = totalParamlist(paramIndex).KeyName) Then
+                                Low = LImitValuesListStandards.Item(standardIndex).Key(index).Low
+                                High = LImitValuesListStandards.Item(standardIndex).Key(index).High
                                 Current = totalParamlist(paramIndex).Current
-                                If LImitValuesListStandards.Item(Ies).Key(index).KeyName = "IE" Then
+                                If LImitValuesListStandards.Item(standardIndex).Key(index).KeyName = "IE" Then
                                     If totalParamlist(paramIndex).Current IsNot Nothing Then
                                         If totalParamlist(paramIndex).Current.Contains(":") Then
                                             Current = CStr(1 / CDbl(totalParamlist(paramIndex).Current.Substring(totalParamlist(paramIndex).Current.IndexOfAny(CType(":", Char())) + 1, totalParamlist(paramIndex).Current.Length - totalParamlist(paramIndex).Current.IndexOf(":") - 1)))
