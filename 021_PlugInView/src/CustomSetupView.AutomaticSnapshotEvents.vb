@@ -108,7 +108,7 @@ Partial Public Class CustomSetupView
                 ' For test id 3000 the full breath indefinite box decides this; for other tests
                 ' the leak test box does. The combo is enabled only when automatic snapshot is
                 ' checked and that indefinite box is not.
-                If testId = 3000 Then
+                If testId = Common.PlugInConstants.ContinuosFlowTestId Then
                     cboLTAutomaticSnapshot.Enabled = chkLTAutomaticSnapShot.Checked And Not chkFBIndefinite.Checked
                 Else
                     cboLTAutomaticSnapshot.Enabled = chkLTAutomaticSnapShot.Checked And Not chkLTIndefinite.Checked

@@ -470,7 +470,7 @@ Partial Public Class CustomSetupView
                 ' Only test id 1000 links the snapshot combo to these check boxes. The combo is
                 ' enabled only when automatic snapshot is on and indefinite is off. For example,
                 ' Checked True and Indefinite True leaves it disabled.
-                If testId = 1000 Then
+                If testId = Common.PlugInConstants.FullBreadthParameterTestId Then
                     cboFBAutomaticSnapshot.Enabled = chkFBAutomaticSnapShot.Checked And Not chkFBIndefinite.Checked
                 End If
 

@@ -30,7 +30,7 @@ Partial Public Class CustomSetupView
             ' Only the test ids 3000 and 1000 are handled; any other id leaves the controls as
             ' designed, and 1000 does so too.
             Select Case TestId
-                Case 3000
+                Case Common.PlugInConstants.ContinuosFlowTestId
                     ' These controls are enabled only while controlLocked is True and greyed out
                     ' otherwise.
                     chkFBListBoxPressurePort.Enabled = controlLocked
@@ -61,7 +61,7 @@ Partial Public Class CustomSetupView
                     nudLTComplianceValue.Visible = False
                     lblLTComplianceUnit.Visible = False
 
-                Case 1000
+                Case Common.PlugInConstants.FullBreadthParameterTestId
 
             End Select
         Catch Common As GasFlowAnalyzerException
@@ -441,7 +441,7 @@ Partial Public Class CustomSetupView
             ' trend period. Test 1000 reads the FB checkboxes and test 3000 reads the LT
             ' checkboxes, but both use FBIndefiniteChecked. Example: with SamplingTime 30,
             ' TrendTime 60 and both periods checked, dragging to 20 snaps the slider to 60.
-            If m_testId = 1000 Then
+            If m_testId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 If PresenterObject.TestDuration < PresenterObject.SamplingTime And PresenterObject.TestDuration < PresenterObject.TrendTime And FBSamplingPeriodChecked = True And FBTrendPeriodChecked = True And FBIndefiniteChecked = False Then
                     ' When the duration is below both periods, it snaps to TrendTime.
                     tblFBExecitionSlider.Value = PresenterObject.TrendTime
@@ -450,7 +450,7 @@ Partial Public Class CustomSetupView
                 ElseIf PresenterObject.TestDuration < PresenterObject.TrendTime And FBTrendPeriodChecked = True And FBIndefiniteChecked = False Then
                     tblFBExecitionSlider.Value = PresenterObject.TrendTime
                 End If
-            ElseIf m_testId = 3000 Then
+            ElseIf m_testId = Common.PlugInConstants.ContinuosFlowTestId Then
                 If PresenterObject.TestDuration < PresenterObject.SamplingTime And PresenterObject.TestDuration < PresenterObject.TrendTime And LTSamplingPeriodChecked = True And LTTrendPeriodChecked = True And FBIndefiniteChecked = False Then
                     tblFBExecitionSlider.Value = PresenterObject.TrendTime
                 ElseIf PresenterObject.TestDuration < PresenterObject.SamplingTime And LTSamplingPeriodChecked = True And FBIndefiniteChecked = False Then

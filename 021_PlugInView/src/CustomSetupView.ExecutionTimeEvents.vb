@@ -153,11 +153,11 @@ Partial Public Class CustomSetupView
                         PresenterObject.UpdateDuration()
                         ' TestId picks which stored test receives the duration. Any other TestId
                         ' still updates the presenter but leaves configObject unchanged.
-                        If Me.TestId = 1000 Then
+                        If Me.TestId = Common.PlugInConstants.FullBreadthParameterTestId Then
                             configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
                             configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
                             configObject.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
-                        ElseIf Me.TestId = 3000 Then
+                        ElseIf Me.TestId = Common.PlugInConstants.ContinuosFlowTestId Then
                             configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
                             configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
                             configObject.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = PresenterObject.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue

@@ -249,7 +249,7 @@ Partial Public Class CustomSetupView
 
             ' The LT snapshot combo follows the same rule only when testId equals 3000. For any
             ' other testId its Enabled state is left unchanged.
-            If testId = 3000 Then
+            If testId = Common.PlugInConstants.ContinuosFlowTestId Then
                 If chkLTAutomaticSnapShot.Checked = False Then
                     cboLTAutomaticSnapshot.Enabled = chkLTAutomaticSnapShot.Checked
                 Else

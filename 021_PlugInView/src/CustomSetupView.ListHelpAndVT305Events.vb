@@ -216,18 +216,18 @@ Partial Public Class CustomSetupView
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ' This runs on a worker thread, not the UI thread. A testId other than the three values
         ' tested here does no loading.
-        If testId = 1000 Then
+        If testId = Common.PlugInConstants.FullBreadthParameterTestId Then
             If Not PresenterObject Is Nothing Then
                 PresenterObject.LoadFBGraphSettings()
                 PresenterObject.LoadGasSettings()
                 PresenterObject.LoadFBTestGuideSettings()
             End If
-        ElseIf testId = 2000 Then
+        ElseIf testId = Common.PlugInConstants.LeakTestId Then
             If Not PresenterObject Is Nothing Then
                 PresenterObject.LoadLTGraphSettings()
                 PresenterObject.LoadLTTestGuideSettings()
             End If
-        ElseIf testId = 3000 Then
+        ElseIf testId = Common.PlugInConstants.ContinuosFlowTestId Then
             PresenterObject.LoadCFGraphSettings()
             PresenterObject.LoadCFTestGuideSettings()
         End If

@@ -131,7 +131,7 @@ Partial Public Class CustomSetupView
             dgvLTParametergrid.Refresh()
             ' Test id 2000 saves through the leak-test interface and 3000 through the
             ' continuous-flow interface. Any other id saves nothing.
-            If testId = 2000 Then
+            If testId = Common.PlugInConstants.LeakTestId Then
                 If Not PresenterObject Is Nothing Then
 
                     If Not PresenterObject.LeakTestInterface Is Nothing Then
@@ -140,7 +140,7 @@ Partial Public Class CustomSetupView
 
                     End If
                 End If
-            ElseIf testId = 3000 Then
+            ElseIf testId = Common.PlugInConstants.ContinuosFlowTestId Then
                 If Not PresenterObject Is Nothing Then
                     If Not PresenterObject.ContinuousFlowTestInterface Is Nothing Then
                         PresenterObject.SaveCFDataGrid()

@@ -459,7 +459,7 @@ Partial Public Class TestGuideScreen
         Set(ByVal value As String)
             Me.UcMinMAxAvg1.lblFlowPort.Text = value
             ' For TestID 2000 the translated value is replaced by fixed text.
-            If TestID = 2000 Then Me.UcMinMAxAvg1.lblFlowPort.Text = "Pressure Port:"
+            If TestID = Common.PlugInConstants.LeakTestId Then Me.UcMinMAxAvg1.lblFlowPort.Text = "Pressure Port:"
         End Set
     End Property
 

@@ -292,7 +292,7 @@ Partial Public Class TestGuideScreen
             If Not ITestElementobj Is Nothing Then
                 ' Only TestID 2000 is treated as the leak test. The Else branch resets IsLeakTest,
                 ' so the flag from a previous leak step does not remain for the next one.
-                If ITestElementobj.TestID = 2000 Then
+                If ITestElementobj.TestID = Common.PlugInConstants.LeakTestId Then
                     TestResultView.IsLeakTest = True
                     Dim ltppObj As Object
                     Dim ltp As Preference

@@ -247,7 +247,7 @@ Partial Public Class TestGuideScreen
                 End If
                 ' Test 2000 labels the row as a pressure port and shows PressurePOrt, even in this
                 ' flow-port branch.
-                If TestID = 2000 Then 'Resistance test
+                If TestID = Common.PlugInConstants.LeakTestId Then 'Resistance test
                     UcMinMAxAvg1.lblFlowPort.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20512::Pressure Port")
                     UcMinMAxAvg1.lblFlowPortSelected.Text = commonClassObject.LanguageSet.Translate("VTPlus", PressurePOrt)
                 Else
@@ -261,7 +261,7 @@ Partial Public Class TestGuideScreen
                 UcMinMAxAvg1.lblStartPressureLabel.Visible = False
                 UcMinMAxAvg1.lblEndPressureLabel.Visible = False
             ElseIf PressurePOrt <> "" Then
-                If TestID = 2000 Then 'Resistance test
+                If TestID = Common.PlugInConstants.LeakTestId Then 'Resistance test
                     UcMinMAxAvg1.lblFlowPort.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20512::Pressure Port")
                     UcMinMAxAvg1.lblFlowPortSelected.Text = commonClassObject.LanguageSet.Translate("VTPlus", PressurePOrt)
                 Else
@@ -309,7 +309,7 @@ Partial Public Class TestGuideScreen
             End If
 
             'Change the ExpiratorySpontaneousFlowVolume alignment
-            If TestID = 1000 Or TestID = 3000 Then
+            If TestID = Common.PlugInConstants.FullBreadthParameterTestId Or TestID = Common.PlugInConstants.ContinuosFlowTestId Then
                 ' Tests 1000 and 3000 use a wider left pane (270) and hide the start/end pressure
                 ' fields. Every other test uses 240 and shows them.
                 UcMinMAxAvg1.SplitContainer1.SplitterDistance = 270

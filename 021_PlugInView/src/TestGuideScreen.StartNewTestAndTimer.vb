@@ -87,7 +87,7 @@ Partial Public Class TestGuideScreen
                 ' snapshots and records are made on the result (and its trends started below). A
                 ' full-breath test's panes start with the waveforms its predefined setting names.
                 Dim preDefinedTest As String = ""
-                If ITestElementobj.TestID = 1000 Then preDefinedTest = CStr(CObj(ITestElementobj.Configuration).FullBreathObject.ParameterSetting.PredefinedSetting.DefaultValue)
+                If ITestElementobj.TestID = Common.PlugInConstants.FullBreadthParameterTestId Then preDefinedTest = CStr(CObj(ITestElementobj.Configuration).FullBreathObject.ParameterSetting.PredefinedSetting.DefaultValue)
                 UCFullScreen.Initialize(ITestElementobj, Me, True, CObj(ITestElementobj.Result).ParamsList, preDefinedTest:=preDefinedTest)
                 UCFullScreen.StartTest()
                 UCFullScreen.TestGuideResultObj = Me
@@ -99,7 +99,7 @@ Partial Public Class TestGuideScreen
                     UCFullScreen.UCxfvmMenu.btnTrendNew.Enabled = True
                 End If
                 ' Test 2000 always gets the manual zero tools, even when automatic trend is on.
-                If (TestID = 2000) Then
+                If (TestID = Common.PlugInConstants.LeakTestId) Then
                     EnableManualZeroTools()
                 End If
 
@@ -154,7 +154,7 @@ Partial Public Class TestGuideScreen
         If ToolbarView.SelectedZeroMode IsNot Nothing Then
             ' Tests 1000 and 3000 zero the flow and O2 sensors, while test 2000 zeroes the
             ' selected pressure port.
-            If (ITestElementobj.TestID = 1000 Or ITestElementobj.TestID = 3000) Then
+            If (ITestElementobj.TestID = Common.PlugInConstants.FullBreadthParameterTestId Or ITestElementobj.TestID = Common.PlugInConstants.ContinuosFlowTestId) Then
                 If testGuidePresenterObject.DeviceConnected = "VTPlus" Then
                     If ToolbarView.SelectedZeroMode IsNot Nothing Then
                         AxXTgToolbar_ZeroingMode("Manual", ToolbarView.SelectedZeroMode)
@@ -178,7 +178,7 @@ Partial Public Class TestGuideScreen
                         isAutomaticRemainder = True
                     End If
                 End If
-            ElseIf ITestElementobj.TestID = 2000 Then
+            ElseIf ITestElementobj.TestID = Common.PlugInConstants.LeakTestId Then
                 Dim pressurePortZeroMode As String = ""
                 ' This finds the display name of the pressure-port entry whose ID equals the set
                 ' value. If nothing matches, the name stays empty.

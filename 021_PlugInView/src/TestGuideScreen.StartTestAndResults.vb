@@ -212,16 +212,16 @@ Partial Public Class TestGuideScreen
                     ' left from an earlier test carries over.
                     Select Case ITestElementobj.TestID
 
-                        Case 1000
+                        Case Common.PlugInConstants.FullBreadthParameterTestId
                             If customValueObject.FullBreathObject.TestGuideSetting.AutoAdvaneButton.Checked Then
                                 autoAdv = True
                             End If
 
-                        Case 2000
+                        Case Common.PlugInConstants.LeakTestId
                             If customValueObject.LeakTestObject.TestGuideSetting.AutoAdvaneButton.Checked Then
                                 autoAdv = True
                             End If
-                        Case 3000
+                        Case Common.PlugInConstants.ContinuosFlowTestId
                             If customValueObject.ContinuousFlowtestObject.TestGuideSetting.AutoAdvaneButton.Checked Then
                                 autoAdv = True
                             End If

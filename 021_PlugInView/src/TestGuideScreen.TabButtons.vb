@@ -265,7 +265,7 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
 
         ' When no test is running, the method adds nothing and leaves the selection alone.
         If isRunning Then
-            If ITestElementobj.TestID = 1000 Then
+            If ITestElementobj.TestID = Common.PlugInConstants.FullBreadthParameterTestId Then
 
                 ' A zero-length series is skipped, so the list offers only graphs that have data.
                 If graphvalues.Flow.Length > 0 Then
@@ -286,7 +286,7 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
                 If graphvalues.Oxygen.Length > 0 Then
                     cmbSelectGraph.Items.Add(Result.waveformdata.OxygenTable.Title)
                 End If
-            ElseIf ITestElementobj.TestID = 2000 Then
+            ElseIf ITestElementobj.TestID = Common.PlugInConstants.LeakTestId Then
                 ' For this test only the series of the selected pressure port is offered, and its
                 ' title comes from the matching DataClone object. A port value other than these
                 ' three adds nothing.
@@ -303,7 +303,7 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
                         cmbSelectGraph.Items.Add(Result.waveformdata.waveformAirwayPressureDataClone.Title)
                     End If
                 End If
-            ElseIf ITestElementobj.TestID = 3000 Then
+            ElseIf ITestElementobj.TestID = Common.PlugInConstants.ContinuosFlowTestId Then
 
                 ' This test offers only flow and oxygen, even if other series hold data.
                 If graphvalues.Flow.Length > 0 Then

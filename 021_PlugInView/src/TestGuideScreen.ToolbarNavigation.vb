@@ -271,7 +271,7 @@ Partial Public Class TestGuideScreen
                 ' When TestID is 1000, graphs 0, 1 and 2 first get list items 4, 5 and 6, then
                 ' items 1, 2 and 3. Each ActiveGraphIdx assignment must come before its click,
                 ' because the click applies to the active graph.
-                If TestID = 1000 Then
+                If TestID = Common.PlugInConstants.FullBreadthParameterTestId Then
                     UCFullScreen.ActiveGraphIdx = 0
                     UCFullScreen.UCxfvmMenu.AxtliList_ItemClick(senderObj, New AxTListProLibCtl._DTList7Events_ItemClickEvent(4, 1))
                     UCFullScreen.ActiveGraphIdx = 1

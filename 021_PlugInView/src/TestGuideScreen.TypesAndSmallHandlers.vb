@@ -250,7 +250,7 @@ Partial Public Class TestGuideScreen
                 frmGasSettings.bVTPlus = True
             End If
 
-            If TestID <> 2000 Then
+            If TestID <> Common.PlugInConstants.LeakTestId Then
                 AxXTgToolbar.GasSettingsToolStripMenuItem.Enabled = True
             Else
                 AxXTgToolbar.GasSettingsToolStripMenuItem.Enabled = False

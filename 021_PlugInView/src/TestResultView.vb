@@ -398,7 +398,7 @@ Public Class TestResultView
         Try
             ' Test ID 3000 titles the first column WaveForm instead of Parameter. Column 3 gets no
             ' title because it stays hidden.
-            If TestGuideScreen.TestID <> 3000 Then
+            If TestGuideScreen.TestID <> Common.PlugInConstants.ContinuosFlowTestId Then
                 ResultGridTitle = commonClassObject.LanguageSet.Translate("VTPlus", "20914::Parameter")
                 GrdTestResults.Columns(0).HeaderText = ResultGridTitle
             Else
