@@ -98,13 +98,13 @@ Public Class GasTypeView
         Catch GFAexception As Common.GasFlowAnalyzerException
             ' All three handlers log the same message with the stack trace and rethrow, so the
             ' caller still sees the failure.
-            Common.LogClass.LogMessages(Me, "Exception while changing the index of the GasType control." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + GFAexception.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while changing the index of the GasType control." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + GFAexception.StackTrace, Common.EnumMessageType.Errors)
             Throw
         Catch ComException As Runtime.InteropServices.COMException
-            Common.LogClass.LogMessages(Me, "Exception while changing the index of the GasType control." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ComException.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while changing the index of the GasType control." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ComException.StackTrace, Common.EnumMessageType.Errors)
             Throw
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while changing the index of the GasType control." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while changing the index of the GasType control." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
             Throw
         End Try
     End Sub
@@ -114,13 +114,13 @@ Public Class GasTypeView
             Me.InitializeComponent()
 
         Catch GFAexception As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + GFAexception.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + GFAexception.StackTrace, Common.EnumMessageType.Errors)
             Throw
         Catch ComException As Runtime.InteropServices.COMException
-            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ComException.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ComException.StackTrace, Common.EnumMessageType.Errors)
             Throw
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
             Throw
         End Try
 
@@ -133,13 +133,13 @@ Public Class GasTypeView
         Try
             gasTypePresenterObject = New PlugInPresenter.GasTypePresenter(Me)
         Catch GFAexception As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + GFAexception.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + GFAexception.StackTrace, Common.EnumMessageType.Errors)
             Throw
         Catch ComException As Runtime.InteropServices.COMException
-            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ComException.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ComException.StackTrace, Common.EnumMessageType.Errors)
             Throw
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while initialising the controls." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
             Throw
         End Try
     End Sub

@@ -202,7 +202,7 @@ Partial Public Class TestGuideScreen
                         Exit Do
                     End If
                 Loop
-                customValueObject = CType(customValuesViewObj, Object)
+                customValueObject = customValuesViewObj
 
                 If isRunning Then
                     FirmwareVersionNo = testGuidePresenterObject.VersionNumebr

@@ -76,7 +76,7 @@ Public Class VT305GasTypeView
                 End If
             End If
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while changing the index of the VT305 GasType control." + CType(DateTime.Now, Date).ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
+            Common.LogClass.LogMessages(Me, "Exception while changing the index of the VT305 GasType control." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + "\n " + ex.StackTrace, Common.EnumMessageType.Errors)
             Throw
         End Try
     End Sub
