@@ -79,7 +79,7 @@ Public Class HelpForm
         End Try
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
+    Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
         Try
             Me.Close()
         Catch ex As Exception
@@ -88,7 +88,7 @@ Public Class HelpForm
 
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ControlManagerLink.LinkClicked
+    Private Sub ControlManagerLink_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles ControlManagerLink.LinkClicked
         Try
             ' The flag is set only if Start returns without throwing; Start replaces the Process
             ' created with the field.
@@ -111,7 +111,7 @@ Public Class HelpForm
         toolTip1.SetToolTip(ControlManagerLink, commonClassObject.LanguageSet.Translate("VTPlus", "21086::Click to Open Device Manager Window"))
     End Sub
 
-    Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpLabel16.Click
+    Private Sub HelpLabel16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpLabel16.Click
 
     End Sub
 End Class
