@@ -1084,7 +1084,6 @@ Partial Public Class LimitPresenter
 
                 ' Add limit objects
                 For iCount As Integer = 1 To standardList.Limits.Count
-                    ' Fix for the Bug #45382
                     If standardList.Limits.Item(iCount).Key.ToString = limitObject.Key.ToString Then
                         Me.count = 1
                         Exit For

@@ -219,7 +219,6 @@ Partial Public Class ResultPresenter
 
         Try
 
-            '-------ISSUE: 73 FIX-------
             'For trending purpose
             ccsCurrentTrendValues = New Graph.BECalculationSet()
             ccsCurrentTrendValues.Initialize(ParamsList)

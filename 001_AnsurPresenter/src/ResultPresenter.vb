@@ -72,13 +72,13 @@ Partial Public Class ResultPresenter
     Private gasType As String
     Private duration As String
     Private stackeDisplayed As Boolean
-    'CR # 613 - for Ventilator parameter show isolated display for other parameters except ventilator parameter
+    'for Ventilator parameter show isolated display for other parameters except ventilator parameter
     Private isSnapshot As Boolean
     Private iResultDataForSanpshot As GraphParameters
     Private count As Integer
     Private mid As Integer
     Private snapshotDataCount As Integer
-    Private isSnapShotStartedFor1Min As Boolean      ''CR 768 fix
+    Private isSnapShotStartedFor1Min As Boolean
     WithEvents backgroundWorker1 As System.ComponentModel.BackgroundWorker
     Private isSnapShotExistsValue As Boolean
     Private isRecordOptionExistsValue As Boolean
@@ -466,7 +466,6 @@ Partial Public Class ResultPresenter
             ' Divided by 4 here. The first column is narrowed by 723 and the trailing column has
             ' no width of its own.
             lCol = (ansurReport.PageWidth(EAnsurReportTextStyle.eAnsurStyleTableDefault) - 1120) \ 4
-            'CR #796 "Plug-In Restructuring  : Result screen" 
             'replaced the  spacing in header by grammar and also need to include the "Ventilator."
             If (Me.TestId = 2000) Then
                 ' Test 2000 has no ventilator title, so its header has five cells with blanks

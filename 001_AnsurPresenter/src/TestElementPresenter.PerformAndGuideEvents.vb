@@ -619,7 +619,6 @@ Partial Public Class TestElementPresenter
                 ' With auto-advance on and the test not aborted, the next test is started at once.
                 If TestGuideScreen.autoAdv = True And isTestAborted = False Then
 
-                    'Resolves issue 1392
                     DeviceConfiguration.FirstCounter = 1
 
                     NextClicked = True

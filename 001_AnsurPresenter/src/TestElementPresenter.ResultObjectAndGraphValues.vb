@@ -13,16 +13,15 @@ Imports PlugInView
 Partial Public Class TestElementPresenter
     Implements ITestElement
 
-    'Defect ID 24541 , 26323 -->Unable to enable pass/fail settings in Configuration-> Graph Settings
-    'Defect ID 24541 , 26323 changes ended here
-    ' to maintain number of test started/ended for defect id 10521
+    'Unable to enable pass/fail settings in Configuration-> Graph Settings
+    ' to maintain number of test started/ended
 
-    'Defect ID 43951 List of all parameters for graph.
+    'List of all parameters for graph.
 
     Private Sub CreateResultObject(Optional ByVal fReset As Boolean = False)
         Dim strHospName As String
         Try
-            parameterDetailslist = New List(Of ParameterUnits)() 'Defect ID 24541 , 26323
+            parameterDetailslist = New List(Of ParameterUnits)()
             'Current config object linked to test element object
             configDataObj = DirectCast(ansurTestElementObject.Configuration, ConfigPresenter)
 
@@ -99,7 +98,7 @@ Partial Public Class TestElementPresenter
                     End If
                 Next
 
-                'Defect ID 24541 , 26323 -->Unable to enable pass/fail settings in Configuration-> Graph Settings
+                'Unable to enable pass/fail settings in Configuration-> Graph Settings
                 Me.parameterunitsObj.ParameterName = strHospName & commonClassObject.LanguageSet.Translate("VTPlus", "21049:: Pressure")
                 Me.parameterunitsObj.UnitName = Me.configDataObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected
                 ' Only port values 0, 1 and 2 set a key. Any other value leaves keyName as it
@@ -126,14 +125,11 @@ Partial Public Class TestElementPresenter
                 Next
             End If
 
-            'Defect ID 43951
             DefineParameters()
 
-            ''Defect ID 35323
             If Me.ansurTestElementObject.Result Is Nothing Or fReset Then
                 If Not Me.ansurTestElementObject.Result Is Nothing And PreviousClick = False Then
                     Me.resultCheck = True
-                    'Defect ID 35342
                     If Not Me.ansurTestElementObject.Result.Status = EResultStatus.RESULT_STATUS_TEST_IN_PROGRESS Then
                         ' testCount is shared across instances. It is reset only when
                         ' startCheck is False.
@@ -147,7 +143,6 @@ zz:
                         Dim lHighList As New List(Of String)()
                         Dim lLowList As New List(Of String)()
 
-                        ''Defect ID: 24930
                         'If Feasibility check is off then High and Low values are coming as empty string
                         If (KeyCollection.Contains(ToolbarView.str_prevchecked) Or KeyCollection.Contains(DefaultKeyName)) Then
                             ' Each key is the row list stored by an earlier call (see the Add
@@ -202,7 +197,6 @@ zz:
                         Next
                     End If
 xx:
-                    'Defect ID: 24930
                     'If feasibility is off then High and Low values are coming as empty
                     Dim nIndex As Integer
                     For iIndex As Integer = 0 To LImitValuesList.Count - 1
@@ -237,7 +231,6 @@ xx:
                 Else
                     Me.resultCheck = False
 
-                    'Defect ID 35342
                     If PlugInConstants.testsummaryFlag = True Then
                         If Not Me.ansurTestElementObject.Result Is Nothing Then
                             Me.resultCheck = True
@@ -368,7 +361,6 @@ xx:
                 End If
 
             End If
-            ''End fix Defect ID 32713
 
             Me.defaultFlag = False
         Catch ex As COMException
@@ -392,7 +384,7 @@ xx:
                 'Store values to result history
                 Me.resultObj.StoreMeasurements(graphsValues)
 
-                'SCR 1780 - code to display on waveform control
+                'code to display on waveform control
                 'when the configuration 'showprevioustestresults' is enabled, change the method call
                 ' by sending an extra parameter for previous test results. This helps in displaying
                 'a result measured value and the previous result for each measured numeric result

@@ -297,7 +297,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_GetComment()"
 
     ''' <summary>
-    ''' Issue#161
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub frmTestGuide_GetComment() Handles frmTestGuide.GetComment
@@ -313,7 +312,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_UpdateSerialNumber()"
 
     ''' <summary>
-    ''' Issue#161
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
@@ -328,7 +326,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_TestGuide_ResetGraph()"
 
     ''' <summary>
-    ''' Issue#FB-625
     ''' </summary>
     ''' <param name="listOfSnapshotKeys"></param>
     ''' <param name="listOfRecordOption"></param>
@@ -357,7 +354,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_TestGuide_ResetGraph1()"
 
     ''' <summary>
-    ''' Issue#FB-625
     ''' Clears Graph when new test has Started
     ''' </summary>
     ''' <remarks></remarks>
@@ -386,7 +382,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_TestGuide_ClearGraph()"
 
     ''' <summary>
-    ''' Issue#FB-625
     ''' </summary>
     ''' <remarks>TestGuide_ClearGraph is called from graphs</remarks>
     Private Sub frmTestGuide_TestGuide_ClearGraph() Handles frmTestGuide.TestGuide_ClearGraph

@@ -195,8 +195,8 @@ Public Class GasCalculatorPresenter
             IGasCalculatorViewObject.CustomGasesPageName = commonClassObject.LanguageSet.Translate("VTPlus", IPreferenceEntityObject.GasCalculator.CustomGases.DisplayName.ToString())
 
             'window relatedLabels
-            IGasCalculatorViewObject.OKButtonName = commonClassObject.LanguageSet.Translate("VTPlus", "20258::OK")   'as per JIRA 3669
-            IGasCalculatorViewObject.CancelButtonName = commonClassObject.LanguageSet.Translate("VTPlus", "20259::Cancel")   'as per JIRA 3669
+            IGasCalculatorViewObject.OKButtonName = commonClassObject.LanguageSet.Translate("VTPlus", "20258::OK")
+            IGasCalculatorViewObject.CancelButtonName = commonClassObject.LanguageSet.Translate("VTPlus", "20259::Cancel")
 
 
         Catch ex As Common.GasFlowAnalyzerException
