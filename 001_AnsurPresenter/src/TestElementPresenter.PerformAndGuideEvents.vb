@@ -419,7 +419,7 @@ Partial Public Class TestElementPresenter
         ' EResultStatus value; text that does not convert raises an error that is logged and
         ' rethrown.
         Try
-            Dim aNozzle As Boolean
+            Dim isBreathStacking As Boolean
             'Take the auto snapshot while new test respect to one snapshot should be taken
             If FullScreenView.snapShotCounter = 0 Then
                 FullScreenView.isAutoTrue = True
@@ -451,13 +451,13 @@ Partial Public Class TestElementPresenter
             PlugInConstants.StartUpdating = False
 
             ' Breath stacking is only read for test 1000 and only when a full-breath configuration
-            ' exists. In every other case aNozzle is False.
+            ' exists. In every other case isBreathStacking is False.
             If TestID = 1000 Then
                 If configDataObj.FullBreathObject IsNot Nothing Then
-                    aNozzle = CBool(configDataObj.FullBreathObject.GraphSettings.StackedSetting.BreathToStack.Enabled)
+                    isBreathStacking = CBool(configDataObj.FullBreathObject.GraphSettings.StackedSetting.BreathToStack.Enabled)
                 End If
             Else
-                aNozzle = False
+                isBreathStacking = False
             End If
 
             ' The status is set before UpdateStatus, which evaluates the result against the
@@ -471,7 +471,7 @@ Partial Public Class TestElementPresenter
 
             ElapsedTime = 0
             trendInterval = 0
-            resultObj.UpdateStatus(TestElement.Limits, testSetUpObj.SelectedStandards, testGuideListObj, aNozzle)
+            resultObj.UpdateStatus(TestElement.Limits, testSetUpObj.SelectedStandards, testGuideListObj, isBreathStacking)
         Catch ex As System.Runtime.InteropServices.COMException
             LogError("Exception when stopping the test.", ex.StackTrace)
             Throw

@@ -136,7 +136,7 @@ Partial Public Class TestElementPresenter
                         If startCheck = False Then
                             testCount = 0
                         End If
-zz:
+RebuildResultRows:
                         Me.resultObj = DirectCast(Me.ansurTestElementObject.Result, ResultPresenter)
                         'New object for test guide because new test element starts here
                         Me.testGuideResultsListObj = New List(Of TestGuideResults)()
@@ -196,7 +196,7 @@ zz:
                             Me.testGuideResultsListObj.Add(Me.testGuideObj)
                         Next
                     End If
-xx:
+StoreLimitRows:
                     'If feasibility is off then High and Low values are coming as empty
                     Dim nIndex As Integer
                     For iIndex As Integer = 0 To LImitValuesList.Count - 1
@@ -239,10 +239,10 @@ xx:
                                 ' control jumps back into the reset branch above. A result
                                 ' still in progress, with no previous-click, skips straight to
                                 ' storing the limit entry and keeps the existing rows. Any
-                                ' other result rebuilds the rows at zz first.
-                                GoTo xx
+                                ' other result rebuilds the rows at RebuildResultRows first.
+                                GoTo StoreLimitRows
                             End If
-                            GoTo zz
+                            GoTo RebuildResultRows
                         Else
                             Me.resultCheck = False
                         End If

@@ -134,10 +134,10 @@ namespace PlugInEntry
                 string executablePath = System.Reflection.Assembly.GetExecutingAssembly().Location;
                 if (executablePath != null)
                 {
-                    int _majorMinor = System.Diagnostics.FileVersionInfo.GetVersionInfo(executablePath).FileMajorPart;
+                    int _major = System.Diagnostics.FileVersionInfo.GetVersionInfo(executablePath).FileMajorPart;
                     int _minor = System.Diagnostics.FileVersionInfo.GetVersionInfo(executablePath).FileMinorPart;
                     int _fileBuildPart = System.Diagnostics.FileVersionInfo.GetVersionInfo(executablePath).FileBuildPart;
-                    string _version = _majorMinor + "." + _minor + "." + _fileBuildPart;
+                    string _version = _major + "." + _minor + "." + _fileBuildPart;
                     return _version;
                 }
                 else
