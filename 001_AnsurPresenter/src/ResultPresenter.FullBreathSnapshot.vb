@@ -116,44 +116,42 @@ Partial Public Class ResultPresenter
                                 l_snapshotvalues2.FlowTable.StoreSnapshotResult(l_snapshotvalues1.FlowTable.dataValues(i), l_snapshotvalues1.FlowTable.dataTimeValues(i), l_snapshotvalues1.FlowTable.dataXValues(i))
                             End If
                         ElseIf l_snapshotvalues1.FlowTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp.Count > i Then
-                            ' Temp time values are converted to Double before storing, so both
-                            ' sources give StoreSnapshotResult the same type.
-                            l_snapshotvalues2.FlowTable.StoreSnapshotResult(l_snapshotvalues1.FlowTable.dataValuesTemp(i), CType(l_snapshotvalues1.FlowTable.dataTimeValuesTemp(i), Double), l_snapshotvalues1.FlowTable.dataXValuesTemp(i))
+                            l_snapshotvalues2.FlowTable.StoreSnapshotResult(l_snapshotvalues1.FlowTable.dataValuesTemp(i), l_snapshotvalues1.FlowTable.dataTimeValuesTemp(i), l_snapshotvalues1.FlowTable.dataXValuesTemp(i))
                         End If
                         If l_snapshotvalues1.AirwayPressure.dataValues.Count > 0 AndAlso l_snapshotvalues1.AirwayPressure.dataValues.Count > i Then
                             If l_snapshotvalues1.AirwayPressure.dataValues IsNot Nothing AndAlso l_snapshotvalues1.AirwayPressure.dataValues.Count > 0 Then
                                 l_snapshotvalues2.AirwayPressure.StoreSnapshotResult(l_snapshotvalues1.AirwayPressure.dataValues(i), l_snapshotvalues1.AirwayPressure.dataTimeValues(i), l_snapshotvalues1.AirwayPressure.dataXValues(i))
                             End If
                         ElseIf l_snapshotvalues1.AirwayPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > i Then
-                            l_snapshotvalues2.AirwayPressure.StoreSnapshotResult(l_snapshotvalues1.AirwayPressure.dataValuesTemp(i), CType(l_snapshotvalues1.AirwayPressure.dataTimeValuesTemp(i), Double), l_snapshotvalues1.AirwayPressure.dataXValuesTemp(i))
+                            l_snapshotvalues2.AirwayPressure.StoreSnapshotResult(l_snapshotvalues1.AirwayPressure.dataValuesTemp(i), l_snapshotvalues1.AirwayPressure.dataTimeValuesTemp(i), l_snapshotvalues1.AirwayPressure.dataXValuesTemp(i))
                         End If
                         If l_snapshotvalues1.VolumeTable.dataValues.Count > 0 AndAlso l_snapshotvalues1.VolumeTable.dataValues.Count > i Then
                             If l_snapshotvalues1.VolumeTable.dataValues IsNot Nothing AndAlso l_snapshotvalues1.VolumeTable.dataValues.Count > 0 Then
                                 l_snapshotvalues2.VolumeTable.StoreSnapshotResult(l_snapshotvalues1.VolumeTable.dataValues(i), l_snapshotvalues1.VolumeTable.dataTimeValues(i), l_snapshotvalues1.VolumeTable.dataXValues(i))
                             End If
                         ElseIf l_snapshotvalues1.VolumeTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > i Then
-                            l_snapshotvalues2.VolumeTable.StoreSnapshotResult(l_snapshotvalues1.VolumeTable.dataValuesTemp(i), CType(l_snapshotvalues1.VolumeTable.dataTimeValuesTemp(i), Double), l_snapshotvalues1.VolumeTable.dataXValuesTemp(i))
+                            l_snapshotvalues2.VolumeTable.StoreSnapshotResult(l_snapshotvalues1.VolumeTable.dataValuesTemp(i), l_snapshotvalues1.VolumeTable.dataTimeValuesTemp(i), l_snapshotvalues1.VolumeTable.dataXValuesTemp(i))
                         End If
                         If l_snapshotvalues1.HighPressure.dataValues.Count > 0 AndAlso l_snapshotvalues1.HighPressure.dataValues.Count > i Then
                             If l_snapshotvalues1.HighPressure.dataValues IsNot Nothing AndAlso l_snapshotvalues1.HighPressure.dataValues.Count > 0 Then
                                 l_snapshotvalues2.HighPressure.StoreSnapshotResult(l_snapshotvalues1.HighPressure.dataValues(i), l_snapshotvalues1.HighPressure.dataTimeValues(i), l_snapshotvalues1.HighPressure.dataXValues(i))
                             End If
                         ElseIf l_snapshotvalues1.HighPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp.Count > i Then
-                            l_snapshotvalues2.HighPressure.StoreSnapshotResult(l_snapshotvalues1.HighPressure.dataValuesTemp(i), CType(l_snapshotvalues1.HighPressure.dataTimeValuesTemp(i), Double), l_snapshotvalues1.HighPressure.dataXValuesTemp(i))
+                            l_snapshotvalues2.HighPressure.StoreSnapshotResult(l_snapshotvalues1.HighPressure.dataValuesTemp(i), l_snapshotvalues1.HighPressure.dataTimeValuesTemp(i), l_snapshotvalues1.HighPressure.dataXValuesTemp(i))
                         End If
                         If l_snapshotvalues1.LowPressure.dataValues.Count > 0 AndAlso l_snapshotvalues1.LowPressure.dataValues.Count > i Then
                             If l_snapshotvalues1.LowPressure.dataValues IsNot Nothing AndAlso l_snapshotvalues1.LowPressure.dataValues.Count > 0 Then
                                 l_snapshotvalues2.LowPressure.StoreSnapshotResult(l_snapshotvalues1.LowPressure.dataValues(i), l_snapshotvalues1.LowPressure.dataTimeValues(i), l_snapshotvalues1.LowPressure.dataXValues(i))
                             End If
                         ElseIf l_snapshotvalues1.LowPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp.Count > i Then
-                            l_snapshotvalues2.LowPressure.StoreSnapshotResult(l_snapshotvalues1.LowPressure.dataValuesTemp(i), CType(l_snapshotvalues1.LowPressure.dataTimeValuesTemp(i), Double), l_snapshotvalues1.LowPressure.dataXValuesTemp(i))
+                            l_snapshotvalues2.LowPressure.StoreSnapshotResult(l_snapshotvalues1.LowPressure.dataValuesTemp(i), l_snapshotvalues1.LowPressure.dataTimeValuesTemp(i), l_snapshotvalues1.LowPressure.dataXValuesTemp(i))
                         End If
                         If l_snapshotvalues1.OxygenTable.dataValues.Count > 0 AndAlso l_snapshotvalues1.OxygenTable.dataValues.Count > i Then
                             If l_snapshotvalues1.OxygenTable.dataValues IsNot Nothing AndAlso l_snapshotvalues1.OxygenTable.dataValues.Count > 0 Then
                                 l_snapshotvalues2.OxygenTable.StoreSnapshotResult(l_snapshotvalues1.OxygenTable.dataValues(i), l_snapshotvalues1.OxygenTable.dataTimeValues(i), l_snapshotvalues1.OxygenTable.dataXValues(i))
                             End If
                         ElseIf l_snapshotvalues1.OxygenTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > i Then
-                            l_snapshotvalues2.OxygenTable.StoreSnapshotResult(l_snapshotvalues1.OxygenTable.dataValuesTemp(i), CType(l_snapshotvalues1.OxygenTable.dataTimeValuesTemp(i), Double), l_snapshotvalues1.OxygenTable.dataXValuesTemp(i))
+                            l_snapshotvalues2.OxygenTable.StoreSnapshotResult(l_snapshotvalues1.OxygenTable.dataValuesTemp(i), l_snapshotvalues1.OxygenTable.dataTimeValuesTemp(i), l_snapshotvalues1.OxygenTable.dataXValuesTemp(i))
                         End If
                     Next
 
@@ -219,11 +217,11 @@ Partial Public Class ResultPresenter
                                         l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues2.FlowTable.dataValues(I), l_snapshotvalues2.FlowTable.dataTimeValues(I), l_snapshotvalues2.FlowTable.dataXValues(I))
                                     End If
                                 ElseIf l_snapshotvalues2.FlowTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.FlowTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.FlowTable.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues2.FlowTable.dataValuesTemp(I), CType(l_snapshotvalues2.FlowTable.dataTimeValuesTemp(I), Double), l_snapshotvalues2.FlowTable.dataXValuesTemp(I))
+                                    l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues2.FlowTable.dataValuesTemp(I), l_snapshotvalues2.FlowTable.dataTimeValuesTemp(I), l_snapshotvalues2.FlowTable.dataXValuesTemp(I))
                                 End If
                             Else
                                 If l_snapshotvalues2.FlowTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.FlowTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.FlowTable.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues2.FlowTable.dataValuesTemp(I), CType(l_snapshotvalues2.FlowTable.dataTimeValuesTemp(I), Double), l_snapshotvalues2.FlowTable.dataXValuesTemp(I))
+                                    l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues2.FlowTable.dataValuesTemp(I), l_snapshotvalues2.FlowTable.dataTimeValuesTemp(I), l_snapshotvalues2.FlowTable.dataXValuesTemp(I))
                                 End If
                             End If
                             If l_snapshotvalues2.AirwayPressure.dataValues.Count > l_snapshotvalues2.AirwayPressure.dataValuesTemp.Count Then
@@ -234,11 +232,11 @@ Partial Public Class ResultPresenter
                                         l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues2.AirwayPressure.dataValues(I), l_snapshotvalues2.AirwayPressure.dataTimeValues(I), l_snapshotvalues2.AirwayPressure.dataXValues(I))
                                     End If
                                 ElseIf l_snapshotvalues2.AirwayPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.AirwayPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.AirwayPressure.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues2.AirwayPressure.dataValuesTemp(I), CType(l_snapshotvalues2.AirwayPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues2.AirwayPressure.dataXValuesTemp(I))
+                                    l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues2.AirwayPressure.dataValuesTemp(I), l_snapshotvalues2.AirwayPressure.dataTimeValuesTemp(I), l_snapshotvalues2.AirwayPressure.dataXValuesTemp(I))
                                 End If
                             Else
                                 If l_snapshotvalues2.AirwayPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.AirwayPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.AirwayPressure.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues2.AirwayPressure.dataValuesTemp(I), CType(l_snapshotvalues2.AirwayPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues2.AirwayPressure.dataXValuesTemp(I))
+                                    l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues2.AirwayPressure.dataValuesTemp(I), l_snapshotvalues2.AirwayPressure.dataTimeValuesTemp(I), l_snapshotvalues2.AirwayPressure.dataXValuesTemp(I))
                                 End If
                             End If
                             If l_snapshotvalues2.VolumeTable.dataValues.Count > l_snapshotvalues2.VolumeTable.dataValuesTemp.Count Then
@@ -248,11 +246,11 @@ Partial Public Class ResultPresenter
                                         l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues2.VolumeTable.dataValues(I), l_snapshotvalues2.VolumeTable.dataTimeValues(I), l_snapshotvalues2.VolumeTable.dataXValues(I))
                                     End If
                                 ElseIf l_snapshotvalues2.VolumeTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.VolumeTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.VolumeTable.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues2.VolumeTable.dataValuesTemp(I), CType(l_snapshotvalues2.VolumeTable.dataTimeValuesTemp(I), Double), l_snapshotvalues2.VolumeTable.dataXValuesTemp(I))
+                                    l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues2.VolumeTable.dataValuesTemp(I), l_snapshotvalues2.VolumeTable.dataTimeValuesTemp(I), l_snapshotvalues2.VolumeTable.dataXValuesTemp(I))
                                 End If
                             Else
                                 If l_snapshotvalues2.VolumeTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.VolumeTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.VolumeTable.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues2.VolumeTable.dataValuesTemp(I), CType(l_snapshotvalues2.VolumeTable.dataTimeValuesTemp(I), Double), l_snapshotvalues2.VolumeTable.dataXValuesTemp(I))
+                                    l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues2.VolumeTable.dataValuesTemp(I), l_snapshotvalues2.VolumeTable.dataTimeValuesTemp(I), l_snapshotvalues2.VolumeTable.dataXValuesTemp(I))
                                 End If
                             End If
                             If l_snapshotvalues2.HighPressure.dataValues.Count > l_snapshotvalues2.HighPressure.dataValuesTemp.Count Then
@@ -262,11 +260,11 @@ Partial Public Class ResultPresenter
                                         l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues2.HighPressure.dataValues(I), l_snapshotvalues2.HighPressure.dataTimeValues(I), l_snapshotvalues2.HighPressure.dataXValues(I))
                                     End If
                                 ElseIf l_snapshotvalues2.HighPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.HighPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.HighPressure.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues2.HighPressure.dataValuesTemp(I), CType(l_snapshotvalues2.HighPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues2.HighPressure.dataXValuesTemp(I))
+                                    l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues2.HighPressure.dataValuesTemp(I), l_snapshotvalues2.HighPressure.dataTimeValuesTemp(I), l_snapshotvalues2.HighPressure.dataXValuesTemp(I))
                                 End If
                             Else
                                 If l_snapshotvalues2.HighPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.HighPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.HighPressure.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues2.HighPressure.dataValuesTemp(I), CType(l_snapshotvalues2.HighPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues2.HighPressure.dataXValuesTemp(I))
+                                    l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues2.HighPressure.dataValuesTemp(I), l_snapshotvalues2.HighPressure.dataTimeValuesTemp(I), l_snapshotvalues2.HighPressure.dataXValuesTemp(I))
                                 End If
                             End If
                             If l_snapshotvalues2.LowPressure.dataValues.Count > l_snapshotvalues2.LowPressure.dataValuesTemp.Count Then
@@ -275,11 +273,11 @@ Partial Public Class ResultPresenter
                                         l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues2.LowPressure.dataValues(I), l_snapshotvalues2.LowPressure.dataTimeValues(I), l_snapshotvalues2.LowPressure.dataXValues(I))
                                     End If
                                 ElseIf l_snapshotvalues2.LowPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.LowPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.LowPressure.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues2.LowPressure.dataValuesTemp(I), CType(l_snapshotvalues2.LowPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues2.LowPressure.dataXValuesTemp(I))
+                                    l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues2.LowPressure.dataValuesTemp(I), l_snapshotvalues2.LowPressure.dataTimeValuesTemp(I), l_snapshotvalues2.LowPressure.dataXValuesTemp(I))
                                 End If
                             Else
                                 If l_snapshotvalues2.LowPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.LowPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.LowPressure.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues2.LowPressure.dataValuesTemp(I), CType(l_snapshotvalues2.LowPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues2.LowPressure.dataXValuesTemp(I))
+                                    l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues2.LowPressure.dataValuesTemp(I), l_snapshotvalues2.LowPressure.dataTimeValuesTemp(I), l_snapshotvalues2.LowPressure.dataXValuesTemp(I))
                                 End If
                             End If
 
@@ -291,11 +289,11 @@ Partial Public Class ResultPresenter
                                         l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues2.OxygenTable.dataValues(I), l_snapshotvalues2.OxygenTable.dataTimeValues(I), l_snapshotvalues2.OxygenTable.dataXValues(I))
                                     End If
                                 ElseIf l_snapshotvalues2.OxygenTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.OxygenTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.OxygenTable.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues2.OxygenTable.dataValuesTemp(I), CType(l_snapshotvalues2.OxygenTable.dataTimeValuesTemp(I), Double), l_snapshotvalues2.OxygenTable.dataXValuesTemp(I))
+                                    l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues2.OxygenTable.dataValuesTemp(I), l_snapshotvalues2.OxygenTable.dataTimeValuesTemp(I), l_snapshotvalues2.OxygenTable.dataXValuesTemp(I))
                                 End If
                             Else
                                 If l_snapshotvalues2.OxygenTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues2.OxygenTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues2.OxygenTable.dataValuesTemp.Count > I Then
-                                    l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues2.OxygenTable.dataValuesTemp(I), CType(l_snapshotvalues2.OxygenTable.dataTimeValuesTemp(I), Double), l_snapshotvalues2.OxygenTable.dataXValuesTemp(I))
+                                    l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues2.OxygenTable.dataValuesTemp(I), l_snapshotvalues2.OxygenTable.dataTimeValuesTemp(I), l_snapshotvalues2.OxygenTable.dataXValuesTemp(I))
                                 End If
                             End If
                         Next
@@ -324,13 +322,13 @@ Partial Public Class ResultPresenter
                                     End If
                                 ElseIf l_snapshotvalues1.FlowTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.FlowTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues1.FlowTable.dataValuesTemp(I), CType(l_snapshotvalues1.FlowTable.dataTimeValuesTemp(I), Double), l_snapshotvalues1.FlowTable.dataXValuesTemp(I))
+                                        l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues1.FlowTable.dataValuesTemp(I), l_snapshotvalues1.FlowTable.dataTimeValuesTemp(I), l_snapshotvalues1.FlowTable.dataXValuesTemp(I))
                                     End If
                                 End If
                             Else
                                 If l_snapshotvalues1.FlowTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.FlowTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.FlowTable.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues1.FlowTable.dataValuesTemp(I), CType(l_snapshotvalues1.FlowTable.dataTimeValuesTemp(I), Double), l_snapshotvalues1.FlowTable.dataXValuesTemp(I))
+                                        l_snapshotvalues.FlowTable.StoreSnapshotResult(l_snapshotvalues1.FlowTable.dataValuesTemp(I), l_snapshotvalues1.FlowTable.dataTimeValuesTemp(I), l_snapshotvalues1.FlowTable.dataXValuesTemp(I))
                                     End If
                                 End If
                             End If
@@ -343,13 +341,13 @@ Partial Public Class ResultPresenter
                                     End If
                                 ElseIf l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.AirwayPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues1.AirwayPressure.dataValuesTemp(I), CType(l_snapshotvalues1.AirwayPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues1.AirwayPressure.dataXValuesTemp(I))
+                                        l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues1.AirwayPressure.dataValuesTemp(I), l_snapshotvalues1.AirwayPressure.dataTimeValuesTemp(I), l_snapshotvalues1.AirwayPressure.dataXValuesTemp(I))
                                     End If
                                 End If
                             Else
                                 If l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.AirwayPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.AirwayPressure.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues1.AirwayPressure.dataValuesTemp(I), CType(l_snapshotvalues1.AirwayPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues1.AirwayPressure.dataXValuesTemp(I))
+                                        l_snapshotvalues.AirwayPressure.StoreSnapshotResult(l_snapshotvalues1.AirwayPressure.dataValuesTemp(I), l_snapshotvalues1.AirwayPressure.dataTimeValuesTemp(I), l_snapshotvalues1.AirwayPressure.dataXValuesTemp(I))
                                     End If
                                 End If
                             End If
@@ -364,7 +362,7 @@ Partial Public Class ResultPresenter
 
                                 ElseIf l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.VolumeTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues1.VolumeTable.dataValuesTemp(I), CType(l_snapshotvalues1.VolumeTable.dataTimeValuesTemp(I), Double), l_snapshotvalues1.VolumeTable.dataXValuesTemp(I))
+                                        l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues1.VolumeTable.dataValuesTemp(I), l_snapshotvalues1.VolumeTable.dataTimeValuesTemp(I), l_snapshotvalues1.VolumeTable.dataXValuesTemp(I))
                                     End If
 
                                 End If
@@ -372,7 +370,7 @@ Partial Public Class ResultPresenter
 
                                 If l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.VolumeTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.VolumeTable.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues1.VolumeTable.dataValuesTemp(I), CType(l_snapshotvalues1.VolumeTable.dataTimeValuesTemp(I), Double), l_snapshotvalues1.VolumeTable.dataXValuesTemp(I))
+                                        l_snapshotvalues.VolumeTable.StoreSnapshotResult(l_snapshotvalues1.VolumeTable.dataValuesTemp(I), l_snapshotvalues1.VolumeTable.dataTimeValuesTemp(I), l_snapshotvalues1.VolumeTable.dataXValuesTemp(I))
                                     End If
 
                                 End If
@@ -386,13 +384,13 @@ Partial Public Class ResultPresenter
                                     End If
                                 ElseIf l_snapshotvalues1.HighPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.HighPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues1.HighPressure.dataValuesTemp(I), CType(l_snapshotvalues1.HighPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues1.HighPressure.dataXValuesTemp(I))
+                                        l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues1.HighPressure.dataValuesTemp(I), l_snapshotvalues1.HighPressure.dataTimeValuesTemp(I), l_snapshotvalues1.HighPressure.dataXValuesTemp(I))
                                     End If
                                 End If
                             Else
                                 If l_snapshotvalues1.HighPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.HighPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.HighPressure.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues1.HighPressure.dataValuesTemp(I), CType(l_snapshotvalues1.HighPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues1.HighPressure.dataXValuesTemp(I))
+                                        l_snapshotvalues.HighPressure.StoreSnapshotResult(l_snapshotvalues1.HighPressure.dataValuesTemp(I), l_snapshotvalues1.HighPressure.dataTimeValuesTemp(I), l_snapshotvalues1.HighPressure.dataXValuesTemp(I))
                                     End If
                                 End If
                             End If
@@ -405,13 +403,13 @@ Partial Public Class ResultPresenter
                                     End If
                                 ElseIf l_snapshotvalues1.LowPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.LowPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues1.LowPressure.dataValuesTemp(I), CType(l_snapshotvalues1.LowPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues1.LowPressure.dataXValuesTemp(I))
+                                        l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues1.LowPressure.dataValuesTemp(I), l_snapshotvalues1.LowPressure.dataTimeValuesTemp(I), l_snapshotvalues1.LowPressure.dataXValuesTemp(I))
                                     End If
                                 End If
                             Else
                                 If l_snapshotvalues1.LowPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.LowPressure.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.LowPressure.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues1.LowPressure.dataValuesTemp(I), CType(l_snapshotvalues1.LowPressure.dataTimeValuesTemp(I), Double), l_snapshotvalues1.LowPressure.dataXValuesTemp(I))
+                                        l_snapshotvalues.LowPressure.StoreSnapshotResult(l_snapshotvalues1.LowPressure.dataValuesTemp(I), l_snapshotvalues1.LowPressure.dataTimeValuesTemp(I), l_snapshotvalues1.LowPressure.dataXValuesTemp(I))
                                     End If
                                 End If
                             End If
@@ -425,7 +423,7 @@ Partial Public Class ResultPresenter
                                     End If
                                 ElseIf l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.OxygenTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues1.OxygenTable.dataValuesTemp(I), CType(l_snapshotvalues1.OxygenTable.dataTimeValuesTemp(I), Double), l_snapshotvalues1.OxygenTable.dataXValuesTemp(I))
+                                        l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues1.OxygenTable.dataValuesTemp(I), l_snapshotvalues1.OxygenTable.dataTimeValuesTemp(I), l_snapshotvalues1.OxygenTable.dataXValuesTemp(I))
                                     End If
                                 End If
 
@@ -434,7 +432,7 @@ Partial Public Class ResultPresenter
 
                                 If l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp(I) <> 0 Then
                                     If l_snapshotvalues1.OxygenTable.dataValuesTemp IsNot Nothing AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > 0 AndAlso l_snapshotvalues1.OxygenTable.dataValuesTemp.Count > I Then
-                                        l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues1.OxygenTable.dataValuesTemp(I), CType(l_snapshotvalues1.OxygenTable.dataTimeValuesTemp(I), Double), l_snapshotvalues1.OxygenTable.dataXValuesTemp(I))
+                                        l_snapshotvalues.OxygenTable.StoreSnapshotResult(l_snapshotvalues1.OxygenTable.dataValuesTemp(I), l_snapshotvalues1.OxygenTable.dataTimeValuesTemp(I), l_snapshotvalues1.OxygenTable.dataXValuesTemp(I))
                                     End If
                                 End If
                             End If

@@ -338,7 +338,7 @@ Partial Public Class CustomSetupPresenter
                 If TypeOf dataGridRowIndex.Cells(dataGridRowIndex.Cells.Count - 1) Is DataGridViewComboBoxCell Then
                     comboBoxCell = DirectCast(dataGridRowIndex.Cells(dataGridRowIndex.Cells.Count - 1), DataGridViewComboBoxCell)
                     ' Update the data for the row with the same unit ID
-                    If rowValue.UnitID = DirectCast(dataGridRowIndex.Cells("UnitID").Value.ToString(), String) Then
+                    If rowValue.UnitID = dataGridRowIndex.Cells("UnitID").Value.ToString() Then
                         ' The parameter row takes the unit currently selected in the matching
                         ' standard row, so a change in the standard grid carries over to every
                         ' parameter of that unit kind.

@@ -388,9 +388,9 @@ Public Class PreferencePresenter
                 ' Initialize is set to True before every entry is passed. If the list is empty, it
                 ' is not set at all.
                 IGasTypeViewObject.Initialize = True
-                ' Gas type keys are converted to String, while the unit, ventilator and
+                ' Gas type keys are their String IDs, while the unit, ventilator and
                 ' correction-mode lists convert their IDs to Integer.
-                IGasTypeViewObject.VTPlusMobileGasTypeCombo = New KeyValuePair(Of String, String)(CType(IPreferenceEntityObject.GasSettingsField.VTPlusMobile.GasType.ListValue(iCount).ListValueID, String), _
+                IGasTypeViewObject.VTPlusMobileGasTypeCombo = New KeyValuePair(Of String, String)(IPreferenceEntityObject.GasSettingsField.VTPlusMobile.GasType.ListValue(iCount).ListValueID, _
                    commonClassObject.LanguageSet.Translate("VTPlus", IPreferenceEntityObject.GasSettingsField.VTPlusMobile.GasType.ListValue(iCount).DisplayName))
             Next
             IGasTypeViewObject.VTPlusMobileGasTypeSelectedIndex = setValue
@@ -424,7 +424,7 @@ Public Class PreferencePresenter
                 End If
                 IVT305GasTypeViewObject.Initialize = True
                 ' Same String keys and Initialize handling as the VT Plus/Mobile gas type list.
-                IVT305GasTypeViewObject.VT305GasTypeCombo = New KeyValuePair(Of String, String)(CType(IPreferenceEntityObject.GasSettingsField.VT305.GasType.ListValue(iCount).ListValueID, String), _
+                IVT305GasTypeViewObject.VT305GasTypeCombo = New KeyValuePair(Of String, String)(IPreferenceEntityObject.GasSettingsField.VT305.GasType.ListValue(iCount).ListValueID, _
                    commonClassObject.LanguageSet.Translate("VTPlus", IPreferenceEntityObject.GasSettingsField.VT305.GasType.ListValue(iCount).DisplayName))
             Next
             IVT305GasTypeViewObject.VT305GasTypeSelectedIndex = setValue
