@@ -369,8 +369,7 @@ Partial Public Class LimitPresenter
                 ' Limits are indexed from 1. When a loaded limit has an actual operand and an
                 ' actual value of 0, its actual value is marked undefined.
                 For iCount As Integer = 1 To standardCollection.Count
-                    Dim iTestLimitsInt = standardCollection.Item(iCount).Limits.Count
-                    For jCount As Integer = 1 To iTestLimitsInt
+                    For jCount As Integer = 1 To standardCollection.Item(iCount).Limits.Count
                         If Not standardCollection.Item(iCount).Limits.Item(jCount).Operand(AnsurTypeLib.ELimitValueType.eLimitValueTypeActual) Is Nothing Then
                             If standardCollection.Item(iCount).Limits.Item(jCount).value(AnsurTypeLib.ELimitValueType.eLimitValueTypeActual) = 0 Then
                                 standardCollection.Item(iCount).Limits.Item(jCount).Defined(AnsurTypeLib.ELimitValueType.eLimitValueTypeActual) = False

@@ -238,8 +238,7 @@ Partial Public Class ResultPresenter
             ' 2960 that is 5920 and 2237. Every single-cell row builder repeats this layout, so
             ' change them all together or the printed rows will not line up.
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -271,8 +270,7 @@ Partial Public Class ResultPresenter
 
             header = "|{\i\b " & StartTimeHeader & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
 
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
@@ -323,8 +321,7 @@ Partial Public Class ResultPresenter
             ' TestSettings is printed exactly as passed, without going through Translate.
             header = "|{\i\b " & TestSettings & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -347,8 +344,7 @@ Partial Public Class ResultPresenter
             lCol = (ansurReport.PageWidth(EAnsurReportTextStyle.eAnsurStyleTableDefault) - 1120) \ 3
             header = "|{\i\b " & ReportHeader & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -401,8 +397,7 @@ Partial Public Class ResultPresenter
             ' column wide for the parameter names that follow.
             header = "|{\i\b " & selectedStandardString & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -474,13 +469,11 @@ Partial Public Class ResultPresenter
                 ' passed in.
                 header = "|{\i\b }|{\i\b }|{\i\b " & measurementsValue & "}|{\i\b " & limitsValue & "}|{\i\b };"
                 format = "|<" & lCol - 723 & "|^+" & lCol & "|<+" & lCol & "|<+" & lCol & "|>+!"
-                Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-                format = value
+                format = "<+" & 560 & format & "|<+" & 560 & ";"
             ElseIf (Me.TestId = 1000 Or Me.testElementId = 3000) Then
                 header = "|{\i\b }|{\i\b " & ventilatorValue & "}|{\i\b " & measurementsValue & "}|{\i\b " & limitsValue & "};"
                 format = "|<" & lCol - 723 & "|<+" & lCol & "|<+" & lCol & "|^+" & lCol & "|>+!"
-                Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-                format = value
+                format = "<+" & 560 & format & "|<+" & 560 & ";"
             End If
 
         Catch ex As GasFlowAnalyzerException

@@ -467,8 +467,7 @@ Partial Public Class TestElementPresenter
     ''' <remarks></remarks>
     Private Sub FormReSize(ByVal itsSetup As ITestSetup)
         ' CType throws InvalidCastException if the setup passed in is not a CTestSetup.
-        Dim setup As ansurCore.CTestSetup = CType(itsSetup, ansurCore.CTestSetup)
-        setup.WindowData.Apply(frmTestGuide.Handle.ToInt32())
+        CType(itsSetup, ansurCore.CTestSetup).WindowData.Apply(frmTestGuide.Handle.ToInt32())
     End Sub
 
 #End Region

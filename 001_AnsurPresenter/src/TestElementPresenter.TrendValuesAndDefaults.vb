@@ -88,8 +88,7 @@ Partial Public Class TestElementPresenter
 
                     If Not (ListTestGuideResults(i).Max Is Nothing) Then
                         If (ListTestGuideResults(i).Max.Contains(":")) Then
-                            Dim stringMax As Double = 1 / (ListTestGuideResults(i).Max.Substring(ListTestGuideResults(i).Max.IndexOfAny(":") + 1, ListTestGuideResults(i).Max.Length - ListTestGuideResults(i).Max.IndexOf(":") - 1))
-                            trendValue(1) = stringMax
+                            trendValue(1) = 1 / (ListTestGuideResults(i).Max.Substring(ListTestGuideResults(i).Max.IndexOfAny(":") + 1, ListTestGuideResults(i).Max.Length - ListTestGuideResults(i).Max.IndexOf(":") - 1))
 
                         Else
                             trendValue(1) = ListTestGuideResults(i).Max
@@ -98,8 +97,7 @@ Partial Public Class TestElementPresenter
 
                     If Not (ListTestGuideResults(i).Min Is Nothing) Then
                         If (ListTestGuideResults(i).Min.Contains(":")) Then
-                            Dim stringMin As Double = 1 / (ListTestGuideResults(i).Min.Substring(ListTestGuideResults(i).Min.IndexOfAny(":") + 1, ListTestGuideResults(i).Min.Length - ListTestGuideResults(i).Min.IndexOf(":") - 1))
-                            trendValue(2) = stringMin
+                            trendValue(2) = 1 / (ListTestGuideResults(i).Min.Substring(ListTestGuideResults(i).Min.IndexOfAny(":") + 1, ListTestGuideResults(i).Min.Length - ListTestGuideResults(i).Min.IndexOf(":") - 1))
                         Else
                             trendValue(2) = ListTestGuideResults(i).Min
                         End If
@@ -108,8 +106,7 @@ Partial Public Class TestElementPresenter
 
                     If Not (ListTestGuideResults(i).Average Is Nothing) Then
                         If (ListTestGuideResults(i).Average.Contains(":")) Then
-                            Dim stringAverage As Double = 1 / (ListTestGuideResults(i).Average.Substring(ListTestGuideResults(i).Average.IndexOfAny(":") + 1, ListTestGuideResults(i).Average.Length - ListTestGuideResults(i).Average.IndexOf(":") - 1))
-                            trendValue(3) = stringAverage
+                            trendValue(3) = 1 / (ListTestGuideResults(i).Average.Substring(ListTestGuideResults(i).Average.IndexOfAny(":") + 1, ListTestGuideResults(i).Average.Length - ListTestGuideResults(i).Average.IndexOf(":") - 1))
                         Else
                             trendValue(3) = ListTestGuideResults(i).Average
                         End If

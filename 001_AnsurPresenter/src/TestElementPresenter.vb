@@ -350,10 +350,8 @@ Partial Public Class TestElementPresenter
             ' The cloned configuration and limits must be ConfigPresenter and LimitPresenter, or
             ' these casts throw. Initialize(Me) binds them to this presenter rather than to the
             ' source.
-            Dim configObj As ConfigPresenter = CType(ansurTestElementObject.Configuration, ConfigPresenter)
-            configObj.Initialize(Me)
-            Dim limitObj As LimitPresenter = CType(ansurTestElementObject.Limits, LimitPresenter)
-            limitObj.Initialize(Me)
+            CType(ansurTestElementObject.Configuration, ConfigPresenter).Initialize(Me)
+            CType(ansurTestElementObject.Limits, LimitPresenter).Initialize(Me)
         Catch comEx As COMException
             LogError("Exception when object is cloned.", comEx.StackTrace)
             Throw

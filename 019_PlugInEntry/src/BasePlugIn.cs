@@ -137,8 +137,7 @@ namespace PlugInEntry
                     int _major = System.Diagnostics.FileVersionInfo.GetVersionInfo(executablePath).FileMajorPart;
                     int _minor = System.Diagnostics.FileVersionInfo.GetVersionInfo(executablePath).FileMinorPart;
                     int _fileBuildPart = System.Diagnostics.FileVersionInfo.GetVersionInfo(executablePath).FileBuildPart;
-                    string _version = _major + "." + _minor + "." + _fileBuildPart;
-                    return _version;
+                    return _major + "." + _minor + "." + _fileBuildPart;
                 }
                 else
                 {

@@ -256,8 +256,7 @@ Partial Public Class CustomSetupPresenter
                         ' before this call.
                         index = 0
                         comboxCell.Items.Add(New KeyValuePair(Of Integer, String)(100, Translate(gridViewData.Rows(row).Cells("UnitID").Value.ToString)))
-                        Dim selectedItem = CType(comboxCell.Items(index), KeyValuePair(Of Integer, String))
-                        comboxCell.Value = selectedItem.Key
+                        comboxCell.Value = CType(comboxCell.Items(index), KeyValuePair(Of Integer, String)).Key
                     End If
                 End If
             Next
@@ -309,8 +308,7 @@ Partial Public Class CustomSetupPresenter
 
                 ' When nothing matches, selectIndex stays 0 and the first item is selected. With
                 ' an empty UnitName array and an empty cell, Items(0) throws.
-                Dim selectedItem = CType(comboxCell.Items(selectIndex), KeyValuePair(Of Integer, String))
-                comboxCell.Value = selectedItem.Key
+                comboxCell.Value = CType(comboxCell.Items(selectIndex), KeyValuePair(Of Integer, String)).Key
             End If
         Catch ex As Common.GasFlowAnalyzerException
             LogError("Exception when loading the control.", ex.StackTrace, EnumMessageType.Error)
