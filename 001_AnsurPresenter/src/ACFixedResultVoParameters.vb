@@ -293,7 +293,7 @@ Partial Public Class ResultPresenter
             ' Test elements 1000 and 3000 take their bounds from the flow table, and 2000
             ' takes them from the pressure channels. For any other ID no bounds are set here,
             ' and the record is still created.
-            If Me.testElementId = 1000 Then
+            If Me.testElementId = PlugInConstants.FullBreadthParameterTestId Then
                 ' An unkeyed or empty flow table ends the call before anything is recorded or
                 ' added.
                 If Not (waveformRecordDataObj.FlowTable.Key Is Nothing) And waveformRecordDataObj.FlowTable.Count > 0 Then
@@ -304,7 +304,7 @@ Partial Public Class ResultPresenter
                     Exit Sub
                 End If
 
-            ElseIf Me.testElementId = 2000 Then
+            ElseIf Me.testElementId = PlugInConstants.LeakTestId Then
                 With currentWaveformDataObj
 
 
@@ -340,7 +340,7 @@ Partial Public Class ResultPresenter
                         End If
                     End If
                 End With
-            ElseIf Me.testElementId = 3000 Then
+            ElseIf Me.testElementId = PlugInConstants.ContinuosFlowTestId Then
                 If Not (waveformRecordDataObj.FlowTable.Key Is Nothing) And waveformRecordDataObj.FlowTable.Count > 0 Then
                     'Set the graph x-axis default value
                     currentWaveformDataObj.RecordStartTime = waveformRecordDataObj.FlowTable.dataTimeValues(0)

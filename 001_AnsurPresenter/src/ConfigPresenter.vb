@@ -460,17 +460,17 @@ Public Class ConfigPresenter
 
             ' Test ID 1000 selects full breath, 2000 leak and 3000 continuous flow. Any other ID
             ' clones nothing but still reaches the thread start below.
-            If (TestElement.TestID = 1000) Then
+            If (TestElement.TestID = PlugInConstants.FullBreadthParameterTestId) Then
                 PreferenceObject = CType(CloneObject(preferenceData), PlugInDTO.IPreference)
 
                 FullBreathObject = CType(CloneObject(testObject), PlugInDTO.IFullBreathParameterTest)
 
-            ElseIf (TestElement.TestID = 2000) Then
+            ElseIf (TestElement.TestID = PlugInConstants.LeakTestId) Then
                 PreferenceObject = CType(CloneObject(preferenceData), PlugInDTO.IPreference)
 
                 LeakTestObject = CType(CloneObject(testObject), PlugInDTO.ILeakTest)
 
-            ElseIf (TestElement.TestID = 3000) Then
+            ElseIf (TestElement.TestID = PlugInConstants.ContinuosFlowTestId) Then
                 PreferenceObject = CType(CloneObject(preferenceData), PlugInDTO.IPreference)
 
                 ContinuousFlowTestObject = CType(CloneObject(testObject), PlugInDTO.IContinuousFlowTest)

@@ -200,8 +200,8 @@ Partial Public Class LimitPresenter
                     ' Clearing depends on the limit count already on the standard: 24 for test
                     ' 1000, 3 for test 2000, and always for test 3000. When it is not cleared, the
                     ' existing limits stay and StoreLimit skips any key already present.
-                    If (Owner.TestID = 1000 And standardItem.Limits.Count = 24) Or (Owner.TestID = 2000 And standardItem.Limits.Count = 3) _
-                       Or (Owner.TestID = 3000) Then
+                    If (Owner.TestID = PlugInConstants.FullBreadthParameterTestId And standardItem.Limits.Count = 24) Or (Owner.TestID = PlugInConstants.LeakTestId And standardItem.Limits.Count = 3) _
+                       Or (Owner.TestID = PlugInConstants.ContinuosFlowTestId) Then
                         standardItem.Limits.Clear()
                     End If
                     CreateTestLimits(standardItem)
@@ -499,7 +499,7 @@ Partial Public Class LimitPresenter
         Try
             ' Owner must already be set by Initialize, or reading TestID throws. Only the
             ' preference and the object for the current test id are taken from configPresenter.
-            If Owner.TestID = 1000 Then
+            If Owner.TestID = PlugInConstants.FullBreadthParameterTestId Then
 
                 If Not configPresenter.PreferenceObject Is Nothing Then
                     PreferenceObject = configPresenter.PreferenceObject
@@ -509,7 +509,7 @@ Partial Public Class LimitPresenter
                     FullBreathObject = configPresenter.FullBreathObject
                 End If
 
-            ElseIf Owner.TestID = 2000 Then
+            ElseIf Owner.TestID = PlugInConstants.LeakTestId Then
 
                 If Not configPresenter.PreferenceObject Is Nothing Then
                     PreferenceObject = configPresenter.PreferenceObject
@@ -520,7 +520,7 @@ Partial Public Class LimitPresenter
                 End If
 
 
-            ElseIf Owner.TestID = 3000 Then
+            ElseIf Owner.TestID = PlugInConstants.ContinuosFlowTestId Then
 
                 If Not configPresenter.PreferenceObject Is Nothing Then
                     PreferenceObject = configPresenter.PreferenceObject
@@ -533,15 +533,15 @@ Partial Public Class LimitPresenter
 
             ' Units and translations are applied only when both the preference and the test object
             ' exist, because UpdateDefaultObjects reads both.
-            If Owner.TestID = 1000 Then
+            If Owner.TestID = PlugInConstants.FullBreadthParameterTestId Then
                 If Not PreferenceObject Is Nothing And Not FullBreathObject Is Nothing Then
                     UpdateDefaultObjects()
                 End If
-            ElseIf Owner.TestID = 2000 Then
+            ElseIf Owner.TestID = PlugInConstants.LeakTestId Then
                 If Not PreferenceObject Is Nothing And Not LeakTestObject Is Nothing Then
                     UpdateDefaultObjects()
                 End If
-            ElseIf Owner.TestID = 3000 Then
+            ElseIf Owner.TestID = PlugInConstants.ContinuosFlowTestId Then
                 If Not PreferenceObject Is Nothing And Not ContinuousFlowTestObject Is Nothing Then
                     UpdateDefaultObjects()
                 End If
@@ -572,7 +572,7 @@ Partial Public Class LimitPresenter
         Try
             commonObject = New Common.PlugInConstants
 
-            If Owner.TestID = 1000 Then ' Full Breath Test
+            If Owner.TestID = PlugInConstants.FullBreadthParameterTestId Then ' Full Breath Test
 
                 If Not FullBreathObject Is Nothing Then
 
@@ -668,7 +668,7 @@ Partial Public Class LimitPresenter
 
                     Next
                 End If
-            ElseIf Owner.TestID = 2000 Then ' Leak Test
+            ElseIf Owner.TestID = PlugInConstants.LeakTestId Then ' Leak Test
 
                 If Not LeakTestObject Is Nothing Then
 
@@ -714,7 +714,7 @@ Partial Public Class LimitPresenter
                         End If
                     Next
                 End If
-            ElseIf Owner.TestID = 3000 Then ' ContinuousFlow Test
+            ElseIf Owner.TestID = PlugInConstants.ContinuosFlowTestId Then ' ContinuousFlow Test
 
                 If Not ContinuousFlowTestObject Is Nothing Then
 
@@ -966,7 +966,7 @@ Partial Public Class LimitPresenter
 
             ' The id comes from the first parameter whose KeyName matches. It stays 0 when nothing
             ' matches or when the test id is not 1000, 2000 or 3000.
-            If Owner.TestID = 1000 Then
+            If Owner.TestID = PlugInConstants.FullBreadthParameterTestId Then
                 lstFullBreath = FullBreathObject.ParameterSetting.ParameterList
                 For iCount As Integer = 0 To lstFullBreath.Count - 1
                     If lstFullBreath.Item(iCount).KeyName = keyname Then
@@ -975,7 +975,7 @@ Partial Public Class LimitPresenter
                     End If
                 Next
 
-            ElseIf Owner.TestID = 2000 Then
+            ElseIf Owner.TestID = PlugInConstants.LeakTestId Then
                 lstLeakTest = LeakTestObject.ParameterSetting.ParameterList.ParameterDetails
                 For iCount As Integer = 0 To lstLeakTest.Count - 1
                     If lstLeakTest.Item(iCount).KeyName = keyname Then
@@ -984,7 +984,7 @@ Partial Public Class LimitPresenter
                     End If
                 Next
 
-            ElseIf Owner.TestID = 3000 Then
+            ElseIf Owner.TestID = PlugInConstants.ContinuosFlowTestId Then
                 lstContinuousFlow = ContinuousFlowTestObject.ParameterSetting.ParameterList
                 For iCount As Integer = 0 To lstContinuousFlow.Count - 1
                     If lstContinuousFlow.Item(iCount).KeyName = keyname Then
@@ -1130,7 +1130,7 @@ Partial Public Class LimitPresenter
                     End If
                 End If
 
-                If testElementObject.TestID = 1000 Then             'FullBreath
+                If testElementObject.TestID = PlugInConstants.FullBreadthParameterTestId Then             'FullBreath
                     iCount = FullBreathObject.ParameterSetting.ParameterList.Count
                     allLimits = FullBreathObject.ParameterSetting.ParameterList
                     If Not FullBreathObject Is Nothing Then
@@ -1162,7 +1162,7 @@ Partial Public Class LimitPresenter
                         Throw New Common.GasFlowAnalyzerException("Exception when creating test limit.")
                     End If
 
-                ElseIf testElementObject.TestID = 2000 Then             'LeakTest
+                ElseIf testElementObject.TestID = PlugInConstants.LeakTestId Then             'LeakTest
                     iCount = LeakTestObject.ParameterSetting.ParameterList.ParameterDetails.Count
                     allLimits = LeakTestObject.ParameterSetting.ParameterList.ParameterDetails
                     If Not LeakTestObject Is Nothing Then
@@ -1180,7 +1180,7 @@ Partial Public Class LimitPresenter
                     End If
 
 
-                ElseIf testElementObject.TestID = 3000 Then     'Continuous
+                ElseIf testElementObject.TestID = PlugInConstants.ContinuosFlowTestId Then     'Continuous
                     iCount = ContinuousFlowTestObject.ParameterSetting.ParameterList.Count
                     allLimits = ContinuousFlowTestObject.ParameterSetting.ParameterList
                     If Not ContinuousFlowTestObject Is Nothing Then

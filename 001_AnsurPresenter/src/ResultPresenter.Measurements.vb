@@ -463,7 +463,7 @@ Partial Public Class ResultPresenter
             ''Select the case for the recording option
             Select Case testElementId
                 'Full breathing
-                Case 1000
+                Case Common.PlugInConstants.FullBreadthParameterTestId
                     'eCFRament for storing value for Flow, Airway Pressure, Volume and Oxygen
                     If PlugInView.FullScreenViewMenuView.IsRecordStartFirst Then
                         waveformRecordDataObj.RecordStartTime = ElapsedTime
@@ -476,7 +476,7 @@ Partial Public Class ResultPresenter
                     waveformRecordDataObj.HighPressure.StoreResult(iResult.HighPressure, iResult.Counter, ElapsedTime)
                     waveformRecordDataObj.OxygenTable.StoreResult(iResult.Oxygen, iResult.Counter, ElapsedTime)
 
-                Case 2000
+                Case Common.PlugInConstants.LeakTestId
                     'eCFRament for Storing data while performing Leak test and measure input pessure
                     If (ParamsList.PressurePort = 0) Then
                         waveformRecordDataObj.HighPressure.StoreResult(iResult.HighPressure, iResult.Counter, ElapsedTime)
@@ -486,7 +486,7 @@ Partial Public Class ResultPresenter
                         waveformRecordDataObj.AirwayPressure.StoreResult(iResult.AirwayPressure, iResult.Counter, ElapsedTime)
                     End If
 
-                Case 3000, 5000, 9000
+                Case Common.PlugInConstants.ContinuosFlowTestId, 5000, 9000
                     'eCFRament for storing flow value while performing CF test
                     If PlugInView.FullScreenViewMenuView.IsRecordStartFirst Then
                         waveformRecordDataObj.RecordStartTime = ElapsedTime
@@ -500,7 +500,7 @@ Partial Public Class ResultPresenter
 
         'Add any data received to exempt waveform class object
         Select Case testElementId
-            Case 1000
+            Case Common.PlugInConstants.FullBreadthParameterTestId
                 'current elapsedtime variable counter ++
                 With waveformDataObj
                     ' count and CurrentElapsedTime advance once per sample in breathing and
@@ -531,7 +531,7 @@ Partial Public Class ResultPresenter
 
                 End With
 
-            Case 2000
+            Case Common.PlugInConstants.LeakTestId
                 With waveformDataObj
                     'Storing values in waveform object to display values in live screen
                     If ParamsList.PressurePort = 0 Then
@@ -552,7 +552,7 @@ Partial Public Class ResultPresenter
 
                 End With
 
-            Case 3000, 5000, 9000
+            Case Common.PlugInConstants.ContinuosFlowTestId, 5000, 9000
                 With waveformDataObj
                     ''current elapsedtime variable counter ++
                     count += 1

@@ -53,9 +53,9 @@ Partial Public Class ResultPresenter
 
             ' Test elements 1000 and 3000 get a Settings column and 2000 does not. Any other id
             ' leaves the header as the caller passed it in, because it is ByRef.
-            If testElementId = 1000 Or testElementId = 3000 Then
+            If testElementId = Common.PlugInConstants.FullBreadthParameterTestId Or testElementId = Common.PlugInConstants.ContinuosFlowTestId Then
                 header = "|{\i\b " & strParameter & "}|{\i\b " & strSetting & "}|{\i\b " & strCurrent & "}|{\i\b " & strMin & "}|{\i\b " & strAverage & "}|{\i\b " & strMax & "}|{\i\b " & strHigh & "}|{\i\b " & strLow & "}|{\i\b " & strUnit & "};"
-            ElseIf testElementId = 2000 Then
+            ElseIf testElementId = Common.PlugInConstants.LeakTestId Then
                 header = "|{\i\b " & strParameter & "}|{\i\b " & strCurrent & "}|{\i\b " & strMin & "}|{\i\b " & strAverage & "}|{\i\b " & strMax & "}|{\i\b " & strHigh & "}|{\i\b " & strLow & "}|{\i\b " & strUnit & "};"
             End If
             ' The first column is twice the unit width and is followed by eight columns of one
@@ -100,7 +100,7 @@ Partial Public Class ResultPresenter
             If Not (ansurReportObject Is Nothing) And resultStatus <> AnsurTypeLib.EResultStatus.RESULT_STATUS_NA Then
                 ' The calculation set is indexed from 1 to Count, here and in the other loops.
                 For iRow As Integer = 1 To parameterCalculationSet.Count
-                    If testElementId = 2000 Then
+                    If testElementId = Common.PlugInConstants.LeakTestId Then
                         ' IsLeakTest is a shared flag, so it has to be set before each row's
                         ' CreateReportBody call for that call to render as a leak-test row.
                         Graph.BEParameterList.IsLeakTest = True

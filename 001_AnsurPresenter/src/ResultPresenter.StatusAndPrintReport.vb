@@ -490,7 +490,7 @@ Partial Public Class ResultPresenter
         Try
 
             If (bIsVT305) Then
-                If (TestId = 1000 Or TestId = 3000) Then
+                If (TestId = PlugInConstants.FullBreadthParameterTestId Or TestId = PlugInConstants.ContinuosFlowTestId) Then
                     ' With an empty list, nMaxIndex is -1 and the loop does not run, so
                     ' Nothing is returned. With 3 entries, indexes 0 to 2 are checked.
                     nMaxIndex = configurationData.PreferenceObject.VentilatorTestSettingsField.VT305.FlowPort.ListValue.Length - 1
@@ -500,7 +500,7 @@ Partial Public Class ResultPresenter
                             Exit For
                         End If
                     Next
-                ElseIf TestId = 2000 Then
+                ElseIf TestId = PlugInConstants.LeakTestId Then
                     nMaxIndex = configurationData.PreferenceObject.VentilatorTestSettingsField.VT305.PressurePort.ListValue.Length - 1
                     For nPressurePortIndex = 0 To nMaxIndex
                         If (configurationData.PreferenceObject.VentilatorTestSettingsField.VT305.PressurePort.SetValue = configurationData.PreferenceObject.VentilatorTestSettingsField.VT305.PressurePort.ListValue(nPressurePortIndex).ListValueID) Then
@@ -510,7 +510,7 @@ Partial Public Class ResultPresenter
                     Next
                 End If
             Else
-                If (TestId = 1000 Or TestId = 3000) Then
+                If (TestId = PlugInConstants.FullBreadthParameterTestId Or TestId = PlugInConstants.ContinuosFlowTestId) Then
                     nMaxIndex = configurationData.PreferenceObject.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue.Length - 1
                     For nFlowPortIndex = 0 To nMaxIndex
                         If (configurationData.PreferenceObject.VentilatorTestSettingsField.VTPlus.FlowPort.SetValue = configurationData.PreferenceObject.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue(nFlowPortIndex).ListValueID) Then
@@ -518,7 +518,7 @@ Partial Public Class ResultPresenter
                             Exit For
                         End If
                     Next
-                ElseIf TestId = 2000 Then
+                ElseIf TestId = PlugInConstants.LeakTestId Then
                     nMaxIndex = configurationData.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.ListValue.Length - 1
                     For nPressurePortIndex = 0 To nMaxIndex
                         If (configurationData.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = configurationData.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.ListValue(nPressurePortIndex).ListValueID) Then

@@ -81,19 +81,19 @@ Partial Public Class ResultPresenter
             ' Test element 1000 draws a full-breath graph, 2000 a leak graph and 3000 a
             ' continuous-flow graph. Any other id draws nothing.
             Select Case testElementId
-                Case 1000
+                Case PlugInConstants.FullBreadthParameterTestId
                     If snapShotsObj1.LastItem.FlowTable.Count > 0 Then
                         FullBreathSnapShot()
                     End If
 
-                Case 2000
+                Case PlugInConstants.LeakTestId
                     ' A leak graph needs only one of the three pressure series to hold data.
                     If snapShotsObj1.LastItem.AirwayPressure.Count > 0 Or snapShotsObj1.LastItem.LowPressure.Count > 0 Or _
                         snapShotsObj1.LastItem.HighPressure.Count > 0 Then
                         LeakTestSnapShot()
                     End If
 
-                Case 3000
+                Case PlugInConstants.ContinuosFlowTestId
                     If snapShotsObj1.LastItem.FlowTable.Count > 0 Then
                         ContinuousFlowSnapShot()
                     End If

@@ -421,7 +421,7 @@ Partial Public Class ResultPresenter
             LimitsHeader = "LimitsApplyTo:" & ansurReport.Translate("VTPlus", GetLimits)
             ' Tests 1000 and 3000 label the port as a flow port or sensor; all other tests label
             ' it as a pressure port.
-            If (Me.TestId = 1000 Or Me.TestId = 3000) Then
+            If (Me.TestId = PlugInConstants.FullBreadthParameterTestId Or Me.TestId = PlugInConstants.ContinuosFlowTestId) Then
                 SelectFlowPortHeader = ansurReport.Translate("VTPlus", "20306::Flow Port/Sensor") & ":" & ansurReport.Translate("VTPlus", GetFlowportSelected)
             Else
                 SelectFlowPortHeader = ansurReport.Translate("VTPlus", "20512::Pressure Port") & ":" & ansurReport.Translate("VTPlus", GetFlowportSelected)
@@ -462,7 +462,7 @@ Partial Public Class ResultPresenter
             ' no width of its own.
             lCol = (ansurReport.PageWidth(EAnsurReportTextStyle.eAnsurStyleTableDefault) - 1120) \ 4
             'replaced the  spacing in header by grammar and also need to include the "Ventilator."
-            If (Me.TestId = 2000) Then
+            If (Me.TestId = PlugInConstants.LeakTestId) Then
                 ' Test 2000 has no ventilator title, so its header has five cells with blanks
                 ' where the other tests put Ventilator. For any TestId other than 2000, 1000 or
                 ' 3000, neither header nor format is assigned, and the caller keeps whatever it
@@ -470,7 +470,7 @@ Partial Public Class ResultPresenter
                 header = "|{\i\b }|{\i\b }|{\i\b " & measurementsValue & "}|{\i\b " & limitsValue & "}|{\i\b };"
                 format = "|<" & lCol - 723 & "|^+" & lCol & "|<+" & lCol & "|<+" & lCol & "|>+!"
                 format = "<+" & 560 & format & "|<+" & 560 & ";"
-            ElseIf (Me.TestId = 1000 Or Me.testElementId = 3000) Then
+            ElseIf (Me.TestId = PlugInConstants.FullBreadthParameterTestId Or Me.testElementId = PlugInConstants.ContinuosFlowTestId) Then
                 header = "|{\i\b }|{\i\b " & ventilatorValue & "}|{\i\b " & measurementsValue & "}|{\i\b " & limitsValue & "};"
                 format = "|<" & lCol - 723 & "|<+" & lCol & "|<+" & lCol & "|^+" & lCol & "|>+!"
                 format = "<+" & 560 & format & "|<+" & 560 & ";"

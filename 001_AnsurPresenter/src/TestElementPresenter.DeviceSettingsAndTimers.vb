@@ -31,7 +31,7 @@ Partial Public Class TestElementPresenter
             ' leaves the screen untouched. TestID 1000, 2000 and 3000 match the full breath,
             ' leak and continuous flow settings used for durations.
             If currentDevice = "VT305" Then
-                If TestID = 1000 Then
+                If TestID = PlugInConstants.FullBreadthParameterTestId Then
                     ' There is no Exit For here, so if several entries share the set ID the
                     ' last one wins. With no match, the flow port text stays empty.
                     For intFlowPortCount = 0 To configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.FlowPort.ListValue.Length - 1
@@ -47,7 +47,7 @@ Partial Public Class TestElementPresenter
                     strDefault = " "
                     strPressureport = ""
                     frmTestGuide.UpdateMaxMinSettings(strFlowPort, strPressureport, strDefault, strAutoZero, TestID)
-                ElseIf TestID = 2000 Then
+                ElseIf TestID = PlugInConstants.LeakTestId Then
                     ' The untranslated set value is kept as the text if no list entry matches
                     ' its ID.
                     strPressureport = CStr(configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.PressurePort.SetValue)
@@ -69,7 +69,7 @@ Partial Public Class TestElementPresenter
                     strFlowPort = ""
                     strDefault = " "
                     frmTestGuide.UpdateMaxMinSettings(strFlowPort, strPressureport, strDefault, strAutoZero, TestID)
-                ElseIf TestID = 3000 Then
+                ElseIf TestID = PlugInConstants.ContinuosFlowTestId Then
                     For intFlowPortCount = 0 To configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.FlowPort.ListValue.Length - 1
                         If configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.FlowPort.SetValue = configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.FlowPort.ListValue(intFlowPortCount).ListValueID Then
                             strFlowPort = commonClassObject.LanguageSet.Translate("VTPlus", configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.FlowPort.ListValue(intFlowPortCount).DisplayName)
@@ -80,7 +80,7 @@ Partial Public Class TestElementPresenter
                     frmTestGuide.UpdateMaxMinSettings(strFlowPort, strPressureport, strDefault, strAutoZero, TestID)
                 End If
             ElseIf currentDevice = "VT Plus" Then
-                If TestID = 1000 Then
+                If TestID = PlugInConstants.FullBreadthParameterTestId Then
                     For intFlowPortCount = 0 To configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue.Length - 1
                         If configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.FlowPort.SetValue = configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue(intFlowPortCount).ListValueID Then
                             strFlowPort = commonClassObject.LanguageSet.Translate("VTPlus", configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue(intFlowPortCount).DisplayName)
@@ -97,7 +97,7 @@ Partial Public Class TestElementPresenter
                     strAutoZero = CStr(configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.ZeroingMode.SetValue)
                     strPressureport = ""
                     frmTestGuide.UpdateMaxMinSettings(strFlowPort, strPressureport, strDefault, strAutoZero, TestID)
-                ElseIf TestID = 2000 Then
+                ElseIf TestID = PlugInConstants.LeakTestId Then
                     For intPressurePortCount = 0 To configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.ListValue.Length - 1
                         If configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.ListValue(intPressurePortCount).ListValueID Then
                             strPressureport = commonClassObject.LanguageSet.Translate("VTPlus", configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.ListValue(intPressurePortCount).DisplayName)
@@ -114,7 +114,7 @@ Partial Public Class TestElementPresenter
                     ' Here the flow port text is still the empty string it was initialized
                     ' with.
                     frmTestGuide.UpdateMaxMinSettings(strFlowPort, strPressureport, strDefault, strAutoZero, TestID)
-                ElseIf TestID = 3000 Then
+                ElseIf TestID = PlugInConstants.ContinuosFlowTestId Then
                     ' Only the VT Plus continuous flow test sets the NA and Skip button
                     ' states, and it does so before the screen update.
                     frmTestGuide.bNAButtonStatus = CBool(configDataObj.ContinuousFlowTestObject.TestGuideSetting.NAButton.Checked)
@@ -246,14 +246,14 @@ Partial Public Class TestElementPresenter
             ' The shared end time is overwritten on every event, so the last call wins.
             PlugInConstants.TestDurationEnd = TestProcedureEndTime
 
-            If TestID = 1000 Then
+            If TestID = PlugInConstants.FullBreadthParameterTestId Then
                 ' There is no zero padding. For example, 1 hour, 5 minutes and 0 seconds gives
                 ' "1:5:0". A TestID other than 1000, 2000 or 3000 leaves DurationValue
                 ' unchanged.
                 resultObj.DurationValue = CStr(configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue) & ":" & CStr(configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue) & ":" & CStr(configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue)
-            ElseIf TestID = 2000 Then
+            ElseIf TestID = PlugInConstants.LeakTestId Then
                 resultObj.DurationValue = CStr(configDataObj.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue) & ":" & CStr(configDataObj.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue) & ":" & CStr(configDataObj.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue)
-            ElseIf TestID = 3000 Then
+            ElseIf TestID = PlugInConstants.ContinuosFlowTestId Then
                 resultObj.DurationValue = CStr(configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue) & ":" & CStr(configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue) & ":" & CStr(configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue)
             End If
         Catch ex As COMException

@@ -78,7 +78,7 @@ Partial Public Class TestElementPresenter
         ParamCollection.Clear()
         KeyCollection.Clear()
         ''Set high and low limit values when no parameter selected
-        If TestID = 1000 Then
+        If TestID = PlugInConstants.FullBreadthParameterTestId Then
             For iParameterListIndex As Integer = 0 To configDataObj.FullBreathObject.ParameterSetting.ParameterList.Count - 1
                 Dim iParameterFound As Boolean = False
                 If configDataObj.FullBreathObject.ParameterSetting.ParameterList(iParameterListIndex).Checked = True Then
@@ -132,7 +132,7 @@ Partial Public Class TestElementPresenter
                 End If
             Next
             ''Set high and low limit values when no parameter selected -- LeakTest
-        ElseIf TestID = 2000 Then
+        ElseIf TestID = PlugInConstants.LeakTestId Then
             ' The leak test keeps its parameters under ParameterDetails, unlike the other two
             ' tests.
             For iParameterListIndex As Integer = 0 To configDataObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails.Count - 1
@@ -172,7 +172,7 @@ Partial Public Class TestElementPresenter
                 End If
             Next
             ''Set high and low limit values when no parameter selected --- ContinousFlowTestObject
-        ElseIf TestID = 3000 Then
+        ElseIf TestID = PlugInConstants.ContinuosFlowTestId Then
             ' This branch repeats the full-breath steps for the continuous-flow parameter list.
             ' Keep all three branches in step when changing one.
             For iParameterListIndex As Integer = 0 To configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList.Count - 1
@@ -238,11 +238,11 @@ Partial Public Class TestElementPresenter
         Dim parameterList As Object = Nothing
         Dim operand As String
         testGuideResultsListObj = New List(Of TestGuideResults)
-        If TestID = 1000 Then
+        If TestID = PlugInConstants.FullBreadthParameterTestId Then
             parameterList = configDataObj.FullBreathObject.ParameterSetting.ParameterList
-        ElseIf TestID = 2000 Then
+        ElseIf TestID = PlugInConstants.LeakTestId Then
             parameterList = configDataObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails
-        ElseIf TestID = 3000 Then
+        ElseIf TestID = PlugInConstants.ContinuosFlowTestId Then
             parameterList = configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList
         End If
         If Not parameterList Is Nothing Then

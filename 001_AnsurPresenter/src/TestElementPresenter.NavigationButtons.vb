@@ -47,11 +47,11 @@ Partial Public Class TestElementPresenter
             ' Test 1000 converts the threshold into the flow unit selected for the first standard
             ' parameter. Test 3000 leaves the threshold at whatever the new list starts with.
             ' Every other test copies the raw setting.
-            If (ansurTestElementObject.TestID = 1000) Then
+            If (ansurTestElementObject.TestID = PlugInConstants.FullBreadthParameterTestId) Then
                 tmpBEListStd.BreadthDetectThreshold = unitConverterObj.ValueOfTheParameterConversion(UCase("FLOW"), _
                                                           Convert.ToDouble(configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.BreathDetectThreshold.SetValue), _
                                                           configDataObj.FullBreathObject.ParameterSetting.StandardList.Item(0).UnitSelected)
-            ElseIf ansurTestElementObject.TestID = 3000 Then
+            ElseIf ansurTestElementObject.TestID = PlugInConstants.ContinuosFlowTestId Then
             Else
                 tmpBEListStd.BreadthDetectThreshold = Convert.ToSingle(configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.BreathDetectThreshold.SetValue)
             End If
@@ -68,11 +68,11 @@ Partial Public Class TestElementPresenter
             ' Trend settings are initialized only for tests 1000, 2000 and 3000. For any other
             ' TestID they stay as freshly constructed.
             tmpBEListStd.TrendPreDefinedSettings = New BEPreDefinedTrendSettings()
-            If tmpBEListStd.TestID = 1000 Then
+            If tmpBEListStd.TestID = PlugInConstants.FullBreadthParameterTestId Then
                 tmpBEListStd.TrendPreDefinedSettings.InitializeTrendSettings(tmpBEListStd.TestID, configDataObj.FullBreathObject.GraphSettings.TrendGraphSetting)
-            ElseIf tmpBEListStd.TestID = 2000 Then
+            ElseIf tmpBEListStd.TestID = PlugInConstants.LeakTestId Then
                 tmpBEListStd.TrendPreDefinedSettings.InitializeTrendSettings(tmpBEListStd.TestID, configDataObj.LeakTestObject.GraphSettings.TrendGraphSetting)
-            ElseIf tmpBEListStd.TestID = 3000 Then
+            ElseIf tmpBEListStd.TestID = PlugInConstants.ContinuosFlowTestId Then
                 tmpBEListStd.TrendPreDefinedSettings.InitializeTrendSettings(tmpBEListStd.TestID, configDataObj.ContinuousFlowTestObject.GraphSettings.TrendGraphSetting)
             End If
 
@@ -85,11 +85,11 @@ Partial Public Class TestElementPresenter
             tmpBEListTrend.PressurePort = configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.PressurePort.SetValue
             CreateVT305ParameterObject()
 
-            If ansurTestElementObject.TestID = 1000 Then
+            If ansurTestElementObject.TestID = PlugInConstants.FullBreadthParameterTestId Then
                 ' The threshold comes from the VTPlus preference and the FullBreath unit here as
                 ' well, so both lists hold the same value for test 1000.
                 tmpBEListTrend.BreadthDetectThreshold = unitConverterObj.ValueOfTheParameterConversion(UCase("FLOW"), Convert.ToDouble(configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.BreathDetectThreshold.SetValue), configDataObj.FullBreathObject.ParameterSetting.StandardList.Item(0).UnitSelected)
-            ElseIf ansurTestElementObject.TestID = 3000 Then
+            ElseIf ansurTestElementObject.TestID = PlugInConstants.ContinuosFlowTestId Then
             Else
                 tmpBEListTrend.BreadthDetectThreshold = Convert.ToSingle(configDataObj.PreferenceObject.VentilatorTestSettingsField.VTPlus.BreathDetectThreshold.SetValue)
             End If
@@ -103,11 +103,11 @@ Partial Public Class TestElementPresenter
             Next
 
             tmpBEListTrend.TrendPreDefinedSettings = New BEPreDefinedTrendSettings()
-            If tmpBEListTrend.TestID = 1000 Then
+            If tmpBEListTrend.TestID = PlugInConstants.FullBreadthParameterTestId Then
                 tmpBEListTrend.TrendPreDefinedSettings.InitializeTrendSettings(tmpBEListTrend.TestID, configDataObj.FullBreathObject.GraphSettings.TrendGraphSetting)
-            ElseIf tmpBEListTrend.TestID = 2000 Then
+            ElseIf tmpBEListTrend.TestID = PlugInConstants.LeakTestId Then
                 tmpBEListTrend.TrendPreDefinedSettings.InitializeTrendSettings(tmpBEListTrend.TestID, configDataObj.LeakTestObject.GraphSettings.TrendGraphSetting)
-            ElseIf tmpBEListTrend.TestID = 3000 Then
+            ElseIf tmpBEListTrend.TestID = PlugInConstants.ContinuosFlowTestId Then
                 tmpBEListTrend.TrendPreDefinedSettings.InitializeTrendSettings(tmpBEListTrend.TestID, configDataObj.ContinuousFlowTestObject.GraphSettings.TrendGraphSetting)
             End If
         Catch ex As COMException

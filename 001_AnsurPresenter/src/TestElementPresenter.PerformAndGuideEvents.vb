@@ -452,7 +452,7 @@ Partial Public Class TestElementPresenter
 
             ' Breath stacking is only read for test 1000 and only when a full-breath configuration
             ' exists. In every other case isBreathStacking is False.
-            If TestID = 1000 Then
+            If TestID = PlugInConstants.FullBreadthParameterTestId Then
                 If configDataObj.FullBreathObject IsNot Nothing Then
                     isBreathStacking = CBool(configDataObj.FullBreathObject.GraphSettings.StackedSetting.BreathToStack.Enabled)
                 End If

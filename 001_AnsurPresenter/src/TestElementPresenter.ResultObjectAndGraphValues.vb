@@ -69,7 +69,7 @@ Partial Public Class TestElementPresenter
                 End If
             End If
             ''Full Breath setting
-            If Me.ansurTestElementObject.TestID = 1000 Then
+            If Me.ansurTestElementObject.TestID = PlugInConstants.FullBreadthParameterTestId Then
                 Me.ihour = Me.configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
                 Me.iMin = Me.configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
                 Me.iSec = Me.configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
@@ -82,7 +82,7 @@ Partial Public Class TestElementPresenter
                     ' into a fresh object.
                     Me.parameterunitsObj = New ParameterUnits()
                 Next
-            ElseIf Me.ansurTestElementObject.TestID = 2000 Then
+            ElseIf Me.ansurTestElementObject.TestID = PlugInConstants.LeakTestId Then
                 strHospName = ""
                 'Leaktest
 
@@ -112,7 +112,7 @@ Partial Public Class TestElementPresenter
                 End If
                 Me.parameterDetailslist.Add(Me.parameterunitsObj)
                 ''Continuous Flow setting
-            ElseIf Me.ansurTestElementObject.TestID = 3000 Then
+            ElseIf Me.ansurTestElementObject.TestID = PlugInConstants.ContinuosFlowTestId Then
                 Me.ihour = Me.configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
                 Me.iMin = Me.configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
                 Me.iSec = Me.configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue

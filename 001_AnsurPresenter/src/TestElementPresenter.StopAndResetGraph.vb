@@ -482,7 +482,7 @@ Partial Public Class TestElementPresenter
         ' Each call replaces the list, so entries from an earlier test never carry over.
         parameterDetailslist = New List(Of ParameterUnits)()
         parameterunitsObj = New ParameterUnits()
-        If ansurTestElementObject.TestID = 1000 Then
+        If ansurTestElementObject.TestID = Common.PlugInConstants.FullBreadthParameterTestId Then
             For i As Integer = 0 To configDataObj.FullBreathObject.ParameterSetting.StandardList.Count - 1
 
                 ' A name containing the translated low-pressure text is replaced by the port name
@@ -503,7 +503,7 @@ Partial Public Class TestElementPresenter
 
             Next
 
-        ElseIf ansurTestElementObject.TestID = 2000 Then
+        ElseIf ansurTestElementObject.TestID = Common.PlugInConstants.LeakTestId Then
             Dim keyName As String = ""
             ' If several entries match SetValue, the last match wins.
             For j As Integer = 0 To PreferenceEntity.VentilatorTestSettingsField.VT305.PressurePort.ListValue.Length - 1
@@ -529,7 +529,7 @@ Partial Public Class TestElementPresenter
 
             parameterDetailslist.Add(parameterunitsObj)
 
-        ElseIf ansurTestElementObject.TestID = 3000 Then
+        ElseIf ansurTestElementObject.TestID = Common.PlugInConstants.ContinuosFlowTestId Then
             For k As Integer = 0 To configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList.Count - 1
                 parameterunitsObj.ParameterName = configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).DisplayName
                 parameterunitsObj.UnitName = configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).UnitSelected

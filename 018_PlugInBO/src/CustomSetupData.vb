@@ -32,15 +32,15 @@ Friend Class CustomSetupData
             ' 2000 for leak, 3000 for continuous flow. Any other id leaves _customSetupObject
             ' untouched. The call then returns the object from the previous call, or Nothing
             ' if there was none.
-            If testId = 1000 Then
+            If testId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 _customSetupObject = New FullBreathParameterTest
                 ' ReadFromXml is handed a fresh instance, and its return value replaces that
                 ' instance. The caller receives the returned object.
                 _customSetupObject = Common.XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/TestElements/FullBreathParameterTest", _customSetupObject)
-            ElseIf testId = 2000 Then
+            ElseIf testId = Common.PlugInConstants.LeakTestId Then
                 _customSetupObject = New LeakTest
                 _customSetupObject = Common.XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/TestElements/LeakTest", _customSetupObject)
-            ElseIf testId = 3000 Then
+            ElseIf testId = Common.PlugInConstants.ContinuosFlowTestId Then
                 _customSetupObject = New ContinuousFlowTest
                 _customSetupObject = Common.XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/TestElements/ContinuousFlowTest", _customSetupObject)
             End If

@@ -63,11 +63,11 @@ Public Class MeasurementData
     ''' </summary>
     Public ReadOnly Property Description() As String Implements IMeasurement.Description
         Get
-            If TestId = 1000 Then
+            If TestId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 Return FullBreathObject.DisplayName
-            ElseIf TestId = 2000 Then
+            ElseIf TestId = Common.PlugInConstants.LeakTestId Then
                 Return LeakTestObject.DisplayName
-            ElseIf TestId = 3000 Then
+            ElseIf TestId = Common.PlugInConstants.ContinuosFlowTestId Then
                 Return ContinuousFlowTestObject.DisplayName
             End If
             Return ""
@@ -87,11 +87,11 @@ Public Class MeasurementData
     ''' </summary>
     Public ReadOnly Property Key() As String Implements IMeasurement.Key
         Get
-            If TestId = 1000 Then
+            If TestId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 Return FullBreathObject.KeyName
-            ElseIf TestId = 2000 Then
+            ElseIf TestId = Common.PlugInConstants.LeakTestId Then
                 Return LeakTestObject.KeyName
-            ElseIf TestId = 3000 Then
+            ElseIf TestId = Common.PlugInConstants.ContinuosFlowTestId Then
                 Return ContinuousFlowTestObject.KeyName
             End If
             Return Nothing
@@ -103,11 +103,11 @@ Public Class MeasurementData
     ''' </summary>
     Public ReadOnly Property LimitKey() As String Implements IMeasurement.LimitKey
         Get
-            If TestId = 1000 Then
+            If TestId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 Return FullBreathObject.KeyName
-            ElseIf TestId = 2000 Then
+            ElseIf TestId = Common.PlugInConstants.LeakTestId Then
                 Return LeakTestObject.KeyName
-            ElseIf TestId = 3000 Then
+            ElseIf TestId = Common.PlugInConstants.ContinuosFlowTestId Then
                 Return ContinuousFlowTestObject.KeyName
             End If
             Return ""
@@ -150,11 +150,11 @@ Public Class MeasurementData
     End Property
     Public ReadOnly Property Unit() As String Implements IMeasurement.Unit
         Get
-            If TestId = 1000 Then
+            If TestId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 Return FullBreathObject.UnitSelected
-            ElseIf TestId = 2000 Then
+            ElseIf TestId = Common.PlugInConstants.LeakTestId Then
                 Return LeakTestObject.UnitSelected
-            ElseIf TestId = 3000 Then
+            ElseIf TestId = Common.PlugInConstants.ContinuosFlowTestId Then
                 Return ContinuousFlowTestObject.UnitSelected
             End If
             Return ""
@@ -195,11 +195,11 @@ Public Class MeasurementData
 
         resultData = CType(resultObject, TestGuideResults)
         Me.TestId = testid
-        If testid = 1000 Then
+        If testid = Common.PlugInConstants.FullBreadthParameterTestId Then
             FullBreathObject = CType(configObject, FullBreathParameterDetails)
-        ElseIf testid = 2000 Then
+        ElseIf testid = Common.PlugInConstants.LeakTestId Then
             LeakTestObject = CType(configObject, ParameterDetails)
-        ElseIf testid = 3000 Then
+        ElseIf testid = Common.PlugInConstants.ContinuosFlowTestId Then
             ContinuousFlowTestObject = CType(configObject, ContinuousFlowTestParameterSettingParameterDetails)
         End If
     End Sub

@@ -183,15 +183,15 @@ namespace PlugInEntry
                 // Test IDs map to defaults: 1000 is full breath, 2000 is leak and 3000 is
                 // continuous flow. Any other ID leaves _object null, and null is passed to
                 // LoadDefaultSetting.
-                if (_completeElement.TestID == 1000)
+                if (_completeElement.TestID == PlugInConstants.FullBreadthParameterTestId)
                 {
                     _object = _fullBreathTestObj;
                 }
-                else if (_completeElement.TestID == 2000)
+                else if (_completeElement.TestID == PlugInConstants.LeakTestId)
                 {
                     _object = _leakTestObj;
                 }
-                else if (_completeElement.TestID == 3000)
+                else if (_completeElement.TestID == PlugInConstants.ContinuosFlowTestId)
                 {
                     _object = _continuousFlowTestObj;
                 }
@@ -231,15 +231,15 @@ namespace PlugInEntry
                 _limitPresenterObject = (LimitPresenter)_testElementObject.Limits;
                 if (_limitPresenterObject != null)
                 {
-                    if (_completeElement.TestID == 1000)
+                    if (_completeElement.TestID == PlugInConstants.FullBreadthParameterTestId)
                     {
                         _limitPresenterObject.LoadDefaultSetting(_configPresenterObject);
                     }
-                    if (_completeElement.TestID == 2000)
+                    if (_completeElement.TestID == PlugInConstants.LeakTestId)
                     {
                         _limitPresenterObject.LoadDefaultSetting(_configPresenterObject);
                     }
-                    if (_completeElement.TestID == 3000)
+                    if (_completeElement.TestID == PlugInConstants.ContinuosFlowTestId)
                     {
                         _limitPresenterObject.LoadDefaultSetting(_configPresenterObject);
                     }
@@ -411,13 +411,13 @@ namespace PlugInEntry
                     case EImageSize.IMAGE_SIZE_16:
                         switch (testId)
                         {
-                            case 1000:
+                            case PlugInConstants.FullBreadthParameterTestId:
                                 _nameOfIconFile = "TE_FB1";
                                 break;
-                            case 2000:
+                            case PlugInConstants.LeakTestId:
                                 _nameOfIconFile = "TE_LT1";
                                 break;
-                            case 3000:
+                            case PlugInConstants.ContinuosFlowTestId:
                                 _nameOfIconFile = "TE_CF1";
                                 break;
                             default:
@@ -428,13 +428,13 @@ namespace PlugInEntry
                     case EImageSize.IMAGE_SIZE_32:
                         switch (testId)
                         {
-                            case 1000:
+                            case PlugInConstants.FullBreadthParameterTestId:
                                 _nameOfIconFile = "TE_FB2";
                                 break;
-                            case 2000:
+                            case PlugInConstants.LeakTestId:
                                 _nameOfIconFile = "TE_LT2";
                                 break;
-                            case 3000:
+                            case PlugInConstants.ContinuosFlowTestId:
                                 _nameOfIconFile = "TE_CF2";
                                 break;
                             default:

@@ -30,7 +30,7 @@ Partial Public Class CustomSetupPresenter
 
         Try
 
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 'Execution time parameters are meaningful only when the Slider Reference changed.
 
                 If sliderChange = True Then
@@ -76,7 +76,7 @@ Partial Public Class CustomSetupPresenter
                 ' a Double.
                 CustomSetupView.FBSliderValue = CStr(TestDuration / 1)
 
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
 
                 If sliderChange = True Then
 
@@ -110,7 +110,7 @@ Partial Public Class CustomSetupPresenter
 
                 CustomSetupView.LTSliderValue = CStr(TestDuration / 1)
 
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
 
                 If sliderChange = True Then
 
@@ -169,7 +169,7 @@ Partial Public Class CustomSetupPresenter
 
         Try
 
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 ' Nothing is validated or stored when the interface is Nothing.
                 If Not (FullBreathInterface Is Nothing) Then
                     'Testing the validity of the Trend Hours user data.
@@ -236,7 +236,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                 If Not (LeakTestInterface Is Nothing) Then
 
                     'Testing the validity of the Trend Hours user data.
@@ -283,7 +283,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                 If Not (ContinuousFlowTestInterface Is Nothing) Then
 
                     'Testing the validity of the Trend Hours user data.

@@ -261,7 +261,7 @@ Partial Public Class CustomSetupPresenter
                 If Not loadingXml Then
                     If Not displayTrendMessage Then
                         'Valiatation for FB trend time
-                        If CustomSetupView.TestId = 1000 Then
+                        If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                             If CustomSetupView.FBTrendPeriodChecked Then
                                 'Validating TrendTime should be less than testDuration
                                 If TrendTime > TestDuration And TrendTime < SamplingTime And Not CustomSetupView.FBIndefiniteChecked And CustomSetupView.FBSamplingPeriodChecked And CustomSetupView.FBTrendPeriodChecked Then
@@ -320,7 +320,7 @@ Partial Public Class CustomSetupPresenter
 
                                 End If
                             End If
-                        ElseIf CustomSetupView.TestId = 2000 Then
+                        ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                             If CustomSetupView.LTTrendPeriodChecked Then
                                 If TrendTime > TestDuration And TrendTime < SamplingTime And Not CustomSetupView.LTIndefiniteChecked And CustomSetupView.LTSamplingPeriodEnable And CustomSetupView.LTTrendPeriodChecked Then
                                     displayTrendMessage = True
@@ -364,7 +364,7 @@ Partial Public Class CustomSetupPresenter
                                 End If
                             End If
 
-                        ElseIf CustomSetupView.TestId = 3000 Then
+                        ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                             If CustomSetupView.LTTrendPeriodChecked Then
                                 'For CF test it should check whether FBIndefinite is Checked or not
                                 If TrendTime > TestDuration And TrendTime < SamplingTime And Not CustomSetupView.FBIndefiniteChecked And CustomSetupView.LTSamplingPeriodEnable And CustomSetupView.LTTrendPeriodChecked Then

@@ -16,7 +16,7 @@ Partial Public Class CustomSetupPresenter
 
             ' Only test 2000 fills pressure units here. Test 3000 hands off to the flow-unit
             ' loader, and any other test id leaves the grid untouched.
-            If CustomSetupView.TestId = 2000 Then
+            If CustomSetupView.TestId = PlugInConstants.LeakTestId Then
 
                 For Each item As DataGridViewRow In CustomSetupView.LTDataGrid.Rows
 
@@ -159,7 +159,7 @@ Partial Public Class CustomSetupPresenter
 
                 Next
 
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
 
                 LoadCFDataGridComboBox()
 
@@ -299,7 +299,7 @@ Partial Public Class CustomSetupPresenter
 
             ' For test 1000, both branches set each option's enabled state from its own
             ' checked state. The enabled argument only matters while loadingXml is True.
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
 
                 If enabled Then
 
@@ -328,7 +328,7 @@ Partial Public Class CustomSetupPresenter
 
                 End If
 
-            ElseIf CustomSetupView.TestId = 2000 Or CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Or CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
 
                 ' For tests 2000 and 3000, the trend period follows its checkbox, and sampling
                 ' period is always checked.

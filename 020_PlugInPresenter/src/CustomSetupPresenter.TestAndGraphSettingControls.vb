@@ -337,13 +337,13 @@ Partial Public Class CustomSetupPresenter
     Private Sub UpdateTrendPart(ByVal seconds As Boolean)
         Dim trendPeriod As Object
         Dim partValue As Integer
-        Dim fullBreath As Boolean = (CustomSetupView.TestId = 1000)
+        Dim fullBreath As Boolean = (CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId)
         Try
             If fullBreath And Not FullBreathInterface Is Nothing Then
                 trendPeriod = FullBreathInterface.GraphSettings.TrendGraphSetting.TrendPeriod
-            ElseIf CustomSetupView.TestId = 2000 And Not LeakTestInterface Is Nothing Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId And Not LeakTestInterface Is Nothing Then
                 trendPeriod = LeakTestInterface.GraphSettings.TrendGraphSetting.TrendPeriod
-            ElseIf CustomSetupView.TestId = 3000 And Not ContinuousFlowTestInterface Is Nothing Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId And Not ContinuousFlowTestInterface Is Nothing Then
                 trendPeriod = ContinuousFlowTestInterface.GraphSettings.TrendGraphSetting.TrendPeriod
             Else
                 Return
@@ -383,11 +383,11 @@ Partial Public Class CustomSetupPresenter
                     CustomSetupView.FBTrendHoursValue = CustomSetupView.FBTestExecutionHours
                     CustomSetupView.FBTrendMinutesValue = CustomSetupView.FBTestExecutionMinute
                     CustomSetupView.FBTrendSecondsValue = CustomSetupView.FBTestExecutionSeconds
-                ElseIf CustomSetupView.TestId = 2000 And Not CustomSetupView.LTIndefiniteChecked Then
+                ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId And Not CustomSetupView.LTIndefiniteChecked Then
                     CustomSetupView.LTTrendHoursValue = CustomSetupView.LTTestExecutionHoursValue
                     CustomSetupView.LTTrendMinutesValue = CustomSetupView.LTTestExecutionMinuteValue
                     CustomSetupView.LTTrendSecondsValue = CustomSetupView.LTTestExecutionSecondsValue
-                ElseIf CustomSetupView.TestId = 3000 And Not CustomSetupView.FBIndefiniteChecked Then
+                ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId And Not CustomSetupView.FBIndefiniteChecked Then
                     CustomSetupView.LTTrendHoursValue = CustomSetupView.FBTestExecutionHours
                     CustomSetupView.LTTrendMinutesValue = CustomSetupView.FBTestExecutionMinute
                     CustomSetupView.LTTrendSecondsValue = CustomSetupView.FBTestExecutionSeconds

@@ -14,7 +14,7 @@ Partial Public Class CustomSetupPresenter
         Try
             Dim minutesInSeconds As Integer
             Dim maxHrs As Integer
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 If Not FullBreathInterface Is Nothing Then
                     maxHrs = CLng(CustomSetupView.FBTestExecutionHours)
 
@@ -67,7 +67,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                 If Not LeakTestInterface Is Nothing Then
                     maxHrs = CLng(CustomSetupView.LTTestExecutionHoursValue)
 
@@ -100,7 +100,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                 If Not ContinuousFlowTestInterface Is Nothing Then
                     maxHrs = CLng(CustomSetupView.FBTestExecutionHours)
 
@@ -162,7 +162,7 @@ Partial Public Class CustomSetupPresenter
         Try
             Dim floatSeconds As Integer
             Dim maxTestMinutes As Integer
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 If Not FullBreathInterface Is Nothing Then
                     maxTestMinutes = CLng(CustomSetupView.FBSamplingMinutesValue)
 
@@ -216,7 +216,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                 If Not LeakTestInterface Is Nothing Then
                     maxTestMinutes = CLng(CustomSetupView.LTSamplingMinutesValue)
 
@@ -252,7 +252,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                 If Not ContinuousFlowTestInterface Is Nothing Then
                     maxTestMinutes = CLng(CustomSetupView.LTSamplingMinutesValue)
 
@@ -312,7 +312,7 @@ Partial Public Class CustomSetupPresenter
             Dim floatSeconds As Integer
             Dim maxTestSeconds As Integer
 
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 If Not FullBreathInterface Is Nothing Then
                     maxTestSeconds = CLng(CustomSetupView.FBSamplingSecondsValue)
 
@@ -358,7 +358,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                 If Not LeakTestInterface Is Nothing Then
                     maxTestSeconds = CLng(CustomSetupView.LTSamplingSecondsValue)
 
@@ -396,7 +396,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                 If Not ContinuousFlowTestInterface Is Nothing Then
                     maxTestSeconds = CLng(CustomSetupView.LTSamplingSecondsValue)
 

@@ -21,7 +21,7 @@ Partial Public Class CustomSetupPresenter
             ' Test ID 1000 uses FullBreathInterface and the FB view fields. 2000 uses
             ' LeakTestInterface and the LT fields. 3000 uses ContinuousFlowTestInterface but reads
             ' and writes the same FB view fields as 1000.
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 If FullBreathInterface IsNot Nothing Then
                     ' CInt throws OverflowException if the value is outside the Integer range. The
                     ' catch blocks below log that exception and rethrow it.
@@ -73,7 +73,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                 If LeakTestInterface IsNot Nothing Then
                     Dim longValue As Integer = CInt(CLng(CustomSetupView.LTTestExecutionMinuteValue))
                     ' The leak test branch uses the same hour-limit rule as test 1000, applied to
@@ -109,7 +109,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                 If ContinuousFlowTestInterface IsNot Nothing Then
                     ' This branch checks its limits against ContinuousFlowTestInterface settings
                     ' but edits the FB view fields shared with test ID 1000.
@@ -165,7 +165,7 @@ Partial Public Class CustomSetupPresenter
     Public Sub UpdateTestSeconds()
 
         Try
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 If FullBreathInterface IsNot Nothing Then
                     ' CInt throws OverflowException if the seconds value is outside the Integer
                     ' range.
@@ -208,7 +208,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                 If LeakTestInterface IsNot Nothing Then
                     Dim longValue As Integer = CInt(CLng(CustomSetupView.LTTestExecutionSecondsValue))
                     If CDbl(CustomSetupView.LTTestExecutionHoursValue) >= LeakTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.MaximumValue Then
@@ -239,7 +239,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                     End If
                 End If
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                 If ContinuousFlowTestInterface IsNot Nothing Then
                     ' This reads the shared FB seconds field, the same one used for test ID 1000.
                     Dim longValue As Integer = CInt(CLng(CustomSetupView.FBTestExecutionSeconds))

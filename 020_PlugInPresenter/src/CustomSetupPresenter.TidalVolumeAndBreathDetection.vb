@@ -76,14 +76,14 @@ Partial Public Class CustomSetupPresenter
             length = Preference.VentilatorTestSettingsField.VTPlus.BreathDetectMode.ListValue.Length
             selectedobj = Preference.VentilatorTestSettingsField.VTPlus.BreathDetectMode
 
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
 
                 ' For test 1000 the loop stops at length - 2, so the last breath-detection
                 ' entry is never offered. An empty list gives an upper bound of -2 and adds
                 ' nothing.
                 For i As Integer = 0 To length - 2
                     x = selectedobj.ListValue(i)
-                    If (x.ListValueID = selectedobj.SetValue) And Not (CustomSetupView.TestId = 3000) Then
+                    If (x.ListValueID = selectedobj.SetValue) And Not (CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId) Then
                         CustomSetupView.LoadFBPlusBreathDetectionModeItem(New KeyValuePair(Of Integer, String)(selectedobj.ListValue(i).ListValueID, Translate(selectedobj.ListValue(i).DisplayName)), True)
                     Else
                         CustomSetupView.LoadFBPlusBreathDetectionModeItem(New KeyValuePair(Of Integer, String)(selectedobj.ListValue(i).ListValueID, Translate(selectedobj.ListValue(i).DisplayName)), False)
@@ -94,7 +94,7 @@ Partial Public Class CustomSetupPresenter
                     ' Outside test 1000 the stored SetValue is ignored. Only test 3000 marks
                     ' an entry, the one with ID 0, and any other test shows the list with
                     ' nothing marked.
-                    If (CustomSetupView.TestId = 3000) And selectedobj.ListValue(i).ListValueID = 0 Then
+                    If (CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId) And selectedobj.ListValue(i).ListValueID = 0 Then
                         CustomSetupView.LoadFBPlusBreathDetectionModeItem(New KeyValuePair(Of Integer, String)(selectedobj.ListValue(i).ListValueID, Translate(selectedobj.ListValue(i).DisplayName)), True)
                     Else
                         CustomSetupView.LoadFBPlusBreathDetectionModeItem(New KeyValuePair(Of Integer, String)(selectedobj.ListValue(i).ListValueID, Translate(selectedobj.ListValue(i).DisplayName)), False)

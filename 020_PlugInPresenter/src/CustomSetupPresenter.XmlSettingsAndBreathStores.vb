@@ -181,7 +181,7 @@ Partial Public Class CustomSetupPresenter
             Dim itemSelected As Object = CustomSetupView.FBFlowPortSelected
             FlowPortItemSelected = If(itemSelected Is Nothing, Nothing, CType(itemSelected, KeyValuePair(Of Integer, String)))
             For j As Integer = 0 To Preference.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue.Length - 1
-                If FlowPortItemSelected.Key = Preference.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue(j).ListValueID And CustomSetupView.TestId <> 3000 Then
+                If FlowPortItemSelected.Key = Preference.VentilatorTestSettingsField.VTPlus.FlowPort.ListValue(j).ListValueID And CustomSetupView.TestId <> PlugInConstants.ContinuosFlowTestId Then
                 End If
             Next
 

@@ -226,7 +226,7 @@ Partial Public Class CustomSetupPresenter
     Public Sub LoadUserControl(ByVal testData As Object, ByVal preferenceData As PlugInDTO.IPreference)
         Try
             'Check which Test is trying to be shown
-            If CustomSetupView.TestId = 1000 Then
+            If CustomSetupView.TestId = PlugInConstants.FullBreadthParameterTestId Then
                 Preference = preferenceData
                 ' testData is an Object. If it does not implement the interface, the conversion
                 ' throws and the general handler logs and rethrows it. A Nothing value reaches the
@@ -244,7 +244,7 @@ Partial Public Class CustomSetupPresenter
                     SaveFBStandardGrid()
                     UpdateDuration()
                 End If
-            ElseIf CustomSetupView.TestId = 2000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.LeakTestId Then
                 Preference = preferenceData
                 LeakTestInterface = testData
                 If LeakTestInterface Is Nothing Then
@@ -258,7 +258,7 @@ Partial Public Class CustomSetupPresenter
                     SaveLTDataGrid()
                     UpdateDuration()
                 End If
-            ElseIf CustomSetupView.TestId = 3000 Then
+            ElseIf CustomSetupView.TestId = PlugInConstants.ContinuosFlowTestId Then
                 Preference = preferenceData
                 ContinuousFlowTestInterface = testData
                 If ContinuousFlowTestInterface Is Nothing Then

@@ -86,7 +86,7 @@ Public Class ExpectedResultPresenter
             ' A testId other than 1000, 2000 or 3000 defines no limits, but ShowLimits is still
             ' called.
             Select Case testId
-                Case 1000
+                Case PlugInConstants.FullBreadthParameterTestId
                     ' Full breath and continuous flow pass this same operation string. It is
                     ' passed only for parameters whose limit setting is not None.
                     operation = "<op>Y;X+Y;X+(X*Y%)</op>"
@@ -111,7 +111,7 @@ Public Class ExpectedResultPresenter
                         Throw New GasFlowAnalyzerException("Exception when object storing is nothing.")
                     End If
 
-                Case 2000
+                Case PlugInConstants.LeakTestId
                     'Set the param list to the param list in the plug in object.
                     If LeakTestObject IsNot Nothing Then
                         ' The leak test list is read through ParameterDetails. Its limits never
@@ -127,7 +127,7 @@ Public Class ExpectedResultPresenter
                         Throw New GasFlowAnalyzerException("Exception when object storing is nothing.")
                     End If
 
-                Case 3000
+                Case PlugInConstants.ContinuosFlowTestId
                     operation = "<op>Y;X+Y;X+(X*Y%)</op>"
                     'Set the param list to the param list in the plug in object.
                     If ContinuousFlowTestObject IsNot Nothing Then
