@@ -10,29 +10,29 @@ Partial Public Class CustomSetupPresenter
     ''' Handling the Indefinite checkbox click
     ''' </summary>
     Public Sub IndefiniteClick()
-        ' disableStatus is True when Indefinite is unchecked, so a True value enables the duration
+        ' durationEnabled is True when Indefinite is unchecked, so a True value enables the duration
         ' fields and a False value disables them.
-        Dim disableStatus As Boolean
+        Dim durationEnabled As Boolean
         Try
             If Me.CustomSetupView.TestId = EnumTest.FullBreath Then
 
                 If Me.CustomSetupView.FBIndefiniteChecked Then
-                    disableStatus = False
+                    durationEnabled = False
                     ' With an indefinite duration, the snapshot apply-to setting is reset to the
                     ' id of the first SnapshotApply entry, and the view is then synced to that id.
                     Me.FullBreathInterface.GraphSettings.SnapShotSetting.SnapshotApply.Value = Me.FullBreathInterface.GraphSettings.SnapShotSetting.SnapshotApply.SnapshotApply(0).id
                     'Update to the UI
                     Me.CustomSetupView.FBSnapshotApplyToSelectedIndex = (Me.FullBreathInterface.GraphSettings.SnapShotSetting.SnapshotApply.Value)
                 Else
-                    disableStatus = True
+                    durationEnabled = True
                 End If
-                Me.CustomSetupView.FBTestExecutionEnable(disableStatus)
+                Me.CustomSetupView.FBTestExecutionEnable(durationEnabled)
                 ' Duration is kept in seconds: 1 h 2 min 3 s gives 3600 + 120 + 3 = 3723.
                 Me.TestDuration = CLng(Me.CustomSetupView.FBTestExecutionHours * 60 * 60 +
                     Me.CustomSetupView.FBTestExecutionMinute * 60 + Me.CustomSetupView.FBTestExecutionSeconds)
                 ' A fixed duration is validated only when it applies; with Indefinite checked,
                 ' TestDuration is still recalculated but not validated.
-                If disableStatus Then
+                If durationEnabled Then
                     Me.ValidateDurationTimer()
                 End If
 
@@ -45,18 +45,18 @@ Partial Public Class CustomSetupPresenter
 
             ElseIf (Me.CustomSetupView.TestId = EnumTest.GasDelivery) Then
                 If Me.CustomSetupView.LTIndefiniteChecked Then
-                    disableStatus = False
+                    durationEnabled = False
                     Me.LeakTestInterface.GraphSettings.SnapShotSetting.SnapshotApply.Value = Me.LeakTestInterface.GraphSettings.SnapShotSetting.SnapshotApply.SnapshotApply(0).id
                     'Update to the UI
                     Me.CustomSetupView.LTSnapshotApplyToSelectedIndex = (Me.LeakTestInterface.GraphSettings.SnapShotSetting.SnapshotApply.Value)
                 Else
-                    disableStatus = True
+                    durationEnabled = True
                 End If
 
-                Me.CustomSetupView.LTTestExecutionEnable(disableStatus)
+                Me.CustomSetupView.LTTestExecutionEnable(durationEnabled)
                 Me.TestDuration = CLng(Me.CustomSetupView.LTTestExecutionHoursValue * 60 * 60 +
                                     Me.CustomSetupView.LTTestExecutionMinuteValue * 60 + Me.CustomSetupView.LTTestExecutionSecondsValue)
-                If disableStatus Then
+                If durationEnabled Then
                     Me.ValidateDurationTimer()
                 End If
                 Me.LeakTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = Me.CustomSetupView.LTTestExecutionHoursValue
@@ -67,18 +67,18 @@ Partial Public Class CustomSetupPresenter
                 ' This branch reads the full-breath indefinite checkbox and duration fields, and
                 ' writes the result to the continuous-flow settings.
                 If Me.CustomSetupView.FBIndefiniteChecked Then
-                    disableStatus = False
+                    durationEnabled = False
                     Me.ContinuousFlowTestInterface.GraphSettings.SnapShotSetting.SnapshotApply.Value = Me.ContinuousFlowTestInterface.GraphSettings.SnapShotSetting.SnapshotApply.SnapshotApply(0).id
                     'Update to the UI
                     Me.CustomSetupView.LTSnapshotApplyToSelectedIndex = (Me.ContinuousFlowTestInterface.GraphSettings.SnapShotSetting.SnapshotApply.Value)
                 Else
-                    disableStatus = True
+                    durationEnabled = True
                 End If
 
-                Me.CustomSetupView.FBTestExecutionEnable(disableStatus)
+                Me.CustomSetupView.FBTestExecutionEnable(durationEnabled)
                 Me.TestDuration = CLng(Me.CustomSetupView.FBTestExecutionHours * 60 * 60 +
                                     Me.CustomSetupView.FBTestExecutionMinute * 60 + Me.CustomSetupView.FBTestExecutionSeconds)
-                If disableStatus Then
+                If durationEnabled Then
                     Me.ValidateDurationTimer()
                 End If
                 Me.ContinuousFlowTestInterface.TestSettings.ExecutionTime.TestDuration.Hours.SetValue = Me.CustomSetupView.FBTestExecutionHours

@@ -810,13 +810,13 @@ Public Class ResultViewPresenter
     ''''<remarks></remarks>
     Private Sub AddRecord(ByVal cwd As BEWaveformData, ByRef nodParent As TreeNode)
         Dim node As TreeNode
-        Dim nodSnapshot As TreeNode
+        Dim nodRecord As TreeNode
         Dim wfKey As String
         Try
             ' Add recordings
-            nodSnapshot = treeNode.Nodes.Find(nodParent.Name, True)(0).Nodes.Add(cwd.Key, Translate(cwd.Title))
+            nodRecord = treeNode.Nodes.Find(nodParent.Name, True)(0).Nodes.Add(cwd.Key, Translate(cwd.Title))
 
-            With nodSnapshot
+            With nodRecord
                 .Expand()
                 ' The tag marks this as a record node; its children are tagged as recording
                 ' waveforms, which NodeDoubleClick looks up in the recording collection.
@@ -866,7 +866,7 @@ Public Class ResultViewPresenter
             End With
 
             'Set the appropriate checked value
-            nodSnapshot.Checked = AllChildrenChecked(nodSnapshot)
+            nodRecord.Checked = AllChildrenChecked(nodRecord)
 
         Catch objException As System.Runtime.InteropServices.COMException
             LogError("Exception when loading the control.", objException.StackTrace)
