@@ -72,13 +72,13 @@ Partial Public Class ResultPresenter
     Private gasType As String
     Private duration As String
     Private stackeDisplayed As Boolean
-    'CR # 613 - for Ventilator parameter show isolated display for other parameters except ventilator parameter
+    'for Ventilator parameter show isolated display for other parameters except ventilator parameter
     Private isSnapshot As Boolean
     Private iResultDataForSanpshot As GraphParameters
     Private count As Integer
     Private mid As Integer
     Private snapshotDataCount As Integer
-    Private isSnapShotStartedFor1Min As Boolean      ''CR 768 fix
+    Private isSnapShotStartedFor1Min As Boolean
     WithEvents backgroundWorker1 As System.ComponentModel.BackgroundWorker
     Private isSnapShotExistsValue As Boolean
     Private isRecordOptionExistsValue As Boolean
@@ -238,8 +238,7 @@ Partial Public Class ResultPresenter
             ' 2960 that is 5920 and 2237. Every single-cell row builder repeats this layout, so
             ' change them all together or the printed rows will not line up.
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -271,8 +270,7 @@ Partial Public Class ResultPresenter
 
             header = "|{\i\b " & StartTimeHeader & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
 
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
@@ -323,8 +321,7 @@ Partial Public Class ResultPresenter
             ' TestSettings is printed exactly as passed, without going through Translate.
             header = "|{\i\b " & TestSettings & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -347,8 +344,7 @@ Partial Public Class ResultPresenter
             lCol = (ansurReport.PageWidth(EAnsurReportTextStyle.eAnsurStyleTableDefault) - 1120) \ 3
             header = "|{\i\b " & ReportHeader & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -401,8 +397,7 @@ Partial Public Class ResultPresenter
             ' column wide for the parameter names that follow.
             header = "|{\i\b " & selectedStandardString & "};"
             format = "|<" & 2 * lCol & "|>+|^+!" & lCol - 723
-            Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-            format = value
+            format = "<+" & 560 & format & "|<+" & 560 & ";"
         Catch ex As GasFlowAnalyzerException
             LogError("Exception when printing the Test Result.", ex.StackTrace)
             Throw
@@ -426,7 +421,7 @@ Partial Public Class ResultPresenter
             LimitsHeader = "LimitsApplyTo:" & ansurReport.Translate("VTPlus", GetLimits)
             ' Tests 1000 and 3000 label the port as a flow port or sensor; all other tests label
             ' it as a pressure port.
-            If (Me.TestId = 1000 Or Me.TestId = 3000) Then
+            If (Me.TestId = PlugInConstants.FullBreadthParameterTestId Or Me.TestId = PlugInConstants.ContinuosFlowTestId) Then
                 SelectFlowPortHeader = ansurReport.Translate("VTPlus", "20306::Flow Port/Sensor") & ":" & ansurReport.Translate("VTPlus", GetFlowportSelected)
             Else
                 SelectFlowPortHeader = ansurReport.Translate("VTPlus", "20512::Pressure Port") & ":" & ansurReport.Translate("VTPlus", GetFlowportSelected)
@@ -466,22 +461,19 @@ Partial Public Class ResultPresenter
             ' Divided by 4 here. The first column is narrowed by 723 and the trailing column has
             ' no width of its own.
             lCol = (ansurReport.PageWidth(EAnsurReportTextStyle.eAnsurStyleTableDefault) - 1120) \ 4
-            'CR #796 "Plug-In Restructuring  : Result screen" 
             'replaced the  spacing in header by grammar and also need to include the "Ventilator."
-            If (Me.TestId = 2000) Then
+            If (Me.TestId = PlugInConstants.LeakTestId) Then
                 ' Test 2000 has no ventilator title, so its header has five cells with blanks
                 ' where the other tests put Ventilator. For any TestId other than 2000, 1000 or
                 ' 3000, neither header nor format is assigned, and the caller keeps whatever it
                 ' passed in.
                 header = "|{\i\b }|{\i\b }|{\i\b " & measurementsValue & "}|{\i\b " & limitsValue & "}|{\i\b };"
                 format = "|<" & lCol - 723 & "|^+" & lCol & "|<+" & lCol & "|<+" & lCol & "|>+!"
-                Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-                format = value
-            ElseIf (Me.TestId = 1000 Or Me.testElementId = 3000) Then
+                format = "<+" & 560 & format & "|<+" & 560 & ";"
+            ElseIf (Me.TestId = PlugInConstants.FullBreadthParameterTestId Or Me.testElementId = PlugInConstants.ContinuosFlowTestId) Then
                 header = "|{\i\b }|{\i\b " & ventilatorValue & "}|{\i\b " & measurementsValue & "}|{\i\b " & limitsValue & "};"
                 format = "|<" & lCol - 723 & "|<+" & lCol & "|<+" & lCol & "|^+" & lCol & "|>+!"
-                Dim value = "<+" & 560 & format & "|<+" & 560 & ";"
-                format = value
+                format = "<+" & 560 & format & "|<+" & 560 & ";"
             End If
 
         Catch ex As GasFlowAnalyzerException

@@ -297,7 +297,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_GetComment()"
 
     ''' <summary>
-    ''' Issue#161
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub frmTestGuide_GetComment() Handles frmTestGuide.GetComment
@@ -313,7 +312,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_UpdateSerialNumber()"
 
     ''' <summary>
-    ''' Issue#161
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
@@ -328,7 +326,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_TestGuide_ResetGraph()"
 
     ''' <summary>
-    ''' Issue#FB-625
     ''' </summary>
     ''' <param name="listOfSnapshotKeys"></param>
     ''' <param name="listOfRecordOption"></param>
@@ -357,7 +354,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_TestGuide_ResetGraph1()"
 
     ''' <summary>
-    ''' Issue#FB-625
     ''' Clears Graph when new test has Started
     ''' </summary>
     ''' <remarks></remarks>
@@ -386,7 +382,6 @@ Partial Public Class TestElementPresenter
 #Region "Method Name: frmTestGuide_TestGuide_ClearGraph()"
 
     ''' <summary>
-    ''' Issue#FB-625
     ''' </summary>
     ''' <remarks>TestGuide_ClearGraph is called from graphs</remarks>
     Private Sub frmTestGuide_TestGuide_ClearGraph() Handles frmTestGuide.TestGuide_ClearGraph
@@ -472,8 +467,7 @@ Partial Public Class TestElementPresenter
     ''' <remarks></remarks>
     Private Sub FormReSize(ByVal itsSetup As ITestSetup)
         ' CType throws InvalidCastException if the setup passed in is not a CTestSetup.
-        Dim setup As ansurCore.CTestSetup = CType(itsSetup, ansurCore.CTestSetup)
-        setup.WindowData.Apply(frmTestGuide.Handle.ToInt32())
+        CType(itsSetup, ansurCore.CTestSetup).WindowData.Apply(frmTestGuide.Handle.ToInt32())
     End Sub
 
 #End Region
@@ -488,7 +482,7 @@ Partial Public Class TestElementPresenter
         ' Each call replaces the list, so entries from an earlier test never carry over.
         parameterDetailslist = New List(Of ParameterUnits)()
         parameterunitsObj = New ParameterUnits()
-        If ansurTestElementObject.TestID = 1000 Then
+        If ansurTestElementObject.TestID = Common.PlugInConstants.FullBreadthParameterTestId Then
             For i As Integer = 0 To configDataObj.FullBreathObject.ParameterSetting.StandardList.Count - 1
 
                 ' A name containing the translated low-pressure text is replaced by the port name
@@ -509,7 +503,7 @@ Partial Public Class TestElementPresenter
 
             Next
 
-        ElseIf ansurTestElementObject.TestID = 2000 Then
+        ElseIf ansurTestElementObject.TestID = Common.PlugInConstants.LeakTestId Then
             Dim keyName As String = ""
             ' If several entries match SetValue, the last match wins.
             For j As Integer = 0 To PreferenceEntity.VentilatorTestSettingsField.VT305.PressurePort.ListValue.Length - 1
@@ -535,7 +529,7 @@ Partial Public Class TestElementPresenter
 
             parameterDetailslist.Add(parameterunitsObj)
 
-        ElseIf ansurTestElementObject.TestID = 3000 Then
+        ElseIf ansurTestElementObject.TestID = Common.PlugInConstants.ContinuosFlowTestId Then
             For k As Integer = 0 To configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList.Count - 1
                 parameterunitsObj.ParameterName = configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).DisplayName
                 parameterunitsObj.UnitName = configDataObj.ContinuousFlowTestObject.ParameterSetting.ParameterList(k).UnitSelected

@@ -13,16 +13,15 @@ Imports PlugInView
 Partial Public Class TestElementPresenter
     Implements ITestElement
 
-    'Defect ID 24541 , 26323 -->Unable to enable pass/fail settings in Configuration-> Graph Settings
-    'Defect ID 24541 , 26323 changes ended here
-    ' to maintain number of test started/ended for defect id 10521
+    'Unable to enable pass/fail settings in Configuration-> Graph Settings
+    ' to maintain number of test started/ended
 
-    'Defect ID 43951 List of all parameters for graph.
+    'List of all parameters for graph.
 
     Private Sub CreateResultObject(Optional ByVal fReset As Boolean = False)
         Dim strHospName As String
         Try
-            parameterDetailslist = New List(Of ParameterUnits)() 'Defect ID 24541 , 26323
+            parameterDetailslist = New List(Of ParameterUnits)()
             'Current config object linked to test element object
             configDataObj = DirectCast(ansurTestElementObject.Configuration, ConfigPresenter)
 
@@ -70,7 +69,7 @@ Partial Public Class TestElementPresenter
                 End If
             End If
             ''Full Breath setting
-            If Me.ansurTestElementObject.TestID = 1000 Then
+            If Me.ansurTestElementObject.TestID = PlugInConstants.FullBreadthParameterTestId Then
                 Me.ihour = Me.configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
                 Me.iMin = Me.configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
                 Me.iSec = Me.configDataObj.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
@@ -83,7 +82,7 @@ Partial Public Class TestElementPresenter
                     ' into a fresh object.
                     Me.parameterunitsObj = New ParameterUnits()
                 Next
-            ElseIf Me.ansurTestElementObject.TestID = 2000 Then
+            ElseIf Me.ansurTestElementObject.TestID = PlugInConstants.LeakTestId Then
                 strHospName = ""
                 'Leaktest
 
@@ -99,7 +98,7 @@ Partial Public Class TestElementPresenter
                     End If
                 Next
 
-                'Defect ID 24541 , 26323 -->Unable to enable pass/fail settings in Configuration-> Graph Settings
+                'Unable to enable pass/fail settings in Configuration-> Graph Settings
                 Me.parameterunitsObj.ParameterName = strHospName & commonClassObject.LanguageSet.Translate("VTPlus", "21049:: Pressure")
                 Me.parameterunitsObj.UnitName = Me.configDataObj.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(0).UnitSelected
                 ' Only port values 0, 1 and 2 set a key. Any other value leaves keyName as it
@@ -113,7 +112,7 @@ Partial Public Class TestElementPresenter
                 End If
                 Me.parameterDetailslist.Add(Me.parameterunitsObj)
                 ''Continuous Flow setting
-            ElseIf Me.ansurTestElementObject.TestID = 3000 Then
+            ElseIf Me.ansurTestElementObject.TestID = PlugInConstants.ContinuosFlowTestId Then
                 Me.ihour = Me.configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Hours.SetValue
                 Me.iMin = Me.configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue
                 Me.iSec = Me.configDataObj.ContinuousFlowTestObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue
@@ -126,28 +125,24 @@ Partial Public Class TestElementPresenter
                 Next
             End If
 
-            'Defect ID 43951
             DefineParameters()
 
-            ''Defect ID 35323
             If Me.ansurTestElementObject.Result Is Nothing Or fReset Then
                 If Not Me.ansurTestElementObject.Result Is Nothing And PreviousClick = False Then
                     Me.resultCheck = True
-                    'Defect ID 35342
                     If Not Me.ansurTestElementObject.Result.Status = EResultStatus.RESULT_STATUS_TEST_IN_PROGRESS Then
                         ' testCount is shared across instances. It is reset only when
                         ' startCheck is False.
                         If startCheck = False Then
                             testCount = 0
                         End If
-zz:
+RebuildResultRows:
                         Me.resultObj = DirectCast(Me.ansurTestElementObject.Result, ResultPresenter)
                         'New object for test guide because new test element starts here
                         Me.testGuideResultsListObj = New List(Of TestGuideResults)()
                         Dim lHighList As New List(Of String)()
                         Dim lLowList As New List(Of String)()
 
-                        ''Defect ID: 24930
                         'If Feasibility check is off then High and Low values are coming as empty string
                         If (KeyCollection.Contains(ToolbarView.str_prevchecked) Or KeyCollection.Contains(DefaultKeyName)) Then
                             ' Each key is the row list stored by an earlier call (see the Add
@@ -201,8 +196,7 @@ zz:
                             Me.testGuideResultsListObj.Add(Me.testGuideObj)
                         Next
                     End If
-xx:
-                    'Defect ID: 24930
+StoreLimitRows:
                     'If feasibility is off then High and Low values are coming as empty
                     Dim nIndex As Integer
                     For iIndex As Integer = 0 To LImitValuesList.Count - 1
@@ -237,7 +231,6 @@ xx:
                 Else
                     Me.resultCheck = False
 
-                    'Defect ID 35342
                     If PlugInConstants.testsummaryFlag = True Then
                         If Not Me.ansurTestElementObject.Result Is Nothing Then
                             Me.resultCheck = True
@@ -246,10 +239,10 @@ xx:
                                 ' control jumps back into the reset branch above. A result
                                 ' still in progress, with no previous-click, skips straight to
                                 ' storing the limit entry and keeps the existing rows. Any
-                                ' other result rebuilds the rows at zz first.
-                                GoTo xx
+                                ' other result rebuilds the rows at RebuildResultRows first.
+                                GoTo StoreLimitRows
                             End If
-                            GoTo zz
+                            GoTo RebuildResultRows
                         Else
                             Me.resultCheck = False
                         End If
@@ -368,7 +361,6 @@ xx:
                 End If
 
             End If
-            ''End fix Defect ID 32713
 
             Me.defaultFlag = False
         Catch ex As COMException
@@ -392,7 +384,7 @@ xx:
                 'Store values to result history
                 Me.resultObj.StoreMeasurements(graphsValues)
 
-                'SCR 1780 - code to display on waveform control
+                'code to display on waveform control
                 'when the configuration 'showprevioustestresults' is enabled, change the method call
                 ' by sending an extra parameter for previous test results. This helps in displaying
                 'a result measured value and the previous result for each measured numeric result
