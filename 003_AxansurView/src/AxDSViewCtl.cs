@@ -106,8 +106,7 @@ namespace AxansurView
             {
                 throw new AxHost.InvalidActiveXStateException("get_Text", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string _ret = this.ocx.get_Text();
-            return _ret;
+            return this.ocx.get_Text();
         }
 
         protected override void CreateSink()

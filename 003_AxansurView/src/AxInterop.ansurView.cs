@@ -168,8 +168,7 @@ namespace AxansurView
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("get_Value", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool retVal = ocx.get_Value(ref sAlpha, ref sComplete);
-			return retVal;
+			return ocx.get_Value(ref sAlpha, ref sComplete);
 		}
 
 		/// <summary>
@@ -191,8 +190,7 @@ namespace AxansurView
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("get_ItemValue", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			bool retVal = ocx.get_ItemValue(lIdx);
-			return retVal;
+			return ocx.get_ItemValue(lIdx);
 		}
 
 		public virtual void ShowElement(AnsurTypeLib.ITestElement iteOwner)
@@ -640,8 +638,7 @@ namespace AxansurView
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("get_Caption", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string retVal = ocx.get_Caption();
-			return retVal;
+			return ocx.get_Caption();
 		}
 
 		public virtual float AutoSize(float dy)
@@ -649,9 +646,7 @@ namespace AxansurView
 			if (ocx == null) {
 				throw new AxHost.InvalidActiveXStateException("AutoSize", AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			// The value from the control is cast to float before returning.
-			float retVal = (float) ocx.AutoSize(dy);
-			return retVal;
+			return ocx.AutoSize(dy);
 		}
 
 		protected override void CreateSink()

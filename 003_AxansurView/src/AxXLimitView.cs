@@ -130,8 +130,7 @@ namespace AxansurView
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetICustom", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
 			// The control's interface is returned as it is, with no wrapping.
-			AnsurTypeLib.ICustomControl ret = this.ocx.GetICustom();
-			return ret;
+			return this.ocx.GetICustom();
 		}
 		
 		protected override  void CreateSink()

@@ -31,8 +31,7 @@ namespace AxansurView
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Logo", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			stdole.StdPicture retVal = this.ocx.get_Logo();
-			return GetPictureFromIPicture(retVal);
+			return GetPictureFromIPicture(this.ocx.get_Logo());
 		}
 		
 		/// <summary>

@@ -48,8 +48,7 @@ namespace AxansurView
 				// here rather than as a property.
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Caption", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string ret = this.ocx.get_Caption();
-			return ret;
+			return this.ocx.get_Caption();
 		}
 		
 		public virtual  string get_Establishment()
@@ -58,8 +57,7 @@ namespace AxansurView
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Establishment", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string ret = this.ocx.get_Establishment();
-			return ret;
+			return this.ocx.get_Establishment();
 		}
 		
 		public virtual  string TruncFileName(ref string sCap, ref string sfn)
@@ -70,8 +68,7 @@ namespace AxansurView
 			}
 			// The control may rewrite both ref strings, and the new values are returned to the
 			// caller.
-			string ret = this.ocx.TruncFileName(ref sCap, ref sfn);
-			return ret;
+			return this.ocx.TruncFileName(ref sCap, ref sfn);
 		}
 		
 		protected override  void CreateSink()

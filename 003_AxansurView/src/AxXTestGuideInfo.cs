@@ -78,8 +78,7 @@ namespace AxansurView
 			{
 				throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_MtiToolTip", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
 			}
-			string ret = this.ocx.get_MtiToolTip();
-			return ret;
+			return this.ocx.get_MtiToolTip();
 		}
 		
 		/// <summary>

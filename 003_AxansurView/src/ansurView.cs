@@ -74,8 +74,7 @@ namespace AxansurView
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Messages", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = this.ocx.get_Messages(iMessage);
-            return retVal;
+            return this.ocx.get_Messages(iMessage);
         }
 
         /// <summary>
@@ -100,8 +99,7 @@ namespace AxansurView
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CallWndProc", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = this.ocx.CallWndProc(ref msg, ref wParam, ref lParam);
-            return retVal;
+            return this.ocx.CallWndProc(ref msg, ref wParam, ref lParam);
         }
 
         protected override void CreateSink()
@@ -982,8 +980,7 @@ namespace AxansurView
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("MoveNode", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            MSComctlLib.Node retVal = this.ocx.MoveNode(nodSel, nodRel, ref iRelation);
-            return retVal;
+            return this.ocx.MoveNode(nodSel, nodRel, ref iRelation);
         }
         
         public virtual void ShowNode(MSComctlLib.Node nodSel)

@@ -143,7 +143,7 @@ namespace AxTListProLibCtl
             }
             // The order must match the interface signature exactly, because reflection binds
             // arguments by position and not by name.
-            object[] temp_array = new object[] {
+            object[] _parameters = new object[] {
                     varOutputDC,
                     leftMargin,
                     topMargin,
@@ -155,7 +155,6 @@ namespace AxTListProLibCtl
                     strHeader,
                     strFooter,
                     System.Reflection.Missing.Value};
-            object[] _parameters = temp_array;
             // Going through reflection lets the trailing Missing.Value reach the control as an
             // omitted argument, so the control applies its own default zoom. Any error the control
             // raises comes back wrapped in a TargetInvocationException rather than as the original
@@ -187,8 +186,7 @@ namespace AxTListProLibCtl
             }
             // The index is passed through unchecked, so range handling for lEnumIndex is left to
             // the control.
-            TListProLibCtl.TListNode returnItem = this.ocx.Node(lEnumIndex);
-            return returnItem;
+            return this.ocx.Node(lEnumIndex);
         }
         
         public virtual int MoveItem(int lIndex, int lDestination, TListProLibCtl.ENodeRelation relationship)
@@ -199,8 +197,7 @@ namespace AxTListProLibCtl
             }
             // The return value comes straight from the control. The wrapper does not check it, so
             // callers must interpret it themselves.
-            int returnItem = this.ocx.MoveItem(lIndex, lDestination, relationship);
-            return returnItem;
+            return this.ocx.MoveItem(lIndex, lDestination, relationship);
         }
         
         public virtual void AddAfter(string itemText, int index)
@@ -220,8 +217,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_FullItemString", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnItem = this.ocx.get_FullItemString(index);
-            return returnItem;
+            return this.ocx.get_FullItemString(index);
         }
         
         /// <summary>
@@ -256,8 +252,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetArrayProperty", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object returnItem = this.ocx.GetArrayProperty(varPropertyNameOrID, lPropertyIndex);
-            return returnItem;
+            return this.ocx.GetArrayProperty(varPropertyNameOrID, lPropertyIndex);
         }
         
         /// <summary>
@@ -270,8 +265,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("GetArrayPropertyID", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object returnItem = this.ocx.GetArrayPropertyID(propertyName);
-            return returnItem;
+            return this.ocx.GetArrayPropertyID(propertyName);
         }
         
         public virtual object get_ItemCheckboxValue(int lIndex)
@@ -280,8 +274,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemCheckboxValue", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object returnItem = this.ocx.get_ItemCheckboxValue(lIndex);
-            return returnItem;
+            return this.ocx.get_ItemCheckboxValue(lIndex);
         }
         
         /// <summary>
@@ -316,16 +309,14 @@ namespace AxTListProLibCtl
             }
             // The sort priority slot is filled with Missing.Value so the control uses its default
             // priority. The two-argument overload below passes a caller-supplied priority instead.
-            object[] temp_array = new object[] {
+            object[] _parameters = new object[] {
                     index,
                     System.Reflection.Missing.Value};
-            object[] _parameters = temp_array;
             System.Type type = typeof(TListProLibCtl._DTList7);
             System.Reflection.MethodInfo methodInfo = type.GetMethod("get_ItemSortingMethod");
             // The result comes back boxed and is unboxed to the enum. If Invoke ever returned
             // null, this cast would throw a NullReferenceException.
-            TListProLibCtl.ESortMethod returnItem = ((TListProLibCtl.ESortMethod)(methodInfo.Invoke(this.ocx, _parameters)));
-            return returnItem;
+            return ((TListProLibCtl.ESortMethod)(methodInfo.Invoke(this.ocx, _parameters)));
         }
         
         /// <summary>
@@ -338,8 +329,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemSortingMethod", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TListProLibCtl.ESortMethod returnItem = this.ocx.get_ItemSortingMethod(index, sortPriority);
-            return returnItem;
+            return this.ocx.get_ItemSortingMethod(index, sortPriority);
         }
         
         public virtual void set_ItemSortingMethod(int index, TListProLibCtl.ESortMethod param0)
@@ -351,11 +341,10 @@ namespace AxTListProLibCtl
             // For a property setter, the assigned value goes last, after the index arguments.
             // Missing.Value sits in the middle to omit the sort priority while keeping param0 in
             // the value position.
-            object[] temp_array = new object[] {
+            object[] _parameters = new object[] {
                     index,
                     System.Reflection.Missing.Value,
                     param0};
-            object[] _parameters = temp_array;
             System.Type type = typeof(TListProLibCtl._DTList7);
             System.Reflection.MethodInfo methodInfo = type.GetMethod("set_ItemSortingMethod");
             // Exceptions thrown by the control surface here wrapped in a
@@ -387,8 +376,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("HitTest", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object returnItem = this.ocx.HitTest(x, y, varTarget);
-            return returnItem;
+            return this.ocx.HitTest(x, y, varTarget);
         }
         
         /// <summary>
@@ -410,8 +398,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemURL", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string returnItem = this.ocx.get_ItemURL(index);
-            return returnItem;
+            return this.ocx.get_ItemURL(index);
         }
         
         public virtual void set_ItemURL(int index, string param0)
@@ -429,8 +416,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemHasGrid", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool returnItem = this.ocx.get_ItemHasGrid(index);
-            return returnItem;
+            return this.ocx.get_ItemHasGrid(index);
         }
         
         public virtual void set_ItemHasGrid(int index, bool param0)
@@ -448,8 +434,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemCell", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TListProLibCtl.TListCellDef returnItem = this.ocx.get_ItemCell(index);
-            return returnItem;
+            return this.ocx.get_ItemCell(index);
         }
         
         /// <summary>
@@ -471,8 +456,7 @@ namespace AxTListProLibCtl
             {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemTag", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object returnItem = this.ocx.get_ItemTag(index);
-            return returnItem;
+            return this.ocx.get_ItemTag(index);
         }
         
         /// <summary>
@@ -495,10 +479,9 @@ namespace AxTListProLibCtl
             }
             // Both optional arguments of RefreshItems are omitted, so the control refreshes using
             // its own defaults. The array length must stay at two to match the interface method.
-            object[] temp_array = new object[] {
+            object[] _parameters = new object[] {
                     System.Reflection.Missing.Value,
                     System.Reflection.Missing.Value};
-            object[] _parameters = temp_array;
             System.Type type = typeof(TListProLibCtl._DTList7);
             System.Reflection.MethodInfo methodInfo = type.GetMethod("RefreshItems");
             // Reflection is used so the two optional parameters can be left out. Exceptions raised

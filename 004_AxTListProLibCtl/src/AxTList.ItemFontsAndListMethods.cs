@@ -16,8 +16,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_SaveOne", AxHost.ActiveXInvokeKind.MethodInvoke);
-			short _ret_val = ocx.get_SaveOne(index);
-			return _ret_val;
+			return ocx.get_SaveOne(index);
 		}
 		
 		public virtual void set_SaveOne(int index, short param0)
@@ -31,8 +30,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_SaveSub", AxHost.ActiveXInvokeKind.MethodInvoke);
-			short _ret_val = ocx.get_SaveSub(index);
-			return _ret_val;
+			return ocx.get_SaveSub(index);
 		}
 		
 		public virtual void set_SaveSub(int index, short param0)
@@ -46,8 +44,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_SelItemIndex", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_SelItemIndex(index);
-			return _ret_val;
+			return ocx.get_SelItemIndex(index);
 		}
 		
 		public virtual void set_SelItemIndex(int index, int param0)
@@ -61,8 +58,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_SelectEx", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_SelectEx(index);
-			return _ret_val;
+			return ocx.get_SelectEx(index);
 		}
 		
 		public virtual void set_SelectEx(int index, bool param0)
@@ -76,8 +72,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_Selected", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_Selected(index);
-			return _ret_val;
+			return ocx.get_Selected(index);
 		}
 		
 		public virtual void set_Selected(int index, bool param0)
@@ -91,8 +86,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_InsertItem", AxHost.ActiveXInvokeKind.MethodInvoke);
-			String _ret_val = ocx.get_InsertItem(index);
-			return _ret_val;
+			return ocx.get_InsertItem(index);
 		}
 		
 		public virtual void set_InsertItem(int index, String param0)
@@ -106,8 +100,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_IsItemVisible", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_IsItemVisible(index);
-			return _ret_val;
+			return ocx.get_IsItemVisible(index);
 		}
 		
 		public virtual void set_IsItemVisible(int index, bool param0)
@@ -121,8 +114,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemBM", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_ItemBM(index);
-			return _ret_val;
+			return ocx.get_ItemBM(index);
 		}
 		
 		public virtual void set_ItemBM(int index, int param0)
@@ -140,8 +132,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemBackColor", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_ItemBackColor(index);
-			return _ret_val;
+			return ocx.get_ItemBackColor(index);
 		}
 		
 		public virtual void set_ItemBackColor(int index, int param0)
@@ -159,8 +150,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemEditText", AxHost.ActiveXInvokeKind.MethodInvoke);
-			TListProLibCtl.EEditTextMode _ret_val = ocx.get_ItemEditText(index);
-			return _ret_val;
+			return ocx.get_ItemEditText(index);
 		}
 		
 		public virtual void set_ItemEditText(int index, TListProLibCtl.EEditTextMode param0)
@@ -174,8 +164,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemFontBold", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_ItemFontBold(index);
-			return _ret_val;
+			return ocx.get_ItemFontBold(index);
 		}
 		
 		public virtual void set_ItemFontBold(int index, bool param0)
@@ -189,8 +178,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemFontItalic", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_ItemFontItalic(index);
-			return _ret_val;
+			return ocx.get_ItemFontItalic(index);
 		}
 		
 		public virtual void set_ItemFontItalic(int index, bool param0)
@@ -204,8 +192,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemFontName", AxHost.ActiveXInvokeKind.MethodInvoke);
-			String _ret_val = ocx.get_ItemFontName(index);
-			return _ret_val;
+			return ocx.get_ItemFontName(index);
 		}
 		
 		public virtual void set_ItemFontName(int index, String param0)
@@ -222,8 +209,7 @@ namespace AxTListProLibCtl
 			// The control's value is explicitly cast to float on the way out. The setter passes
 			// the float straight through without a cast. FastAddItemEx takes its font size as a
 			// short instead, so fractional sizes can only be set through set_ItemFontSize.
-			float _ret_val = (float)ocx.get_ItemFontSize(index);
-			return _ret_val;
+			return (float)ocx.get_ItemFontSize(index);
 		}
 		
 		public virtual void set_ItemFontSize(int index, float param0)
@@ -237,8 +223,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemFontStrike", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_ItemFontStrike(index);
-			return _ret_val;
+			return ocx.get_ItemFontStrike(index);
 		}
 		
 		public virtual void set_ItemFontStrike(int index, bool param0)
@@ -252,8 +237,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemFontUnder", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_ItemFontUnder(index);
-			return _ret_val;
+			return ocx.get_ItemFontUnder(index);
 		}
 		
 		public virtual void set_ItemFontUnder(int index, bool param0)
@@ -270,8 +254,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemForeColor", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_ItemForeColor(index);
-			return _ret_val;
+			return ocx.get_ItemForeColor(index);
 		}
 		
 		public virtual void set_ItemForeColor(int index, int param0)
@@ -289,8 +272,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemIntValue", AxHost.ActiveXInvokeKind.MethodInvoke);
-			short _ret_val = ocx.get_ItemIntValue(index);
-			return _ret_val;
+			return ocx.get_ItemIntValue(index);
 		}
 		
 		public virtual void set_ItemIntValue(int index, short param0)
@@ -304,8 +286,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemLngValue", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_ItemLngValue(index);
-			return _ret_val;
+			return ocx.get_ItemLngValue(index);
 		}
 		
 		public virtual void set_ItemLngValue(int index, int param0)
@@ -319,8 +300,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemMark", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_ItemMark(index);
-			return _ret_val;
+			return ocx.get_ItemMark(index);
 		}
 		
 		public virtual void set_ItemMark(int index, int param0)
@@ -337,8 +317,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ItemMultiLine", AxHost.ActiveXInvokeKind.MethodInvoke);
-			TListProLibCtl.ETLMultiline _ret_val = ocx.get_ItemMultiLine(index);
-			return _ret_val;
+			return ocx.get_ItemMultiLine(index);
 		}
 		
 		public virtual void set_ItemMultiLine(int index, TListProLibCtl.ETLMultiline param0)
@@ -355,8 +334,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("FastAddItem", AxHost.ActiveXInvokeKind.MethodInvoke);
-			short _ret_val = ocx.FastAddItem(shift, text, options);
-			return _ret_val;
+			return ocx.FastAddItem(shift, text, options);
 		}
 		
 		/// <summary>
@@ -368,16 +346,14 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("FastAddItemEx", AxHost.ActiveXInvokeKind.MethodInvoke);
-			short _ret_val = ocx.FastAddItemEx(shift, text, options, fontName, fontSize, backColor, foreColor);
-			return _ret_val;
+			return ocx.FastAddItemEx(shift, text, options, fontName, fontSize, backColor, foreColor);
 		}
 		
 		public virtual int get_Add(int index)
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_Add", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_Add(index);
-			return _ret_val;
+			return ocx.get_Add(index);
 		}
 		
 		public virtual void set_Add(int index, int param0)
@@ -391,8 +367,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_Clipboard", AxHost.ActiveXInvokeKind.MethodInvoke);
-			short _ret_val = ocx.get_Clipboard(index);
-			return _ret_val;
+			return ocx.get_Clipboard(index);
 		}
 		
 		public virtual void set_Clipboard(int index, short param0)
@@ -410,8 +385,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_CoerceIndex", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_CoerceIndex(index);
-			return _ret_val;
+			return ocx.get_CoerceIndex(index);
 		}
 		
 		public virtual void set_CoerceIndex(short index, int param0)
@@ -425,8 +399,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_CopyItem", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_CopyItem(index);
-			return _ret_val;
+			return ocx.get_CopyItem(index);
 		}
 		
 		public virtual void set_CopyItem(int index, int param0)
@@ -440,8 +413,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_CopyItemSub", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_CopyItemSub(index);
-			return _ret_val;
+			return ocx.get_CopyItemSub(index);
 		}
 		
 		public virtual void set_CopyItemSub(int index, int param0)
@@ -455,8 +427,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_CopyOne", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_CopyOne(index);
-			return _ret_val;
+			return ocx.get_CopyOne(index);
 		}
 		
 		public virtual void set_CopyOne(int index, int param0)
@@ -470,8 +441,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_Expand", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_Expand(index);
-			return _ret_val;
+			return ocx.get_Expand(index);
 		}
 		
 		public virtual void set_Expand(int index, bool param0)
@@ -485,8 +455,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_ExpandEx", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_ExpandEx(index);
-			return _ret_val;
+			return ocx.get_ExpandEx(index);
 		}
 		
 		public virtual void set_ExpandEx(int index, bool param0)
@@ -500,8 +469,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_HasSubItems", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.get_HasSubItems(index);
-			return _ret_val;
+			return ocx.get_HasSubItems(index);
 		}
 		
 		public virtual void set_HasSubItems(int index, bool param0)
@@ -585,8 +553,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_Indent", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_Indent(index);
-			return _ret_val;
+			return ocx.get_Indent(index);
 		}
 		
 		public virtual void set_Indent(int index, int param0)
@@ -600,8 +567,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("get_Insert", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.get_Insert(index);
-			return _ret_val;
+			return ocx.get_Insert(index);
 		}
 		
 		public virtual void set_Insert(int index, int param0)
@@ -671,8 +637,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("IsValidBM", AxHost.ActiveXInvokeKind.MethodInvoke);
-			bool _ret_val = ocx.IsValidBM(hTreeBookmark);
-			return _ret_val;
+			return ocx.IsValidBM(hTreeBookmark);
 		}
 		
 		/// <summary>
@@ -693,8 +658,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("OnDragDrop", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.OnDragDrop(x, y);
-			return _ret_val;
+			return ocx.OnDragDrop(x, y);
 		}
 		
 		public virtual void BeforeDrag()
@@ -723,8 +687,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("FindItem", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.FindItem(findWhat, nFlags, nFromIndex, nToIndex);
-			return _ret_val;
+			return ocx.FindItem(findWhat, nFlags, nFromIndex, nToIndex);
 		}
 		
 		public virtual int FindValue(object findWhat, TListProLibCtl.EFindFlags nFlags, int nFromIndex, int nToIndex)
@@ -746,8 +709,7 @@ namespace AxTListProLibCtl
 			// The boxed result is unboxed straight to int. A null or non-int return value would
 			// throw here instead of being converted. Control exceptions arrive wrapped in
 			// TargetInvocationException, unlike the five-argument overload.
-			int _ret_val = (int)_temp2_1.Invoke(ocx, _temp0);
-			return _ret_val;
+			return (int)_temp2_1.Invoke(ocx, _temp0);
 		}
 		
 		/// <summary>
@@ -758,8 +720,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("FindValue", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.FindValue(findWhat, nFlags, nFromIndex, nToIndex, valueName);
-			return _ret_val;
+			return ocx.FindValue(findWhat, nFlags, nFromIndex, nToIndex, valueName);
 		}
 		
 		/// <summary>
@@ -770,8 +731,7 @@ namespace AxTListProLibCtl
 		{
 			if((object) ocx == null)
 				throw new AxHost.InvalidActiveXStateException("GetItemByXY", AxHost.ActiveXInvokeKind.MethodInvoke);
-			int _ret_val = ocx.GetItemByXY(nX, nY, nType);
-			return _ret_val;
+			return ocx.GetItemByXY(nX, nY, nType);
 		}
 	}
 }

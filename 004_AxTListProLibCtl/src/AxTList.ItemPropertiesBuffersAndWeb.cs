@@ -27,8 +27,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_MarkedItemsAlwaysHidden", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_MarkedItemsAlwaysHidden(index);
-            return retVal;
+            return ocx.get_MarkedItemsAlwaysHidden(index);
         }
         
         public virtual void set_MarkedItemsAlwaysHidden(int index, int param0) {
@@ -62,8 +61,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemHasValue", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.get_ItemHasValue(index, valueName);
-            return retVal;
+            return ocx.get_ItemHasValue(index, valueName);
         }
         
         public virtual void set_ItemHasValue(int index, object valueName, bool param0) {
@@ -92,16 +90,14 @@ namespace AxTListProLibCtl {
             System.Reflection.MethodInfo mi1 = t1.GetMethod("get_ItemSortingKey");
             // Through reflection, any exception thrown by the component arrives wrapped in
             // TargetInvocationException, not raised directly as in the two-argument overload.
-            object retVal = mi1.Invoke(this.ocx, parameters);
-            return retVal;
+            return mi1.Invoke(this.ocx, parameters);
         }
         
         public virtual object get_ItemSortingKey(int index, object sortPriority) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemSortingKey", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object retVal = ocx.get_ItemSortingKey(index, sortPriority);
-            return retVal;
+            return ocx.get_ItemSortingKey(index, sortPriority);
         }
         
         public virtual void set_ItemSortingKey(int index, object param0) {
@@ -137,8 +133,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemPrevSibling", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_ItemPrevSibling(index);
-            return retVal;
+            return ocx.get_ItemPrevSibling(index);
         }
         
         public virtual void set_ItemPrevSibling(int index, int param0) {
@@ -152,8 +147,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemNextSibling", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_ItemNextSibling(index);
-            return retVal;
+            return ocx.get_ItemNextSibling(index);
         }
         
         public virtual void set_ItemNextSibling(int index, int param0) {
@@ -169,8 +163,7 @@ namespace AxTListProLibCtl {
             }
             // The explicit cast keeps the value as float for callers; no scaling or unit change is
             // applied.
-            float retVal = ((float)(ocx.get_ItemHeight(index)));
-            return retVal;
+            return ((float)(ocx.get_ItemHeight(index)));
         }
         
         public virtual void set_ItemHeight(int index, float param0) {
@@ -188,8 +181,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AddItem2", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.AddItem2(shift, text, options);
-            return retVal;
+            return ocx.AddItem2(shift, text, options);
         }
         
         /// <summary>
@@ -200,16 +192,14 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("AddItem2Ex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.AddItem2Ex(shift, text, options, fontName, fontSize, backColor, foreColor);
-            return retVal;
+            return ocx.AddItem2Ex(shift, text, options, fontName, fontSize, backColor, foreColor);
         }
         
         public virtual int get_ItemLastSubItemIndex(int index) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemLastSubItemIndex", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_ItemLastSubItemIndex(index);
-            return retVal;
+            return ocx.get_ItemLastSubItemIndex(index);
         }
         
         public virtual void set_ItemLastSubItemIndex(int index, int param0) {
@@ -232,16 +222,14 @@ namespace AxTListProLibCtl {
             System.Reflection.MethodInfo mi1 = t1.GetMethod("get_ItemSortingStyle");
             // Invoke returns a boxed object, and this cast unboxes it to ESortingStyle; the enum
             // type must match what the component returns.
-            TListProLibCtl.ESortingStyle retVal = ((TListProLibCtl.ESortingStyle)(mi1.Invoke(this.ocx, parameters)));
-            return retVal;
+            return ((TListProLibCtl.ESortingStyle)(mi1.Invoke(this.ocx, parameters)));
         }
         
         public virtual TListProLibCtl.ESortingStyle get_ItemSortingStyle(int index, object sortPriority) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemSortingStyle", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TListProLibCtl.ESortingStyle retVal = ocx.get_ItemSortingStyle(index, sortPriority);
-            return retVal;
+            return ocx.get_ItemSortingStyle(index, sortPriority);
         }
         
         public virtual void set_ItemSortingStyle(int index, TListProLibCtl.ESortingStyle param0) {
@@ -287,8 +275,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Shift", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.get_Shift(index);
-            return retVal;
+            return ocx.get_Shift(index);
         }
         
         public virtual void set_Shift(int index, short param0) {
@@ -302,8 +289,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_FullPath", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.get_FullPath(index);
-            return retVal;
+            return ocx.get_FullPath(index);
         }
         
         public virtual void set_FullPath(int index, string param0) {
@@ -317,8 +303,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_File", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.get_File(fileIndex);
-            return retVal;
+            return ocx.get_File(fileIndex);
         }
         
         public virtual void set_File(short fileIndex, short param0) {
@@ -332,8 +317,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemPMPicType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.get_ItemPMPicType(index);
-            return retVal;
+            return ocx.get_ItemPMPicType(index);
         }
         
         public virtual void set_ItemPMPicType(int index, short param0) {
@@ -358,16 +342,14 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsValidBuffer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.IsValidBuffer(treeBuffer);
-            return retVal;
+            return ocx.IsValidBuffer(treeBuffer);
         }
         
         public virtual short SaveBuffer(int treeBuffer, short nFile) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SaveBuffer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.SaveBuffer(treeBuffer, nFile);
-            return retVal;
+            return ocx.SaveBuffer(treeBuffer, nFile);
         }
         
         /// <summary>
@@ -378,16 +360,14 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LoadBuffer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.LoadBuffer(ref treeBuffer, nFile);
-            return retVal;
+            return ocx.LoadBuffer(ref treeBuffer, nFile);
         }
         
         public virtual short CopyBuffer(int treeBuffer) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("CopyBuffer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.CopyBuffer(treeBuffer);
-            return retVal;
+            return ocx.CopyBuffer(treeBuffer);
         }
         
         /// <summary>
@@ -398,8 +378,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("PasteBuffer", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.PasteBuffer(ref treeBuffer);
-            return retVal;
+            return ocx.PasteBuffer(ref treeBuffer);
         }
         
         /// <summary>
@@ -410,24 +389,21 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("IsClipboardFormatAvailable", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.IsClipboardFormatAvailable();
-            return retVal;
+            return ocx.IsClipboardFormatAvailable();
         }
         
         public virtual short WebGoBack() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("WebGoBack", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.WebGoBack();
-            return retVal;
+            return ocx.WebGoBack();
         }
         
         public virtual short WebGoForward() {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("WebGoForward", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.WebGoForward();
-            return retVal;
+            return ocx.WebGoForward();
         }
         
         /// <summary>
@@ -450,8 +426,7 @@ namespace AxTListProLibCtl {
             System.Reflection.MethodInfo mi1 = t1.GetMethod("WebNavigate");
             // The boxed result is unboxed to short; the value is the component's own status code,
             // passed through unchanged.
-            short retVal = ((short)(mi1.Invoke(this.ocx, parameters)));
-            return retVal;
+            return ((short)(mi1.Invoke(this.ocx, parameters)));
         }
         
         /// <summary>
@@ -462,8 +437,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("WebNavigate", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.WebNavigate(lpszURL, varFrameName, varFlags);
-            return retVal;
+            return ocx.WebNavigate(lpszURL, varFrameName, varFlags);
         }
         
         /// <summary>
@@ -474,16 +448,14 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("SaveData", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.SaveData(lpszFileName);
-            return retVal;
+            return ocx.SaveData(lpszFileName);
         }
         
         public virtual short LoadData(string lpszFileName) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("LoadData", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.LoadData(lpszFileName);
-            return retVal;
+            return ocx.LoadData(lpszFileName);
         }
         
         /// <summary>
@@ -493,8 +465,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemGrid", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TListProLibCtl.TListGrid retVal = ocx.get_ItemGrid(index);
-            return retVal;
+            return ocx.get_ItemGrid(index);
         }
         
         public virtual void set_ItemGrid(int index, TListProLibCtl.TListGrid param0) {
@@ -517,16 +488,14 @@ namespace AxTListProLibCtl {
             System.Reflection.MethodInfo mi1 = t1.GetMethod("get_ItemValues");
             // The result is passed through as a plain object, so callers must check its runtime
             // type themselves.
-            object retVal = mi1.Invoke(this.ocx, parameters);
-            return retVal;
+            return mi1.Invoke(this.ocx, parameters);
         }
         
         public virtual object get_ItemValues(int index, object valueName) {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemValues", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object retVal = ocx.get_ItemValues(index, valueName);
-            return retVal;
+            return ocx.get_ItemValues(index, valueName);
         }
         
         public virtual void set_ItemValues(int index, object valueName, object param0) {
@@ -540,8 +509,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemParent", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_ItemParent(index);
-            return retVal;
+            return ocx.get_ItemParent(index);
         }
         
         public virtual void set_ItemParent(int index, int param0) {
@@ -555,8 +523,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemVirtualCount", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_ItemVirtualCount(index);
-            return retVal;
+            return ocx.get_ItemVirtualCount(index);
         }
         
         public virtual void set_ItemVirtualCount(int index, int param0) {
@@ -570,8 +537,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemVirtualParent", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.get_ItemVirtualParent(index);
-            return retVal;
+            return ocx.get_ItemVirtualParent(index);
         }
         
         public virtual void set_ItemVirtualParent(int index, bool param0) {
@@ -585,8 +551,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemAlwaysHidden", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            bool retVal = ocx.get_ItemAlwaysHidden(index);
-            return retVal;
+            return ocx.get_ItemAlwaysHidden(index);
         }
         
         public virtual void set_ItemAlwaysHidden(int index, bool param0) {
@@ -600,8 +565,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemParentBM", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_ItemParentBM(index);
-            return retVal;
+            return ocx.get_ItemParentBM(index);
         }
         
         public virtual void set_ItemParentBM(int index, int param0) {
@@ -619,8 +583,7 @@ namespace AxTListProLibCtl {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemSngValue", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             // No rounding or conversion beyond the cast is applied to the component's value.
-            float retVal = ((float)(ocx.get_ItemSngValue(index)));
-            return retVal;
+            return ((float)(ocx.get_ItemSngValue(index)));
         }
         
         public virtual void set_ItemSngValue(int index, float param0) {
@@ -634,8 +597,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemSorted", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            TListProLibCtl.ESortState retVal = ocx.get_ItemSorted(index);
-            return retVal;
+            return ocx.get_ItemSorted(index);
         }
         
         public virtual void set_ItemSorted(int index, TListProLibCtl.ESortState param0) {
@@ -649,8 +611,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemStrValue", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.get_ItemStrValue(index);
-            return retVal;
+            return ocx.get_ItemStrValue(index);
         }
         
         public virtual void set_ItemStrValue(int index, string param0) {
@@ -664,8 +625,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ItemType", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.get_ItemType(index);
-            return retVal;
+            return ocx.get_ItemType(index);
         }
         
         public virtual void set_ItemType(int index, short param0) {
@@ -682,8 +642,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_List", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            object retVal = ocx.get_List(index);
-            return retVal;
+            return ocx.get_List(index);
         }
         
         public virtual void set_List(int index, object param0) {
@@ -697,8 +656,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_ListCountEx", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int retVal = ocx.get_ListCountEx(index);
-            return retVal;
+            return ocx.get_ListCountEx(index);
         }
         
         public virtual void set_ListCountEx(int index, int param0) {
@@ -712,8 +670,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_LoadAndAdd", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.get_LoadAndAdd(index);
-            return retVal;
+            return ocx.get_LoadAndAdd(index);
         }
         
         public virtual void set_LoadAndAdd(int index, short param0) {
@@ -727,8 +684,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_LoadAndInsert", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.get_LoadAndInsert(index);
-            return retVal;
+            return ocx.get_LoadAndInsert(index);
         }
         
         public virtual void set_LoadAndInsert(int index, short param0) {
@@ -742,8 +698,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_MarkTag", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            string retVal = ocx.get_MarkTag(index);
-            return retVal;
+            return ocx.get_MarkTag(index);
         }
         
         public virtual void set_MarkTag(int index, string param0) {
@@ -757,8 +712,7 @@ namespace AxTListProLibCtl {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("get_Save", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            short retVal = ocx.get_Save(index);
-            return retVal;
+            return ocx.get_Save(index);
         }
         
         public virtual void set_Save(int index, short param0) {

@@ -14,8 +14,7 @@ namespace AxTListProLibCtl {
             else {
                 // The control's return value is handed back unchanged, with no check or conversion
                 // here.
-                int returnValue = this.ocx.GetItemRect(index, nOpts, ref pRect);
-                return returnValue;
+                return this.ocx.GetItemRect(index, nOpts, ref pRect);
             }
         }
         
@@ -27,8 +26,7 @@ namespace AxTListProLibCtl {
             else {
                 // The bookmark is passed straight through; what an unknown bookmark returns is
                 // left to the control.
-                int returnValue = this.ocx.IndexByBM(hTreeBookmark);
-                return returnValue;
+                return this.ocx.IndexByBM(hTreeBookmark);
             }
         }
 
@@ -53,8 +51,7 @@ namespace AxTListProLibCtl {
             }
             else {
                 // The translated index comes back exactly as the control returns it.
-                int returnValue = this.ocx.TranslateIndex(nFromIndexMethod, nToIndexMethod, nFromIndex);
-                return returnValue;
+                return this.ocx.TranslateIndex(nFromIndexMethod, nToIndexMethod, nFromIndex);
             }
         }
         
@@ -67,8 +64,7 @@ namespace AxTListProLibCtl {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("DropTarget", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
             else {
-                int returnValue = this.ocx.DropTarget();
-                return returnValue;
+                return this.ocx.DropTarget();
             }
         }
 
