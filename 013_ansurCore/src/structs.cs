@@ -77,7 +77,7 @@ namespace ansurCore
 			// A failing HRESULT surfaces here as an exception. In that case m_ConnectionPoint and
 			// m_aEventSinkHelpers stay unset, so the next add_ReceivedEvent calls Init again.
 			m_ConnectionPointContainer.FindConnectionPoint(ref guid, out ppCP);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)ppCP;
+			m_ConnectionPoint = ppCP;
 			m_aEventSinkHelpers = new System.Collections.ArrayList();
 		}
 

@@ -78,7 +78,7 @@ namespace ansurView
             // implements.
             Guid gUID = new Guid(new byte[] { 70, 0x62, 0x11, 0xee, 0x8a, 0x94, 0xd4, 0x11, 0xbf, 0x79, 0, 1, 2, 0x9e, 0xef, 0x77 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref gUID, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

@@ -23,7 +23,7 @@ namespace ansurView {
             // GUID of the outgoing interface whose connection point Init looks up.
             System.Guid IID__XHelpText_Events = new System.Guid(new byte[] { ((byte)(100)), ((byte)(16)), ((byte)(199)), ((byte)(91)), ((byte)(110)), ((byte)(148)), ((byte)(175)), ((byte)(70)), ((byte)(148)), ((byte)(60)), ((byte)(37)), ((byte)(52)), ((byte)(25)), ((byte)(129)), ((byte)(90)), ((byte)(181)) });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref IID__XHelpText_Events, out pConnectionPoint);
-            this.m_ConnectionPoint = ((IConnectionPoint)(pConnectionPoint));
+            this.m_ConnectionPoint = pConnectionPoint;
             // The connection point and helper list are created together. A non-null connection
             // point implies a list exists.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();

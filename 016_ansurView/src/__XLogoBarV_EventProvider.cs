@@ -19,7 +19,7 @@ namespace ansurView
             // GUID of the outgoing interface whose connection point Init looks up.
             Guid gUID = new Guid(new byte[] { 0xa1, 0x49, 0xef, 0x17, 0x7e, 100, 0xd4, 0x11, 0xbf, 0x79, 0, 80, 0xda, 0x33, 0x93, 0xd8 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref gUID, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             // The connection point and helper list are created together. A non-null connection
             // point implies a list exists.
             this.m_aEventSinkHelpers = new ArrayList();

@@ -54,7 +54,7 @@ namespace ansurView
             // implements.
             Guid gUID = new Guid(new byte[] { 0xd8, 0xf9, 0xd6, 3, 0xff, 0xbc, 0xd5, 0x11, 0x9b, 0x30, 0, 80, 0xda, 0x33, 0x93, 0xd8 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref gUID, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

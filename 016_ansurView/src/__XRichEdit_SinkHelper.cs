@@ -74,7 +74,7 @@ namespace ansurView
             // implements, or the lookup fails.
             Guid gUID = new Guid(new byte[] { 0xbb, 0xa9, 0x95, 0xae, 0x6d, 0xad, 0x80, 0x4e, 0xba, 0xb9, 0x4d, 0x68, 0x3d, 0x3e, 40, 0x73 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref gUID, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

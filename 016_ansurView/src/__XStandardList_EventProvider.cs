@@ -25,7 +25,7 @@ namespace ansurView
             // implements, or the lookup fails.
             Guid gUID = new Guid(new byte[] { 0x76, 0x49, 0xef, 0x17, 0x7e, 100, 0xd4, 0x11, 0xbf, 0x79, 0, 80, 0xda, 0x33, 0x93, 0xd8 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref gUID, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 

@@ -19,7 +19,7 @@ namespace ansurView
             // GUID of the outgoing interface whose connection point Init looks up.
             Guid gUID = new Guid(new byte[] { 5, 0x58, 0x5e, 0x84, 0x34, 0x83, 0xd4, 0x11, 0xbf, 0x79, 0, 1, 2, 0x9e, 0xef, 0x77 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref gUID, out ppCP);
-            this.m_ConnectionPoint = (IConnectionPoint) ppCP;
+            this.m_ConnectionPoint = ppCP;
             // The connection point and helper list are created together. A non-null connection
             // point implies a list exists.
             this.m_aEventSinkHelpers = new ArrayList();

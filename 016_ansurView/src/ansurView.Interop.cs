@@ -71,7 +71,7 @@ namespace ansurView
         119
       });
       m_ConnectionPointContainer.FindConnectionPoint(ref uuid, out tmp);
-      m_ConnectionPoint = (IConnectionPoint)tmp;
+      m_ConnectionPoint = tmp;
       m_aEventSinkHelpers = new ArrayList();
     }
 
@@ -187,7 +187,7 @@ namespace ansurView
         216
       });
       m_ConnectionPointContainer.FindConnectionPoint(ref uuid, out tmp);
-      m_ConnectionPoint = (IConnectionPoint)tmp;
+      m_ConnectionPoint = tmp;
       m_aEventSinkHelpers = new ArrayList();
     }
 

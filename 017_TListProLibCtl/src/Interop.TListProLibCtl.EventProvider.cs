@@ -59,7 +59,7 @@ namespace TListProLibCtl {
             // A failed lookup surfaces as an exception before m_ConnectionPoint is assigned, so
             // the field stays null and the next add retries the lookup.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref IID_I_DTList7Events, out pCP);
-            this.m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint)(pCP));
+            this.m_ConnectionPoint = pCP;
             // Created only after the connection point has been stored, so a failed lookup never
             // leaves behind a list with no connection point.
             this.m_aEventSinkHelpers = new System.Collections.ArrayList();
