@@ -89,8 +89,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom3InspiratoryValue
                 ' told apart from a stored 0.
                 If PropName = _paramName Then
                     ' GetValue returns the Double boxed as Object, and CType unboxes it.
-                    Dim _proValue As Double = CType(_proInfo.GetValue(Me, Nothing), Double)
-                    Return _proValue
+                    Return CType(_proInfo.GetValue(Me, Nothing), Double)
                 End If
             Next
         End Get
@@ -265,8 +264,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom3ExpiratoryValue
                 Dim _paramName As String = _proInfo.Name.ToString()
                 ' An unmatched name returns 0, the same as a stored 0.
                 If PropName = _paramName Then
-                    Dim _proValue As Double = CType(_proInfo.GetValue(Me, Nothing), Double)
-                    Return _proValue
+                    Return CType(_proInfo.GetValue(Me, Nothing), Double)
                 End If
             Next
         End Get
@@ -434,8 +432,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom4BalanceGas
             For Each _proInfo As Reflection.PropertyInfo In GetType(PreferenceGasCalculatorCalculatorCustom4BalanceGas).GetProperties
                 Dim _paramName As String = _proInfo.Name.ToString()
                 If PropName = _paramName Then
-                    Dim _proValue As Boolean = CType(_proInfo.GetValue(Me, Nothing), Boolean)
-                    Return _proValue
+                    Return CType(_proInfo.GetValue(Me, Nothing), Boolean)
                 End If
             Next
         End Get
@@ -602,8 +599,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom4InspiratoryValue
                 Dim _paramName As String = _proInfo.Name.ToString()
                 ' An unmatched name returns 0, the same as a stored 0.
                 If PropName = _paramName Then
-                    Dim _proValue As Double = CType(_proInfo.GetValue(Me, Nothing), Double)
-                    Return _proValue
+                    Return CType(_proInfo.GetValue(Me, Nothing), Double)
                 End If
             Next
         End Get

@@ -1140,8 +1140,7 @@ Public Class PreferenceGasCalculatorCalculatorN2InspiratoryValue
                     ' This returns at the first match. If no name matches, the loop finishes
                     ' and the getter returns 0.0, so an unknown name cannot be told apart from
                     ' a stored zero.
-                    Dim dValue = CType(t.GetValue(Me, New Object() {}), Double)
-                    Return dValue
+                    Return CType(t.GetValue(Me, New Object() {}), Double)
 
                 End If
             Next

@@ -785,8 +785,7 @@ Public Class PreferenceGasCalculatorCalculatorCO2InspiratoryValue
                 If PropName = name Then
                     ' Return exits on the first match. An unmatched name falls off the end of the
                     ' Get and yields 0.0, which cannot be told apart from a stored zero.
-                    Dim tempValue As Double = CDbl(pinfo.GetValue(Me, New Object() {}))
-                    Return tempValue
+                    Return CDbl(pinfo.GetValue(Me, New Object() {}))
                 End If
             Next
         End Get
@@ -1017,8 +1016,7 @@ Public Class PreferenceGasCalculatorCalculatorCO2ExpiratoryValue
                 If PropName = name Then
                     ' Returns on the first match. An unmatched name yields 0.0 with no error, the
                     ' same result as a stored zero.
-                    Dim tempValue As Double = CDbl(pinfo.GetValue(Me, New Object() {}))
-                    Return tempValue
+                    Return CDbl(pinfo.GetValue(Me, New Object() {}))
                 End If
             Next
         End Get

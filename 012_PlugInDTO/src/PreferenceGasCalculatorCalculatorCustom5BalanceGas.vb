@@ -58,8 +58,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom5BalanceGas
                 Dim strPropName As String = pi.Name.ToString()
                 If PropName = strPropName Then
                     ' Returns on the first match, and the loop goes no further.
-                    Dim PropValue As Boolean = CType(pi.GetValue(Me, Nothing), Boolean)
-                    Return PropValue
+                    Return CType(pi.GetValue(Me, Nothing), Boolean)
                 End If
             Next
         End Get

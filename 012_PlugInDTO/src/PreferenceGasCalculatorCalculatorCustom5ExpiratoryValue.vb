@@ -58,8 +58,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom5ExpiratoryValue
                 Dim strPropName As String = pi.Name.ToString()
                 If PropName = strPropName Then
                     ' Returns on the first match, and the loop goes no further.
-                    Dim PropValue As Double = CType(pi.GetValue(Me, Nothing), Double)
-                    Return PropValue
+                    Return CType(pi.GetValue(Me, Nothing), Double)
                 End If
             Next
         End Get

@@ -189,8 +189,7 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas10ViscosityCoefficientValu
                 ' When no name matches, the loop ends and the getter returns the Double default of
                 ' 0. A misspelt name therefore reads as zero instead of failing.
                 If PropName = currentName Then
-                    Dim propValue As Double = CDbl(propInfo.GetValue(Me, New Object() {}))
-                    Return propValue
+                    Return CDbl(propInfo.GetValue(Me, New Object() {}))
                 End If
             Next
         End Get
@@ -417,8 +416,7 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas10ViscosityInterceptValue
             For Each propInfo As PropertyInfo In GetType(PreferenceGasCalculatorCustomGasesUserGas10ViscosityInterceptValue).GetProperties()
                 Dim currentName As String = propInfo.Name.ToString()
                 If PropName = currentName Then
-                    Dim propValue As Double = CDbl(propInfo.GetValue(Me, New Object() {}))
-                    Return propValue
+                    Return CDbl(propInfo.GetValue(Me, New Object() {}))
                 End If
             Next
         End Get

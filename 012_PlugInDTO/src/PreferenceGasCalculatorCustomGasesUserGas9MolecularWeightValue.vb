@@ -38,8 +38,7 @@ Public Partial Class PreferenceGasCalculatorCustomGasesUserGas9MolecularWeightVa
                 If PropName = sPropName Then
                     ' Returns on the first match. If no property has the given name, the loop ends
                     ' and the getter returns 0.
-                    Dim dPropValue As Double = CDbl(aPropInfo.GetValue(Me, New Object() {}))
-                    Return dPropValue
+                    Return CDbl(aPropInfo.GetValue(Me, New Object() {}))
                 End If
             Next
         End Get
