@@ -420,10 +420,10 @@ Public Class DeviceHelper
                             ' FindByte compares against the shared iByteRange, so it must be set
                             ' just before each FindIndex call; len becomes the first index of 13
                             ' and intTemperture the first index of 58.
-                            iByteRange = CType(13, Integer)
+                            iByteRange = PlugInConstants.CarriageReturn
                             'found the Carriage output position from the list
                             Dim len As Integer = byteList.FindIndex(AddressOf FindByte)
-                            iByteRange = CType(58, Integer)
+                            iByteRange = PlugInConstants.Startchar
                             'found the command Start position from the list
                             intTemperture = byteList.FindIndex(AddressOf FindByte)
                             'found the command Start position from the list(Index)
@@ -734,7 +734,7 @@ exitloop:
                             End Try
                             ' Format prints a 12-hour clock without seconds, and the month name
                             ' follows the current culture.
-                            mStringArray(j1) = "[" & strPacketCode & "] " & fileNamesHex & " " & CStr(Format(dateTime1, "dd/MMM/yyyy hh:mm tt"))
+                            mStringArray(j1) = "[" & strPacketCode & "] " & fileNamesHex & " " & Format(dateTime1, "dd/MMM/yyyy hh:mm tt")
                             j1 = j1 + 1
                             ' Reset so the next entry's name does not append to this one.
                             fileNamesHex = Nothing
@@ -841,7 +841,7 @@ exitloop:
             strIndexCode = Hex(Asc(CommandList.VTMobileFileCommands.FileListCommand.IndexCode))
             ' ListCmd is written in decimal with a leading "0" and later read as hex, so only
             ' values 0 to 9 give one correct byte.
-            strListCmd = "0" + CStr(CommandList.VTMobileFileCommands.FileListCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture))
+            strListCmd = "0" + CommandList.VTMobileFileCommands.FileListCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture)
             strCodeType = Hex(Asc(CommandList.VTMobileFileCommands.FileListCommand.CodeType))
             ' codeType is kept for WriteData, which uses it to choose the reply handling.
             codeType = strCodeType ' Set CodeType according to the Device CodeType
@@ -902,7 +902,7 @@ exitloop:
                 strIndex1 = "0" + strIndex1
             End If
             strIndexCode = Hex(Asc(CommandList.VTMobileFileCommands.FileDownloadCommand.IndexCode))
-            strListCmd = "0" + CStr(CommandList.VTMobileFileCommands.FileDownloadCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture))
+            strListCmd = "0" + CommandList.VTMobileFileCommands.FileDownloadCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture)
             strCodeType = Hex(Asc(CommandList.VTMobileFileCommands.FileDownloadCommand.CodeType))
             codeType = strCodeType ' Set CodeType according to the Device CodeType
 
@@ -999,7 +999,7 @@ exitloop:
                 strIndex1 = "0" + strIndex1
             End If
             strIndexCode = Hex(Asc(CommandList.VTMobileFileCommands.FileDeleteCommand.IndexCode))
-            strListCmd = "0" + CStr(CommandList.VTMobileFileCommands.FileDeleteCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture))
+            strListCmd = "0" + CommandList.VTMobileFileCommands.FileDeleteCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture)
             strCodeType = Hex(Asc(CommandList.VTMobileFileCommands.FileDeleteCommand.CodeType))
             codeType = strCodeType ' Set CodeType according to the Device CodeType
 

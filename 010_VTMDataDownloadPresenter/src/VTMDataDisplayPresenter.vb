@@ -113,7 +113,7 @@ Public Class VTMDataDisplayPresenter
                 Exit Sub
             End If
             Me.IsVTMobile = True
-            VTMDispalyView = CType(VTMDataDisplayView, IVTMDataDisplayView)
+            VTMDispalyView = VTMDataDisplayView
             VTMDataDisplayView.LoadGrid(Me.DeviceHelper.ParsedListData)
             ' The port is saved only after a successful listing, so the next start opens it
             ' directly.
