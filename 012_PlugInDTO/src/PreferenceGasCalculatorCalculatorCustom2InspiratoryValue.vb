@@ -51,8 +51,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom2InspiratoryValue
             if ( PropName = n) then
                 ' Passing the name of either indexer property makes GetValue throw, because no
                 ' index is supplied. Only the BG names read cleanly.
-                Dim v As Double =  Ctype(data.GetValue(me,Nothing),double)
-                return v
+                return Ctype(data.GetValue(me,Nothing),double)
             End If
          Next
       End Get

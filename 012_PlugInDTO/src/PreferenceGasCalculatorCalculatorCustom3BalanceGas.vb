@@ -52,8 +52,7 @@ Public Class PreferenceGasCalculatorCalculatorCustom3BalanceGas
             if ( PropName = n) then
                 ' Passing the name of either indexer property makes GetValue throw, because no
                 ' index is supplied. Only the BG names read cleanly.
-                Dim v As Boolean =  Ctype(data.GetValue(me,Nothing),boolean)
-                return v
+                return Ctype(data.GetValue(me,Nothing),boolean)
             End If
          Next
       End Get
