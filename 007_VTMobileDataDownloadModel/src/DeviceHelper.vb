@@ -329,10 +329,10 @@ Public Class DeviceHelper
             bytes = HexToByte(msg)
             resultvalue = ""
             ''Declaring the variables
-            Dim intTemperture As Integer
+            Dim startCharIndex As Integer
             tempByteCount = 0
             bytecount = 0
-            intTemperture = 0
+            startCharIndex = 0
             ' Results are cleared before every send. After a failed attempt ParsedListData is
             ' Nothing, ParsedDownloadedData is empty and ISDeviceCheck is False.
             ParsedDownloadedData = New ArrayList
@@ -415,35 +415,35 @@ Public Class DeviceHelper
                         ' The loop count is fixed once, from the length byte at index 2 of the
                         ' first frame, so every frame is assumed to have that length. Example: 84
                         ' bytes left with a length byte of 42 give 2 passes.
-                        For i As Integer = 1 To (byteList.Count / byteList(intTemperture + 2))
+                        For i As Integer = 1 To (byteList.Count / byteList(startCharIndex + 2))
 
                             ' FindByte compares against the shared iByteRange, so it must be set
-                            ' just before each FindIndex call; len becomes the first index of 13
-                            ' and intTemperture the first index of 58.
+                            ' just before each FindIndex call; carriageReturnIndex becomes the first index of 13
+                            ' and startCharIndex the first index of 58.
                             iByteRange = PlugInConstants.CarriageReturn
                             'found the Carriage output position from the list
-                            Dim len As Integer = byteList.FindIndex(AddressOf FindByte)
+                            Dim carriageReturnIndex As Integer = byteList.FindIndex(AddressOf FindByte)
                             iByteRange = PlugInConstants.Startchar
                             'found the command Start position from the list
-                            intTemperture = byteList.FindIndex(AddressOf FindByte)
+                            startCharIndex = byteList.FindIndex(AddressOf FindByte)
                             'found the command Start position from the list(Index)
-                            Dim singleData As Integer = byteList.IndexOf(byteList(intTemperture))
+                            Dim singleData As Integer = byteList.IndexOf(byteList(startCharIndex))
                             ValidateArray = New List(Of Byte)
                             'found the command Start position from the list(Index)
-                            If (byteList.Count >= (singleData + byteList(intTemperture + 2))) Then
-                                For k As Integer = singleData To (singleData + byteList(intTemperture + 2) - 1)
+                            If (byteList.Count >= (singleData + byteList(startCharIndex + 2))) Then
+                                For k As Integer = singleData To (singleData + byteList(startCharIndex + 2) - 1)
                                     ValidateArray.Add(byteList(k))
                                 Next
                                 ' An empty slice occurs only when the length byte is 0; then bytes
                                 ' are dropped through the first 13, or up to the first 58 when 13
                                 ' is at index 0.
                                 If ValidateArray.Count = 0 Then
-                                    If len = -1 Then
+                                    If carriageReturnIndex = -1 Then
                                         byteList.Clear()
-                                    ElseIf len = 0 Then
-                                        byteList.RemoveRange(0, intTemperture)
+                                    ElseIf carriageReturnIndex = 0 Then
+                                        byteList.RemoveRange(0, startCharIndex)
                                     Else
-                                        byteList.RemoveRange(0, len + 1)
+                                        byteList.RemoveRange(0, carriageReturnIndex + 1)
 
                                     End If
                                 Else

@@ -898,25 +898,25 @@ Start:
             ' samples the parser read.
             For Counter As Integer = 0 To CInt(vtmDataParser.SignalCount) - 1
                 Dim condition As Boolean = Not (String.IsNullOrEmpty(flowlist))
-                Dim isStatement As String = flowlist + ","
+                Dim flowWithComma As String = flowlist + ","
 
                 ' Each list is comma separated, and the first sample has no leading comma. For
                 ' example, samples 1.5, 2 and 3 give "1.5,2,3".
-                flowlist = CStr(IIf(condition, isStatement & vtmDataParser.SignalBuffer(Counter).Flow, vtmDataParser.SignalBuffer(Counter).Flow))
+                flowlist = CStr(IIf(condition, flowWithComma & vtmDataParser.SignalBuffer(Counter).Flow, vtmDataParser.SignalBuffer(Counter).Flow))
                 Dim condition1 As Boolean = Not (String.IsNullOrEmpty(apresslist))
-                Dim isTrue As String = apresslist + ","
-                apresslist = CStr(IIf(condition1, isTrue & vtmDataParser.SignalBuffer(Counter).Apress, vtmDataParser.SignalBuffer(Counter).Apress))
+                Dim apressWithComma As String = apresslist + ","
+                apresslist = CStr(IIf(condition1, apressWithComma & vtmDataParser.SignalBuffer(Counter).Apress, vtmDataParser.SignalBuffer(Counter).Apress))
                 Dim condition2 As Boolean = Not (String.IsNullOrEmpty(volumelist))
-                Dim isTrue1 As String = volumelist + ","
-                volumelist = CStr(IIf(condition2, isTrue1 & vtmDataParser.SignalBuffer(Counter).Volume, vtmDataParser.SignalBuffer(Counter).Volume))
+                Dim volumeWithComma As String = volumelist + ","
+                volumelist = CStr(IIf(condition2, volumeWithComma & vtmDataParser.SignalBuffer(Counter).Volume, vtmDataParser.SignalBuffer(Counter).Volume))
                 Dim condition3 As Boolean = Not (String.IsNullOrEmpty(hpresslist))
-                Dim isTrue2 As String = hpresslist + ","
-                hpresslist = CStr(IIf(condition3, isTrue2 & vtmDataParser.SignalBuffer(Counter).Hpress, vtmDataParser.SignalBuffer(Counter).Hpress))
+                Dim hpressWithComma As String = hpresslist + ","
+                hpresslist = CStr(IIf(condition3, hpressWithComma & vtmDataParser.SignalBuffer(Counter).Hpress, vtmDataParser.SignalBuffer(Counter).Hpress))
                 Dim condition4 As Boolean = Not (String.IsNullOrEmpty(secondApressList))
-                Dim isTrue3 As String = secondApressList + ","
+                Dim secondApressWithComma As String = secondApressList + ","
                 ' Visual Basic member names are not case sensitive, so APress here is the same
                 ' member as Apress above, and this list always equals apresslist.
-                secondApressList = CStr(IIf(condition4, isTrue3 & vtmDataParser.SignalBuffer(Counter).APress, vtmDataParser.SignalBuffer(Counter).APress))
+                secondApressList = CStr(IIf(condition4, secondApressWithComma & vtmDataParser.SignalBuffer(Counter).APress, vtmDataParser.SignalBuffer(Counter).APress))
 
 
             Next
