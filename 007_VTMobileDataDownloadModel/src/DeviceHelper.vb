@@ -329,10 +329,10 @@ Public Class DeviceHelper
             bytes = HexToByte(msg)
             resultvalue = ""
             ''Declaring the variables
-            Dim intTemperture As Integer
+            Dim startCharIndex As Integer
             tempByteCount = 0
             bytecount = 0
-            intTemperture = 0
+            startCharIndex = 0
             ' Results are cleared before every send. After a failed attempt ParsedListData is
             ' Nothing, ParsedDownloadedData is empty and ISDeviceCheck is False.
             ParsedDownloadedData = New ArrayList
@@ -415,35 +415,35 @@ Public Class DeviceHelper
                         ' The loop count is fixed once, from the length byte at index 2 of the
                         ' first frame, so every frame is assumed to have that length. Example: 84
                         ' bytes left with a length byte of 42 give 2 passes.
-                        For i As Integer = 1 To (byteList.Count / byteList(intTemperture + 2))
+                        For i As Integer = 1 To (byteList.Count / byteList(startCharIndex + 2))
 
                             ' FindByte compares against the shared iByteRange, so it must be set
-                            ' just before each FindIndex call; len becomes the first index of 13
-                            ' and intTemperture the first index of 58.
-                            iByteRange = CType(13, Integer)
+                            ' just before each FindIndex call; carriageReturnIndex becomes the first index of 13
+                            ' and startCharIndex the first index of 58.
+                            iByteRange = PlugInConstants.CarriageReturn
                             'found the Carriage output position from the list
-                            Dim len As Integer = byteList.FindIndex(AddressOf FindByte)
-                            iByteRange = CType(58, Integer)
+                            Dim carriageReturnIndex As Integer = byteList.FindIndex(AddressOf FindByte)
+                            iByteRange = PlugInConstants.Startchar
                             'found the command Start position from the list
-                            intTemperture = byteList.FindIndex(AddressOf FindByte)
+                            startCharIndex = byteList.FindIndex(AddressOf FindByte)
                             'found the command Start position from the list(Index)
-                            Dim singleData As Integer = byteList.IndexOf(byteList(intTemperture))
+                            Dim singleData As Integer = byteList.IndexOf(byteList(startCharIndex))
                             ValidateArray = New List(Of Byte)
                             'found the command Start position from the list(Index)
-                            If (byteList.Count >= (singleData + byteList(intTemperture + 2))) Then
-                                For k As Integer = singleData To (singleData + byteList(intTemperture + 2) - 1)
+                            If (byteList.Count >= (singleData + byteList(startCharIndex + 2))) Then
+                                For k As Integer = singleData To (singleData + byteList(startCharIndex + 2) - 1)
                                     ValidateArray.Add(byteList(k))
                                 Next
                                 ' An empty slice occurs only when the length byte is 0; then bytes
                                 ' are dropped through the first 13, or up to the first 58 when 13
                                 ' is at index 0.
                                 If ValidateArray.Count = 0 Then
-                                    If len = -1 Then
+                                    If carriageReturnIndex = -1 Then
                                         byteList.Clear()
-                                    ElseIf len = 0 Then
-                                        byteList.RemoveRange(0, intTemperture)
+                                    ElseIf carriageReturnIndex = 0 Then
+                                        byteList.RemoveRange(0, startCharIndex)
                                     Else
-                                        byteList.RemoveRange(0, len + 1)
+                                        byteList.RemoveRange(0, carriageReturnIndex + 1)
 
                                     End If
                                 Else
@@ -734,7 +734,7 @@ exitloop:
                             End Try
                             ' Format prints a 12-hour clock without seconds, and the month name
                             ' follows the current culture.
-                            mStringArray(j1) = "[" & strPacketCode & "] " & fileNamesHex & " " & CStr(Format(dateTime1, "dd/MMM/yyyy hh:mm tt"))
+                            mStringArray(j1) = "[" & strPacketCode & "] " & fileNamesHex & " " & Format(dateTime1, "dd/MMM/yyyy hh:mm tt")
                             j1 = j1 + 1
                             ' Reset so the next entry's name does not append to this one.
                             fileNamesHex = Nothing
@@ -841,7 +841,7 @@ exitloop:
             strIndexCode = Hex(Asc(CommandList.VTMobileFileCommands.FileListCommand.IndexCode))
             ' ListCmd is written in decimal with a leading "0" and later read as hex, so only
             ' values 0 to 9 give one correct byte.
-            strListCmd = "0" + CStr(CommandList.VTMobileFileCommands.FileListCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture))
+            strListCmd = "0" + CommandList.VTMobileFileCommands.FileListCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture)
             strCodeType = Hex(Asc(CommandList.VTMobileFileCommands.FileListCommand.CodeType))
             ' codeType is kept for WriteData, which uses it to choose the reply handling.
             codeType = strCodeType ' Set CodeType according to the Device CodeType
@@ -902,7 +902,7 @@ exitloop:
                 strIndex1 = "0" + strIndex1
             End If
             strIndexCode = Hex(Asc(CommandList.VTMobileFileCommands.FileDownloadCommand.IndexCode))
-            strListCmd = "0" + CStr(CommandList.VTMobileFileCommands.FileDownloadCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture))
+            strListCmd = "0" + CommandList.VTMobileFileCommands.FileDownloadCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture)
             strCodeType = Hex(Asc(CommandList.VTMobileFileCommands.FileDownloadCommand.CodeType))
             codeType = strCodeType ' Set CodeType according to the Device CodeType
 
@@ -999,7 +999,7 @@ exitloop:
                 strIndex1 = "0" + strIndex1
             End If
             strIndexCode = Hex(Asc(CommandList.VTMobileFileCommands.FileDeleteCommand.IndexCode))
-            strListCmd = "0" + CStr(CommandList.VTMobileFileCommands.FileDeleteCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture))
+            strListCmd = "0" + CommandList.VTMobileFileCommands.FileDeleteCommand.ListCmd.ToString(Thread.CurrentThread.CurrentCulture)
             strCodeType = Hex(Asc(CommandList.VTMobileFileCommands.FileDeleteCommand.CodeType))
             codeType = strCodeType ' Set CodeType according to the Device CodeType
 
