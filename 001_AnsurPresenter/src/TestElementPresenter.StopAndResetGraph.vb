@@ -296,8 +296,6 @@ Partial Public Class TestElementPresenter
 
 #Region "Method Name: frmTestGuide_GetComment()"
 
-    ''' <summary>
-    ''' </summary>
     ''' <remarks></remarks>
     Private Sub frmTestGuide_GetComment() Handles frmTestGuide.GetComment
         ' Without a result, the shared comment text keeps whatever it held before.
@@ -311,8 +309,6 @@ Partial Public Class TestElementPresenter
 
 #Region "Method Name: frmTestGuide_UpdateSerialNumber()"
 
-    ''' <summary>
-    ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <param name="value"></param>
@@ -325,8 +321,6 @@ Partial Public Class TestElementPresenter
 
 #Region "Method Name: frmTestGuide_TestGuide_ResetGraph()"
 
-    ''' <summary>
-    ''' </summary>
     ''' <param name="listOfSnapshotKeys"></param>
     ''' <param name="listOfRecordOption"></param>
     ''' <param name="listOfTrend"></param>
@@ -381,8 +375,6 @@ Partial Public Class TestElementPresenter
 
 #Region "Method Name: frmTestGuide_TestGuide_ClearGraph()"
 
-    ''' <summary>
-    ''' </summary>
     ''' <remarks>TestGuide_ClearGraph is called from graphs</remarks>
     Private Sub frmTestGuide_TestGuide_ClearGraph() Handles frmTestGuide.TestGuide_ClearGraph
         resultObj.Snapshots.Clear()
