@@ -15,7 +15,7 @@ Partial Public Class FullScreenViewMenuView
 
     'Cell member variable for scroll within Grid Colum/Cell specific
 
-    'Hold status of the ctrl status to rectify the bug 1085
+    'Hold status of the ctrl status
     'Member variable for Record button
     'Member variable for Snapshot button
     'Member variable for Trends button
@@ -157,9 +157,8 @@ Partial Public Class FullScreenViewMenuView
                     grd.AddRow(.Title(True) & "^" & CStr(Format(.OverallMin, .ValueFormat)) & "^" & CStr(Format(.OverallMax, .ValueFormat)))
                 End If
 
-                'Bug Fix 1104 since Cell's Row header value and   AxtList item data stored redundantly the below code has been deleted
-                'Start Fix 1104
-                'Tag of Rowheader cell points to Parameters for future reference Bug fix 1079
+                'Since Cell's Row header value and   AxtList item data stored redundantly the below code has been deleted
+                'Tag of Rowheader cell points to Parameters for future reference
                 grd.Cells(grd.Rows - 1, 0).CellDef.Tag = ctpParameter
                 ' The Key written here is the value the test-specific checks below compare
                 ' against.
@@ -169,9 +168,7 @@ Partial Public Class FullScreenViewMenuView
                 ' therefore follow the AddEntry for the matching entry, or the row links to the
                 ' wrong item.
                 grd.Cells(grd.Rows - 1, 1).CellDef.Tag = AxtliList.get_ItemBM(AxtliList.NewIndex)
-                'End of Fix End Fix 1104
 
-                'BUG Fix 1264
                 Dim objColor = New Object
 
                 ' preDefinedTest is compared as a string. grdOxygen can also be set by the
@@ -190,7 +187,6 @@ Partial Public Class FullScreenViewMenuView
                     End If
                 End If
 
-                'BUG Fix 1263
                 If iTestElementId = Common.EnumPlugInTestId.LeakTest Then
                     If (grd.Cells(grd.Rows - 1, 0).Value.Value = "AC") Then
                         grdPresDrop = grd.Cells(grd.Rows - 1, 0)
@@ -227,7 +223,6 @@ Partial Public Class FullScreenViewMenuView
     ''' </summary>
     Private Function AddTrendsEntry() As Integer
         Try
-            'Bugfix - 1350
             'enable the Trend string to Translate from the Language file
             With Me.AxtliList
                 ' AddEntry puts the translated heading at the end of the list, in bold at size 12.
@@ -256,7 +251,6 @@ Partial Public Class FullScreenViewMenuView
     ''' </summary>
     Private Function AddSnapshotsEntry() As Integer
         Try
-            'BugFix 1349
             'Enable the snapshot string to Translate from the Language file
             With Me.AxtliList
                 AddEntry(-1, commonClassObj.LanguageSet.Translate("VTPlus", "20826::Snapshots"), True, 12)
@@ -291,7 +285,6 @@ Partial Public Class FullScreenViewMenuView
                         ' since the header was added.
                         index = .IndexByBM(snapshotsBookmark)
                         hasSnapshotsEntry = False
-                        'BugFix 1196
                         btnSnapShotDelete.Enabled = False
                         btnSnapShotTruncate.Enabled = False
 
@@ -357,7 +350,6 @@ Partial Public Class FullScreenViewMenuView
                 ' First row
                 With .Cells(0, 1)
 
-                    'Bug Fix 1285
                     If iTestElementId = Common.EnumPlugInTestId.ContinuousFlowTest Then
                         .Value.Value = commonClassObj.LanguageSet.Translate("VTPlus", "20912::WaveForm")
                     Else
@@ -372,7 +364,6 @@ Partial Public Class FullScreenViewMenuView
 
                 ' 2nd row
                 With .Cells(0, 2)
-                    'Bug fix 765
                     'The Min,Max Cell value has to be obtained from the language file
                     .Value.Value = commonClassObj.LanguageSet.Translate("VTPlus", "20507::Min")
                     With .CellDef
@@ -383,7 +374,6 @@ Partial Public Class FullScreenViewMenuView
                 End With
 
                 With .Cells(0, 3)
-                    'Bug fix 765
                     'The Min,Max Cell value has to be obtained from the language file
                     .Value.Value = commonClassObj.LanguageSet.Translate("VTPlus", "20629::Max")
                     With .CellDef

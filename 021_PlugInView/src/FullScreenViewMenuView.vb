@@ -8,7 +8,7 @@ Imports Graph
 #Region " ********   Class Documentation   **************************************************** "
 '''***************************************************************************************************
 ''' <summary>Describes a menutree in Presenter style</summary>
-''' <remarks>CR150817 Refresh Para's after changing tabsheet
+''' <remarks>Refresh Para's after changing tabsheet
 ''' </remarks>
 '''***************************************************************************************************
 #End Region
@@ -155,7 +155,7 @@ Partial Public Class FullScreenViewMenuView
 
 
     Public Function validateItemIndex(ByVal index As Integer) As Boolean
-        'CR1441-check if the validity of Index
+        'check if the validity of Index
         Try
             ' Returns True only when the index lies strictly between 10 and ListCount, so 11
             ' with 20 items passes while 10 or 20 fails. And evaluates both sides, so
@@ -240,7 +240,7 @@ Partial Public Class FullScreenViewMenuView
 
     Public Sub SelectItemByBM(ByVal iItemBM As Integer)
         'select item in the current screen
-        'CR1317 check mechanism for determination of name of menuitem
+        'check mechanism for determination of name of menuitem
 
         Try
             Dim itemClickEvent As New AxTListProLibCtl._DTList7Events_ItemClickEvent(AxtliList.IndexByBM(iItemBM), 1S)
@@ -282,7 +282,6 @@ Partial Public Class FullScreenViewMenuView
                 ' on only after the new item is selected.
                 .Redraw = False
 
-                'CR 20051024
                 If (startTrendFrom = "Reset") Then
                     hasTrendsEntry = False
                 End If
@@ -324,7 +323,6 @@ Partial Public Class FullScreenViewMenuView
                 InitGrid(.get_ItemGrid(iListItemTrend))
 
                 'Fill grid
-                '20081027 : CR 80028 : Port CR 5260 - 20xVT
                 'Do not consider Swap Raw and Average parameters.
                 For iParam = 1 To ctrTrendIn.ItemCount
                     'Add the parameter to the trends grid

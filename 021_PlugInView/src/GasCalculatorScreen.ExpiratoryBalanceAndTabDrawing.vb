@@ -6,9 +6,6 @@ Partial Public Class GasCalculatorScreen
     ''' Calculate the inspiratory/expiratory balance gas value automatically and display it in the corresponding textBox
     ''' based on the checked value and entered textbox value.
     ''' </summary>
-    ''' <Doc>
-    '''     <EFT>DES-39541</EFT>     
-    ''' </Doc>
     Public Sub CalculateExpiratoryBalanceGas(ByVal objControl As NumericUpDown)
         Try
             ' Until this flag is True the method does nothing, and no value on the form changes.

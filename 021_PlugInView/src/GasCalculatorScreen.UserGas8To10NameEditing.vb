@@ -93,14 +93,12 @@ Partial Public Class GasCalculatorScreen
     ''' </summary>
     Private Sub CboSelectGasUserGas8_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas8.TextUpdate
 
-        'fix #1524
-        'FwVtp sw 1.0, FOGbZ00188446
 
         Try
             ' The tooltip shows the full name when it is wider than the box.
             ToolTip1.SetToolTip(Me.CboSelectGasUserGas8, Me.CboSelectGasUserGas8.Text)
 
-            'Set the max length of userGas8 name ref issue fogbz00152608
+            'Set the max length of userGas8 name
             Me.CboSelectGasUserGas8.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.GasType.UserGas8NameLength)
 
             ' A Static initializer runs only once per form instance, so this holds the selection
@@ -192,13 +190,11 @@ Partial Public Class GasCalculatorScreen
     ''' </summary>
     Private Sub CboSelectGasUserGas9_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas9.TextUpdate
 
-        'fix #1524
-        'FwVtp sw 1.0, FOGbZ00188446
 
         Try
             ToolTip1.SetToolTip(Me.CboSelectGasUserGas9, Me.CboSelectGasUserGas9.Text)
 
-            'Set the max length of userGas9 name ref issue fogbz00152608
+            'Set the max length of userGas9 name
             Me.CboSelectGasUserGas9.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas9.GasType.UserGas9NameLength)
 
             ' This is initialized once per form instance from the first keystroke's selection.
@@ -285,13 +281,11 @@ Partial Public Class GasCalculatorScreen
     ''' </summary>
     Private Sub CboSelectGasUserGas10_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas10.TextUpdate
 
-        'fix #1524
-        'FwVtp sw 1.0, FOGbZ00188446
 
         Try
             ToolTip1.SetToolTip(Me.CboSelectGasUserGas10, Me.CboSelectGasUserGas10.Text)
 
-            'Set the max length of userGas10 name ref issue fogbz00152608
+            'Set the max length of userGas10 name
             Me.CboSelectGasUserGas10.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas10.GasType.UserGas10NameLength)
 
             ' This is initialized once per form instance from the first keystroke's selection.
