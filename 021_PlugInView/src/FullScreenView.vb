@@ -1508,10 +1508,10 @@ Public Class FullScreenView
     ''' </summary>
     Private Sub UCxfvmMenu_DeleteGraphDataParent(ByVal igdp As Graph.IGraphDataParent) Handles UCxfvmMenu.DeleteGraphDataParent
         Dim msg As String
-        Dim ggg As String
+        Dim confirmCaption As String
         Try
             msg = ""
-            ggg = ""
+            confirmCaption = ""
 
             If Not igdp Is Nothing Then
                 If Not igdp.ParentType = GraphType.Graph Then
@@ -1532,12 +1532,12 @@ Public Class FullScreenView
 
                     ' The item's title follows on its own line, in single quotes.
                     msg = msg & vbCrLf & "'" & igdp.Title & "'"
-                    ggg = commonClassObj.LanguageSet.Translate("VTPlus", "20846::Confirm?")
+                    confirmCaption = commonClassObj.LanguageSet.Translate("VTPlus", "20846::Confirm?")
                     ' Undone by EnableDControls in either the Yes or the No handler.
                     UCxfvmMenu.DisableControls()
 
 
-                    If MessageBox.Show(msg, ggg, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes Then
+                    If MessageBox.Show(msg, confirmCaption, MessageBoxButtons.YesNo) = System.Windows.Forms.DialogResult.Yes Then
                         UcxqryQuery_YesClicked()
                         UCxfvmMenu.UCXcmiInfo.Visible = False
                     Else

@@ -189,11 +189,11 @@ Partial Public Class FullScreenViewMenuView
             ' Update the trend and minmax values
             UCXcmiInfo.UpdateLastSample()
 
-            ' ax is set before any synthetic click is raised. This makes the replay of the last
+            ' lastSelectionReplayed is set before any synthetic click is raised. This makes the replay of the last
             ' selection run once and stops a nested AddSample from repeating it.
-            If Not ax Then
+            If Not lastSelectionReplayed Then
                 If Not tlgLastSelected Is Nothing Then
-                    ax = True
+                    lastSelectionReplayed = True
                     ' BeforeItemClick(True) and AfterItemClick bracket the synthetic clicks below.
                     RaiseEvent BeforeItemClick(True)
                     Dim objSender As Object = Nothing
@@ -371,7 +371,7 @@ Partial Public Class FullScreenViewMenuView
         End Try
     End Sub
 
-    Dim ax As Boolean
+    Dim lastSelectionReplayed As Boolean
     Delegate Sub DisplayRecordEventHandler(ByVal WaveFormdataRecord As Graph.BEWaveformData)
     ''' <summary>
     ''' Stores the given object in the shared field that the record Start and Stop buttons use.
