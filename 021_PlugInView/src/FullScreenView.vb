@@ -233,7 +233,7 @@ Public Class FullScreenView
         Dim frameRateCalcURt As Integer
 
         Try
-            If Me.iTestElementID = 1000 Or Me.iTestElementID = 3000 Then
+            If Me.iTestElementID = Common.PlugInConstants.FullBreadthParameterTestId Or Me.iTestElementID = Common.PlugInConstants.ContinuosFlowTestId Then
                 With UcGraphsTop
                     If .GraphData.GraphType = 0 Then
                         ' The first rate computed is reused for the panes below, so all stepped
@@ -265,7 +265,7 @@ Public Class FullScreenView
                         .UpdateFrameRate = frameRateCalcURt
                     End If
                 End With
-            ElseIf iTestElementID = 2000 Then
+            ElseIf iTestElementID = Common.PlugInConstants.LeakTestId Then
                 With UcGraphsTop
                     If .GraphData.GraphType = 0 Then
                         frameRateCalcURt = CalcFrameRate(.UpdateFrameRate, CInt(esa))
@@ -420,7 +420,7 @@ Public Class FullScreenView
             Me.UcGraphsMiddle.TestIDExecuting = iTestElementID
             Me.UcGraphsBottom.TestIDExecuting = iTestElementID
             ' Tests 2000 and 3000 show the no-item text in the middle and bottom panes.
-            If iTestElementID = 2000 Or iTestElementID = 3000 Then
+            If iTestElementID = Common.PlugInConstants.LeakTestId Or iTestElementID = Common.PlugInConstants.ContinuosFlowTestId Then
                 Me.UcGraphsMiddle.LoadNoItemText()
                 Me.UcGraphsBottom.LoadNoItemText()
             End If
@@ -735,7 +735,7 @@ Public Class FullScreenView
             ' Tests 1000, 2000 and 3000 move the active pane to one that does not show live data.
             ' For tests 1000 and 3000 the top pane is checked last, so it wins whenever it
             ' matches.
-            If Me.iTestElementID = 2000 Then
+            If Me.iTestElementID = Common.PlugInConstants.LeakTestId Then
                 isDeleted = True
                 If Not UcGraphsTop.GraphData.GraphType = GraphType.Graph Then
                     Me.ActiveGraphIdx = 0
@@ -743,7 +743,7 @@ Public Class FullScreenView
 
                 End If
 
-            ElseIf Me.iTestElementID = 1000 Then
+            ElseIf Me.iTestElementID = Common.PlugInConstants.FullBreadthParameterTestId Then
                 isDeleted = True
 
                 If Not UcGraphsBottom.GraphData.GraphType = GraphType.Graph Then
@@ -762,7 +762,7 @@ Public Class FullScreenView
 
                 End If
 
-            ElseIf Me.iTestElementID = 3000 Then
+            ElseIf Me.iTestElementID = Common.PlugInConstants.ContinuosFlowTestId Then
                 isDeleted = True
                 If Not UcGraphsBottom.GraphData Is Nothing Then
                     If Not UcGraphsBottom.GraphData.GraphType = GraphType.Graph Then
@@ -936,7 +936,7 @@ Public Class FullScreenView
             ' Only panes fed by the waveform pipeline whose GraphType is 0 or 2 are reselected.
             ' activeGraphIndex is set before each replayed click because ItemSelected picks its
             ' target pane from it.
-            If result.ParamsList.testid = 2000 Then
+            If result.ParamsList.testid = Common.PlugInConstants.LeakTestId Then
                 If (Not UcGraphsTop.GraphData Is Nothing) Then
                     If (Not UcGraphsTop.gphPipeline Is Nothing) Then
                         If (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 0) Or (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 2) Then
@@ -968,7 +968,7 @@ Public Class FullScreenView
                     End If
 
                 End If
-            ElseIf result.ParamsList.testid = 1000 Then
+            ElseIf result.ParamsList.testid = Common.PlugInConstants.FullBreadthParameterTestId Then
                 If (Not UcGraphsTop.GraphData Is Nothing) Then
                     If (Not UcGraphsTop.gphPipeline Is Nothing) Then
                         If (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 0) Or (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 2) Then
@@ -1087,7 +1087,7 @@ Public Class FullScreenView
                     End If
 
                 End If
-            ElseIf result.ParamsList.testid = 3000 Then
+            ElseIf result.ParamsList.testid = Common.PlugInConstants.ContinuosFlowTestId Then
                 If (Not UcGraphsTop.GraphData Is Nothing) Then
                     If (Not UcGraphsTop.gphPipeline Is Nothing) Then
                         If (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 0) Or (UcGraphsTop.gphPipeline.PipelineName = "WaveformPipeline" And UcGraphsTop.GraphData.GraphType = 2) Then
@@ -2116,7 +2116,7 @@ Public Class FullScreenView
                     UCxfvmMenu.AxtliList_ItemClick(sender, New AxTListProLibCtl._DTList7Events_ItemClickEvent(2, 1))
                 End If
             End If
-            If iTestElementID = 2000 Then
+            If iTestElementID = Common.PlugInConstants.LeakTestId Then
                 If (Not UCxfvmMenu.grdLeakRate Is Nothing) Then
                     ActiveGraphIdx = GraphIndexBottom
                     UCxfvmMenu.AxtliList_GridCellClick(sender, New AxTListProLibCtl._DTList7Events_GridCellClickEvent(UCxfvmMenu.grdLeakRate, 1))
@@ -2133,7 +2133,7 @@ Public Class FullScreenView
                     UCxfvmMenu.AxtliList_GridCellClick(sender, New AxTListProLibCtl._DTList7Events_GridCellClickEvent(UCxfvmMenu.grdLR, 1))
                 End If
 
-            ElseIf iTestElementID = 3000 Then
+            ElseIf iTestElementID = Common.PlugInConstants.ContinuosFlowTestId Then
                 If (Not UCxfvmMenu.grdFlow Is Nothing) Then
                     ActiveGraphIdx = GraphIndexBottom
                     UCxfvmMenu.AxtliList_GridCellClick(sender, New AxTListProLibCtl._DTList7Events_GridCellClickEvent(UCxfvmMenu.grdFlow, 1))

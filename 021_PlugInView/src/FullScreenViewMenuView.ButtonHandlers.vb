@@ -231,7 +231,7 @@ Partial Public Class FullScreenViewMenuView
                     End If
                     ' Leak rate goes to graph 2 and pressure drop to graph 1, each only when its
                     ' cell exists and the last selection matches.
-                    If iTestElementId = 2000 Then
+                    If iTestElementId = Common.PlugInConstants.LeakTestId Then
                         If Not grdLeakRate Is Nothing And tlgLastSelected.Value.Value.ToString() = "VL" Then
                             ucFullScreenView.ActiveGraphIdx = 2
                             AxtliList_GridCellClick(objSender, New _DTList7Events_GridCellClickEvent(grdLeakRate, 1))

@@ -43,7 +43,7 @@ Partial Public Class FullScreenViewMenuView
                 ' The test element id decides the waveform children. 1000 adds all six, 2000 adds
                 ' one pressure curve picked by port, and 3000 adds flow and oxygen. Any other id
                 ' leaves the Waveforms header empty.
-                If iTestElementId = 1000 Then
+                If iTestElementId = Common.PlugInConstants.FullBreadthParameterTestId Then
                     Dim waveformData As Object = crvResult.WaveformData
                     AddEntry(iIndex, waveformData.FlowTable.Title, True, 10, waveformData.FlowTable)
                     flowBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
@@ -59,7 +59,7 @@ Partial Public Class FullScreenViewMenuView
                     AddEntry(iIndex, waveformData.OxygenTable.Title, True, 10, waveformData.OxygenTable)
 
                     oxygenBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
-                ElseIf iTestElementId = 2000 Then
+                ElseIf iTestElementId = Common.PlugInConstants.LeakTestId Then
                     Dim waveformData As Object = crvResult.WaveformData
                     ' Port 0 shows high pressure, 1 low and 2 airway. Any other port adds no
                     ' child.
@@ -76,7 +76,7 @@ Partial Public Class FullScreenViewMenuView
 
 
                 Else
-                    If iTestElementId = 3000 Then
+                    If iTestElementId = Common.PlugInConstants.ContinuosFlowTestId Then
                         Dim waveformData As Object = crvResult.WaveformData
                         AddEntry(iIndex, waveformData.FlowTable.Title, True, 10, waveformData.FlowTable)
                         flowBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
@@ -85,7 +85,7 @@ Partial Public Class FullScreenViewMenuView
                     End If
                 End If
 
-                If iTestElementId = 1000 Then
+                If iTestElementId = Common.PlugInConstants.FullBreadthParameterTestId Then
                     Dim waveformData As Object = crvResult.WaveformData
                     AddEntry(-1, commonClassObj.LanguageSet.Translate("VTPlus", "20857::Loop"), True, 12, Nothing)
                     ' 12 = size of font -1= main menu item

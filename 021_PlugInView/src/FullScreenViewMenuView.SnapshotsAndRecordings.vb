@@ -90,7 +90,7 @@ Partial Public Class FullScreenViewMenuView
                 ' iTestElementId picks which curves are listed. 2000 adds one pressure curve, 1000
                 ' adds six curves, and 3000 adds flow and oxygen. Any other value leaves the entry
                 ' with no curve rows.
-                If iTestElementId = 2000 Then
+                If iTestElementId = Common.PlugInConstants.LeakTestId Then
 
                     Dim occWaveform As BEWaveformData
                     occWaveform = cwdSnapshot
@@ -115,7 +115,7 @@ Partial Public Class FullScreenViewMenuView
                     occWaveform = Nothing
 
 
-                ElseIf iTestElementId = 1000 Then
+                ElseIf iTestElementId = Common.PlugInConstants.FullBreadthParameterTestId Then
                     Dim niFWaveform As BEWaveformData
                     niFWaveform = cwdSnapshot
 
@@ -128,7 +128,7 @@ Partial Public Class FullScreenViewMenuView
                     AddEntry(snapEntryIndex, niFWaveform.OxygenTable.Title, True, 10, niFWaveform.OxygenTable)
                     niFWaveform = Nothing
 
-                ElseIf iTestElementId = 3000 Then
+                ElseIf iTestElementId = Common.PlugInConstants.ContinuosFlowTestId Then
                     Dim spiroWaveform As BEWaveformData
                     spiroWaveform = cwdSnapshot
 
@@ -291,7 +291,7 @@ Partial Public Class FullScreenViewMenuView
                     .ExpandNewItem = True
                     ' This uses the same mapping as AddSnapshot, with the branches in another
                     ' order.
-                    If iTestElementId = 1000 Then
+                    If iTestElementId = Common.PlugInConstants.FullBreadthParameterTestId Then
 
                         Dim occWaveform As BEWaveformData
                         occWaveform = recordOption
@@ -306,7 +306,7 @@ Partial Public Class FullScreenViewMenuView
                         occWaveform = Nothing
 
 
-                    ElseIf iTestElementId = 2000 Then
+                    ElseIf iTestElementId = Common.PlugInConstants.LeakTestId Then
 
 
                         Dim niFWaveform As BEWaveformData
@@ -339,7 +339,7 @@ Partial Public Class FullScreenViewMenuView
                         niFWaveform = Nothing
 
 
-                    ElseIf iTestElementId = 3000 Then
+                    ElseIf iTestElementId = Common.PlugInConstants.ContinuosFlowTestId Then
                         Dim spiroWaveform As BEWaveformData
                         spiroWaveform = recordOption
 

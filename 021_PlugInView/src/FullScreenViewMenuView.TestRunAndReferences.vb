@@ -45,7 +45,7 @@ Partial Public Class FullScreenViewMenuView
             ' iTestElementId picks the preload set. 1000 depends on preDefinedTest, 2000 fills
             ' panel 0 and 3000 fills panels 0, 1 and 2. Any other id preloads nothing, but the
             ' buttons below are still set.
-            If iTestElementId = 1000 Then
+            If iTestElementId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 ' preDefinedTest is compared as text. Any value other than "0" to "4" preloads
                 ' nothing.
                 If preDefinedTest = "0" Or preDefinedTest = "1" Then
@@ -97,11 +97,11 @@ Partial Public Class FullScreenViewMenuView
                     xfvOwner.ActiveGraphIdx = 0
                     AxtliList_ItemClick(e, New AxTListProLibCtl._DTList7Events_ItemClickEvent(3, 1))
                 End If
-            ElseIf iTestElementId = 2000 Then
+            ElseIf iTestElementId = Common.PlugInConstants.LeakTestId Then
                 xfvOwner.ActiveGraphIdx = 0
                 AxtliList_ItemClick(e, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
 
-            ElseIf iTestElementId = 3000 Then
+            ElseIf iTestElementId = Common.PlugInConstants.ContinuosFlowTestId Then
 
                 xfvOwner.ActiveGraphIdx = 0
                 AxtliList_ItemClick(e, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
@@ -196,7 +196,7 @@ Partial Public Class FullScreenViewMenuView
         Try
             ' A Nothing argument tags nothing.
             If cwdWaveforms IsNot Nothing Then
-                If iTestElementId = 1000 Then
+                If iTestElementId = Common.PlugInConstants.FullBreadthParameterTestId Then
                     With AxtliList
                         gd = cwdWaveforms.FlowTable
                         ' Items are found by title text. A graph whose Title matches no list text
@@ -244,7 +244,7 @@ Partial Public Class FullScreenViewMenuView
                             .get_ItemCell(hItem).Tag = gld
                         End If
                     End With
-                ElseIf iTestElementId = 2000 Then
+                ElseIf iTestElementId = Common.PlugInConstants.LeakTestId Then
                     With AxtliList
                         ' Only the pressure graph for the configured port is tagged: 2 airway, 1
                         ' low, 0 high. Any other port value tags nothing.
@@ -268,7 +268,7 @@ Partial Public Class FullScreenViewMenuView
                             End If
                         End If
                     End With
-                ElseIf iTestElementId = 3000 Then
+                ElseIf iTestElementId = Common.PlugInConstants.ContinuosFlowTestId Then
                     ' For this test type only the flow and oxygen graphs are tagged.
                     With AxtliList
                         gd = cwdWaveforms.FlowTable
@@ -321,12 +321,12 @@ Partial Public Class FullScreenViewMenuView
             ' For each panel, its fixed item (1, 2 or 3) is clicked first and then the selected
             ' row, both with the same ActiveGraphIdx. ucFullScreenView must already be set by
             ' StartTest.
-            If iTestElementId = 2000 Then
+            If iTestElementId = Common.PlugInConstants.LeakTestId Then
                 ucFullScreenView.ActiveGraphIdx = 0
                 AxtliList_ItemClick(o, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))
                 ucFullScreenView.ActiveGraphIdx = 0
                 AxtliList_ItemClick(o, New AxTListProLibCtl._DTList7Events_ItemClickEvent(hItem, 1))
-            ElseIf iTestElementId = 1000 Then
+            ElseIf iTestElementId = Common.PlugInConstants.FullBreadthParameterTestId Then
                 ' Only panels whose current graph is a new snapshot are refreshed. The other
                 ' panels keep their graph.
                 If ucFullScreenView.UcGraphsTop.GraphData.GraphType = Graph.GraphType.GRAPH_TYPE_NEW_SNAPSHOT Then
@@ -347,7 +347,7 @@ Partial Public Class FullScreenViewMenuView
                     ucFullScreenView.ActiveGraphIdx = 2
                     AxtliList_ItemClick(o, New AxTListProLibCtl._DTList7Events_ItemClickEvent(hItem, 1))
                 End If
-            ElseIf iTestElementId = 3000 Then
+            ElseIf iTestElementId = Common.PlugInConstants.ContinuosFlowTestId Then
                 If ucFullScreenView.UcGraphsTop.GraphData.GraphType = Graph.GraphType.GRAPH_TYPE_NEW_SNAPSHOT Then
                     ucFullScreenView.ActiveGraphIdx = 0
                     AxtliList_ItemClick(o, New AxTListProLibCtl._DTList7Events_ItemClickEvent(1, 1))

@@ -189,15 +189,15 @@ Public Class frmExpectedResultView
                 ' test object on. Any other id still reaches ParseLimitsToDialog with none set.
                 ' The members are read late-bound from vInData, so an input without them fails at
                 ' run time and ends in the general catch.
-                If PlugInTestId = 1000 Then
+                If PlugInTestId = Common.PlugInConstants.FullBreadthParameterTestId Then
                     If Not vInData.FullBreathObject Is Nothing Then
                         expectedResultPresenterObject.FullBreathObject = CType(vInData.FullBreathObject, IFullBreathParameterTest)
                     End If
-                ElseIf PlugInTestId = 2000 Then
+                ElseIf PlugInTestId = Common.PlugInConstants.LeakTestId Then
                     If Not vInData.LeakTestObject Is Nothing Then
                         expectedResultPresenterObject.LeakTestObject = CType(vInData.LeakTestObject, ILeakTest)
                     End If
-                ElseIf PlugInTestId = 3000 Then
+                ElseIf PlugInTestId = Common.PlugInConstants.ContinuosFlowTestId Then
                     If Not vInData.ContinuousFlowTestObject Is Nothing Then
                         expectedResultPresenterObject.ContinuousFlowTestObject = CType(vInData.ContinuousFlowTestObject, IContinuousFlowTest)
                     End If
@@ -404,18 +404,18 @@ Public Class frmExpectedResultView
             End If
 
             If Not expectedResultPresenterObject Is Nothing Then
-                If PlugInTestId = 1000 Then
+                If PlugInTestId = Common.PlugInConstants.FullBreadthParameterTestId Then
 
                     If Not limitObject.FullBreathObject Is Nothing Then
                         expectedResultPresenterObject.FullBreathObject = CType(limitObject.FullBreathObject, IFullBreathParameterTest)
                     End If
 
-                ElseIf PlugInTestId = 2000 Then
+                ElseIf PlugInTestId = Common.PlugInConstants.LeakTestId Then
                     If Not limitObject.LeakTestObject Is Nothing Then
                         expectedResultPresenterObject.LeakTestObject = CType(limitObject.LeakTestObject, ILeakTest)
                     End If
 
-                ElseIf PlugInTestId = 3000 Then
+                ElseIf PlugInTestId = Common.PlugInConstants.ContinuosFlowTestId Then
                     If Not limitObject.ContinuousFlowTestObject Is Nothing Then
                         expectedResultPresenterObject.ContinuousFlowTestObject = CType(limitObject.ContinuousFlowTestObject, IContinuousFlowTest)
                     End If
