@@ -316,9 +316,8 @@ Public Class FullScreenView
         Try
             UCxfvmMenu.AddRecordOption(cwdWaveformData)
 
-            Dim oSender As Object = Nothing
             ' Makes the top pane active and syncs its bookmark before editing starts.
-            UcGraphsTop_GotFocus(oSender, New EventArgs)
+            UcGraphsTop_GotFocus(Nothing, New EventArgs)
             UCxfvmMenu.MenuInfo.BeginEdit()
         Catch exGas As Common.GasFlowAnalyzerException
             LogError("Exception while adding the record option", exGas.StackTrace)
@@ -1846,8 +1845,7 @@ Public Class FullScreenView
     ''' </summary>
     Private Sub UcGraphsTop_GraphAreaClicked() Handles UcGraphsTop.GraphAreaClicked
 
-        Dim oSender As Object = Nothing
-        UcGraphsTop_GotFocus(oSender, New System.EventArgs())
+        UcGraphsTop_GotFocus(Nothing, New System.EventArgs())
 
     End Sub
 
@@ -1919,8 +1917,7 @@ Public Class FullScreenView
 
     Private Sub UcGraphsBottom_GraphAreaClicked() Handles UcGraphsBottom.GraphAreaClicked
         Try
-            Dim zSender As Object = Nothing
-            UcGraphsBottom_GotFocus(zSender, New System.EventArgs())
+            UcGraphsBottom_GotFocus(Nothing, New System.EventArgs())
         Catch exGas As Common.GasFlowAnalyzerException
             LogError("Exception while UcGraphsBottom_GraphAreaClicked", exGas.StackTrace)
             Throw
@@ -2002,8 +1999,7 @@ Public Class FullScreenView
                 ' trendKeyIndex only ever grows, so keys stay unique in this view even after
                 ' deletions.
                 trendKeyIndex += 1
-                Dim sKey As String = "Trend" & CStr(trendKeyIndex)
-                td = .AddNew(sKey, ParamListobj)
+                td = .AddNew("Trend" & CStr(trendKeyIndex), ParamListobj)
             End With
 
             ' trendDuration grows by the elapsed time at each start, and TrendTimer_Tick measures

@@ -172,8 +172,7 @@ Partial Public Class FullScreenViewMenuView
             If Not gdpSelectedParent Is Nothing Then
 
                 If gdpSelectedParent.ParentType = GraphType.WaveformGraph Then
-                    Dim waveform As Graph.BEWaveformData = CType(gdpSelectedParent, Graph.BEWaveformData)
-                    waveform.CloseRecordTimer()
+                    CType(gdpSelectedParent, Graph.BEWaveformData).CloseRecordTimer()
                 End If
             End If
 

@@ -31,8 +31,7 @@ Public Class frmManualZeroing
     ''' </summary>
     Private Sub frmManualZeroing_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ResourceDLL As New GResourceLocator
-        Dim onIcon As Icon = System.Drawing.Icon.FromHandle(CType(ResourceDLL.RES_LoadIcon(EIconResourceID__.ICON_VT_PLUS_START_300X300_ICON), stdole.StdPicture).Handle)
-        Me.Icon = onIcon
+        Me.Icon = System.Drawing.Icon.FromHandle(CType(ResourceDLL.RES_LoadIcon(EIconResourceID__.ICON_VT_PLUS_START_300X300_ICON), stdole.StdPicture).Handle)
 
         btnOK.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20258::OK")
         btnCancel.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20259::Cancel")
