@@ -172,8 +172,7 @@ Partial Public Class FullScreenViewMenuView
             If Not gdpSelectedParent Is Nothing Then
 
                 If gdpSelectedParent.ParentType = GraphType.WaveformGraph Then
-                    Dim waveform As Graph.BEWaveformData = CType(gdpSelectedParent, Graph.BEWaveformData)
-                    waveform.CloseRecordTimer()
+                    CType(gdpSelectedParent, Graph.BEWaveformData).CloseRecordTimer()
                 End If
             End If
 
@@ -189,11 +188,11 @@ Partial Public Class FullScreenViewMenuView
             ' Update the trend and minmax values
             UCXcmiInfo.UpdateLastSample()
 
-            ' ax is set before any synthetic click is raised. This makes the replay of the last
+            ' lastSelectionReplayed is set before any synthetic click is raised. This makes the replay of the last
             ' selection run once and stops a nested AddSample from repeating it.
-            If Not ax Then
+            If Not lastSelectionReplayed Then
                 If Not tlgLastSelected Is Nothing Then
-                    ax = True
+                    lastSelectionReplayed = True
                     ' BeforeItemClick(True) and AfterItemClick bracket the synthetic clicks below.
                     RaiseEvent BeforeItemClick(True)
                     Dim objSender As Object = Nothing
@@ -231,7 +230,7 @@ Partial Public Class FullScreenViewMenuView
                     End If
                     ' Leak rate goes to graph 2 and pressure drop to graph 1, each only when its
                     ' cell exists and the last selection matches.
-                    If iTestElementId = 2000 Then
+                    If iTestElementId = Common.PlugInConstants.LeakTestId Then
                         If Not grdLeakRate Is Nothing And tlgLastSelected.Value.Value.ToString() = "VL" Then
                             ucFullScreenView.ActiveGraphIdx = 2
                             AxtliList_GridCellClick(objSender, New _DTList7Events_GridCellClickEvent(grdLeakRate, 1))
@@ -371,7 +370,7 @@ Partial Public Class FullScreenViewMenuView
         End Try
     End Sub
 
-    Dim ax As Boolean
+    Dim lastSelectionReplayed As Boolean
     Delegate Sub DisplayRecordEventHandler(ByVal WaveFormdataRecord As Graph.BEWaveformData)
     ''' <summary>
     ''' Stores the given object in the shared field that the record Start and Stop buttons use.
