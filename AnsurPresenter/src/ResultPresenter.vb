@@ -313,7 +313,6 @@ Partial Public Class ResultPresenter
         End Try
     End Sub
 
-    'CR982-Loadtesting
     Private Sub CreateTestSettings(ByVal ansurReport As IAnsurReport, ByVal TestSettings As String, ByRef format As String, ByRef header As String)
         Try
             Dim lCol As Integer
