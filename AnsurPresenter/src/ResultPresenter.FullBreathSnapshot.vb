@@ -454,7 +454,7 @@ Partial Public Class ResultPresenter
                 ' on each of the six tables, so they all agree. For example, 75 gives 15 to 75.
                 If ElapsedTime >= 60 Then
                     snapShotsObj1.LastItem.StartTime = ElapsedTime - 60
-                    snapShotsObj1.LastItem.StartTime = ElapsedTime - 60
+                    snapShotsObj1.LastItem.EndTime = ElapsedTime
                     snapShotsObj1.LastItem.FlowTable.SnapShotEndTime = ElapsedTime
                     snapShotsObj1.LastItem.FlowTable.SnapShotStartTime = ElapsedTime - 60
                     snapShotsObj1.LastItem.AirwayPressure.SnapShotEndTime = ElapsedTime
