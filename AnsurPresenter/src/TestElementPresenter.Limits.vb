@@ -42,9 +42,9 @@ Partial Public Class TestElementPresenter
                     End If
                 Next
             End If
-            ' Default limits are built only when the selection is empty. A selection with no
-            ' matching standards produces no default entries.
-            If iscSelected.Count = 0 Then
+            ' Default limits are built only when the selection is missing or empty. A selection
+            ' with no matching standards produces no default entries.
+            If iscSelected Is Nothing OrElse iscSelected.Count = 0 Then
                 DefaultLimitValues()
                 DefaultKeyName = "D"
             End If
