@@ -147,9 +147,11 @@ RebuildResultRows:
                         If (KeyCollection.Contains(ToolbarView.str_prevchecked) Or KeyCollection.Contains(DefaultKeyName)) Then
                             ' Each key is the row list stored by an earlier call (see the Add
                             ' calls below). It is typed as Object, so count, indexing, high
-                            ' and low are resolved at run time. Rows from every stored
-                            ' standard are flattened in list order.
+                            ' and low are resolved at run time. Only rows stored under the
+                            ' checked standard, or else under the default key, are flattened.
+                            Dim strLimitKey As String = If(LImitValuesList.Any(Function(entry) entry.Value = ToolbarView.str_prevchecked), ToolbarView.str_prevchecked, DefaultKeyName)
                             For Each kvp As KeyValuePair(Of Object, String) In LImitValuesList
+                                If kvp.Value <> strLimitKey Then Continue For
                                 For count As Integer = 0 To CInt(kvp.Key.count - 1)
                                     lHighList.Add(kvp.Key(count).high.ToString())
                                     lLowList.Add(kvp.Key(count).low.ToString())
@@ -197,6 +199,8 @@ RebuildResultRows:
                         Next
                     End If
 StoreLimitRows:
+                    ' The entry is replaced only for default limits or when the result has a standard.
+                    If Me.defaultFlag OrElse (Not Me.resultObj Is Nothing AndAlso Me.resultObj.limitDataObj.Standards.Count > 0) Then
                     'If feasibility is off then High and Low values are coming as empty
                     Dim nIndex As Integer
                     For iIndex As Integer = 0 To LImitValuesList.Count - 1
@@ -228,6 +232,7 @@ StoreLimitRows:
                     End If
 
                     LImitValuesList.Add(kvpHighandLow)
+                    End If
                 Else
                     Me.resultCheck = False
 
