@@ -50,10 +50,10 @@ Partial Public Class TestElementPresenter
                         If (ListTestGuideResults(i).Current.Contains(":")) Then
                             ' An IE ratio is reduced to the reciprocal of the part after the
                             ' colon: "1:2.5" gives 1 / 2.5 = 0.4. Without a colon the text is
-                            ' converted directly.
+                            ' converted directly, except a placeholder, which the branch below handles.
                             d = 1 / ListTestGuideResults(i).Current.Substring(ListTestGuideResults(i).Current.IndexOfAny(":") + 1, ListTestGuideResults(i).Current.Length - ListTestGuideResults(i).Current.IndexOf(":") - 1)
 
-                        Else
+                        ElseIf Not (ListTestGuideResults(i).Current = "----" Or ListTestGuideResults(i).Current = "*****") Then
                             d = CDbl(ListTestGuideResults(i).Current)
                         End If
                         trendValue(0) = d
@@ -116,7 +116,7 @@ Partial Public Class TestElementPresenter
                 ' Only non-IE readings that are not placeholders feed the running min, max and
                 ' average. The else branch also catches IE, where only a placeholder
                 ' overwrites the value set above.
-                If (Not (ListTestGuideResults(i).Current Is "*****") And Not (ListTestGuideResults(i).Current Is "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
+                If (Not (ListTestGuideResults(i).Current = "*****") And Not (ListTestGuideResults(i).Current = "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
                     If Not (String.IsNullOrEmpty(ListTestGuideResults(i).Current)) Then
                         trendValue(0) = CDbl(ListTestGuideResults(i).Current)
                     End If
@@ -154,7 +154,7 @@ Partial Public Class TestElementPresenter
                 End If
 
 
-                If (Not (ListTestGuideResults(i).Max Is "*****") And Not (ListTestGuideResults(i).Max Is "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
+                If (Not (ListTestGuideResults(i).Max = "*****") And Not (ListTestGuideResults(i).Max = "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
                     If Not (String.IsNullOrEmpty(ListTestGuideResults(i).Max)) Then
                         trendValue(1) = CDbl(ListTestGuideResults(i).Max)
                     End If
@@ -164,7 +164,7 @@ Partial Public Class TestElementPresenter
                     End If
                 End If
 
-                If (Not (ListTestGuideResults(i).Min Is "*****") And Not (ListTestGuideResults(i).Min Is "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
+                If (Not (ListTestGuideResults(i).Min = "*****") And Not (ListTestGuideResults(i).Min = "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
                     If Not (String.IsNullOrEmpty(ListTestGuideResults(i).Min)) Then
                         trendValue(2) = CDbl(ListTestGuideResults(i).Min)
                     End If
@@ -174,7 +174,7 @@ Partial Public Class TestElementPresenter
                     End If
                 End If
 
-                If (Not (ListTestGuideResults(i).Average Is "*****") And Not (ListTestGuideResults(i).Average Is "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
+                If (Not (ListTestGuideResults(i).Average = "*****") And Not (ListTestGuideResults(i).Average = "----") And Not (ListTestGuideResults(i).KeyName = "IE")) Then
                     If Not (String.IsNullOrEmpty(ListTestGuideResults(i).Average)) Then
                         trendValue(3) = CDbl(ListTestGuideResults(i).Average)
                     End If
@@ -198,20 +198,20 @@ Partial Public Class TestElementPresenter
                         End If
 
                         Dim TempValue As Char() = HighArray.ToCharArray
-                        ' Trim removes any of the listed characters from both ends, not a
-                        ' fixed prefix. "1:2.5" becomes "2.5", which is then rounded to 2
+                        ' Only the part after the colon is kept, without a leading or trailing
+                        ' '-'. "1:2.5" becomes "2.5", which is then rounded to 2
                         ' decimals.
-                        If Not String.IsNullOrEmpty(ListTestGuideResults(i).High.Trim(TempValue)) Then
-                            trendValue(5) = FormatNumber((ListTestGuideResults(i).High.Trim(TempValue)), 2, True, , )
+                        If Not String.IsNullOrEmpty(RatioNumber(ListTestGuideResults(i).High, True)) Then
+                            trendValue(5) = FormatNumber((RatioNumber(ListTestGuideResults(i).High, True)), 2, True, , )
                         End If
 
                     ElseIf (ListTestGuideResults(i).Unit = "n:1") Then
                         Dim HighArray1 As String
                         HighArray1 = ":" + "1"
                         Dim TempValue As Char() = HighArray1.ToCharArray
-                        ' Strips ':' and '1' from both ends, so "2.5:1" becomes "2.5".
-                        If Not String.IsNullOrEmpty(ListTestGuideResults(i).High.Trim(TempValue)) Then
-                            trendValue(5) = FormatNumber((ListTestGuideResults(i).High.Trim(TempValue)), 2, True, , )
+                        ' Keeps the part before the colon, so "2.5:1" becomes "2.5".
+                        If Not String.IsNullOrEmpty(RatioNumber(ListTestGuideResults(i).High, False)) Then
+                            trendValue(5) = FormatNumber((RatioNumber(ListTestGuideResults(i).High, False)), 2, True, , )
                         End If
                     End If
                 Else
@@ -231,15 +231,15 @@ Partial Public Class TestElementPresenter
                             LowArray = "1" + ":"
                         End If
                         Dim TempValue As Char() = LowArray.ToCharArray
-                        If Not String.IsNullOrEmpty(ListTestGuideResults(i).Low.Trim(TempValue)) Then
-                            trendValue(6) = FormatNumber((ListTestGuideResults(i).Low.Trim(TempValue)), 2, True, , )
+                        If Not String.IsNullOrEmpty(RatioNumber(ListTestGuideResults(i).Low, True)) Then
+                            trendValue(6) = FormatNumber((RatioNumber(ListTestGuideResults(i).Low, True)), 2, True, , )
                         End If
                     ElseIf (ListTestGuideResults(i).Unit = "n:1") Then
                         Dim LowArray As String
                         LowArray = ":" + "1"
                         Dim TempValue As Char() = LowArray.ToCharArray
-                        If Not String.IsNullOrEmpty(ListTestGuideResults(i).Low.Trim(TempValue)) Then
-                            trendValue(6) = FormatNumber((ListTestGuideResults(i).Low.Trim(TempValue)), 2, True, , )
+                        If Not String.IsNullOrEmpty(RatioNumber(ListTestGuideResults(i).Low, False)) Then
+                            trendValue(6) = FormatNumber((RatioNumber(ListTestGuideResults(i).Low, False)), 2, True, , )
                         End If
                     End If
                 Else
@@ -248,7 +248,7 @@ Partial Public Class TestElementPresenter
 
                 ' CInt rounds to the nearest integer, with halves going to even: 12.5 gives
                 ' 12.
-                If ListTestGuideResults(i).KeyName.ToString(CultureInfo.InvariantCulture) = "BR".ToString(CultureInfo.InvariantCulture) Then
+                If ListTestGuideResults(i).KeyName.ToString(CultureInfo.InvariantCulture) = "BR".ToString(CultureInfo.InvariantCulture) AndAlso Not String.IsNullOrEmpty(ListTestGuideResults(i).Current) AndAlso ListTestGuideResults(i).Current <> "----" AndAlso ListTestGuideResults(i).Current <> "*****" Then
                     PlugInConstants.BreathRate = CInt(ListTestGuideResults(i).Current)
 
                 End If
@@ -334,6 +334,17 @@ Partial Public Class TestElementPresenter
             Throw
         End Try
     End Sub
+
+    Private Shared Function RatioNumber(ByVal ratio As String, ByVal oneFirst As Boolean) As String
+        Dim colonIndex As Integer = ratio.IndexOf(":"c)
+        If colonIndex < 0 Then
+            Return ratio
+        ElseIf oneFirst Then
+            Return ratio.Substring(colonIndex + 1).Trim("-"c)
+        Else
+            Return ratio.Substring(0, colonIndex)
+        End If
+    End Function
 
 #End Region
 
