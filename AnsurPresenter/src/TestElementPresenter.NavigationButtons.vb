@@ -225,9 +225,9 @@ Partial Public Class TestElementPresenter
 
                 ' Recorded data is cleared only after the user answers Yes.
                 If MsgBox(messageStringBuilder.ToString, MsgBoxStyle.YesNo, Translate("20000::VT Gas Flow Analyzer")) = MsgBoxResult.Yes Then
-                    resultObj.RecordOption.Clear()
-                    resultObj.Snapshots.Clear()
-                    resultObj.Trends.Clear()
+                    If Not (resultObj.RecordOption Is Nothing) Then resultObj.RecordOption.Clear()
+                    If Not (resultObj.Snapshots Is Nothing) Then resultObj.Snapshots.Clear()
+                    If Not (resultObj.Trends Is Nothing) Then resultObj.Trends.Clear()
 
                     If Not (frmTestGuide.UCWaveform.gphPipeline Is Nothing) Then
 
@@ -248,7 +248,7 @@ Partial Public Class TestElementPresenter
             Else
                 ' This branch is reached only when nothing recorded was found, so only the trend
                 ' list is cleared before the status changes.
-                resultObj.Trends.Clear()
+                If Not (resultObj.Trends Is Nothing) Then resultObj.Trends.Clear()
                 resultObj.SetStatus(EResultStatus.NA)
                 resultObj.UpdateNAStatus()
                 resultCheck = False
