@@ -17,7 +17,7 @@ Partial Public Class TestElementPresenter
     'CP-3818-Resetting the Max Min properties  depending on test id
     Public Sub CurrentDeviceMaxMinSettings(ByVal currentDevice As String)
 
-        ' Any exception in this method is absorbed without logging, so a failed lookup leaves
+        ' Any exception in this method is logged and passed on to the caller, so a failed lookup leaves
         ' the screen settings as they were.
         Try
             ' This caches the configuration in a field that the timer-data handler reads
@@ -40,7 +40,7 @@ Partial Public Class TestElementPresenter
                         End If
                     Next
                     ' VT305 always shows the first zeroing mode entry, not its set value. An
-                    ' empty list throws, and the outer handler absorbs the exception.
+                    ' empty list throws, and the outer handler logs and rethrows the exception.
                     strAutoZero = commonClassObject.LanguageSet.Translate("VTPlus", configDataObj.PreferenceObject.VentilatorTestSettingsField.VT305.ZeroingMode.ListValue(0).DisplayName)
                     ' The VT305 branches pass a single space as the gas-correction text
                     ' instead of a looked-up mode.
@@ -135,6 +135,8 @@ Partial Public Class TestElementPresenter
                 End If
             End If
         Catch ex As Exception
+            LogError("TestElementPresenter Exception - Updating the max min settings", ex.StackTrace)
+            Throw
         End Try
     End Sub
 
