@@ -134,16 +134,16 @@ Partial Public Class DeviceCommunication
       End If
     Catch gex As GasFlowAnalyzerException
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & gex.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & gex.StackTrace, EnumMessageType.Warning)
       ' A bare Throw keeps the original stack trace for the caller.
       Throw
     Catch ce As System.Runtime.InteropServices.COMException
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ce.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & ce.StackTrace, EnumMessageType.Warning)
       Throw
     Catch ex As Exception
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, EnumMessageType.Warning)
       Throw
     End Try
   End Sub
@@ -242,15 +242,15 @@ Partial Public Class DeviceCommunication
       End If
     Catch gex As GasFlowAnalyzerException
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & gex.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & gex.StackTrace, EnumMessageType.Warning)
       Throw
     Catch ce As System.Runtime.InteropServices.COMException
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ce.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & ce.StackTrace, EnumMessageType.Warning)
       Throw
     Catch ex As Exception
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, EnumMessageType.Warning)
       Throw
     End Try
   End Sub
@@ -357,15 +357,15 @@ Partial Public Class DeviceCommunication
       End If
     Catch gex As GasFlowAnalyzerException
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & gex.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & gex.StackTrace, EnumMessageType.Warning)
       Throw
     Catch ce As System.Runtime.InteropServices.COMException
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ce.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & ce.StackTrace, EnumMessageType.Warning)
       Throw
     Catch ex As Exception
       'Log Exception
-      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Warning)
+      LogClass.LogMessages(Me, "20965::Exception while opening the port." & DateTime.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, EnumMessageType.Warning)
       Throw
     End Try
   End Sub
