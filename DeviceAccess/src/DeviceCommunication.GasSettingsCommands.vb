@@ -123,7 +123,7 @@ Partial Public Class DeviceCommunication
                     AdvanceGasSettings = Convert.ToString(Convert.ToDouble(configDataObj.PreferenceObject.AdvanceGasSettings.InspiratoryGasSettings.InspiratoryTemperature.SetValue) + 273)
                     GasSettings = Convert.ToString(Convert.ToDouble(configDataObj.PreferenceObject.AdvanceGasSettings.ExpiratoryGasSettings.ExpiratoryTemperature.SetValue) + 273)
                     amTemp = Convert.ToString(Convert.ToDouble(configDataObj.PreferenceObject.Gassettings.VTPlusMobile.GasCorrection.AmbientTemperature.setvalue) + 273)
-                    Dim lng As String = CommandList.SetGasTemperatureCmd.Length
+                    Dim lng As String = Hex(CommandList.SetGasTemperatureCmd.Length)
                     If lng.Length = 1 Then
                         lng = "0" & lng
                     End If
