@@ -101,12 +101,14 @@ Partial Public Class DeviceCommunication
                                 End If
                             End If
                             strip_cmd_string = ManualZeroSignal
-                            ' Asc takes only the first character of the signal.
-                            strip_cmd_string = Hex(Asc(strip_cmd_string))
-                            chcksm_cmd_string = Hex(Convert.ToInt16(cmd_hex, 16) + Convert.ToInt16(start_cmd_string, 16) + Convert.ToInt16(length_cmd_string, 16) + Convert.ToInt16(strip_cmd_string, 16))
-                            write_cmd_string = cmd_hex + start_cmd_string + length_cmd_string + strip_cmd_string + chcksm_cmd_string + strHex
-                            lstData.Add(write_cmd_string)
-                            LogClass.LogMessages(Me, write_cmd_string + DateTime.Now.ToString + "\n ", EnumMessageType.Comm)
+                            If (Not strip_cmd_string Is Nothing) Then
+                                ' Asc takes only the first character of the signal.
+                                strip_cmd_string = Hex(Asc(strip_cmd_string))
+                                chcksm_cmd_string = Hex(Convert.ToInt16(cmd_hex, 16) + Convert.ToInt16(start_cmd_string, 16) + Convert.ToInt16(length_cmd_string, 16) + Convert.ToInt16(strip_cmd_string, 16))
+                                write_cmd_string = cmd_hex + start_cmd_string + length_cmd_string + strip_cmd_string + chcksm_cmd_string + strHex
+                                lstData.Add(write_cmd_string)
+                                LogClass.LogMessages(Me, write_cmd_string + DateTime.Now.ToString + "\n ", EnumMessageType.Comm)
+                            End If
                         End If
                         ' The zeroing reply timeout comes from the breath-detect command's delay.
                         iWriteTimeOut = CommandList.SetBreathDetectModeCmd.Commanddelay
@@ -127,11 +129,13 @@ Partial Public Class DeviceCommunication
                                 End If
                             End If
                             standby_return = ManualZeroSignal
-                            standby_return = Hex(Asc(standby_return))
-                            chcksm_cmd_string = Hex(Convert.ToInt16(cmd_hex, 16) + Convert.ToInt16(start_cmd_string, 16) + Convert.ToInt16(length_cmd_string, 16) + Convert.ToInt16(standby_return, 16))
-                            write_cmd_string = cmd_hex + start_cmd_string + length_cmd_string + standby_return + chcksm_cmd_string + strHex
-                            lstData.Add(write_cmd_string)
-                            LogClass.LogMessages(Me, write_cmd_string + DateTime.Now.ToString + "\n ", EnumMessageType.Comm)
+                            If (Not standby_return Is Nothing) Then
+                                standby_return = Hex(Asc(standby_return))
+                                chcksm_cmd_string = Hex(Convert.ToInt16(cmd_hex, 16) + Convert.ToInt16(start_cmd_string, 16) + Convert.ToInt16(length_cmd_string, 16) + Convert.ToInt16(standby_return, 16))
+                                write_cmd_string = cmd_hex + start_cmd_string + length_cmd_string + standby_return + chcksm_cmd_string + strHex
+                                lstData.Add(write_cmd_string)
+                                LogClass.LogMessages(Me, write_cmd_string + DateTime.Now.ToString + "\n ", EnumMessageType.Comm)
+                            End If
                         End If
                         iWriteTimeOut = CommandList.SetBreathDetectModeCmd.Commanddelay
                     End If
