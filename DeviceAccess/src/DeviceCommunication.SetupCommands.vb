@@ -438,6 +438,9 @@ Partial Public Class DeviceCommunication
                                     ' The whole and fraction digits are joined and read as
                                     ' hundredths, then hex-converted. For example, "18.25" becomes
                                     ' "1825", then "721", which is sent as "07" "21".
+                                    If InspVisc.Length = 4 And InspVisc.IndexOf(".") = 2 Then
+                                        InspVisc = InspVisc + "0"
+                                    End If
                                     Dim pad As Integer = InspVisc.IndexOf(".")
                                     Temp2 = InspVisc.Substring(pad + 1, 2)
                                     Temp1 = InspVisc.Remove(pad)
@@ -505,6 +508,9 @@ Partial Public Class DeviceCommunication
                                         End If
                                     End If
                                 ElseIf ExpVisc.Length = 4 Or ExpVisc.Length > 4 Then
+                                    If ExpVisc.Length = 4 And ExpVisc.IndexOf(".") = 2 Then
+                                        ExpVisc = ExpVisc + "0"
+                                    End If
                                     Dim pad As Integer = ExpVisc.IndexOf(".")
                                     Temp2 = ExpVisc.Substring(pad + 1, 2)
                                     Temp1 = ExpVisc.Remove(pad)
@@ -631,6 +637,12 @@ Partial Public Class DeviceCommunication
                                     If (InspMW.Length = 3) Then
                                         Temp1 = "0" + InspMW.Substring(0, 1).ToString
                                         Temp2 = InspMW.Substring(1, 2)
+                                    ElseIf (InspMW.Length = 4) Then
+                                        Temp1 = InspMW.Substring(0, 2)
+                                        Temp2 = InspMW.Substring(2, 2)
+                                    ElseIf (InspMW.Length < 3) Then
+                                        Temp1 = "00"
+                                        Temp2 = InspMW
                                     End If
                                 End If
 
@@ -696,6 +708,12 @@ Partial Public Class DeviceCommunication
                                     If (ExpMW.Length = 3) Then
                                         Temp1 = "0" + ExpMW.Substring(0, 1).ToString
                                         Temp2 = ExpMW.Substring(1, 2)
+                                    ElseIf (ExpMW.Length = 4) Then
+                                        Temp1 = ExpMW.Substring(0, 2)
+                                        Temp2 = ExpMW.Substring(2, 2)
+                                    ElseIf (ExpMW.Length < 3) Then
+                                        Temp1 = "00"
+                                        Temp2 = ExpMW
                                     End If
                                 End If
 
@@ -987,8 +1005,8 @@ Partial Public Class DeviceCommunication
                                         Temp1 = "0" + BreathDetectThreshold.Substring(0, 1).ToString
                                         Temp2 = BreathDetectThreshold.Substring(1, 2)
                                     ElseIf BreathDetectThreshold.Length = 4 Then
-                                        Temp1 = BreathDetectThreshold.Substring(0, 1).ToString
-                                        Temp2 = BreathDetectThreshold.Substring(1, 2)
+                                        Temp1 = BreathDetectThreshold.Substring(0, 2).ToString
+                                        Temp2 = BreathDetectThreshold.Substring(2, 2)
                                     End If
 
                                 ElseIf BreathDetectThreshold.Length = 3 Then
