@@ -90,7 +90,7 @@ Partial Public Class DeviceCommunication
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Declare Function GetCurrentThread& Lib "kernel32" ()
+    Private Declare Function GetCurrentThread Lib "kernel32" () As IntPtr
     ''' <summary>
     ''' DLL Import from Kernal 32 to set Thread Priority
     ''' </summary>
@@ -98,7 +98,7 @@ Partial Public Class DeviceCommunication
     ''' <param name="nPriority"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Declare Function SetThreadPriority& Lib "Kernel32" (ByVal hThread As Long, ByVal nPriority As Long)
+    Private Declare Function SetThreadPriority Lib "Kernel32" (ByVal hThread As IntPtr, ByVal nPriority As Integer) As Integer
 
 #End Region
 
