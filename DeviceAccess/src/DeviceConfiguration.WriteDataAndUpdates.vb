@@ -26,6 +26,7 @@ Partial Public Class DeviceConfiguration
             ' Starts True. The failure paths below clear it, and it becomes the return value.
             Me.check = True
             Dim intFlag As Boolean = False
+            Dim serialRetryCount As Integer = 0
             defaultTestGuideResultListObj = defaultresultobj
             bDeviceCheck = DeviceCheck
             Me.CommandTypeCheck = CommandType
@@ -51,6 +52,7 @@ SendCommand:
                     If StopCheck = True Then
                         StopCommand(Command)
                         commPortObj.Close()
+                        Return check
                     End If
                 ElseIf CommandType = "PING" Then
                     commPortObj.DiscardInBuffer()
@@ -149,14 +151,13 @@ SendCommand:
                             Exit Function
                         Else
                             ' A short PING reply switches to 2400 with RTS handshake and repeats
-                            ' the whole call. The nested call's outcome is left in check. This
-                            ' call returns False, because Exit Function returns the unassigned
-                            ' function value.
+                            ' the whole call. The nested call's outcome is left in check, and
+                            ' this call returns it.
                             If iBytes < 6 Then
                                 commPortObj.BaudRate = "2400"
                                 commPortObj.Handshake = Handshake.RequestToSend
                                 WriteData(msg, CommandDelay, WriteTimeOut, configDataObj, CommandStart, CarriageReturn, ParameterStart, StatusStart, SignalString, DeviceCheck, CommandType, defaultresultobj, VTPlusVersionNo, VTMobileVersionNo, VT305VersionNo)
-                                Exit Function
+                                Return check
                             ElseIf iBytes >= 6 Then
                                 If smsg.Contains("06") Or smsg <> "" Then
                                     If byteList.Count >= 6 Then
@@ -222,6 +223,7 @@ SendCommand:
 
 ReadCommand:
                 If CommandType = "Status" Then
+                    byteList.Clear()
                     byteList.AddRange(a)
                     Index = byteList.IndexOf(58)
                     If byteList.Count > 2 Then
@@ -239,7 +241,7 @@ ReadCommand:
                     End If
                 End If
                 ' A 114 in byte 1 or 2 sets scount to 1 before parsing, and 101 parses without it.
-                ' Any other reply resends the command. An empty list skips to the end.
+                ' Any other reply resends the command, at most MaxRetry times. An empty list skips to the end.
                 If CommandType = "SerialNumber" Then
                     If byteList.Count <> 0 Then
                         If byteList(1) = 114 Or byteList(2) = 114 Then
@@ -247,19 +249,24 @@ ReadCommand:
                             byteList.AddRange(a)
                             PlugInConstants.scount = 1
                             ParameterValues(byteList)
-                            Exit Function
+                            Return check
                         ElseIf byteList(1) = 101 Or byteList(2) = 101 Then
                             byteList.Clear()
                             byteList.AddRange(a)
                             ParameterValues(byteList)
-                            Exit Function
+                            Return check
                         Else
                             retryCount = retryCount + 1
-                            GoTo SendCommand
+                            serialRetryCount += 1
+                            If serialRetryCount <= PlugInConstants.MaxRetry Then
+                                GoTo SendCommand
+                            End If
+                            check = False
                         End If
                     End If
                 End If
                 If CommandType = "Version" Then
+                    byteList.Clear()
                     byteList.AddRange(a)
                     If byteList.Count <> 0 Then
                         CheckVersion(byteList)
@@ -288,6 +295,8 @@ ReadCommand:
                     End If
                 End If
 EndCommand:
+            Else
+                Me.check = False
             End If
 
             Return check
