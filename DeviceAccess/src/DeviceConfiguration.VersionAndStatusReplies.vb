@@ -18,10 +18,11 @@ Partial Public Class DeviceConfiguration
                 Else
                     ' Only a reply whose second byte equals iParameterStart is read as a version
                     ' reply. Any other reply is dropped up to its carriage return.
+                    If commandStart + 1 >= ByteArray.Count Then Exit Sub
                     If ByteArray(commandStart + 1) = iParameterStart Then
                         ' A version reply shorter than 14 bytes is left in the buffer untouched,
                         ' so later passes and calls see it again.
-                        If ByteArray.Count >= 14 Then
+                        If ByteArray.Count >= 14 AndAlso (Not bVTMobile OrElse commandStart + 10 < ByteArray.Count) Then
                             If bVTMobile = True Then
                                 ' This variant takes 7 characters at offsets 4 to 10 from the
                                 ' reply start. The other two variants read from fixed buffer
@@ -79,10 +80,11 @@ Partial Public Class DeviceConfiguration
                 ByteArray.Clear()
                 Exit Sub
             Else
+                If commandStart + 1 >= ByteArray.Count Then Exit Sub
                 If ByteArray(commandStart + 1) = iStatusStartM Then
-                    ' This checks the total buffer size, not the size after commandStart. A
+                    ' This checks the size after commandStart. A
                     ' shorter status reply stays in the buffer.
-                    If (ByteArray.Count > 30) Then
+                    If (ByteArray.Count - commandStart > 30) Then
                         Me.iFlowPort = Convert.ToInt16(ByteArray(commandStart + 3))
                         Me.iZeroMode = Convert.ToInt16(ByteArray(commandStart + 4))
                         iCorrectionMode = Convert.ToInt16(ByteArray(commandStart + 6))
@@ -110,7 +112,16 @@ Partial Public Class DeviceConfiguration
                             ByteArray.RemoveRange(0, carriage + 1)
                         End If
                     End If
-
+                Else
+                    iByteRange = iCarriageReturn
+                    carriage = ByteArray.FindIndex(AddressOf FindByte)
+                    If carriage = -1 Then
+                        ByteArray.Clear()
+                    ElseIf carriage = 0 Then
+                        ByteArray.RemoveRange(0, commandStart)
+                    Else
+                        ByteArray.RemoveRange(0, carriage + 1)
+                    End If
                 End If
 
             End If
