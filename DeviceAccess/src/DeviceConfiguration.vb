@@ -323,9 +323,9 @@ Partial Public Class DeviceConfiguration
             ' The string is converted to Integer here. Text that is not a number throws, and
             ' the outer Catch turns that into a False return.
             commPortObj.BaudRate = sBaudRate
-            commPortObj.Parity = System.IO.Ports.Parity.None
+            commPortObj.Parity = Parity
             commPortObj.DataBits = DataBits
-            commPortObj.StopBits = System.IO.Ports.StopBits.One
+            commPortObj.StopBits = StopBits
             commPortObj.RtsEnable = True
             commPortObj.DtrEnable = True
             commPortObj.Handshake = System.IO.Ports.Handshake.None
