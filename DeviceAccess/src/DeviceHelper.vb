@@ -191,7 +191,7 @@ Public Class DeviceHelper
     ''' <returns>true for values</returns>
     ''' <remarks></remarks>
     Public Function FindByte(ByVal byteVal As Byte) As Boolean
-        If byteVal = byteVal Then
+        If byteVal = Me.byteVal Then
             Return True
         Else
             Return False
