@@ -4383,7 +4383,7 @@ Public Class PlugInConstants
     ''' Public Constant "High" Text for LIDG in Ansur.
     ''' </summary>
     ''' <remarks></remarks>
-    Public Const LidgHigh As String = "20854::High"
+    Public Const LidgHigh As String = "20877::High"
 
     ''' <summary>
     ''' Public Constant "Low" Text for LIDG in Ansur.
@@ -6541,13 +6541,14 @@ Public Class PlugInConstants
             ' CStr raises InvalidCastException when the stored value cannot convert to a string.
             ' That exception reaches the general handler below, which logs it and rethrows it.
             languageName = CStr(registryKey.Item(LanguageKey))
-            ' The inner Try catches any exception from Initialize, whatever its type, and drops it
-            ' without logging. None of the outer handlers see it, and the constructor finishes
+            ' The inner Try catches any exception from Initialize, whatever its type, and logs it
+            ' without rethrowing. None of the outer handlers see it, and the constructor finishes
             ' normally.
             Try
                 ' Runs with whatever text the registry returned.
                 _objAnsurLng.Initialize(languageName)
             Catch languageException As Exception
+                LogClass.LogMessages(Me, LoadingLanguageError & DateTime.Now.ToString(CultureInfo.CurrentCulture) & NewLineCharacter & languageException.StackTrace, EnumMessageType.ErrorType)
             End Try
         Catch ex As GasFlowAnalyzerException
             ' Must stay above the Catch for Exception. Visual Basic takes the first Catch whose
