@@ -216,7 +216,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "mbar".ToUpper Then
                     dParameterValue = dParameterValue * 0.980665
                 ElseIf sUnitId.ToUpper = "atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "inH2O".ToUpper Then
                     dParameterValue = dParameterValue * 0.39370079004
                 ElseIf sUnitId.ToUpper = "inHg".ToUpper Then
@@ -243,7 +243,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "mbar".ToUpper Then
                     dParameterValue = dParameterValue * 0.980665
                 ElseIf sUnitId.ToUpper = "atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "inH2O".ToUpper Then
                     dParameterValue = dParameterValue * 0.39370079004
                 ElseIf sUnitId.ToUpper = "inHg".ToUpper Then
@@ -268,7 +268,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "mbar".ToUpper Then
                     dParameterValue = dParameterValue * 0.980665
                 ElseIf sUnitId.ToUpper = "atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "inH2O".ToUpper Then
                     dParameterValue = dParameterValue * 0.39370079004
                 ElseIf sUnitId.ToUpper = "inHg".ToUpper Then
@@ -293,7 +293,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "mbar".ToUpper Then
                     dParameterValue = dParameterValue * 0.980665
                 ElseIf sUnitId.ToUpper = "atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "inH2O".ToUpper Then
                     dParameterValue = dParameterValue * 0.39370079004
                 ElseIf sUnitId.ToUpper = "inHg".ToUpper Then
@@ -318,7 +318,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "mbar".ToUpper Then
                     dParameterValue = dParameterValue * 0.980665
                 ElseIf sUnitId.ToUpper = "atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "inH2O".ToUpper Then
                     dParameterValue = dParameterValue * 0.39370079004
                 ElseIf sUnitId.ToUpper = "inHg".ToUpper Then
@@ -343,7 +343,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "mbar".ToUpper Then
                     dParameterValue = dParameterValue * 0.980665
                 ElseIf sUnitId.ToUpper = "atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "inH2O".ToUpper Then
                     dParameterValue = dParameterValue * 0.39370079004
                 ElseIf sUnitId.ToUpper = "inHg".ToUpper Then
@@ -434,7 +434,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "PSIG".ToUpper Then
                     dParameterValue = dParameterValue * 0.014223343334
                 ElseIf sUnitId.ToUpper = "Atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "kPa".ToUpper Then
                     dParameterValue = dParameterValue * 0.0980665
                 End If
@@ -457,7 +457,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "PSIG".ToUpper Then
                     dParameterValue = dParameterValue * 0.014223343334
                 ElseIf sUnitId.ToUpper = "Atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "kPa".ToUpper Then
                     dParameterValue = dParameterValue * 0.0980665
                 End If
@@ -480,7 +480,7 @@ Public Class UnitConverter
                 ElseIf sUnitId.ToUpper = "PSIG".ToUpper Then
                     dParameterValue = dParameterValue * 0.014223343334
                 ElseIf sUnitId.ToUpper = "Atm".ToUpper Then
-                    dParameterValue = dParameterValue * 0.0009684100984
+                    dParameterValue = dParameterValue * 0.0009678411054
                 ElseIf sUnitId.ToUpper = "kPa".ToUpper Then
                     dParameterValue = dParameterValue * 0.0980665
                 End If
