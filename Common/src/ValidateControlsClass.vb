@@ -142,15 +142,15 @@ Public Class ValidateControlsClass
             ' comparison.
             parsed = Double.TryParse(objControl.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, value)
             If Not parsed Or objControl.Text = Nothing Then
-                objControl.Text = FormatNumber(DefaultValue, decimalNumber, TriState.True)
+                objControl.Text = FormatInvariant(DefaultValue, decimalNumber)
             Else
                 ' Range is checked on the typed value before any rounding. Text outside the range
                 ' is replaced by the nearer bound, formatted to decimalNumber places.
                 If Convert.ToDouble(objControl.Text, CultureInfo.InvariantCulture) < Convert.ToDouble(minimumValue, CultureInfo.InvariantCulture) Then
-                    objControl.Text = FormatNumber(minimumValue, decimalNumber, TriState.True)
+                    objControl.Text = FormatInvariant(minimumValue, decimalNumber)
                 Else
                     If Convert.ToDouble(objControl.Text, CultureInfo.InvariantCulture) > Convert.ToDouble(maximumValue, CultureInfo.InvariantCulture) Then
-                        objControl.Text = FormatNumber(maximumValue, decimalNumber, TriState.True)
+                        objControl.Text = FormatInvariant(maximumValue, decimalNumber)
 
                     Else
                         ' Any decimalNumber other than 1 is handled as two places. A trailing
@@ -200,7 +200,7 @@ Public Class ValidateControlsClass
                                             ' Only the literal "-.0" is replaced: "-.04" truncates
                                             ' to "-.0" and takes the default.
                                             If objControl.Text = "-.0" Then
-                                                objControl.Text = FormatNumber(DefaultValue, decimalNumber, TriState.True)
+                                                objControl.Text = FormatInvariant(DefaultValue, decimalNumber)
                                             End If
                                         End If
                                     End If
@@ -244,7 +244,7 @@ Public Class ValidateControlsClass
                                     End If
                                     ' "-.001" truncates to "-.00" and takes the default.
                                     If objControl.Text = "-.00" Then
-                                        objControl.Text = FormatNumber(DefaultValue, decimalNumber, TriState.True)
+                                        objControl.Text = FormatInvariant(DefaultValue, decimalNumber)
                                     End If
                                 End If
                             End If
@@ -284,7 +284,8 @@ Public Class ValidateControlsClass
             End If
             If Asc(e.KeyChar) = 46 Then 'Decimal Pt
                 ' With no selection, a second point is blocked. When the selection being typed
-                ' over holds the point, a new point is allowed in its place.
+                ' over holds the point, a new point is allowed in its place; any other selection
+                ' gets no second point either.
                 If objControl.SelectedText = Nothing Then
                     If objControl.Text.Contains(".") Then
                         e.Handled = True
@@ -292,6 +293,8 @@ Public Class ValidateControlsClass
                 Else
                     If objControl.SelectedText.Contains(".") Then
                         e.Handled = False
+                    ElseIf objControl.Text.Contains(".") Then
+                        e.Handled = True
                     End If
                 End If
             Else
@@ -316,6 +319,10 @@ Public Class ValidateControlsClass
             Throw
         End Try
     End Sub
+
+    Private Shared Function FormatInvariant(ByVal number As Object, ByVal decimalNumber As Integer) As String
+        Return Convert.ToDouble(number, CultureInfo.InvariantCulture).ToString("F" & decimalNumber.ToString(CultureInfo.InvariantCulture), CultureInfo.InvariantCulture)
+    End Function
 #End Region
 
 End Class
