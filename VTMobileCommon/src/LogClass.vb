@@ -149,8 +149,8 @@ Public NotInheritable Class LogClass
                     callingMethodName.AppendLine(textMessage)
                     callingMethodName.Append("Time: ")
                     callingMethodName.AppendLine(DateTime.Now.ToString(Globalization.CultureInfo.InvariantCulture))
-                    ' Errors are written at Warn level, so a threshold above Warn drops them.
-                    logObject.Warn(callingMethodName.ToString())
+                    ' Errors are written at Error level.
+                    logObject.Error(callingMethodName.ToString())
                 End If
             End If
 
