@@ -443,11 +443,11 @@ Public Class PlugInConstants
     Public Const AssistPressure As String = "20544::Assist Pressure"
     Public Const MinimumPressure As String = "20545::Minimum Pressure"
     Public Const PeekInspiratoryFlow As String = "20546::Peek Inspiratory Flow"
-    Public Const PeekExpiratoryFlow As String = "20547:Peek Expiratory FLow"
-    Public Const BaseFlow As String = "20548:Base Flow"
-    Public Const LungCompliance As String = "20549:Lung Compliance"
-    Public Const OxygenLevel As String = "20550:Oxygen Level"
-    Public Const BarometricPressure As String = "20551:Barometric Pressure"
+    Public Const PeekExpiratoryFlow As String = "20547::Peek Expiratory FLow"
+    Public Const BaseFlow As String = "20548::Base Flow"
+    Public Const LungCompliance As String = "20549::Lung Compliance"
+    Public Const OxygenLevel As String = "20550::Oxygen Level"
+    Public Const BarometricPressure As String = "20551::Barometric Pressure"
     ''' <summary>
     ''' Uses code 20184, outside the 205xx and 206xx codes around it.
     ''' </summary>
