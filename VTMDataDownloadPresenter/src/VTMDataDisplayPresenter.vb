@@ -112,6 +112,10 @@ Public Class VTMDataDisplayPresenter
                 Me.IsDeviceChecked = False
                 Exit Sub
             End If
+            If Not Me.DeviceHelper.isVTMobile Then
+                Me.IsVTMobile = False
+                Exit Sub
+            End If
             Me.IsVTMobile = True
             VTMDispalyView = VTMDataDisplayView
             VTMDataDisplayView.LoadGrid(Me.DeviceHelper.ParsedListData)
@@ -173,6 +177,7 @@ dLonDwnload:
 
             ' Runs at most once. It retries only when parsing succeeded but returned no records.
             ' Retries stop at retryListCount, so a limit of 3 allows up to 4 downloads.
+            Me.parsedDownloadedData = New ArrayList()
             While VTMobileDataDownloadModel.DeviceHelper.IsParsed
                 Me.IsParsed = True
                 Me.parsedDownloadedData = DeviceHelper.ParsedDownloadedData
