@@ -87,7 +87,7 @@ Public Class SelectPort
             ' Value is not committed until the cell leaves edit mode, so EditedFormattedValue
             ' holds the tick just clicked. When a box is being ticked, every row's Value is
             ' cleared, leaving that pending tick as the only one.
-            If DgvComportList.CurrentRow.Cells(0).EditedFormattedValue = True Then
+            If e.ColumnIndex = 0 AndAlso DgvComportList.CurrentRow.Cells(0).EditedFormattedValue = True Then
                 For Each row As DataGridViewRow In DgvComportList.Rows
                     row.Cells(0).Value = False
                 Next
