@@ -1041,6 +1041,7 @@ Start:
         ' Shown modally, so the caller waits until the port dialog is closed.
         Dim portselector As New SelectPort
         portselector.ShowDialog()
+        portselector.Dispose()
     End Sub
 
 #End Region
