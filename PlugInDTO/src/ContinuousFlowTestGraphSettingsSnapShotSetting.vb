@@ -61,15 +61,14 @@ Public Class ContinuousFlowTestGraphSettingsSnapShotSetting
     End Property
 
     ''' <summary>
-    ''' SnapshotApply gets its own copy, but AutomaticSnapShot is assigned by reference. The copy
-    ''' and this instance therefore share that object, and changing Enable on one shows in the
-    ''' other. SnapshotApply must not be Nothing.
+    ''' SnapshotApply and AutomaticSnapShot each get their own copy, so changing Enable on one
+    ''' does not show in the other. Both must be set.
     ''' </summary>
     Public Function Clone() As ContinuousFlowTestGraphSettingsSnapShotSetting
         Dim myContinuousFlowTestGraphSettingsSnapShotSetting As New ContinuousFlowTestGraphSettingsSnapShotSetting
         myContinuousFlowTestGraphSettingsSnapShotSetting.DisplayName = Me.DisplayName
         myContinuousFlowTestGraphSettingsSnapShotSetting.SnapShotCount = Me.SnapShotCount
-        myContinuousFlowTestGraphSettingsSnapShotSetting.AutomaticSnapShot = Me.AutomaticSnapShot
+        myContinuousFlowTestGraphSettingsSnapShotSetting.AutomaticSnapShot = Me.AutomaticSnapShot.Clone()
         myContinuousFlowTestGraphSettingsSnapShotSetting.SnapshotApply = Me.SnapshotApply.Clone()
         Return myContinuousFlowTestGraphSettingsSnapShotSetting
     End Function
