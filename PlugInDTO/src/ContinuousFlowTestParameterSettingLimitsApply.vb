@@ -49,12 +49,14 @@ Public Class ContinuousFlowTestParameterSettingLimitsApply
     End Property
 
     ''' <summary>
-    ''' Array.Clone copies the array but not the ApplyTo objects in it. ApplyTo must not be Nothing,
-    ''' or this throws.
+    ''' Array.Clone copies the array but not the ApplyTo objects in it. A Nothing ApplyTo
+    ''' stays Nothing in the copy.
     ''' </summary>
     Public Function Clone() As ContinuousFlowTestParameterSettingLimitsApply
         Dim LimitsApply As New ContinuousFlowTestParameterSettingLimitsApply
-        LimitsApply.ApplyTo = Me.ApplyTo.Clone()
+        If Me.ApplyTo IsNot Nothing Then
+            LimitsApply.ApplyTo = Me.ApplyTo.Clone()
+        End If
         LimitsApply.DisplayName = Me.DisplayName
         LimitsApply.Value = Me.Value
         Return LimitsApply
