@@ -49,14 +49,20 @@ Public Class ContinuousFlowTestParameterSettingParameterView
     End Property
 
     ''' <summary>
-    ''' Array.Clone copies the array but not the ParameterType objects in it, so editing an item
-    ''' changes both instances. ParameterType must not be Nothing.
+    ''' Each ParameterType object is cloned as well, so editing an item changes only one instance.
+    ''' A ParameterType of Nothing stays Nothing in the copy.
     ''' </summary>
     Public Function Clone() As ContinuousFlowTestParameterSettingParameterView
         Dim parameterView As New ContinuousFlowTestParameterSettingParameterView
         parameterView.DefaultValue = Me.DefaultValue
         parameterView.DisplayName = Me.DisplayName
-        parameterView.ParameterType = Me.ParameterType.Clone()
+        If Me.ParameterType IsNot Nothing Then
+            Dim items(Me.ParameterType.Length - 1) As ContinuousFlowTestParameterSettingParameterViewParameterType
+            For i As Integer = 0 To Me.ParameterType.Length - 1
+                items(i) = DirectCast(Me.ParameterType(i).Clone(), ContinuousFlowTestParameterSettingParameterViewParameterType)
+            Next
+            parameterView.ParameterType = items
+        End If
         Return parameterView
     End Function
 End Class
