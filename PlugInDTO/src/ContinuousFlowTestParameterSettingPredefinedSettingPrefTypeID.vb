@@ -252,9 +252,8 @@ Public Class ContinuousFlowTestParameterSettingPredefinedSettingPrefTypeID
     End Property
 
     ''' <summary>
-    ''' The Specified flags are not copied, so they are False on the copy. Serializing the copy
-    ''' writes only ParamID, DisplayName and BreathDetection. FlowPort, PressurePort, trend time,
-    ''' sampling period and BreathToStack are left out even though their values were copied.
+    ''' The Specified flags are copied along with the values, so serializing the copy writes the
+    ''' same attributes as serializing the original.
     ''' </summary>
     Public Function Clone() As ContinuousFlowTestParameterSettingPredefinedSettingPrefTypeID
         Dim prefTId As New ContinuousFlowTestParameterSettingPredefinedSettingPrefTypeID
@@ -269,6 +268,14 @@ Public Class ContinuousFlowTestParameterSettingPredefinedSettingPrefTypeID
         prefTId.TrendTimeHours = Me.TrendTimeHours
         prefTId.TrendTimeMinutes = Me.TrendTimeMinutes
         prefTId.TrendTimeSeconds = Me.TrendTimeSeconds
+        prefTId.BreathToStackSpecified = Me.BreathToStackSpecified
+        prefTId.FlowPortSpecified = Me.FlowPortSpecified
+        prefTId.PressurePortSpecified = Me.PressurePortSpecified
+        prefTId.SamplingPeriodMinuteSpecified = Me.SamplingPeriodMinuteSpecified
+        prefTId.SamplingPeriodSecondsSpecified = Me.SamplingPeriodSecondsSpecified
+        prefTId.TrendTimeHoursSpecified = Me.TrendTimeHoursSpecified
+        prefTId.TrendTimeMinutesSpecified = Me.TrendTimeMinutesSpecified
+        prefTId.TrendTimeSecondsSpecified = Me.TrendTimeSecondsSpecified
         Return prefTId
     End Function
 End Class
