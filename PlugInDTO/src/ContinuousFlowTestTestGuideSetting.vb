@@ -74,15 +74,15 @@ Public Class ContinuousFlowTestTestGuideSetting
         End Set
     End Property
     ''' <summary>
-    ''' The three buttons are deep-copied, so all three must be set, or the matching Clone call
-    ''' throws NullReferenceException. DisplayName and HelpText are immutable strings, so
+    ''' The three buttons are deep-copied; a button that is Nothing stays Nothing in the copy.
+    ''' DisplayName and HelpText are immutable strings, so
     ''' sharing them is enough.
     ''' </summary>
     Public Function Clone() As ContinuousFlowTestTestGuideSetting
         Dim CloneObj As New ContinuousFlowTestTestGuideSetting
-        CloneObj.AutoAdvaneButton = Me.AutoAdvaneButton.Clone
-        CloneObj.NAButton = Me.NAButton.Clone
-        CloneObj.SkipButton = Me.SkipButton.Clone
+        CloneObj.AutoAdvaneButton = If(Me.AutoAdvaneButton Is Nothing, Nothing, Me.AutoAdvaneButton.Clone)
+        CloneObj.NAButton = If(Me.NAButton Is Nothing, Nothing, Me.NAButton.Clone)
+        CloneObj.SkipButton = If(Me.SkipButton Is Nothing, Nothing, Me.SkipButton.Clone)
         CloneObj.DisplayName = DisplayName
         CloneObj.HelpText = HelpText
         Return CloneObj
