@@ -336,10 +336,11 @@ Public Class PreferenceGasCalculatorCalculatorBlendGas
         obj.DisplayName = DisplayName
         ' ListValue must not be Nothing here, because reading Length on it would throw a
         ' NullReferenceException.
+        Dim lst(ListValue.Length - 1) As PreferenceGasCalculatorCalculatorBlendGasListValue
         For j As Integer = 0 To ListValue.Length - 1
-            ListValue(j).CloneList()
+            lst(j) = ListValue(j).CloneList()
         Next
-        obj.ListValue = ListValue
+        obj.ListValue = lst
         obj.ParamID = ParamID
         obj.SetValue = SetValue
 
