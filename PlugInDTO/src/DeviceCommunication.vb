@@ -159,6 +159,7 @@ Partial Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSet
 
         myNewObject.DisplayName = Me.DisplayName
         myNewObject.ListValueID = Me.ListValueID
+        myNewObject.TidalEnabled = Me.TidalEnabled
 
         Return myNewObject
 
@@ -1043,6 +1044,7 @@ Partial Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSet
         Dim myNewObject As New PlugInDTO.DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobileZeroingMode
 
         myNewObject.DisplayName = Me.DisplayName
+        myNewObject.RemainderTime = Me.RemainderTime
         myNewObject.Datatype = Me.Datatype
         myNewObject.DefaultValue = Me.DefaultValue
         ' Same bound rule as the other lists: two entries give newListValue(1), and an empty array
