@@ -62,6 +62,7 @@ Partial Public Class DeviceCommunicationDevicesDevicePreferenceGasSettingsVTPlus
         valueCopy.NoOfIntegers = Me.NoOfIntegers
         valueCopy.ParamID = Me.ParamID
         valueCopy.Select = Me.Select
+        valueCopy.SetValue = Me.SetValue
         valueCopy.UnitID = Me.UnitID
         valueCopy.Value = Me.Value
         Clone = valueCopy
