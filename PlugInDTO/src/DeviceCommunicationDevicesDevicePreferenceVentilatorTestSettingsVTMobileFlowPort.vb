@@ -97,11 +97,12 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTM
         Dim result As New DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobileFlowPort
         result.Datatype = Me.Datatype
         result.DisplayName = Me.DisplayName
+        Dim copies(Me.ListValue.Length - 1) As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobileFlowPortListValue
         For i As Integer = 0 To Me.ListValue.Length - 1
-            Me.ListValue(i).CloneList()
+            copies(i) = DirectCast(Me.ListValue(i).CloneList(), DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobileFlowPortListValue)
         Next
 
-        result.ListValue = Me.ListValue
+        result.ListValue = copies
         result.ParamID = Me.ParamID
         result.SetValue = Me.SetValue
         result.DefaultValue = Me.DefaultValue
