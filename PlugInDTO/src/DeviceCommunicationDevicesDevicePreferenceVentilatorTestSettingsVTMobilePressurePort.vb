@@ -98,11 +98,12 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTM
         Dim result As New DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobilePressurePort
         result.Datatype = Me.Datatype
         result.DisplayName = Me.DisplayName
+        Dim copies(Me.ListValue.Length - 1) As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobilePressurePortListValue
         For i As Integer = 0 To Me.ListValue.Length - 1
-            Me.ListValue(i).CloneList()
+            copies(i) = Me.ListValue(i).CloneList()
         Next
 
-        result.ListValue = Me.ListValue
+        result.ListValue = copies
         result.ParamID = Me.ParamID
         result.SetValue = Me.SetValue
         result.DefaultValue = Me.DefaultValue
