@@ -89,7 +89,7 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTP
         End Set
     End Property
     ''' <summary>
-    ''' Throws NullReferenceException if ListValue is Nothing, because the loop reads Length first.
+    ''' If ListValue is Nothing, the clone's ListValue also stays Nothing. Each option is copied.
     ''' The other assignments only store fields, so their order does not matter.
     ''' </summary>
     Public Function Clone() As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusBreathDetectMode
@@ -97,11 +97,14 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTP
         result.DisplayName = Me.DisplayName
         result.Datatype = Me.Datatype
         result.DefaultValue = Me.DefaultValue
-        For i As Integer = 0 To Me.ListValue.Length - 1
-            Me.ListValue(i).CloneList()
-        Next
+        If Me.ListValue IsNot Nothing Then
+            Dim copies(Me.ListValue.Length - 1) As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusBreathDetectModeListValue
+            For i As Integer = 0 To Me.ListValue.Length - 1
+                copies(i) = CType(Me.ListValue(i).CloneList(), DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusBreathDetectModeListValue)
+            Next
+            result.ListValue = copies
+        End If
 
-        result.ListValue = Me.ListValue
         result.ParamID = Me.ParamID
         result.SetValue = Me.SetValue
         Return result
