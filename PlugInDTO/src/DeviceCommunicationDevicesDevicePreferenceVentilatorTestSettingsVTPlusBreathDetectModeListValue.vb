@@ -49,12 +49,13 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTP
         End Set
     End Property
     ''' <summary>
-    ''' Returns a new instance carrying DisplayName and ListValueID.
+    ''' Returns a new instance carrying DisplayName, ListValueID and TidalEnabled.
     ''' </summary>
     Public Function CloneList() As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusBreathDetectModeListValue
         Dim result As New DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusBreathDetectModeListValue
         result.DisplayName = Me.DisplayName
         result.ListValueID = Me.ListValueID
+        result.TidalEnabled = Me.TidalEnabled
         Return result
     End Function
 End Class
