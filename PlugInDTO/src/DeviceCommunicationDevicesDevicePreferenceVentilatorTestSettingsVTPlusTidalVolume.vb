@@ -89,19 +89,22 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTP
         End Set
     End Property
     ''' <summary>
-    ''' ListValue must be set: the loop reads Length and throws NullReferenceException on a Nothing
-    ''' array. Field copies are independent, so their order does not matter.
+    ''' ListValue may be Nothing, in which case the clone's ListValue stays Nothing; otherwise each
+    ''' option is copied into a new array. Field copies are independent, so their order does not matter.
     ''' </summary>
     Public Function Clone() As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusTidalVolume
         Dim result As New DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusTidalVolume
         result.DisplayName = Me.DisplayName
         result.Datatype = Me.Datatype
         result.DefaultValue = Me.DefaultValue
-        For i As Integer = 0 To Me.ListValue.Length - 1
-            Me.ListValue(i).CloneList()
-        Next
+        If Me.ListValue IsNot Nothing Then
+            Dim list(Me.ListValue.Length - 1) As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusTidalVolumeListValue
+            For i As Integer = 0 To Me.ListValue.Length - 1
+                list(i) = Me.ListValue(i).CloneList()
+            Next
+            result.ListValue = list
+        End If
 
-        result.ListValue = Me.ListValue
         result.ParamID = Me.ParamID
         result.SetValue = Me.SetValue
         Return result
