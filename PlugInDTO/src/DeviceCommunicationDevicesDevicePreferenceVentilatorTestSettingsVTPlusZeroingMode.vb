@@ -89,7 +89,7 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTP
         End Set
     End Property
     ''' <summary>
-    ''' Throws NullReferenceException when ListValue is Nothing, because the loop reads Length. The
+    ''' Leaves ListValue Nothing when the source has none; otherwise each item is copied. The
     ''' other assignments only store fields and can run in any order.
     ''' </summary>
     Public Function Clone() As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusZeroingMode
@@ -97,10 +97,13 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTP
         result.DisplayName = Me.DisplayName
         result.Datatype = Me.Datatype
         result.DefaultValue = Me.DefaultValue
-        For i As Integer = 0 To Me.ListValue.Length - 1
-            Me.ListValue(i).CloneList()
-        Next
-        result.ListValue = Me.ListValue
+        If Me.ListValue IsNot Nothing Then
+            Dim copies(Me.ListValue.Length - 1) As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusZeroingModeListValue
+            For i As Integer = 0 To Me.ListValue.Length - 1
+                copies(i) = Me.ListValue(i).CloneList()
+            Next
+            result.ListValue = copies
+        End If
         result.ParamID = Me.ParamID
         result.SetValue = Me.SetValue
         Return result
