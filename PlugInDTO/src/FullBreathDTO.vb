@@ -119,7 +119,7 @@ Public Class FullBreathApplyTo
         Return DisplayName
     End Function
     Public Overrides Function GetHashCode() As Integer
-        Return id
+        Return If(id, String.Empty).GetHashCode()
     End Function
 
     ''' <summary>
