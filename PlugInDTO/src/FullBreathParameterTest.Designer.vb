@@ -862,7 +862,7 @@ Public Class FullBreathPredefinedSetting
 
         predefinedSetting.DefaultValue = Me.DefaultValue
         predefinedSetting.DisplayName = Me.DisplayName
-        predefinedSetting.PrefTypeID = Me.PrefTypeID
+        predefinedSetting.PrefTypeID = If(Me.PrefTypeID Is Nothing, Nothing, Array.ConvertAll(Of FullBreathPrefTypeID, FullBreathPrefTypeID)(Me.PrefTypeID, Function(p) p.Clone()))
 
         Return predefinedSetting
     End Function
@@ -1075,8 +1075,16 @@ Public Class FullBreathParameterView
         Dim pType As New FullBreathParameterView
         pType.DefaultValue = Me.DefaultValue
         pType.DisplayName = Me.DisplayName
-        pType.ParameterType = DirectCast(Me.ParameterType.Clone, FullBreathParameterType())
+        pType.ParameterType = Array.ConvertAll(Of FullBreathParameterType, FullBreathParameterType)(Me.ParameterType, AddressOf CloneParameterType)
         Return pType
+    End Function
+
+    Private Shared Function CloneParameterType(ByVal source As FullBreathParameterType) As FullBreathParameterType
+        Dim copy As New FullBreathParameterType
+        copy.ParamID = source.ParamID
+        copy.MapParamID = source.MapParamID
+        copy.DisplayName = source.DisplayName
+        Return copy
     End Function
 
 End Class
