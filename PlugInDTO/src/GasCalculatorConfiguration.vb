@@ -638,12 +638,21 @@ Partial Public Class PreferenceGasCalculatorCustomGasesUserGas6
         copy.GasType = GasType.Clone
         copy.MolecularWeight = MolecularWeight.Clone
         copy.ParamID = ParamID
-        ' ViscosityCoefficient and ViscosityIntercept are assigned by reference rather than
-        ' cloned, so the copy and the source share those objects. Setting
-        ' copy.ViscosityCoefficient.Value.CG1 also changes the source's value.
-        copy.ViscosityCoefficient = ViscosityCoefficient
-        copy.ViscosityIntercept = ViscosityIntercept
+        ' ViscosityCoefficient and ViscosityIntercept are copied through an XML round trip, so
+        ' the copy does not share those objects with the source.
+        copy.ViscosityCoefficient = CopyByXml(ViscosityCoefficient)
+        copy.ViscosityIntercept = CopyByXml(ViscosityIntercept)
         Return copy
+    End Function
+    
+    Private Shared Function CopyByXml(Of T As Class)(ByVal source As T) As T
+        If source Is Nothing Then Return Nothing
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(T))
+        Using stream As New System.IO.MemoryStream()
+            serializer.Serialize(stream, source)
+            stream.Position = 0
+            Return CType(serializer.Deserialize(stream), T)
+        End Using
     End Function
 End Class
 
