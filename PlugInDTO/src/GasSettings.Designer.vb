@@ -139,12 +139,12 @@ Partial Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSet
         Dim newSt As New DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVT305ZeroingMode()
         newSt.Datatype = Me.Datatype
         newSt.DisplayName = Me.DisplayName
+        newSt.ListValue = CType(Me.ListValue.Clone(), DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVT305ZeroingModeListValue())
 
         For count As Integer = 0 To Me.ListValue.Length - 1
-            Me.ListValue(count).CloneList()
+            newSt.ListValue(count) = Me.ListValue(count).CloneList()
         Next
 
-        newSt.ListValue = Me.ListValue
         newSt.ParamID = Me.ParamID
         newSt.SetValue = Me.SetValue
         newSt.DefaultValue = Me.DefaultValue
@@ -350,12 +350,12 @@ Partial Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSet
         Dim newSt As New DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsCommonShowPreviousMonitorData()
         newSt.Datatype = Me.Datatype
         newSt.DisplayName = Me.DisplayName
+        newSt.ListValue = CType(Me.ListValue.Clone(), DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsCommonShowPreviousMonitorDataListValue())
 
         For count As Integer = 0 To Me.ListValue.Length - 1
-            Me.ListValue(count).CloneList()
+            newSt.ListValue(count) = Me.ListValue(count).CloneList()
         Next
 
-        newSt.ListValue = Me.ListValue
         newSt.ParamID = Me.ParamID
         newSt.SetValue = Me.SetValue
         newSt.DefaultValue = Me.DefaultValue
@@ -873,6 +873,12 @@ Partial Public Class DeviceCommunicationDevicesDevicePreferenceGasSettingsVTPlus
         newSt.DefaultValue = Me.DefaultValue
         newSt.DisplayName = Me.DisplayName
         newSt.ListValue = CType(Me.ListValue.Clone(), DeviceCommunicationDevicesDevicePreferenceGasSettingsVTPlusMobileGasTypeListValue())
+        For count As Integer = 0 To newSt.ListValue.Length - 1
+            Dim item As New DeviceCommunicationDevicesDevicePreferenceGasSettingsVTPlusMobileGasTypeListValue()
+            item.ListValueID = Me.ListValue(count).ListValueID
+            item.DisplayName = Me.ListValue(count).DisplayName
+            newSt.ListValue(count) = item
+        Next
         newSt.ParamID = Me.ParamID
         newSt.SetValue = Me.SetValue
 
@@ -1094,6 +1100,7 @@ Partial Public Class DeviceCommunicationDevicesDevicePreferenceGasSettingsVTPlus
         newSt.NoOfIntegers = Me.NoOfIntegers
         newSt.ParamID = Me.ParamID
         newSt.Select = Me.Select
+        newSt.SetValue = Me.SetValue
         newSt.UnitID = Me.UnitID
         newSt.Value = Me.Value
 
