@@ -160,7 +160,9 @@ Public Class LeakTestSnapShotSetting
         ' The count passes through the Integer property, so the copy's text is normalized. For
         ' example, a stored "07" becomes 7 and is stored again as "7".
         leakSnapShotSet.SnapShotCount = SnapShotCount
-        leakSnapShotSet.SnapshotApply = Me.SnapshotApply
+        If Me.SnapshotApply IsNot Nothing Then
+            leakSnapShotSet.SnapshotApply = Me.SnapshotApply.Clone
+        End If
         Return leakSnapShotSet
     End Function
 End Class
