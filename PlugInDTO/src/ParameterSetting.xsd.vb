@@ -117,10 +117,10 @@ Public Class ParameterList
         ParameterLst.DisplayName = DisplayName
         Dim paramDetls As New ParameterDetails
         Dim count As Integer = ParameterDetails.Count
+        ParameterLst.ParameterDetails = New Collection(Of ParameterDetails)
         For i As Integer = 0 To count - 1 Step 1
-            ParameterDetails.Item(i).Clone()
+            ParameterLst.ParameterDetails.Add(ParameterDetails.Item(i).Clone())
         Next
-        ParameterLst.ParameterDetails = ParameterDetails
         Return ParameterLst
     End Function
 
