@@ -1,6 +1,7 @@
 Option Strict On
 Imports System.ComponentModel
 Imports System.Xml.Serialization
+Imports System.IO
 
 
 ''' <summary>
@@ -83,9 +84,19 @@ Public Class Preference
         Dim ret As Preference = New Preference
         ret.AdvanceGasSettingsField = Me.AdvanceGasSettingsField.Clone
         ret.GasCalculator = Me.GasCalculator.Clone
-        ret.GasSettingsField = Me.GasSettingsField
-        ret.UnitSettingsField = Me.UnitSettingsField
-        ret.VentilatorTestSettingsField = Me.VentilatorTestSettingsField
+        ret.GasSettingsField = CopyOf(Me.GasSettingsField)
+        ret.UnitSettingsField = CopyOf(Me.UnitSettingsField)
+        ret.VentilatorTestSettingsField = CopyOf(Me.VentilatorTestSettingsField)
         Return ret
+    End Function
+
+    Friend Shared Function CopyOf(Of T As Class)(ByVal value As T) As T
+        If value Is Nothing Then Return value
+        Dim serializer As New XmlSerializer(GetType(T))
+        Using stream As New MemoryStream()
+            serializer.Serialize(stream, value)
+            stream.Position = 0
+            Return DirectCast(serializer.Deserialize(stream), T)
+        End Using
     End Function
 End Class
