@@ -337,7 +337,7 @@ End Class
         
         '''<summary>Create clone object</summary>
         Public Function Clone() As PreferenceGasCalculatorCalculatorHEExpiratory
-            ' Value must not be Nothing, because its Clone is called. Strings are shared with the
+            ' A Value of Nothing stays Nothing in the copy. Strings are shared with the
             ' source, which is enough since .NET strings are immutable.
             Dim cloned As New PreferenceGasCalculatorCalculatorHEExpiratory
             cloned.Datatype = Me.Datatype
@@ -347,7 +347,7 @@ End Class
             cloned.NoOfIntegers = Me.NoOfIntegers
             cloned.ParamID = Me.ParamID
             ' Value is cloned rather than shared, so edits to the copy do not reach the original.
-            cloned.Value = Me.Value.Clone
+            If Me.Value IsNot Nothing Then cloned.Value = Me.Value.Clone
             Return cloned
         End Function
         
