@@ -101,8 +101,8 @@ Public Partial Class PreferenceGasCalculatorCustomGasesUserGas9
 
         x.MolecularWeight = Me.MolecularWeight.Clone()
         x.ParamID = Me.ParamID
-        x.ViscosityCoefficient = Me.ViscosityCoefficient
-        x.ViscosityIntercept = Me.ViscosityIntercept
+        x.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+        x.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
         Return x
     End Function
 End Class
