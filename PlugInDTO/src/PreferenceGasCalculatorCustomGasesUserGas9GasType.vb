@@ -384,9 +384,9 @@ Public Partial Class PreferenceGasCalculatorCustomGasesUserGas9GasType
         x.Datatype = Me.Datatype
         x.DisplayName = Me.DisplayName
         ' Array.Clone is shallow, so the new array holds the same ListValue objects. Editing an
-        ' entry's DisplayName shows in both copies. ListValue must not be Nothing, or this line
-        ' throws NullReferenceException.
-        x.ListValue = DirectCast(Me.ListValue.Clone(), PlugInDTO.PreferenceGasCalculatorCustomGasesUserGas9GasTypeListValue())
+        ' entry's DisplayName shows in both copies. A ListValue of Nothing stays Nothing in the
+        ' copy.
+        If Me.ListValue IsNot Nothing Then x.ListValue = DirectCast(Me.ListValue.Clone(), PlugInDTO.PreferenceGasCalculatorCustomGasesUserGas9GasTypeListValue())
         x.MaxValue = Me.MaxValue
         x.MinValue = Me.MinValue
         x.NoofDecimals = Me.NoofDecimals
