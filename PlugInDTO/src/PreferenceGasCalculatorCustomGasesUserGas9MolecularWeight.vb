@@ -152,9 +152,9 @@ Public Partial Class PreferenceGasCalculatorCustomGasesUserGas9MolecularWeight
         x.NoOfIntegers = Me.NoOfIntegers
         x.ParamID = Me.ParamID
         x.UnitID = Me.UnitID
-        ' Value must not be Nothing, or this line throws NullReferenceException. An element with
+        ' Value may be Nothing, and the copy then keeps Nothing too. An element with
         ' no Value child deserializes to Nothing.
-        x.Value = Me.Value.Clone()
+        If Me.Value IsNot Nothing Then x.Value = Me.Value.Clone()
         Return x
 
     End Function
