@@ -90,7 +90,7 @@ Public Class BECalculationSet
         Dim I As Integer
         Dim mCalcObj As BEMeasurement
 
-        For I = 1 To mncmeCalculations.Count
+        For I = 1 To Count
             mCalcObj = CType(mncmeCalculations.Item(I), BEMeasurement)
             mCalcObj.ResetValues()
         Next
@@ -103,12 +103,12 @@ Public Class BECalculationSet
         Dim I As Integer
         Dim mCalcObj As New BEMeasurement
 
-        For I = 1 To mncmeCalculations.Count
+        For I = 1 To Count
             mCalcObj = CType(mncmeCalculations.Item(I), BEMeasurement)
             mCalcObj.ResetValues()
         Next
 
-        mncmeCalculations.Clear()
+        If Not mncmeCalculations Is Nothing Then mncmeCalculations.Clear()
     End Sub
 
 End Class
