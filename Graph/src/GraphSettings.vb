@@ -299,6 +299,12 @@ Public Class GraphSettings
                             showMaxTrue = value
                         Case "ShowMin"
                             showMinTrue = value
+                        Case "ShowLeakRate"
+                            showLeakRateTrue = value
+                        Case "ShowVolumeLost"
+                            showVolumeLostTrue = value
+                        Case "ShowStack"
+                            showStackTrue = value
                         Case "ShowCursor"
                             showCursorTrue = value
                         Case "HorizontalPoint1"
@@ -583,9 +589,11 @@ Public Class GraphSettings
 
         horizontalCursorPoint1 = 0.0
         horizontalCursorPoint2 = 0.0
+        cursorHorizontalDifference = 0.0
 
         verticalCursorPoint1 = 0.0
         verticalCursorPoint2 = 0.0
+        cursorVerticalDifference = 0.0
 
         horizontalCursorPercentPoint1 = 0.0
         horizontalCursorPercentPoint2 = 0.0
