@@ -283,6 +283,8 @@ Private Const YTICKS_MAXCOUNT As Short = 11
 
         If rYMin Mod iPPS > 0 Then
             rStart = rYMin - (rYMin Mod iPPS) + iPPS
+        ElseIf rYMin Mod iPPS < 0 Then
+            rStart = rYMin - (rYMin Mod iPPS)
         Else
             rStart = rYMin
         End If
@@ -296,7 +298,7 @@ Private Const YTICKS_MAXCOUNT As Short = 11
         rDivisionCount = (rFinish - rStart) / iPPS
 
         If rDivisionCount > 1 Then
-            For i = XTICKS_MAXCOUNT To 2 Step -1
+            For i = YTICKS_MAXCOUNT To 2 Step -1
                 If rDivisionCount Mod i = 0 Then Exit For
             Next i
         Else
