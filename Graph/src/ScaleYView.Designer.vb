@@ -62,7 +62,7 @@ Partial Class ScaleYView
         '
         Me.imgScale4.BackColor = System.Drawing.Color.Black
         Me.imgScale4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.imgScale4.Image = My.Resources.Resources.AutoDownMost
+        Me.imgScale4.Image = Me.listManualScaleYImages.Images(4)
         Me.imgScale4.Location = New System.Drawing.Point(1, 71)
         Me.imgScale4.Name = "imgScale4"
         Me.imgScale4.Size = New System.Drawing.Size(20, 18)
@@ -73,7 +73,7 @@ Partial Class ScaleYView
         '
         Me.imgScale1.BackColor = System.Drawing.Color.Black
         Me.imgScale1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.imgScale1.Image = My.Resources.Resources.AutoUp
+        Me.imgScale1.Image = Me.listManualScaleYImages.Images(1)
         Me.imgScale1.Location = New System.Drawing.Point(1, 18)
         Me.imgScale1.Name = "imgScale1"
         Me.imgScale1.Size = New System.Drawing.Size(20, 18)
@@ -84,7 +84,7 @@ Partial Class ScaleYView
         '
         Me.imgScale3.BackColor = System.Drawing.Color.Black
         Me.imgScale3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.imgScale3.Image = My.Resources.Resources.AutoDown
+        Me.imgScale3.Image = Me.listManualScaleYImages.Images(3)
         Me.imgScale3.Location = New System.Drawing.Point(1, 53)
         Me.imgScale3.Name = "imgScale3"
         Me.imgScale3.Size = New System.Drawing.Size(20, 18)
@@ -95,7 +95,7 @@ Partial Class ScaleYView
         '
         Me.imgScale2.BackColor = System.Drawing.Color.Black
         Me.imgScale2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.imgScale2.Image = My.Resources.Resources.AutoCheckedXAxis
+        Me.imgScale2.Image = Me.listManualScaleYImages.Images(2)
         Me.imgScale2.Location = New System.Drawing.Point(1, 36)
         Me.imgScale2.Name = "imgScale2"
         Me.imgScale2.Size = New System.Drawing.Size(20, 18)
@@ -106,7 +106,7 @@ Partial Class ScaleYView
         '
         Me.imgScale0.BackColor = System.Drawing.Color.Black
         Me.imgScale0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.imgScale0.Image = My.Resources.Resources.AutoUpMost
+        Me.imgScale0.Image = Me.listManualScaleYImages.Images(0)
         Me.imgScale0.Location = New System.Drawing.Point(1, 0)
         Me.imgScale0.Name = "imgScale0"
         Me.imgScale0.Size = New System.Drawing.Size(20, 18)
