@@ -130,6 +130,7 @@ Public Class MeasurementData
 
     Public ReadOnly Property PresetValue() As Object Implements IMeasurement.PresetValue
         Get
+            If _objMeasurement Is Nothing Then Return Nothing
             Return _objMeasurement.PresetValue
         End Get
     End Property
