@@ -42,17 +42,17 @@ Public Class PreferenceData
             ' the general Exception clause must stay last or it would take over the other two. The
             ' timestamp is formatted with CurrentCulture, so its format follows the machine's
             ' locale.
-            Common.LogClass.LogMessages(Me, "Error while loading the Test Guide controls." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Error while loading the Test Guide controls." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Error while loading the Test Guide controls." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Error while loading the Test Guide controls." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Error while loading the Test Guide controls." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Error while loading the Test Guide controls." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -71,17 +71,17 @@ Public Class PreferenceData
             IPreferenceObject = Common.XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/Preference", customSetupObject)
             Return IPreferenceObject
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -106,17 +106,17 @@ Public Class PreferenceData
             Return customSetupObject
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -135,17 +135,17 @@ Public Class PreferenceData
             Return customSetupObject
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when loading the control." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -163,17 +163,17 @@ Public Class PreferenceData
             commonObject.WriteToXml(strNodeName, _IPreferenceEntity)
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -186,17 +186,17 @@ Public Class PreferenceData
             commonObject.WriteToXml(strNodeName, _IPreferenceEntity)
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -209,17 +209,17 @@ Public Class PreferenceData
             commonObject.WriteToXml(strNodeName, _IPreferenceEntity)
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -231,17 +231,17 @@ Public Class PreferenceData
             commonObject.WriteToXml(strNodeName, _IPreferenceEntity)
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -253,17 +253,17 @@ Public Class PreferenceData
             commonObject.WriteToXml(strNodeName, _IPreferenceEntity)
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while setting the values to the controls/ XML." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
@@ -655,17 +655,17 @@ Public Class PreferenceData
             Return _IPreferenceEntity
 
         Catch exGFA As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception while calculatiing the values of Viscosity and MolecularWeight." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exGFA.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while calculatiing the values of Viscosity and MolecularWeight." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exGFA.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch exCom As COMException
-            Common.LogClass.LogMessages(Me, "Exception while calculatiing the values of Viscosity and MolecularWeight." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exCom.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while calculatiing the values of Viscosity and MolecularWeight." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exCom.StackTrace, Common.EnumMessageType.Error)
 
             Throw
 
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, "Exception while calculatiing the values of Viscosity and MolecularWeight." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, Common.EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception while calculatiing the values of Viscosity and MolecularWeight." & Date.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace, Common.EnumMessageType.Error)
 
             Throw
         End Try
