@@ -241,6 +241,7 @@ Partial Public Class CustomSetupPresenter
                         End If
                         CustomSetupView.TestGuideVisible = False
                         CustomSetupView.LTParameterSettingVisible = False
+                        CustomSetupView.LTGraphSettingVisible = False
                     Case 1
                         CustomSetupView.LTParameterSettingVisible = True
                         If Not LeakTestInterface Is Nothing Then
@@ -275,6 +276,8 @@ Partial Public Class CustomSetupPresenter
                         If Not ContinuousFlowTestInterface Is Nothing Then
                             CustomSetupView.HelpText = Translate(ContinuousFlowTestInterface.TestSettings.HelpText)
                         End If
+                        CustomSetupView.LTParameterSettingVisible = False
+                        CustomSetupView.LTGraphSettingVisible = False
                         CustomSetupView.TestGuideVisible = False
                         CustomSetupView.FBGraphSettingVisible = False
                         CustomSetupView.FBParameterSettingVisible = False
@@ -293,6 +296,7 @@ Partial Public Class CustomSetupPresenter
                         If Not ContinuousFlowTestInterface Is Nothing Then
                             CustomSetupView.HelpText = Translate(ContinuousFlowTestInterface.GraphSettings.HelpText)
                         End If
+                        CustomSetupView.LTParameterSettingVisible = False
                         CustomSetupView.FBTestSettingVisible = False
                         CustomSetupView.TestGuideVisible = False
                         CustomSetupView.FBParameterSettingVisible = False
@@ -302,6 +306,8 @@ Partial Public Class CustomSetupPresenter
                         If Not ContinuousFlowTestInterface Is Nothing Then
                             CustomSetupView.HelpText = Translate(ContinuousFlowTestInterface.GasSetting.HelpText)
                         End If
+                        CustomSetupView.LTParameterSettingVisible = False
+                        CustomSetupView.LTGraphSettingVisible = False
                         CustomSetupView.FBTestSettingVisible = False
                         CustomSetupView.FBGraphSettingVisible = False
                         CustomSetupView.FBParameterSettingVisible = False
@@ -311,6 +317,8 @@ Partial Public Class CustomSetupPresenter
                         If Not ContinuousFlowTestInterface Is Nothing Then
                             CustomSetupView.HelpText = Translate(ContinuousFlowTestInterface.TestGuideSetting.HelpText)
                         End If
+                        CustomSetupView.LTParameterSettingVisible = False
+                        CustomSetupView.LTGraphSettingVisible = False
                         CustomSetupView.FBTestSettingVisible = False
                         CustomSetupView.FBGraphSettingVisible = False
                         CustomSetupView.FBParameterSettingVisible = False
