@@ -24,14 +24,14 @@ Public Class DeviceUnderTestPresenter
         Catch ex As GasFlowAnalyzerException
             ' Each handler logs the local time and the stack trace, then rethrows, so the caller
             ' still receives the original exception.
-            LogMessages(Me, "Exception when creating new instance of the class." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception when creating new instance of the class." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + Environment.NewLine + " " + ex.StackTrace, EnumMessageType.Error)
             Throw
             'Catch any COM exeption and write into the log file and throw
         Catch ex As System.Runtime.InteropServices.COMException
-            LogMessages(Me, "Exception when creating new instance of the class." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception when creating new instance of the class." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + Environment.NewLine + " " + ex.StackTrace, EnumMessageType.Error)
             Throw
         Catch ex As Exception
-            LogMessages(Me, "Exception when creating new instance of the class." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception when creating new instance of the class." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + Environment.NewLine + " " + ex.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
@@ -74,13 +74,13 @@ Public Class DeviceUnderTestPresenter
             Next
 
         Catch ex As GasFlowAnalyzerException
-            LogMessages(Me, "Exception when loading the control." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception when loading the control." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + Environment.NewLine + " " + ex.StackTrace, EnumMessageType.Error)
             Throw
         Catch ex As System.Runtime.InteropServices.COMException
-            LogMessages(Me, "Exception when loading the control." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception when loading the control." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + Environment.NewLine + " " + ex.StackTrace, EnumMessageType.Error)
             Throw
         Catch ex As Exception
-            LogMessages(Me, "Exception when loading the control." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + "\n " + ex.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception when loading the control." + System.DateTime.Now.ToString(Threading.Thread.CurrentThread.CurrentCulture) + Environment.NewLine + " " + ex.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
