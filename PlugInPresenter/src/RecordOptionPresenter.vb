@@ -13,7 +13,7 @@ Public Class RecordOptionPresenter
     ''' Shared, so every presenter instance writes to the same object. It is typed As Object, so its
     ''' members are resolved only at run time.
     ''' </summary>
-    Public Shared dataObject = New Object()
+    Public Shared dataObject = New BEWaveformData()
 
     Private Const prefixKeySnapshot As String = "S"
 
@@ -86,7 +86,7 @@ Public Class RecordOptionPresenter
 
         If (TestId = EnumTestCase.TC_NOISE) Then
             With dataObject
-                Dim total As Double = iResult.Flow + iResult.AirwayPressure + iResult.LowPressure + iResult.HighPressure + iResult.Volume + iResult.Oxygen
+                Dim total As Double = SumSamples(iResult.Flow) + SumSamples(iResult.AirwayPressure) + SumSamples(iResult.LowPressure) + SumSamples(iResult.HighPressure) + SumSamples(iResult.Volume) + SumSamples(iResult.Oxygen)
                 ' Convert.ToByte rounds half to even, so 12.5 becomes 12. A total outside 0 to
                 ' 255, or a sum past 255, raises an error and that line is skipped.
                 noOfBytes += Convert.ToByte(total)
@@ -120,7 +120,7 @@ Public Class RecordOptionPresenter
             End With
         ElseIf (TestId = EnumTestCase.TC_AIRWAY_RESISTANCE) Then
             With dataObject
-                Dim total As Double = iResult.Flow + iResult.Oxygen
+                Dim total As Double = SumSamples(iResult.Flow) + SumSamples(iResult.Oxygen)
                 noOfBytes += Convert.ToByte(total)
 
                 .FlowTable.StoreRecordResult(iResult.Flow)
@@ -130,6 +130,14 @@ Public Class RecordOptionPresenter
         End If
         Return dataObject
 
+    End Function
+
+    Private Shared Function SumSamples(ByVal samples As Object) As Double
+        Dim total As Double = 0
+        For Each sample As Object In samples
+            total += CDbl(sample)
+        Next
+        Return total
     End Function
 
     Public Function Recordoption(ByVal recordflag As Boolean, ByVal testId As Int32) As BEWaveformData
@@ -192,45 +200,51 @@ Public Class RecordOptionPresenter
         Dim index_3 As Integer
         Dim index_4 As Integer
         Dim index_5 As Integer
+        totalNoOfbytes = 0
 
-        For index = startAT To waveformDataObj.FlowTable.Count
+        ReDim FLowValues(waveformDataObj.FlowTable.Count - 1)
+        For index = startAT To waveformDataObj.FlowTable.Count - 1
 
             FLowValues(index) = Convert.ToByte(waveformDataObj.FlowTable.Values(index))
             totalNoOfbytes = totalNoOfbytes + FLowValues(index)
 
         Next
-        For index_1 = startAT To waveformDataObj.AirwayPressure.Count
+        ReDim AirPressure(waveformDataObj.AirwayPressure.Count - 1)
+        For index_1 = startAT To waveformDataObj.AirwayPressure.Count - 1
 
             AirPressure(index_1) = Convert.ToByte(waveformDataObj.AirwayPressure.Values(index_1))
             totalNoOfbytes = totalNoOfbytes + AirPressure(index_1)
 
         Next
-        For index_2 = startAT To waveformDataObj.LowPressure.Count
+        ReDim LowPressure(waveformDataObj.LowPressure.Count - 1)
+        For index_2 = startAT To waveformDataObj.LowPressure.Count - 1
 
             LowPressure(index_2) = Convert.ToByte(waveformDataObj.LowPressure.Values(index_2))
             totalNoOfbytes = totalNoOfbytes + LowPressure(index_2)
 
         Next
-        For index_3 = startAT To waveformDataObj.FlowTable.Count
+        ReDim HighPressure(waveformDataObj.HighPressure.Count - 1)
+        For index_3 = startAT To waveformDataObj.HighPressure.Count - 1
 
             HighPressure(index_3) = Convert.ToByte(waveformDataObj.HighPressure.Values(index_3))
             totalNoOfbytes = totalNoOfbytes + HighPressure(index_3)
 
         Next
-        For index_4 = startAT To waveformDataObj.FlowTable.Count
+        ReDim Volume(waveformDataObj.VolumeTable.Count - 1)
+        For index_4 = startAT To waveformDataObj.VolumeTable.Count - 1
 
             Volume(index_4) = Convert.ToByte(waveformDataObj.VolumeTable.Values(index_4))
             totalNoOfbytes = totalNoOfbytes + Volume(index_4)
 
         Next
-        For index_5 = startAT To waveformDataObj.FlowTable.Count
+        ReDim Oxygen(waveformDataObj.OxygenTable.Count - 1)
+        For index_5 = startAT To waveformDataObj.OxygenTable.Count - 1
 
             Oxygen(index_5) = Convert.ToByte(waveformDataObj.OxygenTable.Values(index_5))
             totalNoOfbytes = totalNoOfbytes + Oxygen(index_5)
 
         Next
-        ' totalNoOfbytes is a field that is not reset here, so its value carries over from earlier
-        ' calls.
+        ' totalNoOfbytes is reset before the counting loops, so it holds only this call's total.
         noOfBytes += totalNoOfbytes
 
         Return waveformDataObj
