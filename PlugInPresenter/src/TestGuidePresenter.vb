@@ -210,11 +210,14 @@ Public Class TestGuidePresenter
     ''' </summary>
     Public Sub StopTest()
         Try
-            ' EndRemote runs before StopTest. If EndRemote throws, StopTest on the device is
-            ' skipped. The exception is logged and not rethrown, so this method never throws
+            ' EndRemote runs before StopTest. StopTest on the device still runs if EndRemote
+            ' throws. The exception is logged and not rethrown, so this method never throws
             ' to the caller.
-            deviceCommunicationObject.EndRemote()
-            deviceCommunicationObject.StopTest()
+            Try
+                deviceCommunicationObject.EndRemote()
+            Finally
+                deviceCommunicationObject.StopTest()
+            End Try
         Catch ex As Exception
             LogClass.LogMessages(Me, "Exception while stopping the test..." & DateTime.Now.ToString & "\n " & ex.StackTrace, EnumMessageType.ERR)
         End Try
