@@ -61,7 +61,7 @@ Public Class VT305GasTypePresenter
         ' Set only after every entry has been passed to the view.
         IVT305GasTypeViewObject.VT305GasTypeSelectedIndex = IselectedIndex
 
-        IVT305GasTypeViewObject.VT305GasTypeLabel = commonClassObject.LanguageSet.Translate("VTPlus", IPreferenceEntityObject.GasSettingsField.VTPlusMobile.GasType.DisplayName.ToString)
+        IVT305GasTypeViewObject.VT305GasTypeLabel = commonClassObject.LanguageSet.Translate("VTPlus", IPreferenceEntityObject.GasSettingsField.VT305.GasType.DisplayName.ToString)
     End Sub
 
 End Class
