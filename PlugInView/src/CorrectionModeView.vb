@@ -57,7 +57,7 @@ Public Class CorrectionModeView
 
     Public Property VTPlusMobileCorrectionModeCombo() As System.Collections.Generic.KeyValuePair(Of Integer, String) Implements ICorrectionModeView.VTPlusMobileCorrectionModeCombo
         Get
-            Return CType(cboCorrectionMode.DataSource, KeyValuePair(Of Integer, String))
+            Return CType(cboCorrectionMode.SelectedItem, KeyValuePair(Of Integer, String))
         End Get
         Set(ByVal value As System.Collections.Generic.KeyValuePair(Of Integer, String))
             ' Items are added only after the flag is set, so values assigned before LoadGasControl
@@ -109,7 +109,7 @@ Public Class CorrectionModeView
             ' Until the flag is set, the handler writes nothing, because IPreferenceObject may not
             ' be assigned yet. The key goes through CByte, so a key outside 0 to 255 throws
             ' OverflowException, which is logged and rethrown below.
-            If initialized Then
+            If initialized AndAlso Not cboCorrectionMode.SelectedItem Is Nothing Then
                 'Setting Device object data(when control is changed) to global data
                 IPreferenceObject.GasSettingsField.VTPlusMobile.GasCorrection.CorrectionMode.SetValue = CByte(cboCorrectionMode.SelectedItem.key)
 
