@@ -21,7 +21,7 @@ Partial Public Class CustomSetupView
                     ' SetItemChecked only adds a check. Entries checked earlier are not cleared,
                     ' and if no key matches, the list is left unchanged.
                     Me.chkFBVT305PressurePort.SetItemChecked(index, True)
-                    Me.chkFBVT305PressurePort.SelectedItem = Me.chkFBListBoxPressurePort.Items(index)
+                    Me.chkFBVT305PressurePort.SelectedItem = Me.chkFBVT305PressurePort.Items(index)
                     Exit For
                 End If
             Next index
