@@ -394,9 +394,10 @@ Partial Public Class CustomSetupView
             ' does not short-circuit, both operands are always evaluated.
             If Not (initialized Or callbackObject Is Nothing) Then
                 callbackObject.SendEvent("Change")
-                ' PresenterObject must be set at this point. At most one interface is copied,
+                ' When PresenterObject is set, at most one interface is copied,
                 ' tried in this order: full breath, then leak test, then continuous flow.
-                If Not PresenterObject.FullBreathInterface Is Nothing Then
+                If PresenterObject Is Nothing Then
+                ElseIf Not PresenterObject.FullBreathInterface Is Nothing Then
                     configObject.FullBreathObject = PresenterObject.FullBreathInterface
                 ElseIf Not PresenterObject.LeakTestInterface Is Nothing Then
                     configObject.LeakTestObject = PresenterObject.LeakTestInterface
@@ -446,7 +447,7 @@ Partial Public Class CustomSetupView
                     ' When the duration is below both periods, it snaps to TrendTime.
                     tblFBExecitionSlider.Value = PresenterObject.TrendTime
                 ElseIf PresenterObject.TestDuration < PresenterObject.SamplingTime And FBSamplingPeriodChecked = True And FBIndefiniteChecked = False Then
-                    tblFBExecitionSlider.Value = PresenterObject.SamplingPeriodMessage
+                    tblFBExecitionSlider.Value = PresenterObject.SamplingTime
                 ElseIf PresenterObject.TestDuration < PresenterObject.TrendTime And FBTrendPeriodChecked = True And FBIndefiniteChecked = False Then
                     tblFBExecitionSlider.Value = PresenterObject.TrendTime
                 End If
@@ -454,7 +455,7 @@ Partial Public Class CustomSetupView
                 If PresenterObject.TestDuration < PresenterObject.SamplingTime And PresenterObject.TestDuration < PresenterObject.TrendTime And LTSamplingPeriodChecked = True And LTTrendPeriodChecked = True And FBIndefiniteChecked = False Then
                     tblFBExecitionSlider.Value = PresenterObject.TrendTime
                 ElseIf PresenterObject.TestDuration < PresenterObject.SamplingTime And LTSamplingPeriodChecked = True And FBIndefiniteChecked = False Then
-                    tblFBExecitionSlider.Value = PresenterObject.SamplingPeriodMessage
+                    tblFBExecitionSlider.Value = PresenterObject.SamplingTime
                 ElseIf PresenterObject.TestDuration < PresenterObject.TrendTime And LTTrendPeriodChecked = True And FBIndefiniteChecked = False Then
                     tblFBExecitionSlider.Value = PresenterObject.TrendTime
                 End If
