@@ -221,7 +221,7 @@ Partial Public Class CustomSetupView
             If PresenterObject.TestDuration < PresenterObject.SamplingTime And PresenterObject.TestDuration < PresenterObject.TrendTime And LTSamplingPeriodChecked() And LTTrendPeriodChecked() And Not LTIndefiniteChecked() Then
                 tbLTExecutionSlider.Value = PresenterObject.TrendTime
             ElseIf PresenterObject.TestDuration < PresenterObject.SamplingTime And LTSamplingPeriodChecked() And Not LTIndefiniteChecked Then
-                tbLTExecutionSlider.Value = -PresenterObject.SamplingPeriodMessage
+                tbLTExecutionSlider.Value = PresenterObject.SamplingTime
             ElseIf PresenterObject.TestDuration < PresenterObject.TrendTime And LTTrendPeriodChecked() And Not LTIndefiniteChecked Then
                 tbLTExecutionSlider.Value = PresenterObject.TrendTime
             End If
