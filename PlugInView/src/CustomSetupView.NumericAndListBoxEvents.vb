@@ -353,7 +353,9 @@ Partial Public Class CustomSetupView
                 If (PresenterObject IsNot Nothing) Then
                     ' No change event is sent here. Reporting comes from ItemCheck, which
                     ' SetItemChecked or a click raises.
-                    PresenterObject.Preference.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = CByte(keyValuePairObject.Key)
+                    If (PresenterObject.Preference IsNot Nothing) Then
+                        PresenterObject.Preference.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = CByte(keyValuePairObject.Key)
+                    End If
                 End If
             End If
         Catch ex As Common.GasFlowAnalyzerException
