@@ -480,6 +480,7 @@ Partial Public Class CustomSetupView
                 ' attached only if that header was set from this same translation text.
                 If dgvFBStandardParameters.CurrentCell.OwningColumn.HeaderText = PresenterObject.Translate("20920 :: Unit") Then
                     Dim cb As ComboBox = TryCast(e.Control, ComboBox)
+                    RemoveHandler cb.SelectedIndexChanged, AddressOf Me.standardcombobox_SelectedIndexChanged
                     AddHandler cb.SelectedIndexChanged, AddressOf Me.standardcombobox_SelectedIndexChanged
                 End If
             End If
