@@ -19,6 +19,9 @@ Partial Public Class CustomSetupView
                     Dim tb As TextBox = TryCast(e.Control, TextBox)
                     ' Caps a typed Settings value at 10 characters.
                     tb.MaxLength = 10
+                    RemoveHandler tb.KeyPress, AddressOf textBox_KeyPress
+                    RemoveHandler tb.LostFocus, AddressOf textBox_LostFocus
+                    RemoveHandler tb.KeyUp, AddressOf textBox_KeyUp
                     AddHandler tb.KeyPress, AddressOf textBox_KeyPress
                     AddHandler tb.LostFocus, AddressOf textBox_LostFocus
                     AddHandler tb.KeyUp, AddressOf textBox_KeyUp
@@ -359,6 +362,7 @@ Partial Public Class CustomSetupView
                 ' header text coming from the same translation key elsewhere.
                 If dgvLTParametergrid.CurrentCell.OwningColumn.HeaderText = PresenterObject.Translate("20920 :: Unit") Then
                     Dim cb As ComboBox = TryCast(e.Control, ComboBox)
+                    RemoveHandler cb.SelectedIndexChanged, AddressOf combobox_SelectedIndexChanged
                     AddHandler cb.SelectedIndexChanged, AddressOf combobox_SelectedIndexChanged
                     ' RefreshEdit reloads the editing control from the cell value after the
                     ' handler is attached.
