@@ -1415,7 +1415,7 @@ Partial Class CustomSetupView
         Me.gbLTParameterSetting.Size = New System.Drawing.Size(768, 287)
         Me.gbLTParameterSetting.TabIndex = 24
         Me.gbLTParameterSetting.TabStop = False
-        Me.gbLTParameterSetting.Text = "20528::Predefined Setting"
+        Me.gbLTParameterSetting.Text = "25074::Parameter Settings"
         '
         'cboLTLimitsApply
         '
