@@ -521,9 +521,11 @@ Partial Public Class FullScreenViewMenuView
                             ' Trend Stop needs all three: the selected trend is active, a test is
                             ' running, and the trend is not predefined.
                             btnTrendStop.Enabled = (.IsActive And testInProgress And Not predefinedTrend)
-                            ' activeTrend must be non-null whenever a trend parent is selected,
-                            ' and StopTest sets it to Nothing.
-                            btnTrendNew.Enabled = Not activeTrend.IsActive
+                            ' activeTrend may be Nothing here, since StopTest sets it to Nothing;
+                            ' the New Trend button then keeps its current state.
+                            If activeTrend IsNot Nothing Then
+                                btnTrendNew.Enabled = Not activeTrend.IsActive
+                            End If
                             btnSnapShotDelete.Enabled = False
                             btnSnapShotTruncate.Enabled = False
                         End With
