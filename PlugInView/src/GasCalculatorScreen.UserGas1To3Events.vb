@@ -42,12 +42,12 @@ Partial Public Class GasCalculatorScreen
 #Region "User Gas 2"
 	''' <summary>
 	''' Typing into the list is blocked while the button reads "Edit" and is enabled, and keys pass
-	''' through when it reads "Save". The tests compare literal texts, so any other text, or a
-	''' disabled button with "Edit", leaves e.Handled as it arrived.
+	''' through when it reads "Save". The Edit test uses the translated text and the Save test a
+	''' literal text, so any other text, or a disabled button with Edit, leaves e.Handled as it arrived.
 	''' </summary>
 	Private Sub CboSelectGasUserGas2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas2.KeyPress
 		Try
-			If ((btnUserGas2.Text = "Edit") And btnUserGas2.Enabled) Then
+			If ((btnUserGas2.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")) And btnUserGas2.Enabled) Then
 				e.Handled = True
 			ElseIf btnUserGas2.Text = "Save" Then
 				e.Handled = False
