@@ -103,7 +103,7 @@ Partial Public Class GasCalculatorScreen
 
     Private Sub nudViscosityInterceptUserGas3_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudViscosityInterceptUserGas3.Leave
         Try
-            validateControlsClassObject.UpDownConfigure(nudViscosityInterceptUserGas3, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.ViscosityIntercept.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.ViscosityIntercept.MaxValue)
+            validateControlsClassObject.UpDownControlLeave(nudViscosityInterceptUserGas3, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.ViscosityIntercept.NoofDecimals, nudViscosityInterceptUserGas3.Value)
         Catch ex As Common.GasFlowAnalyzerException
             LogMessages(Me, "Exception while changing the value of  ViscosityIntercept3 control." + DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) + Chr(92) + Chr(110) + " " + ex.StackTrace, EnumMessageType.ApplicationError)
             Throw
