@@ -60,9 +60,9 @@ Partial Public Class GasCalculatorScreen
     Private Sub CboSelectGasUserGas5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas5.KeyPress
         Try
             ' Typing is blocked only while the caption reads Edit and the button is enabled. The
-            ' test reads the caption text, so it matches only when the caption is exactly "Edit"
-            ' or "Save".
-            If btnUserGas5.Text = "Edit" And btnUserGas5.Enabled = True Then
+            ' test compares the caption with the translated Edit caption, and with exactly "Save"
+            ' for Save mode.
+            If btnUserGas5.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnUserGas5.Enabled = True Then
                 ' Marking the key handled stops the combo from acting on the typed character, so
                 ' the slot 5 gas cannot be changed from the keyboard in Edit mode.
                 e.Handled = True
