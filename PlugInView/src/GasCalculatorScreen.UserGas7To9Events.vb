@@ -223,6 +223,7 @@ Partial Public Class GasCalculatorScreen
     Private Sub nudViscosityInterceptUserGas8_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudViscosityInterceptUserGas8.ValueChanged
         Try
             validateControlsClassObject.UpDownConfigure(nudViscosityCoEfficientUserGas8, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.ViscosityCoefficient.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.ViscosityCoefficient.MaxValue)
+            validateControlsClassObject.UpDownConfigure(nudViscosityInterceptUserGas8, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.ViscosityIntercept.MinValue, gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.ViscosityIntercept.MaxValue)
             ' The intercept is written under the user gas 8 key before the blend is recalculated.
             gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.ViscosityIntercept.Value.SetPropertyValue(userGas8SelectedItemKey) = Convert.ToDouble(nudViscosityInterceptUserGas8.Value)
             gasCalculatorPresenterObject.CalculateValuesOfViscosityAndMolecularWeight(blendSelectedItemKey)
