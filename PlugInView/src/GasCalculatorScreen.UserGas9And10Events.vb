@@ -134,7 +134,7 @@ Partial Public Class GasCalculatorScreen
             ' With the button in its Edit state and enabled, every key press is marked handled, so
             ' typing cannot change the gas. In the Save state typing goes through. In any other
             ' state e.Handled keeps the value it arrived with.
-            If (btnUserGas10.Text = "Edit" And btnUserGas10.Enabled = True) Then
+            If (btnUserGas10.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnUserGas10.Enabled = True) Then
                 e.Handled = True
             ElseIf btnUserGas10.Text = "Save" Then
                 e.Handled = False
