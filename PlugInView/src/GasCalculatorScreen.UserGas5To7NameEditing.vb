@@ -125,8 +125,8 @@ Partial Public Class GasCalculatorScreen
 
             ' SelectedIndex is a Static with an initializer, so it is read from the combo only on
             ' the first TextUpdate for this form and reused after that. The button turns into Save
-            ' only if index 1 was selected at that first keystroke.
-            If SelectedIndex.Equals(1) Then
+            ' whenever the typed name is not empty, whatever entry is selected.
+            If CboSelectGasUserGas5.Text.Length > 0 Then
                 btnUserGas5.Enabled = True
                 ' This literal caption still reaches the Save branch of the click handler because
                 ' that check translates both the caption and "Save".
@@ -237,9 +237,9 @@ Partial Public Class GasCalculatorScreen
 
             Static SelectedIndex As Integer = CboSelectGasUserGas6.SelectedIndex
 
-            ' The Static index is captured on the first TextUpdate only, so the Save caption
-            ' depends on the selection at that moment.
-            If SelectedIndex.Equals(1) Then
+            ' The Save caption depends on the typed name being not empty, not on the selected
+            ' entry.
+            If CboSelectGasUserGas6.Text.Length > 0 Then
                 btnUserGas6.Enabled = True
                 btnUserGas6.Text = "Save"
             End If
@@ -350,9 +350,9 @@ Partial Public Class GasCalculatorScreen
 
             Static SelectedIndex As Integer = CboSelectGasUserGas7.SelectedIndex
 
-            ' The Static index is captured on the first TextUpdate only, so the Save caption
-            ' depends on the selection at that moment.
-            If SelectedIndex.Equals(1) Then
+            ' The Save caption depends on the typed name being not empty, not on the selected
+            ' entry.
+            If CboSelectGasUserGas7.Text.Length > 0 Then
                 btnUserGas7.Enabled = True
                 btnUserGas7.Text = "Save"
             End If
