@@ -105,9 +105,8 @@ Partial Public Class GasCalculatorScreen
             ' from the first keystroke and ignores later selection changes.
             Static userGas8LastSelectedIndex As Integer = Me.CboSelectGasUserGas8.SelectedIndex
 
-            ' Typing switches the button to Save only when that first-keystroke selection was
-            ' index 1. For any other index the button stays disabled after Edit.
-            If userGas8LastSelectedIndex.Equals(1) Then
+            ' Typing after Edit, while the button is still disabled, switches the button to Save.
+            If Not btnUserGas8.Enabled Then
                 btnUserGas8.Enabled = True
                 ' The caption is the untranslated literal. The click handler compares translations
                 ' of both sides, so this still selects the Save branch.
@@ -200,8 +199,8 @@ Partial Public Class GasCalculatorScreen
             ' This is initialized once per form instance from the first keystroke's selection.
             Static userGas9LastSelectedIndex As Integer = Me.CboSelectGasUserGas9.SelectedIndex
 
-            ' Only index 1 at the first keystroke turns the button into Save.
-            If userGas9LastSelectedIndex.Equals(1) Then
+            ' Typing after Edit, while the button is still disabled, turns the button into Save.
+            If Not btnUserGas9.Enabled Then
                 btnUserGas9.Enabled = True
                 btnUserGas9.Text = "Save"
             End If
@@ -291,8 +290,8 @@ Partial Public Class GasCalculatorScreen
             ' This is initialized once per form instance from the first keystroke's selection.
             Static userGas10LastSelectedIndex As Integer = Me.CboSelectGasUserGas10.SelectedIndex
 
-            ' Only index 1 at the first keystroke turns the button into Save.
-            If userGas10LastSelectedIndex.Equals(1) Then
+            ' Typing after Edit, while the button is still disabled, turns the button into Save.
+            If Not btnUserGas10.Enabled Then
                 btnUserGas10.Enabled = True
                 btnUserGas10.Text = "Save"
             End If
