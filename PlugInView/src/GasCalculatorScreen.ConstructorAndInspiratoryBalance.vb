@@ -27,17 +27,17 @@ Partial Public Class GasCalculatorScreen
             commonClassObject = New PlugInConstants()
 
         Catch exception As GasFlowAnalyzerException
-            LogClass.LogMessages(Me, "Exception while initializing the components." + Date.Now.ToString(CultureInfo.CurrentCulture) + "\n " _
+            LogClass.LogMessages(Me, "Exception while initializing the components." + Date.Now.ToString(CultureInfo.CurrentCulture) + vbNewLine _
                          + exception.StackTrace, EnumMessageType.ErrorMessage)
             ' Throw without an argument rethrows the same exception with its original stack trace,
             ' so the caller still sees where it started after it is logged.
             Throw
         Catch exception As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while initializing the components." + Date.Now.ToString(CultureInfo.CurrentCulture) + "\n " _
+            LogClass.LogMessages(Me, "Exception while initializing the components." + Date.Now.ToString(CultureInfo.CurrentCulture) + vbNewLine _
                                        + exception.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         Catch exception As Exception
-            LogClass.LogMessages(Me, "Exception while initializing the components." + Date.Now.ToString(CultureInfo.CurrentCulture) + "\n " _
+            LogClass.LogMessages(Me, "Exception while initializing the components." + Date.Now.ToString(CultureInfo.CurrentCulture) + vbNewLine _
                          + exception.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         End Try
@@ -261,15 +261,15 @@ Partial Public Class GasCalculatorScreen
         Catch exception As GasFlowAnalyzerException
             ' The failure is logged with the current time and stack trace and then rethrown, so
             ' the caller still receives the exception.
-            LogClass.LogMessages(Me, "Exception while calculating Inspiratory Balance Gas." + Date.Now.ToString(CultureInfo.CurrentCulture) + "\n " _
+            LogClass.LogMessages(Me, "Exception while calculating Inspiratory Balance Gas." + Date.Now.ToString(CultureInfo.CurrentCulture) + vbNewLine _
              + exception.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         Catch exception As System.Runtime.InteropServices.COMException
-            LogClass.LogMessages(Me, "Exception while calculating Inspiratory Balance Gas." + Date.Now.ToString(CultureInfo.CurrentCulture) + "\n " _
+            LogClass.LogMessages(Me, "Exception while calculating Inspiratory Balance Gas." + Date.Now.ToString(CultureInfo.CurrentCulture) + vbNewLine _
                          + exception.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         Catch exception As Exception
-            LogClass.LogMessages(Me, "Exception while calculating Inspiratory Balance Gas." + Date.Now.ToString(CultureInfo.CurrentCulture) + "\n " _
+            LogClass.LogMessages(Me, "Exception while calculating Inspiratory Balance Gas." + Date.Now.ToString(CultureInfo.CurrentCulture) + vbNewLine _
                          + exception.StackTrace, EnumMessageType.ErrorMessage)
             Throw
         End Try
