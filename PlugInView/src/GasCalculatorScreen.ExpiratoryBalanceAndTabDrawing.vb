@@ -226,6 +226,7 @@ Partial Public Class GasCalculatorScreen
 
         'Cleanup
         formBackgroundBrush.Dispose()
+        sfMain.Dispose()
         ' The brushes are created on every draw call and disposed here once both fill and text are
         ' drawn.
         foreBrush.Dispose()
