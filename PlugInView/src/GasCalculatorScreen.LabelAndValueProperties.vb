@@ -730,7 +730,7 @@ Partial Public Class GasCalculatorScreen
 
     Public Property BlendGasCombo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.BlendGasCombo
         Get
-            Return CType(cboBlendGas.DataSource, KeyValuePair(Of String, String))
+            Return CType(cboBlendGas.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             ' Items show their Value and carry their Key. These members are set again on every
@@ -815,13 +815,13 @@ Partial Public Class GasCalculatorScreen
             ' Each handler logs a timestamp and stack trace, then Throw rethrows the same
             ' exception with its original stack trace. GasFlowAnalyzerException and COMException
             ' are listed before Exception because VB uses the first Catch that matches.
-            LogClass.LogMessages(Me, "Exception while renaming the Blend Gas's name." & Date.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while renaming the Blend Gas's name." & Date.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & " " & ex.StackTrace, EnumMessageType.Error)
             Throw
         Catch com As COMException
-            LogClass.LogMessages(Me, "Exception while renaming the Blend Gas's name." & Date.Now.ToString(CultureInfo.CurrentCulture) & "\n " & com.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while renaming the Blend Gas's name." & Date.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & " " & com.StackTrace, EnumMessageType.Error)
             Throw
         Catch ex As Exception
-            LogClass.LogMessages(Me, "Exception while renaming the Blend Gas's name." & Date.Now.ToString(CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Error)
+            LogClass.LogMessages(Me, "Exception while renaming the Blend Gas's name." & Date.Now.ToString(CultureInfo.CurrentCulture) & Environment.NewLine & " " & ex.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
