@@ -14,12 +14,13 @@ Partial Public Class GasCalculatorScreen
 
     ''' <summary>
     ''' Blocks typing into the blend gas box while the button reads "Edit" and is enabled, and lets
-    ''' keys through once it reads "Save". Both checks compare the literal button text. Any other
+    ''' keys through once it reads "Save". The Edit check compares the translated caption and the
+    ''' Save check compares the literal button text. Any other
     ''' text, or "Edit" on a disabled button, leaves e.Handled at its default, so the key passes.
     ''' </summary>
     Private Sub cboBlendGas_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboBlendGas.KeyPress
         Try
-            If btnEditBlendGas.Text = "Edit" And btnEditBlendGas.Enabled = True Then
+            If btnEditBlendGas.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnEditBlendGas.Enabled = True Then
                 e.Handled = True
             ElseIf btnEditBlendGas.Text = "Save" Then
                 e.Handled = False
@@ -102,10 +103,9 @@ Partial Public Class GasCalculatorScreen
             ' The name length limit is read from the preferences on every update. MaxLength only
             ' restricts what the user types, and a MaxLength of 0 means no limit.
             cboBlendGas.MaxLength = gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.Calculator.BlendGas.BlendGasNameLength
-            ' A Static local is initialized once per form instance, the first time this line runs,
-            ' and then keeps that value. Later selection changes do not update it. The check below
-            ' therefore uses the index that was selected at the first text update on this form.
-            Static blendGasTempIndex As Integer = cboBlendGas.SelectedIndex
+            ' The index captured at the last selection change decides whether the entry is
+            ' editable.
+            Dim blendGasTempIndex As Integer = blendSelectedIndex
             ' Above 2 the button switches to Save. Otherwise its state is left as it was.
             If (blendGasTempIndex > 2) Then
                 btnEditBlendGas.Enabled = True
@@ -145,14 +145,13 @@ Partial Public Class GasCalculatorScreen
     ''' <summary>
     ''' The setter appends one entry per assignment and never clears, so assigning the same pair
     ''' twice lists it twice. DisplayMember and ValueMember name the KeyValuePair properties, so
-    ''' Value is shown and Key is the item value. The getter reads DataSource, which this setter
-    ''' never fills. Unboxing Nothing into the structure gives an empty pair with Key and Value both
-    ''' Nothing. Anything other than a single pair in DataSource makes the cast throw
-    ''' InvalidCastException.
+    ''' Value is shown and Key is the item value. The getter returns the selected item. With no
+    ''' selection, unboxing Nothing into the structure gives an empty pair with Key and Value both
+    ''' Nothing.
     ''' </summary>
     Public Property SelectUserGas1Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas1Combo
         Get
-            Return CType(CboSelectGasUserGas1.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas1.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas1.DisplayMember = "Value"
