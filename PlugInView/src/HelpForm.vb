@@ -6,8 +6,11 @@ Public Class HelpForm
     Dim commonClassObject As New Common.PlugInConstants()
     Dim IsComputerManagerStarted As Boolean
     Dim ComputerManager As New Process()
+    Dim ControlManagerToolTip As New ToolTip()
     Private Sub HelpForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
+            If ComputerManager IsNot Nothing Then ComputerManager.Dispose()
+            ControlManagerToolTip.Dispose()
             Me.Close()
             Me.Dispose()
         Catch ex As Exception
@@ -92,6 +95,7 @@ Public Class HelpForm
         Try
             ' The flag is set only if Start returns without throwing; Start replaces the Process
             ' created with the field.
+            If ComputerManager IsNot Nothing Then ComputerManager.Dispose()
             ComputerManager = System.Diagnostics.Process.Start("Devmgmt.msc", "computer=")
             IsComputerManagerStarted = True
         Catch ex As Exception
@@ -105,10 +109,9 @@ Public Class HelpForm
 
     Private Sub ControlManagerLink_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles ControlManagerLink.MouseHover
 
-        ' A new ToolTip is attached on every hover, with translated text so it follows the current
+        ' The ToolTip text is set again on every hover, with translated text so it follows the current
         ' language.
-        Dim toolTip1 As New ToolTip()
-        toolTip1.SetToolTip(ControlManagerLink, commonClassObject.LanguageSet.Translate("VTPlus", "21086::Click to Open Device Manager Window"))
+        ControlManagerToolTip.SetToolTip(ControlManagerLink, commonClassObject.LanguageSet.Translate("VTPlus", "21086::Click to Open Device Manager Window"))
     End Sub
 
     Private Sub HelpLabel16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpLabel16.Click
