@@ -21,6 +21,8 @@ Public Class HelpView
         rmHelpImages = My.Resources.TestGuideResource.ResourceManager
         ' The node Name is the resource key. Names without a resource, such as the group nodes,
         ' return Nothing and clear the picture.
+        Dim oldImage As System.Drawing.Image = pbHelpImage.Image
         pbHelpImage.Image = CType(rmHelpImages.GetObject(e.Node.Name), System.Drawing.Image)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 End Class
