@@ -323,8 +323,9 @@ Partial Public Class PreferenceView
 
     Public Sub Undock() Implements IDialog.Undock
         ' The custom control's window is re-parented under this control's own handle. The docked
-        ' flag is left unchanged.
+        ' flag is cleared.
         NativeMethods.SetParent(CType(ICustomControlObject.hWnd, IntPtr), CType(Me.Handle.ToInt32(), IntPtr))
+        docked = False
     End Sub
 
     Public Sub Unload() Implements IDialog.Unload
@@ -469,7 +470,7 @@ Partial Public Class PreferenceView
 
     Public Property AirwayPressureUnitCombo() As KeyValuePair(Of Integer, String) Implements IPreferenceView.AirwayPressureUnitCombo
         Get
-            Return CType(cboAirwayPressureUnit.DataSource, KeyValuePair(Of Integer, String))
+            Return CType(cboAirwayPressureUnit.SelectedItem, KeyValuePair(Of Integer, String))
         End Get
         Set(ByVal value As KeyValuePair(Of Integer, String))
             ' Each assignment appends one KeyValuePair item and does not replace the list, so the
