@@ -35,7 +35,7 @@ Partial Public Class PreferenceView
             End If
         Catch ex As Common.GasFlowAnalyzerException
             LogClass.LogMessages(Me, "Exception while changing the value of the AmbientTemperature control." & Date.Now.ToString(CultureInfo.CurrentCulture) & _
-                    "\n " & ex.StackTrace, EnumMessageType.Err)
+                    Environment.NewLine & " " & ex.StackTrace, EnumMessageType.Err)
             ' Throw without an argument rethrows the same exception with its original stack trace
             ' after logging.
             Throw
