@@ -116,6 +116,7 @@ Partial Public Class PreferenceView
 
         backBrush.Dispose()
         foreBrush.Dispose()
+        sf.Dispose()
 
     End Sub
 
