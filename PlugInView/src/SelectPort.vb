@@ -34,6 +34,7 @@ Public Class SelectPort
                 "SELECT * FROM Win32_PnPEntity WHERE Caption like '%(COM%'")
 
                 collection = searcher.Get()
+                searcher.Dispose()
             Catch ex As NotImplementedException
                 ' Mono has no WMI: the serial ports Mono finds and the master file's port (the analyzer's link) while they exist.
                 For Each port As String In New List(Of String)(IO.Ports.SerialPort.GetPortNames()) From {DeviceAccess.DeviceCommunication.IBEDeviceSettings.SerialPortSettings.PortSettings.DefaultPort}
@@ -43,13 +44,13 @@ Public Class SelectPort
             Dim before As String, comport As String, nameArr() As String, displayport As String
             For Each device As Management.ManagementObject In collection
 
-                ' Parsing relies on the first "(" in Name being the one just before the port name.
+                ' Parsing relies on the last "(" in Name being the one just before the port name.
                 before = device("Name")
 
                 'Before will have the value like Prolific USB-serial convertor (COM21)
                 'nameArr always will have two values nameArr(0) is description of the port
                 '                                    nameArr(1) is the actual port name like COM3 etc
-                nameArr = before.Split("("c)
+                nameArr = New String() {before.Substring(0, before.LastIndexOf("("c)), before.Substring(before.LastIndexOf("("c) + 1)}
                 displayport = nameArr(0)
                 comport = nameArr(1)
                 ' Example: "Prolific USB-serial convertor (COM21)" gives nameArr(1) = "COM21)",
@@ -60,8 +61,10 @@ Public Class SelectPort
 
                 'Find whether the comport throwing an error is present for this application or not
                 If (comport = ErrorCOMPort) Then IsVT305Exception = True
+                device.Dispose()
 
             Next
+            If TypeOf collection Is IDisposable Then CType(collection, IDisposable).Dispose()
             ' When no failing port is recorded, every found port is listed and the warning stays
             ' hidden.
             If (IsErrorCOMPort) Then
@@ -107,7 +110,7 @@ Public Class SelectPort
                 deviceNo += 1
             Next
         Catch gass As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception when initializing the class." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & gass.StackTrace, EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when initializing the class." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & vbNewLine & gass.StackTrace, EnumMessageType.Error)
 
             Throw
         Catch ex As System.Runtime.InteropServices.COMException
@@ -218,6 +221,7 @@ Public Class SelectPort
     End Sub
 
     Private Sub DgvComportList_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvComportList.CellContentClick
+        If e.ColumnIndex <> 0 Then Return
         ' EditedFormattedValue holds the click's pending checkbox state, because Value is not
         ' updated until the edit is committed.
         If DgvComportList.CurrentRow.Cells(0).EditedFormattedValue = True Then
@@ -251,6 +255,7 @@ Public Class SelectPort
         Me.SendToBack()
         SPortHelpForm.BringToFront()
         SPortHelpForm.ShowDialog()
+        SPortHelpForm.Dispose()
     End Sub
     Private Sub DisplayMessageBox()
         Try
