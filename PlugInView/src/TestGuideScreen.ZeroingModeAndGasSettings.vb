@@ -67,6 +67,7 @@ Start:
                 ' off at the end of the method.
                 isRunning = False
                 s.ShowDialog()
+                s.Dispose()
                 Me.Refresh()
                 ' SelectedPortName is Shared, so this reads whatever the dialog left in it. An
                 ' empty name ends the retry loop with the cursor reset instead of looping again.
@@ -85,9 +86,11 @@ Start:
                 ' A VTMobile connection raises the shared PlugInConstants.delay to 30.
                 If testGuidePresenterObject.DeviceConnected = "VTMobile" Then
                     isVTMobile = True
+                    isVT305 = False
                     PlugInConstants.delay = 30
                 ElseIf testGuidePresenterObject.DeviceConnected = "VT305" Then
                     isVT305 = True
+                    isVTMobile = False
                 Else
                     isVTMobile = False
                     isVT305 = False
@@ -219,6 +222,7 @@ Start:
                                 zeroingModeForm.TitleTranslate()
                                 zeroingModeForm.Owner = Me
                                 zeroingModeForm.ShowDialog()
+                                zeroingModeForm.Dispose()
                                 Me.Cursor = Cursors.WaitCursor
                                 Me.Refresh()
                                 ' The flag is set True just before the mode is sent. It was
@@ -318,6 +322,7 @@ Start:
                 wtScreen.Timer1.Enabled = False
                 wtScreen.Timer2.Enabled = False
                 wtScreen.Close()
+                wtScreen.Dispose()
 
                 ' StopCheck is Shared and is reset here, after the wait screen has closed.
                 StopCheck = False
@@ -375,6 +380,7 @@ modStart:
                 Dim s As SelectPort = New SelectPort
                 isRunning = False
                 s.ShowDialog()
+                s.Dispose()
                 Me.Refresh()
 
                 If (Not (String.IsNullOrEmpty(SelectedPortName))) Then
@@ -397,6 +403,7 @@ modStart:
             Exit Sub
         Catch exp As Exception
             Me.Cursor = Cursors.Default
+            LogClass.LogMessages(Me, "Exception while sending the gas settings to the device." + DateTime.Now.ToString(CultureInfo.CurrentCulture) + "\n " + exp.StackTrace, EnumMessageType.ErrMsg)
             Exit Sub
         Finally
             Me.Cursor = Cursors.Default
