@@ -90,7 +90,7 @@ Partial Public Class TestElementPresenter
                         If (ListTestGuideResults(i).Max.Contains(":")) Then
                             trendValue(1) = 1 / (ListTestGuideResults(i).Max.Substring(ListTestGuideResults(i).Max.IndexOfAny(":") + 1, ListTestGuideResults(i).Max.Length - ListTestGuideResults(i).Max.IndexOf(":") - 1))
 
-                        Else
+                        ElseIf Not (ListTestGuideResults(i).Max = "----" Or ListTestGuideResults(i).Max = "*****") Then
                             trendValue(1) = ListTestGuideResults(i).Max
                         End If
                     End If
@@ -98,7 +98,7 @@ Partial Public Class TestElementPresenter
                     If Not (ListTestGuideResults(i).Min Is Nothing) Then
                         If (ListTestGuideResults(i).Min.Contains(":")) Then
                             trendValue(2) = 1 / (ListTestGuideResults(i).Min.Substring(ListTestGuideResults(i).Min.IndexOfAny(":") + 1, ListTestGuideResults(i).Min.Length - ListTestGuideResults(i).Min.IndexOf(":") - 1))
-                        Else
+                        ElseIf Not (ListTestGuideResults(i).Min = "----" Or ListTestGuideResults(i).Min = "*****") Then
                             trendValue(2) = ListTestGuideResults(i).Min
                         End If
 
@@ -107,7 +107,7 @@ Partial Public Class TestElementPresenter
                     If Not (ListTestGuideResults(i).Average Is Nothing) Then
                         If (ListTestGuideResults(i).Average.Contains(":")) Then
                             trendValue(3) = 1 / (ListTestGuideResults(i).Average.Substring(ListTestGuideResults(i).Average.IndexOfAny(":") + 1, ListTestGuideResults(i).Average.Length - ListTestGuideResults(i).Average.IndexOf(":") - 1))
-                        Else
+                        ElseIf Not (ListTestGuideResults(i).Average = "----" Or ListTestGuideResults(i).Average = "*****") Then
                             trendValue(3) = ListTestGuideResults(i).Average
                         End If
                     End If
