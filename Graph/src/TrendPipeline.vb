@@ -636,9 +636,9 @@ Public Class TrendPipeline
 
                                     If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).KeyName = Igdata.Key Then
                                         If Not String.IsNullOrEmpty(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low) Then
-                                            ' A "1:" or "-1:" form is stripped with Trim, which
-                                            ' removes any of the given characters from both ends.
-                                            ' It is then formatted to two decimals. Example:
+                                            ' A "1:" or "-1:" form keeps the part after the colon,
+                                            ' without a '-'. It is then formatted to two
+                                            ' decimals. Example:
                                             ' "1:2.5" becomes "2.50"; "-1:2.5" becomes "2.50" and
                                             ' is then negated to -2.5.
                                             If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Contains("1:") Then
@@ -652,13 +652,13 @@ Public Class TrendPipeline
                                                     newVal = "1:"
                                                 End If
                                                 lowafterTrim = newVal.ToCharArray
-                                                Igdata.LowValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Trim(lowafterTrim), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                                                Igdata.LowValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Split(":"c)(1).Trim("-"c), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
                                                 If isNegativeLow = True Then
                                                     Igdata.LowValue = -Igdata.LowValue
                                                 End If
                                             Else
-                                                ' A ":1" form is trimmed the same way but not
-                                                ' formatted or negated. Example: "2.5:1" becomes
+                                                ' A ":1" form keeps the part before the colon and
+                                                ' is not formatted or negated. Example: "2.5:1" becomes
                                                 ' "2.5".
                                                 If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Contains(":1") Then
 
@@ -666,7 +666,7 @@ Public Class TrendPipeline
                                                     Dim lowColonVal As String
                                                     lowColonVal = ":1"
                                                     lowColonTrim = lowColonVal.ToCharArray
-                                                    Igdata.LowValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Trim(lowColonTrim)
+                                                    Igdata.LowValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Split(":"c)(0)
                                                 Else
                                                     Igdata.LowValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low
 
@@ -686,7 +686,7 @@ Public Class TrendPipeline
                                                     newValHigh = "1:"
                                                 End If
                                                 highafterTrim = newValHigh.ToCharArray
-                                                Igdata.HighValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Trim(highafterTrim), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
+                                                Igdata.HighValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Split(":"c)(1).Trim("-"c), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
                                                 If isNegativeHigh = True Then
                                                     Igdata.HighValue = -Igdata.HighValue
                                                 End If
@@ -698,7 +698,7 @@ Public Class TrendPipeline
                                                     Dim newVal1 As String
                                                     newVal1 = ":1"
                                                     highAFterTrim = newVal1.ToCharArray
-                                                    Igdata.HighValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Trim(highAFterTrim)
+                                                    Igdata.HighValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Split(":"c)(0)
                                                 Else
                                                     Igdata.HighValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High
 
