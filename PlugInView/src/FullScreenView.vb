@@ -2026,12 +2026,12 @@ Public Class FullScreenView
                                 Else
                                     sSign = "1:"
                                 End If
-                                ' Trim drops every listed character from both ends, not only a
-                                ' prefix. Example: "-1:2.5" trims to "2.5", is rounded to 2
-                                ' decimals and is then negated to -2.5.
+                                ' The part after the colon is kept, without a '-'. Example:
+                                ' "-1:2.5" gives "2.5", is rounded to 2 decimals and is then
+                                ' negated to -2.5.
                                 sSignChar = sSign.ToCharArray
                                 td.parameterCollection.item(idx + 1).HighValue = Convert.ToSingle(FormatNumber( _
-                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Trim(sSignChar), 2, TriState.True))
+                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Split(":"c)(1).Trim("-"c), 2, TriState.True))
 
                                 If bSign = True Then
                                     td.parameterCollection.item(idx + 1).HighValue = -(td.parameterCollection.item(idx + 1).HighValue)
@@ -2040,7 +2040,7 @@ Public Class FullScreenView
                                 sSign = ":1"
                                 sSignChar = sSign.ToCharArray
                                 td.parameterCollection.item(idx + 1).HighValue = Convert.ToSingle(FormatNumber( _
-                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Trim(sSignChar), 2, TriState.True))
+                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Split(":"c)(0), 2, TriState.True))
                             Else
                                 ' Plain numbers are converted as they are, using the current
                                 ' culture.
@@ -2062,7 +2062,7 @@ Public Class FullScreenView
                                 sSignCharLow = sSignLow.ToCharArray
 
                                 td.parameterCollection.item(idx + 1).LowValue = Convert.ToSingle(FormatNumber( _
-                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Trim(sSignCharLow), 2, TriState.True))
+                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Split(":"c)(1).Trim("-"c), 2, TriState.True))
 
                                 If bSignLow = True Then
                                     td.parameterCollection.item(idx + 1).LowValue = -(td.parameterCollection.item(idx + 1).LowValue)
@@ -2071,7 +2071,7 @@ Public Class FullScreenView
                                 sSignLow = ":1"
                                 sSignCharLow = sSignLow.ToCharArray
                                 td.parameterCollection.item(idx + 1).LowValue = Convert.ToSingle(FormatNumber( _
-                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Trim(sSignCharLow), 2, TriState.True))
+                                TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Split(":"c)(0), 2, TriState.True))
                             Else
                                 td.parameterCollection.item(idx + 1).LowValue = Convert.ToSingle(TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString())
                             End If
