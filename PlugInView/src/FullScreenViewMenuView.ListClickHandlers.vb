@@ -70,7 +70,7 @@ Partial Public Class FullScreenViewMenuView
                             If Not String.IsNullOrEmpty(CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low) Then
 
                                 ' A "1:" prefix marks a formatted limit. For "-1:25.5", the
-                                ' characters '-', '1' and ':' are trimmed from both ends, giving
+                                ' part after the colon is kept without a '-', giving
                                 ' "25.5". That is formatted to "25.50" with a leading digit, then
                                 ' negated.
                                 If CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains("1:") Then
@@ -91,7 +91,7 @@ Partial Public Class FullScreenViewMenuView
                                     CType(objGraphData, Graph.BETrendParameter).LowValue =
                                         FormatNumber(
                                             CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
-                                                0).Key.item(item).low.Trim(q), 2, TriState.True)
+                                                0).Key.item(item).low.Split(":"c)(1).Trim("-"c), 2, TriState.True)
 
 
                                     If isnegative = True Then
@@ -105,7 +105,7 @@ Partial Public Class FullScreenViewMenuView
 
                                     CType(objGraphData, Graph.BETrendParameter).LowValue =
                                         CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
-                                            0).Key.item(item).low.Trim(q)
+                                            0).Key.item(item).low.Split(":"c)(0)
 
                                 Else
 
@@ -135,7 +135,7 @@ Partial Public Class FullScreenViewMenuView
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
                                         FormatNumber(
                                             CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
-                                                0).Key.item(item).high.Trim(q), 2, TriState.True)
+                                                0).Key.item(item).high.Split(":"c)(1).Trim("-"c), 2, TriState.True)
 
                                     If isnegative = True Then
                                         CType(objGraphData, Graph.BETrendParameter).HighValue = -CType(objGraphData, Graph.BETrendParameter).HighValue
@@ -147,7 +147,7 @@ Partial Public Class FullScreenViewMenuView
 
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
                                         CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
-                                            0).Key.item(item).high.Trim(q)
+                                            0).Key.item(item).high.Split(":"c)(0)
                                 Else
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
                                         CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(
