@@ -663,10 +663,10 @@ Public Class TestResultView
                             End If
 
                             If customflg = False Then
-                                highVal = row.Cells("High").Value.Trim("1")
+                                highVal = row.Cells("High").Value.Split(":"c)(1)
                             Else
                                 highVal = row.Cells("High").Value.Trim("-")
-                                highVal = highVal.Trim("1")
+                                highVal = highVal.Split(":"c)(1)
                             End If
 
                             highVal = highVal.Trim(CType(":", Char))
@@ -681,7 +681,7 @@ Public Class TestResultView
                                 Dim highSuffix As String = ":1"
                                 Dim charvalue As Char() = highSuffix.ToCharArray
 
-                                highVal = CStr(row.Cells("High").Value.Trim(charvalue))
+                                highVal = CStr(row.Cells("High").Value.Split(":"c)(0))
                             Else
                                 highVal = CStr(row.Cells("High").Value)
                             End If
@@ -701,10 +701,10 @@ Public Class TestResultView
                             End If
 
                             If customflg = False Then
-                                lowval = row.Cells("Low").Value.Trim("1")
+                                lowval = row.Cells("Low").Value.Split(":"c)(1)
                             Else
                                 lowval = row.Cells("Low").Value.Trim("-")
-                                lowval = lowval.Trim("1")
+                                lowval = lowval.Split(":"c)(1)
                             End If
 
                             lowval = lowval.Trim(CType(":", Char))
@@ -718,7 +718,7 @@ Public Class TestResultView
                             If row.Cells("Low").Value.Contains(":1") = True Then
                                 Dim lowSuffix As String = ":1"
                                 Dim charvalue As Char() = lowSuffix.ToCharArray
-                                lowval = CStr(row.Cells("Low").Value.Trim(charvalue))
+                                lowval = CStr(row.Cells("Low").Value.Split(":"c)(0))
                             Else
                                 lowval = CStr(row.Cells("Low").Value)
                             End If
