@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports AnsurTypeLib
 Imports ansurCore
 Imports Xunit
@@ -46,6 +47,23 @@ Public Class ResultTests
         Assert.Contains("Start Time:10:00:00", report.Texts)
         Assert.Contains("BR", report.Texts)
         Assert.Contains("Trend waveforms", report.Texts)
+    End Sub
+
+    <Fact>
+    Public Sub AnIERatioLimitIsStoredWithItsDigitsOne()
+        ' The test guide hands a breath's values to the test element, IE as ratios with the
+        ' standard's limits; the element keeps them in its result.
+        Dim test As ITestElement = NewTest(1000)
+        Dim element As TestElementPresenter = CType(test, TestElementPresenter)
+        element.CurrentDeviceMaxMinSettings(String.Empty)
+        Dim result As ResultPresenter = NewResult(test)
+        Dim members As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(TestElementPresenter).GetField("resultObj", members).SetValue(element, result)
+        GetType(TestElementPresenter).GetField("cplParamsList", members).SetValue(element, result.ParamsList)
+        Dim reading As New PlugInDTO.TestGuideResults With {.KeyName = "IE", .Unit = "1:n", .Current = "1:2.00", .Max = "1:2.50", .Min = "1:1.50", .Average = "1:2.00", .High = "1:1.50", .Low = "1:3.1"}
+        GetType(TestElementPresenter).GetMethod("frmTestGuide_TrendValues", members).Invoke(element, New Object() {New List(Of PlugInDTO.TestGuideResults) From {reading}, 0.5, 0.0})
+        Assert.Equal(1.5, CDbl(result.Calculations.Item("IE").HighLimitValue))
+        Assert.Equal(3.1, CDbl(result.Calculations.Item("IE").LowLimitValue))
     End Sub
 
 End Class
