@@ -49,10 +49,8 @@ Public Class ResultTests
         Assert.Contains("Trend waveforms", report.Texts)
     End Sub
 
-    <Fact>
-    Public Sub AnIERatioLimitIsStoredWithItsDigitsOne()
-        ' The test guide hands a breath's values to the test element, IE as ratios with the
-        ' standard's limits; the element keeps them in its result.
+    ' The test guide hands a breath's values to the test element, which keeps them in its result.
+    Private Shared Function ResultOfBreath(ByVal reading As PlugInDTO.TestGuideResults) As ResultPresenter
         Dim test As ITestElement = NewTest(1000)
         Dim element As TestElementPresenter = CType(test, TestElementPresenter)
         element.CurrentDeviceMaxMinSettings(String.Empty)
@@ -60,10 +58,23 @@ Public Class ResultTests
         Dim members As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         GetType(TestElementPresenter).GetField("resultObj", members).SetValue(element, result)
         GetType(TestElementPresenter).GetField("cplParamsList", members).SetValue(element, result.ParamsList)
-        Dim reading As New PlugInDTO.TestGuideResults With {.KeyName = "IE", .Unit = "1:n", .Current = "1:2.00", .Max = "1:2.50", .Min = "1:1.50", .Average = "1:2.00", .High = "1:1.50", .Low = "1:3.1"}
         GetType(TestElementPresenter).GetMethod("frmTestGuide_TrendValues", members).Invoke(element, New Object() {New List(Of PlugInDTO.TestGuideResults) From {reading}, 0.5, 0.0})
+        Return result
+    End Function
+
+    <Fact>
+    Public Sub AnIERatioLimitIsStoredWithItsDigitsOne()
+        ' IE as ratios, with the standard's limits.
+        Dim result As ResultPresenter = ResultOfBreath(New PlugInDTO.TestGuideResults With {.KeyName = "IE", .Unit = "1:n", .Current = "1:2.00", .Max = "1:2.50", .Min = "1:1.50", .Average = "1:2.00", .High = "1:1.50", .Low = "1:3.1"})
         Assert.Equal(1.5, CDbl(result.Calculations.Item("IE").HighLimitValue))
         Assert.Equal(3.1, CDbl(result.Calculations.Item("IE").LowLimitValue))
+    End Sub
+
+    <Fact>
+    Public Sub AnInvalidIEReadingIsStoredAsTheMarker()
+        ' The device part shows a reading the device sent as 7FFF as "*****".
+        Dim result As ResultPresenter = ResultOfBreath(New PlugInDTO.TestGuideResults With {.KeyName = "IE", .Unit = "1:n", .Current = "*****", .Max = "*****", .Min = "*****", .Average = "*****", .High = "", .Low = ""})
+        Assert.Equal(10000000.0, CDbl(result.Calculations.Item("IE").CurrentValue))
     End Sub
 
 End Class
