@@ -36,6 +36,16 @@ Public Class SettingsTests
         Assert.Equal(2, CInt(service.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue))
     End Sub
 
+    ' A copied test element gets a copy of the preferences (TestElementPresenter.Clone): setting
+    ' the copy's pressure port leaves the source's as it was.
+    <Fact>
+    Public Sub ClonedPreferenceHasItsOwnVentilatorSettings()
+        Dim preference As IPreference = service.LoadPreference()
+        Dim copy As IPreference = preference.Clone()
+        copy.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue = 2
+        Assert.Equal(0, CInt(preference.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue))
+    End Sub
+
     ' Air (79 % N2, 21 % O2): dry at 20 °C breathed in, saturated at 37 °C breathed out.
     <Fact>
     Public Sub GasCalculatorGivesTheMixturesViscosityAndMolecularWeight()
