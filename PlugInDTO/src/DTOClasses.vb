@@ -631,8 +631,8 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas1
         obj.GasType = GasType.Clone
         obj.MolecularWeight = MolecularWeight.Clone
         obj.ParamID = ParamID
-        obj.ViscosityCoefficient = ViscosityCoefficient
-        obj.ViscosityIntercept = ViscosityIntercept
+        obj.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+        obj.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
         Return obj
     End Function
 
