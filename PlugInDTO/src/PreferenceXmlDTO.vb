@@ -601,8 +601,8 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas2
     ''' <summary>
     ''' Copies the second user gas. DisplayName and ParamID are copied, and GasType and
     ''' MolecularWeight are deep-copied through their own Clone methods. ViscosityCoefficient and
-    ''' ViscosityIntercept are assigned by reference, so the copy and the original share those two
-    ''' objects. Changing a CG value through either one shows up in both.
+    ''' ViscosityIntercept are copied through an XML round trip, so changing a CG value through
+    ''' one does not show up in the other.
     ''' </summary>
     Public Function Clone() As PreferenceGasCalculatorCustomGasesUserGas2
         Dim UserGas2 As New PreferenceGasCalculatorCustomGasesUserGas2
@@ -613,10 +613,10 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas2
         UserGas2.GasType = Me.GasType.Clone()
         UserGas2.MolecularWeight = Me.MolecularWeight.Clone()
         UserGas2.ParamID = Me.ParamID
-        ' Only the reference is copied here; no new ViscosityCoefficient object is made. The same
-        ' holds for ViscosityIntercept on the next line.
-        UserGas2.ViscosityCoefficient = Me.ViscosityCoefficient
-        UserGas2.ViscosityIntercept = Me.ViscosityIntercept
+        ' ViscosityCoefficient and ViscosityIntercept are copied through an XML round trip, so the
+        ' copy gets its own objects.
+        UserGas2.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+        UserGas2.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
         Return UserGas2
     End Function
 
