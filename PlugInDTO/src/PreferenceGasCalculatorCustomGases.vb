@@ -619,8 +619,8 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas3
         objPreferenceGasCalculatorCustomGasesUserGas3.GasType = Me.GasType.Clone
         objPreferenceGasCalculatorCustomGasesUserGas3.MolecularWeight = Me.MolecularWeight.Clone
         objPreferenceGasCalculatorCustomGasesUserGas3.ParamID = Me.ParamID
-        objPreferenceGasCalculatorCustomGasesUserGas3.ViscosityCoefficient = Me.ViscosityCoefficient
-        objPreferenceGasCalculatorCustomGasesUserGas3.ViscosityIntercept = Me.ViscosityIntercept
+        objPreferenceGasCalculatorCustomGasesUserGas3.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+        objPreferenceGasCalculatorCustomGasesUserGas3.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
         Return objPreferenceGasCalculatorCustomGasesUserGas3
     End Function
 End Class
