@@ -96,10 +96,10 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas4
     newUserGas4.GasType = Me.GasType.Clone
     newUserGas4.MolecularWeight = Me.MolecularWeight.Clone
     newUserGas4.ParamID = Me.ParamID
-    ' These two are assigned, not cloned. The copy and the original then hold the same viscosity
-    ' objects, so a change made through either one shows in both.
-    newUserGas4.ViscosityCoefficient = Me.ViscosityCoefficient
-    newUserGas4.ViscosityIntercept = Me.ViscosityIntercept
+    ' These two are copied through an XML round trip, so the copy has its own viscosity objects
+    ' and a change made through one does not show in the other.
+    newUserGas4.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+    newUserGas4.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
     Return newUserGas4
   End Function
 End Class
