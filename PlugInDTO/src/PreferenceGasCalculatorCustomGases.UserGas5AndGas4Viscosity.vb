@@ -104,8 +104,8 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas5
             .GasType = Me.GasType.Clone
             .MolecularWeight = Me.MolecularWeight.Clone
             .ParamID = Me.ParamID
-            .ViscosityCoefficient = Me.ViscosityCoefficient
-            .ViscosityIntercept = Me.ViscosityIntercept
+            .ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+            .ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
         End With
 
         Return newObj
