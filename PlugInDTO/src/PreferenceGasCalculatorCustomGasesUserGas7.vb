@@ -95,8 +95,8 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas7
         UserGas7Clone.GasType = Me.GasType.Clone
         UserGas7Clone.MolecularWeight = Me.MolecularWeight.Clone
         UserGas7Clone.ParamID = Me.ParamID
-        UserGas7Clone.ViscosityCoefficient = Me.ViscosityCoefficient
-        UserGas7Clone.ViscosityIntercept = Me.ViscosityIntercept
+        UserGas7Clone.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+        UserGas7Clone.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
 
         Return UserGas7Clone
     End Function
