@@ -633,8 +633,8 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas8
         ' copy gets its own molecular weight value object.
         newGas.MolecularWeight = Me.MolecularWeight.Clone
         newGas.ParamID = Me.ParamID
-        newGas.ViscosityCoefficient = Me.ViscosityCoefficient
-        newGas.ViscosityIntercept = Me.ViscosityIntercept
+        newGas.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+        newGas.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
         Return newGas
     End Function
 
