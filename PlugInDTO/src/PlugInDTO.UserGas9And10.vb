@@ -626,8 +626,8 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas10
     End Property
 
     ''' <summary>
-    ''' Returns a copy that is only partly independent. GasType and MolecularWeight get their own
-    ''' copies, built by their own Clone methods. Both must be set, or calling Clone on Nothing
+    ''' Returns an independent copy. GasType and MolecularWeight get their own copies, built by
+    ''' their own Clone methods. Both must be set, or calling Clone on Nothing
     ''' throws NullReferenceException.
     ''' </summary>
     Public Overloads Function Clone() As PreferenceGasCalculatorCustomGasesUserGas10
@@ -636,11 +636,10 @@ Public Class PreferenceGasCalculatorCustomGasesUserGas10
         lvObj.GasType = GasType.Clone()
         lvObj.MolecularWeight = MolecularWeight.Clone()
         lvObj.ParamID = ParamID
-        ' This is a reference assignment, so the copy shares ViscosityCoefficient and
-        ' ViscosityIntercept with the original. An edit made through either instance shows in
-        ' both.
-        lvObj.ViscosityCoefficient = ViscosityCoefficient
-        lvObj.ViscosityIntercept = ViscosityIntercept
+        ' ViscosityCoefficient and ViscosityIntercept are copied through an XML round trip, so an
+        ' edit made through one instance does not show in the other.
+        lvObj.ViscosityCoefficient = Preference.CopyOf(Me.ViscosityCoefficient)
+        lvObj.ViscosityIntercept = Preference.CopyOf(Me.ViscosityIntercept)
         Return lvObj
     End Function
 End Class
