@@ -122,9 +122,9 @@ Partial Public Class GasCalculatorScreen
     Private Sub CboSelectGasUserGas1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas1.KeyPress
         Try
             ' Keystrokes are swallowed while the button shows "Edit" and is enabled, which keeps
-            ' the combo box read only. With "Save", typing goes through. The check compares the
-            ' caption text directly, so any other caption leaves e.Handled as it was.
-            If (btnUserGas1.Text = "Edit" And btnUserGas1.Enabled = True) Then
+            ' the combo box read only. With "Save", typing goes through. The Edit check compares
+            ' the translated caption, so any other caption leaves e.Handled as it was.
+            If (btnUserGas1.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnUserGas1.Enabled = True) Then
                 e.Handled = True
             ElseIf btnUserGas1.Text = "Save" Then
                 e.Handled = False
