@@ -254,7 +254,7 @@ Partial Public Class GasCalculatorScreen
 	''' </summary>
 	Private Sub CboSelectGasUserGas3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas3.KeyPress
 		Try
-			If ((btnUserGas3.Text = "Edit") And btnUserGas3.Enabled) Then
+			If ((btnUserGas3.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")) And btnUserGas3.Enabled) Then
 				e.Handled = True
 			ElseIf btnUserGas3.Text = "Save" Then
 				e.Handled = False
