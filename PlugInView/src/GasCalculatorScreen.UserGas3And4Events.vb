@@ -143,13 +143,13 @@ Partial Public Class GasCalculatorScreen
     ''' <summary>
     ''' Blocks typing in the gas list while the button reads "Edit" and is enabled. Typing is
     ''' allowed while it reads "Save". In any other state e.Handled is left as it came, so keys pass
-    ''' through. The comparison is made against the literal text.
+    ''' through. The Edit check uses the translated caption, the Save check the literal text.
     ''' </summary>
     Private Sub CboSelectGasUserGas4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas4.KeyPress
 
         Try
             ' VB's And evaluates both sides; both reads here are plain property reads.
-            If btnUserGas4.Text = "Edit" And btnUserGas4.Enabled = True Then
+            If btnUserGas4.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnUserGas4.Enabled = True Then
                 e.Handled = True
             ElseIf btnUserGas4.Text = "Save" Then
                 ' Typing is allowed while the button reads "Save", so the name in the list can be
