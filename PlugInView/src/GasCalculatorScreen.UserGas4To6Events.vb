@@ -329,9 +329,9 @@ Partial Public Class GasCalculatorScreen
     ''' <param name="e">The <see cref="System.Windows.Forms.KeyPressEventArgs"/> instance containing the event data.</param>
     Private Sub CboSelectGasUserGas6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas6.KeyPress
         Try
-            ' Same rule as slot 5. Typing is blocked only while the caption reads exactly "Edit"
-            ' and the button is enabled.
-            If btnUserGas6.Text = "Edit" And btnUserGas6.Enabled = True Then
+            ' Same rule as slot 5. Typing is blocked only while the caption reads the translated
+            ' Edit and the button is enabled.
+            If btnUserGas6.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnUserGas6.Enabled = True Then
                 e.Handled = True
             ElseIf btnUserGas6.Text = "Save" Then
                 ' In Save mode the key is let through. For any other caption, Handled keeps the
