@@ -132,10 +132,10 @@ Partial Public Class GasCalculatorScreen
 
     Private Sub CboSelectGasUserGas7_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas7.KeyPress
         Try
-            ' Typing is blocked only while the button is enabled and its text equals exactly
-            ' "Edit". In Save mode, keys pass through. In any other state, e.Handled is left as it
+            ' Typing is blocked only while the button is enabled and its text equals the
+            ' translated Edit. In Save mode, keys pass through. In any other state, e.Handled is left as it
             ' arrived, which also lets keys through.
-            If ((btnUserGas7.Text = "Edit") And (btnUserGas7.Enabled = True)) Then
+            If ((btnUserGas7.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit")) And (btnUserGas7.Enabled = True)) Then
                 e.Handled = True
             ElseIf btnUserGas7.Text = "Save" Then
                 e.Handled = False
