@@ -43,7 +43,7 @@ Partial Public Class GasCalculatorScreen
     Private Sub CboSelectGasUserGas8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas8.KeyPress
         Try
             ' And evaluates both sides; both are plain property reads, so nothing else happens.
-            If btnUserGas8.Text = "Edit" And btnUserGas8.Enabled = True Then
+            If btnUserGas8.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnUserGas8.Enabled = True Then
                 e.Handled = True
             ElseIf btnUserGas8.Text = "Save" Then
                 e.Handled = False
@@ -245,7 +245,7 @@ Partial Public Class GasCalculatorScreen
     ''' </summary>
     Private Sub CboSelectGasUserGas9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CboSelectGasUserGas9.KeyPress
         Try
-            If btnUserGas9.Text = "Edit" And btnUserGas9.Enabled = True Then
+            If btnUserGas9.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20799::Edit") And btnUserGas9.Enabled = True Then
                 e.Handled = True
             ElseIf btnUserGas9.Text = "Save" Then
                 e.Handled = False
