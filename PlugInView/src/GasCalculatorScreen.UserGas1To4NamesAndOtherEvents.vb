@@ -101,7 +101,7 @@ Partial Public Class GasCalculatorScreen
         Try
             ToolTip1.SetToolTip(combo, combo.Text)
             combo.MaxLength = CInt(nameLength())
-            If lastSelectedIndex.Equals(1) Then
+            If Not button.Enabled Then
                 button.Enabled = True
                 button.Text = "Save"
             End If
