@@ -550,6 +550,7 @@ Public Class frmExpectedResultView
         Try
             ' Puts the control's window back under this form's own window handle.
             NativeMethods.SetParent(CType(customControlObject.hWnd, IntPtr), CType(Me.Handle.ToInt32, IntPtr))
+            controlDocked = False
         Catch gfaException As GasFlowAnalyzerException
             LogError("Exception when undocking the user control.", gfaException.StackTrace)
             Throw
