@@ -290,6 +290,7 @@ Partial Public Class CustomSetupView
         Try
             ' This moves the wrapped control's window back under this control's own window.
             NativeMethods.SetParent(customControlInterface.hWnd, Me.Handle.ToInt32)
+            controlDocked = False
         Catch Common As GasFlowAnalyzerException
             LogError("Exception when undocking the user control.", Common.StackTrace, EnumMessageType.Error)
             Throw
