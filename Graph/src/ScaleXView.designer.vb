@@ -64,7 +64,7 @@ Partial Class ScaleXView
         Me.imgScale0.BackColor = System.Drawing.SystemColors.AppWorkspace
         Me.imgScale0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.imgScale0.Dock = System.Windows.Forms.DockStyle.Left
-        Me.imgScale0.Image = My.Resources.Resources.AutoRightMost
+        Me.imgScale0.Image = Me.listManualScaleXImages.Images(0)
         Me.imgScale0.Location = New System.Drawing.Point(72, 0)
         Me.imgScale0.Name = "imgScale0"
         Me.imgScale0.Size = New System.Drawing.Size(18, 19)
@@ -76,7 +76,7 @@ Partial Class ScaleXView
         Me.imgScale1.BackColor = System.Drawing.SystemColors.AppWorkspace
         Me.imgScale1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.imgScale1.Dock = System.Windows.Forms.DockStyle.Left
-        Me.imgScale1.Image = My.Resources.Resources.AutoRight
+        Me.imgScale1.Image = Me.listManualScaleXImages.Images(1)
         Me.imgScale1.Location = New System.Drawing.Point(54, 0)
         Me.imgScale1.Name = "imgScale1"
         Me.imgScale1.Size = New System.Drawing.Size(18, 19)
@@ -88,7 +88,7 @@ Partial Class ScaleXView
         Me.imgScale2.BackColor = System.Drawing.SystemColors.AppWorkspace
         Me.imgScale2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.imgScale2.Dock = System.Windows.Forms.DockStyle.Left
-        Me.imgScale2.Image = My.Resources.Resources.AutoCheckedXAxis
+        Me.imgScale2.Image = Me.listManualScaleXImages.Images(2)
         Me.imgScale2.Location = New System.Drawing.Point(36, 0)
         Me.imgScale2.Name = "imgScale2"
         Me.imgScale2.Size = New System.Drawing.Size(18, 19)
@@ -100,7 +100,7 @@ Partial Class ScaleXView
         Me.imgScale3.BackColor = System.Drawing.SystemColors.AppWorkspace
         Me.imgScale3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.imgScale3.Dock = System.Windows.Forms.DockStyle.Left
-        Me.imgScale3.Image = My.Resources.Resources.AutoLeft
+        Me.imgScale3.Image = Me.listManualScaleXImages.Images(3)
         Me.imgScale3.Location = New System.Drawing.Point(18, 0)
         Me.imgScale3.Name = "imgScale3"
         Me.imgScale3.Size = New System.Drawing.Size(18, 19)
@@ -112,7 +112,7 @@ Partial Class ScaleXView
         Me.imgScale4.BackColor = System.Drawing.SystemColors.AppWorkspace
         Me.imgScale4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.imgScale4.Dock = System.Windows.Forms.DockStyle.Left
-        Me.imgScale4.Image = My.Resources.Resources.AutoLeftMost
+        Me.imgScale4.Image = Me.listManualScaleXImages.Images(4)
         Me.imgScale4.Location = New System.Drawing.Point(0, 0)
         Me.imgScale4.Name = "imgScale4"
         Me.imgScale4.Size = New System.Drawing.Size(18, 19)
