@@ -101,6 +101,33 @@ Public Class EventHandlerTests
     End Sub
 
     <Fact>
+    Public Sub UserGasNamesTypedAfterEditAreSaved()
+        Dim view As New PlugInView.PreferenceView()
+        Shown(view)
+        Dim screen As New PlugInView.GasCalculatorScreen(Find(Of PlugInView.AdvanceView)(view, "UcAdvanceView1"))
+        screen.initialize(Nothing)
+        screen.Show()
+        Find(Of TabControl)(screen, "tbGasCalculator").SelectedTab = Find(Of TabPage)(screen, "tpCustomGases")
+        ' User gases 1, 5 and 8: the second gas selected, Edit, a name typed key by key (as typing
+        ' does, the box then has no selected entry), Save.
+        For Each gas As Integer In {1, 5, 8}
+            Dim userGas As ComboBox = Find(Of ComboBox)(screen, "CboSelectGasUserGas" & gas)
+            Dim edit As Button = Find(Of Button)(screen, "btnUserGas" & gas)
+            userGas.SelectedIndex = 1
+            edit.PerformClick()
+            Dim typed As TextBox = CType(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(userGas), TextBox)
+            For Each key As Char In "Argon"
+                GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(typed, {Message.Create(typed.Handle, &H102, New IntPtr(AscW(key)), IntPtr.Zero)})
+            Next
+            Assert.True(edit.Enabled)
+            edit.PerformClick()
+            Assert.Equal("Argon", CType(userGas.Items(1), KeyValuePair(Of String, String)).Value)
+        Next
+        screen.Dispose()
+        view.FindForm().Dispose()
+    End Sub
+
+    <Fact>
     Public Sub PreferenceViewLoadsItsValuesOnLoad()
         Dim view As New PlugInView.PreferenceView()
         Using Shown(view)
