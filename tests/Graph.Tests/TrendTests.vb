@@ -33,6 +33,20 @@ Public Class TrendTests
         End Using
     End Sub
 
+    ' Parameters with no trend parameter among them: the result presenter still resets its
+    ' calculation set on a new breath rate and when the trend is inactive.
+    <Fact>
+    Public Sub CalculationSetWithoutTrendParametersResets()
+        Dim parameters As New BEParameterList
+        parameters.TestID = 1000
+        parameters.AddParameter("20260::Flow", "FLOW", "l/min", 0)
+        Dim results As New BECalculationSet
+        results.Initialize(parameters)
+        results.ResetCalculations()
+        results.ResetValues()
+        Assert.Equal(0, results.Count)
+    End Sub
+
     ' A taken trend's parameter opened in a graph window as the result view opens it: the plot paints
     ' its samples and then rests (no paint while nothing changes).
     <Fact>
