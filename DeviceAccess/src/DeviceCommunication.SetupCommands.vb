@@ -234,9 +234,8 @@ Partial Public Class DeviceCommunication
                             Dim ExpTemp As String = Convert.ToString(Convert.ToDouble(configDataObj.PreferenceObject.AdvanceGasSettings.ExpiratoryGasSettings.ExpiratoryTemperature.SetValue) + 273)
                             Dim AmbientTemp As String = Convert.ToString(Convert.ToDouble(configDataObj.PreferenceObject.Gassettings.VTPlusMobile.GasCorrection.ambientTemperature.setvalue) + 273)
 
-                            ' CStr writes the length in decimal digits, which the checksum then
-                            ' reads as hex. Both readings agree for lengths under 10.
-                            FinalCk = CStr(CommandList.SetGasTemperatureCmd.Length)
+                            ' The length is written in hex digits, as the checksum reads it.
+                            FinalCk = Hex(CommandList.SetGasTemperatureCmd.Length)
                             If FinalCk.Length = 1 Then
                                 FinalCk = "0" + FinalCk
                             End If
