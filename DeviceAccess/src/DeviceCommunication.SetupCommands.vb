@@ -456,6 +456,12 @@ Partial Public Class DeviceCommunication
                                     If (InspVisc.Length = 3) Then
                                         Temp1 = "0" + InspVisc.Substring(0, 1).ToString
                                         Temp2 = InspVisc.Substring(1, 2)
+                                    ElseIf (InspVisc.Length = 4) Then
+                                        Temp1 = InspVisc.Substring(0, 2)
+                                        Temp2 = InspVisc.Substring(2, 2)
+                                    ElseIf (InspVisc.Length < 3) Then
+                                        Temp1 = "00"
+                                        Temp2 = InspVisc
                                     End If
                                 End If
 
@@ -525,6 +531,12 @@ Partial Public Class DeviceCommunication
                                     If (ExpVisc.Length = 3) Then
                                         Temp1 = "0" + ExpVisc.Substring(0, 1).ToString
                                         Temp2 = ExpVisc.Substring(1, 2)
+                                    ElseIf (ExpVisc.Length = 4) Then
+                                        Temp1 = ExpVisc.Substring(0, 2)
+                                        Temp2 = ExpVisc.Substring(2, 2)
+                                    ElseIf (ExpVisc.Length < 3) Then
+                                        Temp1 = "00"
+                                        Temp2 = ExpVisc
                                     End If
                                 End If
 
