@@ -199,13 +199,13 @@ Partial Public Class DeviceCommunication
             End If
 
         Catch exc As GasFlowAnalyzerException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch comExc As COMException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comExc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch ex As Exception
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace), EnumMessageType.Errors)
             Throw
         End Try
     End Sub
@@ -248,13 +248,13 @@ Partial Public Class DeviceCommunication
             Me.VersionNo = deviceConfigurationObject.strVersion
 
         Catch exc As GasFlowAnalyzerException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch comExc As COMException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comExc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch ex As Exception
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace), EnumMessageType.Errors)
             Throw
         End Try
 
@@ -290,13 +290,13 @@ Partial Public Class DeviceCommunication
             Me.VersionNo = deviceConfigurationObject.strVersion
 
         Catch exc As GasFlowAnalyzerException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch comExc As COMException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comExc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch ex As Exception
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace), EnumMessageType.Errors)
             Throw
         End Try
     End Function
@@ -325,13 +325,13 @@ Partial Public Class DeviceCommunication
             Me.VersionNo = deviceConfigurationObject.strVersion
 
         Catch exc As GasFlowAnalyzerException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & exc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch comExc As COMException
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & comExc.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comExc.StackTrace), EnumMessageType.Errors)
             Throw
         Catch ex As Exception
-            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace), EnumMessageType.Errors)
+            LogMessages(Me, ("20965::Exception while opening the port." & DateTime.Now.ToString(System.Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & ex.StackTrace), EnumMessageType.Errors)
             Throw
         End Try
 
