@@ -356,13 +356,13 @@ Partial Public Class DeviceConfiguration
                 Common.PlugInConstants.ErrorCOMPort = sComPOrt
                 Common.PlugInConstants.IsErrorCOMPort = True
 
-                LogClass.LogMessages(Me, ex.StackTrace & System.DateTime.Now.ToString & "\n " & ex.StackTrace, EnumMessageType.Warning)
+                LogClass.LogMessages(Me, ex.StackTrace & System.DateTime.Now.ToString & System.Environment.NewLine & ex.StackTrace, EnumMessageType.Warning)
                 Return False
             End Try
 
             Return True
         Catch ex As Exception
-            LogClass.LogMessages(Me, "Exception during opening the port..." & System.DateTime.Now.ToString & "\n " & ex.StackTrace, EnumMessageType.Warning)
+            LogClass.LogMessages(Me, "Exception during opening the port..." & System.DateTime.Now.ToString & System.Environment.NewLine & ex.StackTrace, EnumMessageType.Warning)
             Return False
         End Try
     End Function
