@@ -125,6 +125,18 @@ Public Class DeviceCommunicationTests
         End SyncLock
     End Sub
 
+    <Fact>
+    Public Sub MolecularWeightAndViscosityGoOutAsHexBytes()
+        ' The master file sets 28.96 and 18.20, which go out divided by 100, in hundredths: 29
+        ' (0x1D) and 18 (0x12).
+        device.Start()
+        StartTest()
+        SyncLock device.Trace
+            Assert.Equal({"< W 3A-57-08-49-00-1D-FF-0D > 06", "< W 3A-57-08-45-00-1D-FB-0D > 06"}, device.Trace.Where(Function(line) line.StartsWith("< W ")).ToArray())
+            Assert.Equal({"< V 3A-56-08-49-00-12-F3-0D > 06", "< V 3A-56-08-45-00-12-EF-0D > 06"}, device.Trace.Where(Function(line) line.StartsWith("< V ")).ToArray())
+        End SyncLock
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Try
             communication.StopTest()
