@@ -113,6 +113,19 @@ Public Class VTMobileDownloadTests
     End Sub
 
     <Fact>
+    Public Sub ARefusedFirstDownloadIsReportedAsNotParsed()
+        Dim device As Process = StartDevice()
+        Try
+            VTMobileDataDownloadModel.DeviceHelper.IsParsed = False ' as the program starts
+            Dim presenter As New VTMDataDisplayPresenter(New RecordingView())
+            presenter.DownloadFile("2") ' an empty slot: the device answers NACK
+            Assert.False(presenter.IsParsed)
+        Finally
+            device.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeleteRemovesTheFileFromTheDevice()
         Dim device As Process = StartDevice()
         Try
