@@ -1059,12 +1059,12 @@ Public Class TestResultView
                 ' reads column 4 (Min). They are then passed in swapped positions, so
                 ' UpdateParamDetails receives the Min column as selectedMin and the Max column as
                 ' selectedMax. Change both swaps together or neither.
-                If (GrdTestResults.SelectedRows(0).Cells(6).Value IsNot Nothing) And (GrdTestResults.SelectedRows(0).Cells(6).Value IsNot "*****") And (GrdTestResults.SelectedRows(0).Cells(6).Value IsNot "----") Then
+                If (GrdTestResults.SelectedRows(0).Cells(6).Value IsNot Nothing) And (CStr(GrdTestResults.SelectedRows(0).Cells(6).Value) <> "*****") And (CStr(GrdTestResults.SelectedRows(0).Cells(6).Value) <> "----") Then
                     min = GrdTestResults.SelectedRows(0).Cells(6).Value.ToString
                 End If
 
                 max = String.Empty
-                If (GrdTestResults.SelectedRows(0).Cells(4).Value IsNot Nothing) And (GrdTestResults.SelectedRows(0).Cells(4).Value IsNot "*****") And (GrdTestResults.SelectedRows(0).Cells(4).Value IsNot "----") Then
+                If (GrdTestResults.SelectedRows(0).Cells(4).Value IsNot Nothing) And (CStr(GrdTestResults.SelectedRows(0).Cells(4).Value) <> "*****") And (CStr(GrdTestResults.SelectedRows(0).Cells(4).Value) <> "----") Then
                     max = GrdTestResults.SelectedRows(0).Cells(4).Value.ToString
                 End If
                 'raise the event 
