@@ -30,6 +30,7 @@ Partial Public Class CustomSetupView
                 ' been set from that exact key for the match to hold.
                 If dgvFBParameterView.CurrentCell.OwningColumn.HeaderText = PresenterObject.Translate("20920 :: Unit") Then
                     Dim cb As ComboBox = TryCast(e.Control, ComboBox)
+                    RemoveHandler cb.SelectedIndexChanged, AddressOf FBcombobox_SelectedIndexChanged
                     AddHandler cb.SelectedIndexChanged, AddressOf FBcombobox_SelectedIndexChanged
 
                 End If
