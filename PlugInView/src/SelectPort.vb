@@ -115,7 +115,7 @@ Public Class SelectPort
             Throw
         Catch ex As System.Runtime.InteropServices.COMException
 
-            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & vbNewLine & ex.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
@@ -171,7 +171,7 @@ Public Class SelectPort
 
             Return portFound
         Catch ex As Exception
-            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & vbNewLine & ex.StackTrace, EnumMessageType.Error)
         End Try
     End Function
     ''' <summary>
@@ -195,10 +195,10 @@ Public Class SelectPort
                 Me.Close()
             End If
         Catch gass As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception when initializing the class." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & gass.StackTrace, EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when initializing the class." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & vbNewLine & gass.StackTrace, EnumMessageType.Error)
             Throw
         Catch ex As System.Runtime.InteropServices.COMException
-            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & vbNewLine & ex.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
@@ -209,10 +209,10 @@ Public Class SelectPort
             TestGuideScreen.SelectedPortName = Nothing
             Me.Close()
         Catch gass As Common.GasFlowAnalyzerException
-            Common.LogClass.LogMessages(Me, "Exception when initializing the class." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & gass.StackTrace, EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, "Exception when initializing the class." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & vbNewLine & gass.StackTrace, EnumMessageType.Error)
             Throw
         Catch ex As System.Runtime.InteropServices.COMException
-            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & ex.StackTrace, EnumMessageType.Error)
+            Common.LogClass.LogMessages(Me, DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & vbNewLine & ex.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
