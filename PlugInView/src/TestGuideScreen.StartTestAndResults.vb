@@ -180,6 +180,7 @@ Partial Public Class TestGuideScreen
                         ' screen in the not-running state that the check after the loop relies on.
                         isRunning = False
                         SelectPortTestguideObj.ShowDialog()
+                        SelectPortTestguideObj.Dispose()
                         Me.Refresh()
                         If Not String.IsNullOrEmpty(SelectedPortName) Then
                             Dim xmlReadData As PlugInDTO.DeviceSettings = New PlugInDTO.DeviceSettings()
