@@ -178,6 +178,46 @@ Public Class FullScreenTests
         End Using
     End Sub
 
+    ' A full-breath test of 6 s with a trend and a record started from the full-screen menu; once the test
+    ' stopped (which ends the menu's active trend), the trend's row selected in the menu: no exception.
+    <Fact>
+    Public Sub TrendSelectedAfterTheTestStoppedRaisesNoError()
+        Using device As New VTPlusStandIn
+            device.Start()
+            Dim test As ITestElement = NewTest(device, 1000)
+            Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
+            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
+            configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 6
+            configuration.FullBreathObject.GraphSettings.TrendGraphSetting.TrendGraph.Enable = CStr(False)
+            Dim startedAt As DateTime = DateTime.MaxValue
+            Dim stepDone As Integer
+            Dim steps As Action(Of TestGuideScreen) =
+                Sub(screen)
+                    Dim menu As FullScreenViewMenuView = screen.UCFullScreen.UCxfvmMenu
+                    If stepDone = 0 AndAlso Find(screen, "TBarBtnStart").Enabled Then
+                        stepDone = 1
+                        Click(Find(screen, "TBarBtnStart"))
+                        startedAt = DateTime.Now
+                    ElseIf stepDone = 1 AndAlso (DateTime.Now - startedAt).TotalSeconds >= 1 Then
+                        stepDone = 2
+                        Click(Find(screen, "btnFullScreenView"))
+                        Click(Find(menu, "btnTrendNew"))
+                        Click(Find(Find(screen, "UcxstStartTrend"), "btnOk"))
+                        Click(Find(menu, "btnRecordStart"))
+                    ElseIf stepDone = 2 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
+                        stepDone = 3
+                        Dim list As AxTListProLibCtl.AxTList = menu.AxtliList
+                        Dim trendRow As Integer = Enumerable.Range(0, list.ListCount).First(Function(i) TypeOf list.get_ItemCell(i).Tag Is Graph.BETrendData)
+                        menu.AxtliList_ItemClick(Nothing, New AxTListProLibCtl._DTList7Events_ItemClickEvent(trendRow, 1))
+                        Click(Find(screen, "TBarBTnNext"))
+                    End If
+                End Sub
+            Dim failures As List(Of String) = PerformDriven(test, 60, steps)
+            Assert.True(failures.Count = 0, String.Join(vbLf, failures))
+            Assert.Equal(3, stepDone)
+        End Using
+    End Sub
+
     ' A continuous-flow test of 5 s: Start, 1 s into the run full screen, Next once it stopped. Its panes paint
     ' without errors (message boxes but the guide's "Test completed." and exceptions of events and paints fail);
     ' at 3 s its FLOW pane shows the curve on its pipeline's axes: a sweep of 30 s, a Y axis holding the curve.
