@@ -40,7 +40,7 @@ Public Class VT305CorrectionMode
 
     Public Property VT305CorrectionModeCombo() As KeyValuePair(Of Integer, String) Implements PlugInPresenter.IVT305CorrectionMode.VT305CorrectionModeCombo
         Get
-            Return CType(cboCorrectionMode.DataSource, KeyValuePair(Of Integer, String))
+            Return CType(cboCorrectionMode.SelectedItem, KeyValuePair(Of Integer, String))
         End Get
         Set(ByVal value As KeyValuePair(Of Integer, String))
             If initialized Then
@@ -62,7 +62,7 @@ Public Class VT305CorrectionMode
 
     Private Sub cboCorrectionMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboCorrectionMode.SelectedIndexChanged
         Try
-            If initialized Then
+            If initialized AndAlso Not cboCorrectionMode.SelectedItem Is Nothing Then
                 IPreferenceObject.GasSettingsField.VT305.GasCorrection.CorrectionMode.SetValue = CByte(cboCorrectionMode.SelectedItem.key)
                 If Not preferenceViewObject Is Nothing Then
                     preferenceViewObject.SendChangeEvent()
