@@ -640,19 +640,9 @@ Partial Public Class PreferenceGasCalculatorCustomGasesUserGas6
         copy.ParamID = ParamID
         ' ViscosityCoefficient and ViscosityIntercept are copied through an XML round trip, so
         ' the copy does not share those objects with the source.
-        copy.ViscosityCoefficient = CopyByXml(ViscosityCoefficient)
-        copy.ViscosityIntercept = CopyByXml(ViscosityIntercept)
+        copy.ViscosityCoefficient = Preference.CopyOf(ViscosityCoefficient)
+        copy.ViscosityIntercept = Preference.CopyOf(ViscosityIntercept)
         Return copy
-    End Function
-    
-    Private Shared Function CopyByXml(Of T As Class)(ByVal source As T) As T
-        If source Is Nothing Then Return Nothing
-        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(T))
-        Using stream As New System.IO.MemoryStream()
-            serializer.Serialize(stream, source)
-            stream.Position = 0
-            Return CType(serializer.Deserialize(stream), T)
-        End Using
     End Function
 End Class
 
