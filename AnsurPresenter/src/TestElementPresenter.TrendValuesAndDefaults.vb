@@ -190,14 +190,6 @@ Partial Public Class TestElementPresenter
                     If (Not ListTestGuideResults(i).Unit = "1:n") And (Not ListTestGuideResults(i).Unit = "n:1") Then
                         trendValue(5) = CDbl(ListTestGuideResults(i).High)
                     ElseIf (ListTestGuideResults(i).Unit = "1:n") Then
-                        Dim HighArray As String
-                        If (ListTestGuideResults(i).High.Contains("-")) Then
-                            HighArray = "-" + "1" + ":"
-                        Else
-                            HighArray = "1" + ":"
-                        End If
-
-                        Dim TempValue As Char() = HighArray.ToCharArray
                         ' Only the part after the colon is kept, without a leading or trailing
                         ' '-'. "1:2.5" becomes "2.5", which is then rounded to 2
                         ' decimals.
@@ -206,9 +198,6 @@ Partial Public Class TestElementPresenter
                         End If
 
                     ElseIf (ListTestGuideResults(i).Unit = "n:1") Then
-                        Dim HighArray1 As String
-                        HighArray1 = ":" + "1"
-                        Dim TempValue As Char() = HighArray1.ToCharArray
                         ' Keeps the part before the colon, so "2.5:1" becomes "2.5".
                         If Not String.IsNullOrEmpty(RatioNumber(ListTestGuideResults(i).High, False)) Then
                             trendValue(5) = FormatNumber((RatioNumber(ListTestGuideResults(i).High, False)), 2, True, , )
@@ -224,20 +213,10 @@ Partial Public Class TestElementPresenter
                     If (Not ListTestGuideResults(i).Unit = "1:n") And (Not ListTestGuideResults(i).Unit = "n:1") Then
                         trendValue(6) = CDbl(ListTestGuideResults(i).Low)
                     ElseIf (ListTestGuideResults(i).Unit = "1:n") Then
-                        Dim LowArray As String
-                        If (ListTestGuideResults(i).Low.Contains("-")) Then
-                            LowArray = "-" + "1" + ":"
-                        Else
-                            LowArray = "1" + ":"
-                        End If
-                        Dim TempValue As Char() = LowArray.ToCharArray
                         If Not String.IsNullOrEmpty(RatioNumber(ListTestGuideResults(i).Low, True)) Then
                             trendValue(6) = FormatNumber((RatioNumber(ListTestGuideResults(i).Low, True)), 2, True, , )
                         End If
                     ElseIf (ListTestGuideResults(i).Unit = "n:1") Then
-                        Dim LowArray As String
-                        LowArray = ":" + "1"
-                        Dim TempValue As Char() = LowArray.ToCharArray
                         If Not String.IsNullOrEmpty(RatioNumber(ListTestGuideResults(i).Low, False)) Then
                             trendValue(6) = FormatNumber((RatioNumber(ListTestGuideResults(i).Low, False)), 2, True, , )
                         End If

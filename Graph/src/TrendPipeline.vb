@@ -642,16 +642,10 @@ Public Class TrendPipeline
                                             ' "1:2.5" becomes "2.50"; "-1:2.5" becomes "2.50" and
                                             ' is then negated to -2.5.
                                             If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Contains("1:") Then
-                                                Dim lowafterTrim As Char()
                                                 Dim isNegativeLow As Boolean = False
-                                                Dim newVal As String
                                                 If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Contains("-") Then
-                                                    newVal = "-1:"
                                                     isNegativeLow = True
-                                                Else
-                                                    newVal = "1:"
                                                 End If
-                                                lowafterTrim = newVal.ToCharArray
                                                 Igdata.LowValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Split(":"c)(1).Trim("-"c), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
                                                 If isNegativeLow = True Then
                                                     Igdata.LowValue = -Igdata.LowValue
@@ -662,10 +656,6 @@ Public Class TrendPipeline
                                                 ' "2.5".
                                                 If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Contains(":1") Then
 
-                                                    Dim lowColonTrim As Char()
-                                                    Dim lowColonVal As String
-                                                    lowColonVal = ":1"
-                                                    lowColonTrim = lowColonVal.ToCharArray
                                                     Igdata.LowValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low.Split(":"c)(0)
                                                 Else
                                                     Igdata.LowValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).low
@@ -676,16 +666,10 @@ Public Class TrendPipeline
 
                                         If Not String.IsNullOrEmpty(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).[high]) Then
                                             If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Contains("1:") Then
-                                                Dim highafterTrim As Char()
                                                 Dim isNegativeHigh As Boolean = False
-                                                Dim newValHigh As String
                                                 If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Contains("-") Then
-                                                    newValHigh = "-1:"
                                                     isNegativeHigh = True
-                                                Else
-                                                    newValHigh = "1:"
                                                 End If
-                                                highafterTrim = newValHigh.ToCharArray
                                                 Igdata.HighValue = FormatNumber(TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Split(":"c)(1).Trim("-"c), 2, TriState.True, TriState.UseDefault, TriState.UseDefault)
                                                 If isNegativeHigh = True Then
                                                     Igdata.HighValue = -Igdata.HighValue
@@ -694,10 +678,6 @@ Public Class TrendPipeline
                                             Else
                                                 If TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Contains(":1") Then
 
-                                                    Dim highAFterTrim As Char()
-                                                    Dim newVal1 As String
-                                                    newVal1 = ":1"
-                                                    highAFterTrim = newVal1.ToCharArray
                                                     Igdata.HighValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High.Split(":"c)(0)
                                                 Else
                                                     Igdata.HighValue = TestGuideResultObj.LImitValuesListdefault.item(0).Key.item(i).High

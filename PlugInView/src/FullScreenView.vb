@@ -1979,11 +1979,7 @@ Public Class FullScreenView
     Private Sub UcxstStartTrend_StartNewTrend(ByVal description As String, ByVal iInterval As Integer, ByVal startTrendFrom As String) Handles UcxstStartTrend.StartNewTrend
         Dim td As BETrendData
         Dim bSign As Boolean
-        Dim sSign As String
-        Dim sSignChar() As Char
         Dim bSignLow As Boolean
-        Dim sSignLow As String
-        Dim sSignCharLow() As Char
         Try
             ' An empty description becomes the elapsed time, one second ahead once the clock has
             ' started. Example: 59 gives "00:01:00", while 0 gives "00:00:00".
@@ -2021,15 +2017,11 @@ Public Class FullScreenView
                             If TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Contains("1:") Then
                                 bSign = False
                                 If TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Contains("-") Then
-                                    sSign = "-" & "1:"
                                     bSign = True
-                                Else
-                                    sSign = "1:"
                                 End If
                                 ' The part after the colon is kept, without a '-'. Example:
                                 ' "-1:2.5" gives "2.5", is rounded to 2 decimals and is then
                                 ' negated to -2.5.
-                                sSignChar = sSign.ToCharArray
                                 td.parameterCollection.item(idx + 1).HighValue = Convert.ToSingle(FormatNumber( _
                                 TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Split(":"c)(1).Trim("-"c), 2, TriState.True))
 
@@ -2037,8 +2029,6 @@ Public Class FullScreenView
                                     td.parameterCollection.item(idx + 1).HighValue = -(td.parameterCollection.item(idx + 1).HighValue)
                                 End If
                             ElseIf TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Contains(":1") Then
-                                sSign = ":1"
-                                sSignChar = sSign.ToCharArray
                                 td.parameterCollection.item(idx + 1).HighValue = Convert.ToSingle(FormatNumber( _
                                 TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).High.ToString().Split(":"c)(0), 2, TriState.True))
                             Else
@@ -2054,12 +2044,8 @@ Public Class FullScreenView
                             If TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Contains("1:") Then
                                 bSignLow = False
                                 If TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Contains("-") Then
-                                    sSignLow = "-" & "1:"
                                     bSignLow = True
-                                Else
-                                    sSignLow = "1:"
                                 End If
-                                sSignCharLow = sSignLow.ToCharArray
 
                                 td.parameterCollection.item(idx + 1).LowValue = Convert.ToSingle(FormatNumber( _
                                 TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Split(":"c)(1).Trim("-"c), 2, TriState.True))
@@ -2068,8 +2054,6 @@ Public Class FullScreenView
                                     td.parameterCollection.item(idx + 1).LowValue = -(td.parameterCollection.item(idx + 1).LowValue)
                                 End If
                             ElseIf TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Contains(":1") Then
-                                sSignLow = ":1"
-                                sSignCharLow = sSignLow.ToCharArray
                                 td.parameterCollection.item(idx + 1).LowValue = Convert.ToSingle(FormatNumber( _
                                 TestGuideResultObj.LImitValuesListdefault.Item(0).Key(idx).Low.ToString().Split(":"c)(0), 2, TriState.True))
                             Else

@@ -50,12 +50,6 @@ Partial Public Class FullScreenViewMenuView
                     End If
                     If Not ucFullScreenView.TestGuideResultObj Is Nothing Then
 
-                    Dim val As String
-                    val = Nothing
-
-                    Dim sflowval As String
-                    sflowval = Nothing
-
                     Dim isnegative As Boolean
 
                         Dim count As Integer = 0
@@ -80,12 +74,8 @@ Partial Public Class FullScreenViewMenuView
 
                                     If _
                                         CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains("-") Then
-                                        val = "-1:"
                                         isnegative = True
-                                    Else
-                                        val = "1:"
                                     End If
-                                    Dim q As Char() = val.ToCharArray()
 
 
                                     CType(objGraphData, Graph.BETrendParameter).LowValue =
@@ -99,8 +89,6 @@ Partial Public Class FullScreenViewMenuView
                                     End If
 
                                 ElseIf CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).low.Contains(":1") Then
-                                    val = ":1"
-                                    Dim q As Char() = val.ToCharArray()
 
 
                                     CType(objGraphData, Graph.BETrendParameter).LowValue =
@@ -125,12 +113,8 @@ Partial Public Class FullScreenViewMenuView
 
                                     If _
                                         CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains("-") Then
-                                        sflowval = "-1:"
                                         isnegative = True
-                                    Else
-                                        sflowval = "1:"
                                     End If
-                                    Dim q As Char() = sflowval.ToCharArray()
 
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
                                         FormatNumber(
@@ -142,8 +126,6 @@ Partial Public Class FullScreenViewMenuView
                                     End If
 
                                 ElseIf CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(0).Key.item(item).high.Contains(":1") Then
-                                    sflowval = ":1"
-                                    Dim q As Char() = sflowval.ToCharArray()
 
                                     CType(objGraphData, Graph.BETrendParameter).HighValue =
                                         CType(Me.ucFullScreenView.TestGuideResultObj, TestGuideScreen).LImitValuesListdefault(

@@ -11,8 +11,7 @@ Partial Public Class GasCalculatorScreen
     End Sub
 
     Private Sub CboSelectGasUserGas1_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas1.TextUpdate
-        Static userGas1LastSelectedIndex As Integer = Me.CboSelectGasUserGas1.SelectedIndex
-        UpdateUserGasName(1, btnUserGas1, CboSelectGasUserGas1, userGas1LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.UserGas1NameLength)
+        UpdateUserGasName(1, btnUserGas1, CboSelectGasUserGas1, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas1.GasType.UserGas1NameLength)
     End Sub
 
     Private Sub btnUserGas2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGas2.Click
@@ -22,8 +21,7 @@ Partial Public Class GasCalculatorScreen
     End Sub
 
     Private Sub CboSelectGasUserGas2_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas2.TextUpdate
-        Static userGas2LastSelectedIndex As Integer = Me.CboSelectGasUserGas2.SelectedIndex
-        UpdateUserGasName(2, btnUserGas2, CboSelectGasUserGas2, userGas2LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas2.GasType.UserGas2NameLength)
+        UpdateUserGasName(2, btnUserGas2, CboSelectGasUserGas2, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas2.GasType.UserGas2NameLength)
     End Sub
 
     Private Sub btnUserGas3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGas3.Click
@@ -33,8 +31,7 @@ Partial Public Class GasCalculatorScreen
     End Sub
 
     Private Sub CboSelectGasUserGas3_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas3.TextUpdate
-        Static userGas3LastSelectedIndex As Integer = Me.CboSelectGasUserGas3.SelectedIndex
-        UpdateUserGasName(3, btnUserGas3, CboSelectGasUserGas3, userGas3LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.GasType.UserGas3NameLength)
+        UpdateUserGasName(3, btnUserGas3, CboSelectGasUserGas3, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas3.GasType.UserGas3NameLength)
     End Sub
 
     Private Sub btnUserGas4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUserGas4.Click
@@ -44,8 +41,7 @@ Partial Public Class GasCalculatorScreen
     End Sub
 
     Private Sub CboSelectGasUserGas4_TextUpdate(ByVal sender As Object, ByVal e As System.EventArgs) Handles CboSelectGasUserGas4.TextUpdate
-        Static userGas4LastSelectedIndex As Integer = Me.CboSelectGasUserGas4.SelectedIndex
-        UpdateUserGasName(4, btnUserGas4, CboSelectGasUserGas4, userGas4LastSelectedIndex, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas4.GasType.UserGas4NameLength)
+        UpdateUserGasName(4, btnUserGas4, CboSelectGasUserGas4, Function() gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas4.GasType.UserGas4NameLength)
     End Sub
 
     ''' <summary>
@@ -97,7 +93,7 @@ Partial Public Class GasCalculatorScreen
     ''' <summary>
     ''' A user gas's name being typed (user gases 1 to 4): its tooltip, its length limit, and Save offered.
     ''' </summary>
-    Private Sub UpdateUserGasName(ByVal gas As Integer, ByVal button As Button, ByVal combo As ComboBox, ByVal lastSelectedIndex As Integer, ByVal nameLength As Func(Of Object))
+    Private Sub UpdateUserGasName(ByVal gas As Integer, ByVal button As Button, ByVal combo As ComboBox, ByVal nameLength As Func(Of Object))
         Try
             ToolTip1.SetToolTip(combo, combo.Text)
             combo.MaxLength = CInt(nameLength())

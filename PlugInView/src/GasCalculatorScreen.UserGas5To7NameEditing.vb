@@ -121,11 +121,8 @@ Partial Public Class GasCalculatorScreen
             CboSelectGasUserGas5.MaxLength = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas5.GasType.UserGas5NameLength
             '' Enable the save button if the text is entered
 
-            Static SelectedIndex As Integer = CboSelectGasUserGas5.SelectedIndex
-
-            ' SelectedIndex is a Static with an initializer, so it is read from the combo only on
-            ' the first TextUpdate for this form and reused after that. The button turns into Save
-            ' whenever the typed name is not empty, whatever entry is selected.
+            ' The button turns into Save whenever the typed name is not empty, whatever entry is
+            ' selected.
             If CboSelectGasUserGas5.Text.Length > 0 Then
                 btnUserGas5.Enabled = True
                 ' This literal caption still reaches the Save branch of the click handler because
@@ -234,8 +231,6 @@ Partial Public Class GasCalculatorScreen
             CboSelectGasUserGas6.MaxLength = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas6.GasType.UserGas6NameLength
 
             ''Enable the save button if the text is entered
-
-            Static SelectedIndex As Integer = CboSelectGasUserGas6.SelectedIndex
 
             ' The Save caption depends on the typed name being not empty, not on the selected
             ' entry.
@@ -347,8 +342,6 @@ Partial Public Class GasCalculatorScreen
             CboSelectGasUserGas7.MaxLength = Me.gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas7.GasType.UserGas7NameLength
 
             ''Enable the save button if the text is entered
-
-            Static SelectedIndex As Integer = CboSelectGasUserGas7.SelectedIndex
 
             ' The Save caption depends on the typed name being not empty, not on the selected
             ' entry.

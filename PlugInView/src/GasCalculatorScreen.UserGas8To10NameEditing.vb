@@ -101,10 +101,6 @@ Partial Public Class GasCalculatorScreen
             'Set the max length of userGas8 name
             Me.CboSelectGasUserGas8.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas8.GasType.UserGas8NameLength)
 
-            ' A Static initializer runs only once per form instance, so this holds the selection
-            ' from the first keystroke and ignores later selection changes.
-            Static userGas8LastSelectedIndex As Integer = Me.CboSelectGasUserGas8.SelectedIndex
-
             ' Typing after Edit, while the button is still disabled, switches the button to Save.
             If Not btnUserGas8.Enabled Then
                 btnUserGas8.Enabled = True
@@ -196,9 +192,6 @@ Partial Public Class GasCalculatorScreen
             'Set the max length of userGas9 name
             Me.CboSelectGasUserGas9.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas9.GasType.UserGas9NameLength)
 
-            ' This is initialized once per form instance from the first keystroke's selection.
-            Static userGas9LastSelectedIndex As Integer = Me.CboSelectGasUserGas9.SelectedIndex
-
             ' Typing after Edit, while the button is still disabled, turns the button into Save.
             If Not btnUserGas9.Enabled Then
                 btnUserGas9.Enabled = True
@@ -286,9 +279,6 @@ Partial Public Class GasCalculatorScreen
 
             'Set the max length of userGas10 name
             Me.CboSelectGasUserGas10.MaxLength = CInt(gasCalculatorPresenterObject.PreferenceEntity.GasCalculator.CustomGases.UserGas10.GasType.UserGas10NameLength)
-
-            ' This is initialized once per form instance from the first keystroke's selection.
-            Static userGas10LastSelectedIndex As Integer = Me.CboSelectGasUserGas10.SelectedIndex
 
             ' Typing after Edit, while the button is still disabled, turns the button into Save.
             If Not btnUserGas10.Enabled Then

@@ -678,9 +678,6 @@ Public Class TestResultView
                             End If
                         Else
                             If row.Cells("High").Value.Contains(":1") = True Then
-                                Dim highSuffix As String = ":1"
-                                Dim charvalue As Char() = highSuffix.ToCharArray
-
                                 highVal = CStr(row.Cells("High").Value.Split(":"c)(0))
                             Else
                                 highVal = CStr(row.Cells("High").Value)
@@ -716,8 +713,6 @@ Public Class TestResultView
                             End If
                         Else
                             If row.Cells("Low").Value.Contains(":1") = True Then
-                                Dim lowSuffix As String = ":1"
-                                Dim charvalue As Char() = lowSuffix.ToCharArray
                                 lowval = CStr(row.Cells("Low").Value.Split(":"c)(0))
                             Else
                                 lowval = CStr(row.Cells("Low").Value)
