@@ -155,7 +155,7 @@ Partial Public Class TestGuideScreen
                     End If
             End Select
         Catch ex As Exception
-
+            LogClass.LogMessages(Me, DateTime.Now.ToString(CultureInfo.CurrentCulture) + Environment.NewLine + ex.StackTrace, EnumMessageType.FATAL)
         End Try
 
     End Sub
