@@ -108,8 +108,10 @@ Partial Public Class TestGuideScreen
                             AxXTgToolbar.TBarBTnNext.Enabled = False
                             SetBGColor(3)
                             ' The error box appears only when isRunning is True. Its answer is
-                            ' kept in MsgOk for the Finally block.
+                            ' kept in MsgOk for the Finally block; without the box MsgOk is set
+                            ' to OK so the Finally block still leaves the timer off.
                             If isRunning Then MsgOk = MessageBox.Show(gtranslateobj.Translate("VTPlus", "20966::Error while communicating to the device."), gtranslateobj.Translate("VTPlus", "20000::VT Gas Flow Analyzer"), MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, 0)
+                            If Not isRunning Then MsgOk = DialogResult.OK
 
                             ' Full screen is left before returning so the operator sees the failed
                             ' status on the normal view.
@@ -136,7 +138,7 @@ Partial Public Class TestGuideScreen
             Finally
                 'Message box is clicked 
                 If MsgOk = DialogResult.OK Then
-                    ' Only an OK answer to the error box leaves the timer off, and MsgOk is then
+                    ' Only an OK in MsgOk, set by the failure path, leaves the timer off, and MsgOk is then
                     ' reset so a later run does not inherit that answer. Every other outcome, a
                     ' caught exception included, re-enables the timer so the read is tried again
                     ' on the next tick.
