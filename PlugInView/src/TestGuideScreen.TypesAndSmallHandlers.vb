@@ -266,6 +266,7 @@ Partial Public Class TestGuideScreen
         gasSettingsEventForm.BringToFront()
         gasSettingsEventForm.TopMost = True
         gasSettingsEventForm.ShowDialog()
+        gasSettingsEventForm.Dispose()
 
         Me.Refresh()
     End Sub
