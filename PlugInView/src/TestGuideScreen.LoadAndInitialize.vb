@@ -150,11 +150,11 @@ Partial Public Class TestGuideScreen
                 ElseIf testDescription = String.Empty Then
                     UcMinMAxAvg1.tbTestDesc.Text = ITestElementobj.Info.Description
                 ElseIf testDescription <> String.Empty Then
-                    If testDescription.Substring(0, 5) = "{\rtf" Then
+                    If testDescription.StartsWith("{\rtf", System.StringComparison.Ordinal) Then
                         UcMinMAxAvg1.tbTestDesc.Rtf = testDescription
-                    ElseIf testDescription.Substring(0, 6) = "<html>" Then
+                    ElseIf testDescription.StartsWith("<html>", System.StringComparison.Ordinal) Then
                         UcMinMAxAvg1.SetHTMLControl(testDescription)
-                    ElseIf testDescription.Substring(0, 4) = "http" Then
+                    ElseIf testDescription.StartsWith("http", System.StringComparison.Ordinal) Then
                         UcMinMAxAvg1.SetLinkControl(testDescription)
                     End If
                 End If
