@@ -88,13 +88,13 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
             ' Each handler logs the exception and then rethrows it with Throw, which keeps the
             ' original stack trace. The error therefore still leaves the click handler after it is
             ' logged.
-            LogMessages(Me, "Exception while loading the Test Description component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & gasexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the Test Description component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & gasexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comexp As System.Runtime.InteropServices.COMException
-            LogMessages(Me, "Exception while loading the Test Description component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & comexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the Test Description component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As Exception
-            LogMessages(Me, "Exception while loading the Test Description component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the Test Description component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
@@ -136,13 +136,13 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
             End If
 
         Catch gasexp As GasFlowAnalyzerException
-            LogMessages(Me, "Exception while loading the Comment component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & gasexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the Comment component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & gasexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comexp As System.Runtime.InteropServices.COMException
-            LogMessages(Me, "Exception while loading the Comment component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & comexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the Comment component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As Exception
-            LogMessages(Me, "Exception while loading the Comment component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the Comment component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
@@ -182,13 +182,13 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
                 lblTabDescription.Text = commonClassObject.LanguageSet.Translate("VTPlus", "20911::Device Under Test")
             End If
         Catch gasexp As GasFlowAnalyzerException
-            LogMessages(Me, "Exception while loading the DUT component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & gasexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the DUT component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & gasexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comexp As System.Runtime.InteropServices.COMException
-            LogMessages(Me, "Exception while loading the DUT component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & comexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the DUT component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As Exception
-            LogMessages(Me, "Exception while loading the DUT component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the DUT component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
@@ -246,13 +246,13 @@ Partial Public Class TestGuideScreen : Inherits System.Windows.Forms.Form : Impl
             End If
 
         Catch gasexp As GasFlowAnalyzerException
-            LogMessages(Me, "Exception while loading the HELP component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & gasexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the HELP component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & gasexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch comexp As System.Runtime.InteropServices.COMException
-            LogMessages(Me, "Exception while loading the HELP component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & comexp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the HELP component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & comexp.StackTrace, EnumMessageType.Error)
             Throw
         Catch exp As Exception
-            LogMessages(Me, "Exception while loading the HELP component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & "\n " & exp.StackTrace, EnumMessageType.Error)
+            LogMessages(Me, "Exception while loading the HELP component." & DateTime.Now.ToString(Globalization.CultureInfo.CurrentCulture) & Environment.NewLine & exp.StackTrace, EnumMessageType.Error)
             Throw
         End Try
     End Sub
