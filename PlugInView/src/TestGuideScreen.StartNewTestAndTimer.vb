@@ -151,7 +151,7 @@ Partial Public Class TestGuideScreen
     Public Sub Zeroing() Implements ITestGuideView.Zeroing
         Dim zeroMode As String = testGuidePresenterObject.LoadControls(ITestElementobj)
         customValueObject = customValuesViewObj
-        If ToolbarView.SelectedZeroMode IsNot Nothing Then
+        If ToolbarView.SelectedZeroMode IsNot Nothing OrElse String.Equals(zeroMode, "Manual", StringComparison.OrdinalIgnoreCase) Then
             ' Tests 1000 and 3000 zero the flow and O2 sensors, while test 2000 zeroes the
             ' selected pressure port.
             If (ITestElementobj.TestID = Common.PlugInConstants.FullBreadthParameterTestId Or ITestElementobj.TestID = Common.PlugInConstants.ContinuosFlowTestId) Then
