@@ -267,19 +267,19 @@ Partial Public Class TestGuideScreen
     ''' With bRevert False, GetSystemMenu returns a handle to a copy of the window menu that can be
     ''' modified. With True, it restores the default menu.
     ''' </summary>
-    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As Long, ByVal bRevert As Boolean) As Long
-    Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As Long) As Long
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As Long, ByVal nPosition As Long, ByVal wFlags As Long) As Long
+    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
+    Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As IntPtr) As Integer
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
     ''' <summary>
     ''' The title bar does not repaint by itself after its menu changes, so DrawMenuBar is needed to
     ''' show the removal.
     ''' </summary>
-    Private Declare Function DrawMenuBar Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function DrawMenuBar Lib "user32" (ByVal hwnd As IntPtr) As Integer
     ''' <summary>
     ''' While BlockInput is active, keyboard and mouse input does not reach applications. It stays
     ''' blocked until it is called again with zero or the thread that blocked it exits.
     ''' </summary>
-    Private Declare Function BlockInput Lib "user32" (ByVal fBlock As Long) As Long
+    Private Declare Function BlockInput Lib "user32" (ByVal fBlock As Integer) As Integer
 
 #End Region
 
