@@ -77,8 +77,8 @@ Public Class ToolbarView
 
 
     ''' <summary>
-    ''' Subscribers receive StopNewTest twice on one call: once here, then again inside
-    ''' TBarBtnStop_Click, which also sets FilterSettingStopStatus. Nothing happens unless
+    ''' Subscribers receive StopNewTest once, after FilterSettingStopStatus is set as
+    ''' TBarBtnStop_Click does. Nothing happens unless
     ''' TestGuideScreen.isRunning is true.
     ''' </summary>
     Public Sub StopTestVT305Filter()
@@ -86,11 +86,10 @@ Public Class ToolbarView
         If TestGuideScreen.isRunning Then
 
             Dim stopTestExecution As Boolean
+            VT305FilteringOption.FilterSettingStopStatus = True
             RaiseEvent StopNewTest(stopTestExecution)
-            TBarBtnStop_Click(Nothing, Nothing)
 
-            ' This uses the flag from the first raise only. The flag from the raise inside
-            ' TBarBtnStop_Click stays local to that handler.
+            ' This uses the flag set by the handlers of the raise above.
             If stopTestExecution Then
                 lblStadard.Visible = True
                 pbProgressBar.Enabled = False
