@@ -42,6 +42,9 @@ Public Class TrendView
             lblSamplingIntervalSeconds.Visible = False
             txtInterval.Visible = False
         Else
+            lblSamplingInterval.Visible = True
+            lblSamplingIntervalSeconds.Visible = True
+            txtInterval.Visible = True
             txtInterval.Text = SamplingSeconds.ToString()
         End If
     End Sub
