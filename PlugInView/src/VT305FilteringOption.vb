@@ -137,26 +137,27 @@ Public Class VT305FilteringOption
             If Microsoft.VisualBasic.FileIO.FileSystem.DirectoryExists(strPath) Then
                 For Each FileName As String In Microsoft.VisualBasic.FileIO.FileSystem.GetFiles(strPath)
                     If String.Equals(System.IO.Path.GetFileName(FileName), "Default.CFG") Then
-                        Dim strReader As System.IO.StreamReader = New System.IO.StreamReader(FileName)
+                        Using strReader As System.IO.StreamReader = New System.IO.StreamReader(FileName)
 
 
-                        Dim strWriter As System.Text.StringBuilder = New System.Text.StringBuilder()
+                            Dim strWriter As System.Text.StringBuilder = New System.Text.StringBuilder()
 
-                        RplcTxt = "0"
-                        RplcTxt = "Filter=" & requestedMode
+                            RplcTxt = "0"
+                            RplcTxt = "Filter=" & requestedMode
 
-                        Dim txtLine As String = strReader.ReadLine()
-                        While Not txtLine Is Nothing
-                            If txtLine.StartsWith("Filter=") Then
-                                txtLine = RplcTxt
-                            End If
+                            Dim txtLine As String = strReader.ReadLine()
+                            While Not txtLine Is Nothing
+                                If txtLine.StartsWith("Filter=") Then
+                                    txtLine = RplcTxt
+                                End If
 
-                            strWriter.AppendLine(txtLine)
+                                strWriter.AppendLine(txtLine)
 
-                            txtLine = strReader.ReadLine()
-                        End While
-                        strReader.Close()
-                        System.IO.File.WriteAllText(FileName, strWriter.ToString())
+                                txtLine = strReader.ReadLine()
+                            End While
+                            strReader.Close()
+                            System.IO.File.WriteAllText(FileName, strWriter.ToString())
+                        End Using
                         Select Case requestedMode
                             Case 0
                                 SetFilteringMode = commonClassObject.LanguageSet.Translate _
