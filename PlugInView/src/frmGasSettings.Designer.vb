@@ -323,7 +323,7 @@ Partial Class frmGasSettings
         Me.lblVT305GasSettingsText.Name = "lblVT305GasSettingsText"
         Me.lblVT305GasSettingsText.Size = New System.Drawing.Size(512, 17)
         Me.lblVT305GasSettingsText.TabIndex = 0
-        Me.lblVT305GasSettingsText.Text = "Correction Mode/Std can be seen or selected on VT305 device \n from its settings m" & _
+        Me.lblVT305GasSettingsText.Text = "Correction Mode/Std can be seen or selected on VT305 device" & vbCrLf & "from its settings m" & _
             "enu or config tool"
         Me.lblVT305GasSettingsText.UseCompatibleTextRendering = True
         '

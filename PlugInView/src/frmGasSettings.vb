@@ -1027,8 +1027,7 @@ Public Class frmGasSettings
             ' VT Plus edits both gas groups and the correction mode; the VT305 group is disabled.
             CorrectionModeViewControl.Enabled = blnVTPlus
 
-            ' Replaces the designer text, with its literal backslash-n, by the translated two-line
-            ' message joined with a real line break.
+            ' Replaces the designer text by the translated two-line message.
             lblVT305GasSettingsText.Text = commonClassObject.LanguageSet.Translate("VTPlus", "21012::Correction mode/Standard can be seen or selected on VT305 device ") + ControlChars.NewLine + commonClassObject.LanguageSet.Translate("VTPlus", "21013::from its settings menu or config tool")
 
 
@@ -1088,8 +1087,8 @@ Public Class frmGasSettings
             EnableGasSettingsUsercontrol(False, bVTMobile, False)
         ElseIf TestGuideScreen.testGasSetting = True And DeviceAccess.DeviceConfiguration.bVT305 = True Then
             ' The VT305-only branch of EnableGasSettingsUsercontrol leaves the label text alone,
-            ' so the translated text is set here first. Otherwise the designer text would show,
-            ' and its "\n" is a literal backslash and n, since VB string literals have no escapes.
+            ' so the translated text is set here first. Otherwise the untranslated designer text
+            ' would show.
             lblVT305GasSettingsText.Text = commonClassObject.LanguageSet.Translate("VTPlus", "21012::Correction mode/Standard can be seen or selected on VT305 device ") + ControlChars.NewLine + commonClassObject.LanguageSet.Translate("VTPlus", "21013::from its settings menu or config tool")
             EnableGasSettingsUsercontrol(False, False, bVT305)
         ElseIf TestGuideScreen.testGasSetting = True And DeviceAccess.DeviceConfiguration.bVTPlus = True Then
