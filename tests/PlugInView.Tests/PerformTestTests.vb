@@ -220,6 +220,16 @@ Public Class PerformTestTests
     End Sub
 
     <Fact>
+    Public Sub APlainProcedureTextOpensAfterAShortOne()
+        ' Next keeps the text on screen for the guide's next load: here one under six characters.
+        For Each text As String In {"Note", "Connect the analyzer and press Start."}
+            Dim test As ITestElement = NewTest(3000, 1)
+            test.Info.Description = text
+            Perform(test, 60)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub SelectPortListsTheDevicesPortAndHandsItOn()
         ' Where the start fails, the guide asks for a port: the device's link is listed and chosen.
         DeviceAccess.DeviceCommunication.IBEDeviceSettings = TestElementPresenter.DeviceSettingsData
