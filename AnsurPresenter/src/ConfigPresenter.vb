@@ -500,7 +500,6 @@ Public Class ConfigPresenter
     ''' <summary>
     ''' create CustomSetUp Object
     ''' </summary>
-    ''' <remarks>for fixing while(true) MI 2238</remarks>
     Function CreateCustomSetupThread()
         ' On Error Resume Next lets execution continue past any failure in building or disposing
         ' the view, so the flag below is still set and CreateDialog stops waiting.

@@ -368,7 +368,6 @@ Partial Public Class ResultPresenter
 
     End Sub
 
-    ''Added for snapshot bug
     Public Sub AddLastDataAfterCreateSnapshot(ByVal cwdPreviousData As Graph.BEWaveformData)
         ' cwdPreviousData must not be Nothing, and there is no Try block, so any failure here goes
         ' to the caller unlogged. Only the six main tables are topped up; the clone tables and the

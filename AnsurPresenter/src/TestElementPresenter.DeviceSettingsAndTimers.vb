@@ -14,7 +14,7 @@ Partial Public Class TestElementPresenter
 #Region "Fields"
 
 #End Region
-    'CP-3818-Resetting the Max Min properties  depending on test id
+    'Resetting the Max Min properties  depending on test id
     Public Sub CurrentDeviceMaxMinSettings(ByVal currentDevice As String)
 
         ' Any exception in this method is logged and passed on to the caller, so a failed lookup leaves

@@ -163,7 +163,7 @@ Partial Public Class TestElementPresenter
         DeviceConfiguration.countBreathDetected = 0
         DeviceConfiguration.paramName = ""
         DeviceConfiguration.stackedValueCalculated = 0
-        'DEF11993 Unsent messages being picked up after aborting a test
+        'Unsent messages being picked up after aborting a test
         'to clear the event variables
         countTrendOccurence = 0
         FullScreenView.snapElapseValue = 0

@@ -329,7 +329,6 @@ Partial Public Class TestElementPresenter
         frmTestGuide.SyncWaveForm(Me.Result, False)
     End Sub
     ''' <summary>
-    ''' D.S.L-996 
     ''' It will be called when coming from the fullscreen to testguidescreen
     ''' </summary>
     Public Sub ResumeFullScreenWaveForms()
@@ -650,7 +649,7 @@ Partial Public Class TestElementPresenter
                     ' Background codes used here: 1 not applicable, 2 no status, 3 failed, 4
                     ' passed.
                     Select Case ansurTestElementObject.Result.Status
-                        'PSP-1481 ,as N/A was getting displayed when  clicked previous button form test which has N/A value
+                        'N/A was getting displayed when  clicked previous button form test which has N/A value
                         Case EResultStatus.eRNotApplicable
 
                             frmTestGuide.SetBGColor(1)
@@ -693,7 +692,6 @@ Partial Public Class TestElementPresenter
                 ' A skipped test is shown as not applicable before the result is updated.
                 If itsSetup.Action = ETestAction.eTSkipTest Then
 
-                    'Added Code for Defect Fixing
                     frmTestGuide.lblTestStatus.Visible = True
                     frmTestGuide.lblTestStatus.Text = "NOT APPLICABLE"
                     frmTestGuide.SetBGColor(1)

@@ -1010,7 +1010,6 @@ Public Sub InitSnapshot(ByVal iSecondsElapsed As Long, ByVal currentX As Long, B
     ' The state is switched only after every table has been prepared.
     waveFormState = WaveformDataState.SnapShot
 End Sub
-'Added the below to implement jpfg0150 - code cleanup
 Public Sub InitRecordOption(ByVal iSecondsElapsed As Long, ByVal currentX As Long)
     ' Builds the same time-range title as InitSnapshot, but with no Auto suffix.
     endTimeValue = iSecondsElapsed

@@ -564,7 +564,6 @@ Optional ByVal typeOfGraph As String = "", Optional ByVal rMinDraw As Double = 0
     End Sub
 
     Public Sub SetScaleBoundaries(ByVal min As Single, ByVal span As Single) Implements IGraphPipeline.SetScaleBoundaries
-        '' Added below 2 lines for Display E-Curve review issue
         countBreathOccuredFV = 0
         countBreathOccuredVP = 0
         scaleBoundMin = min

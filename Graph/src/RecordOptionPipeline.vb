@@ -237,8 +237,7 @@ Public Class RecordOptionPipeline
                 ' Live drawing sweeps left to right over the window. For example, with xSpan 30 a
                 ' time of 47.5 is drawn at 17.5.
                 xAxisTime = xAxisTime Mod xSpan    'to get repetitive time for values crossing current span value
-                'End change for AType-8028
-                'This code is used to detect breath for AType-6336
+                'This code is used to detect breath
                 If previousXAxisTime > xAxisTime Then
                     'to clear Ineffective waveform when user taps on it and detect breath
                     ucGraphView.PlotObject.Channel(3).Clear()
@@ -709,8 +708,6 @@ Public Class RecordOptionPipeline
                         min = .ScrollMin
                     End If
 
-                    'End AType-7160
-
                     If .Span <> span Then
                         .Span = span
                     End If
@@ -737,8 +734,6 @@ Public Class RecordOptionPipeline
                 ElseIf (prevSpan = span) And (span <= 5) And (span > 0) And ScaleXView.IsScaleMax = True Then
                     span = span + 1
                 End If
-
-                'End AType-7160
             End If
 
             ' A zero span becomes 1. This happens, for example, in replay when the start and end
@@ -1123,7 +1118,6 @@ Public Class RecordOptionPipeline
     ''' </summary>
     ''' <value></value>
     ''' <returns></returns>
-    ''' <remarks>AtypeNo 6481</remarks>
     Public Property DisplayValue() As Boolean
         Get
             Return Me.valueDisplay
