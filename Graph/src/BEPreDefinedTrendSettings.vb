@@ -55,8 +55,8 @@ Public Class BEPreDefinedTrendSettings
                 mTrendPeriodchecked = CBool(ContinuousTrendObj.TrendPeriod.Checked)
                 mNoOfBreadthChecked = False
                 ' CInt rounds half to even, so a value of 2.5 would become 2.
-                miInterval = CInt(ContinuousTrendObj.SamplingPeriod.SetValue)
-                mTrendPeriod = CInt(ContinuousTrendObj.TrendPeriod.SetValue)
+                miInterval = ContinuousTrendObj.SamplingPeriod.SetValue
+                mTrendPeriod = ContinuousTrendObj.TrendPeriod.SetValue
                 mNoofBreadth = 0
             End If
 

@@ -59,7 +59,7 @@ Public Class ContinuousFlowTestParameterSettingParameterView
         If Me.ParameterType IsNot Nothing Then
             Dim items(Me.ParameterType.Length - 1) As ContinuousFlowTestParameterSettingParameterViewParameterType
             For i As Integer = 0 To Me.ParameterType.Length - 1
-                items(i) = DirectCast(Me.ParameterType(i).Clone(), ContinuousFlowTestParameterSettingParameterViewParameterType)
+                items(i) = Me.ParameterType(i).Clone()
             Next
             parameterView.ParameterType = items
         End If

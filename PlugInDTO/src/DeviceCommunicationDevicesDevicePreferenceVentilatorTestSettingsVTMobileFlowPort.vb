@@ -99,7 +99,7 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTM
         result.DisplayName = Me.DisplayName
         Dim copies(Me.ListValue.Length - 1) As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobileFlowPortListValue
         For i As Integer = 0 To Me.ListValue.Length - 1
-            copies(i) = DirectCast(Me.ListValue(i).CloneList(), DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTMobileFlowPortListValue)
+            copies(i) = Me.ListValue(i).CloneList()
         Next
 
         result.ListValue = copies

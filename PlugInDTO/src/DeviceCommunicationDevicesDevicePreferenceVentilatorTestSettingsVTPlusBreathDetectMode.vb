@@ -100,7 +100,7 @@ Public Class DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTP
         If Me.ListValue IsNot Nothing Then
             Dim copies(Me.ListValue.Length - 1) As DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusBreathDetectModeListValue
             For i As Integer = 0 To Me.ListValue.Length - 1
-                copies(i) = CType(Me.ListValue(i).CloneList(), DeviceCommunicationDevicesDevicePreferenceVentilatorTestSettingsVTPlusBreathDetectModeListValue)
+                copies(i) = Me.ListValue(i).CloneList()
             Next
             result.ListValue = copies
         End If

@@ -154,7 +154,7 @@ Partial Public Class FullScreenViewMenuView
                 Else
                     ' The row text is separated by "^". For example, a title of "Flow" with min
                     ' 1.2 and max 3.4 formatted as "0.00" gives "Flow^1.20^3.40".
-                    grd.AddRow(.Title(True) & "^" & CStr(Format(.OverallMin, .ValueFormat)) & "^" & CStr(Format(.OverallMax, .ValueFormat)))
+                    grd.AddRow(.Title(True) & "^" & Format(.OverallMin, .ValueFormat) & "^" & Format(.OverallMax, .ValueFormat))
                 End If
 
                 'Since Cell's Row header value and   AxtList item data stored redundantly the below code has been deleted

@@ -26,12 +26,12 @@ Public Class DialogTests
             CType(setupView, IDialog).Dock(window.HWnd)
             setupView.FBTestExecutionMinute = "3"
             CType(setupView, IDialog).Unload()
-            Assert.Equal(3, CInt(configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue))
+            Assert.Equal(3, configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue)
             ' Its trend, loaded with the trend graph on, is shown and left in breath-count mode: the guide
             ' divides by that count at each breath, so it is one at least.
             Dim trend As PlugInDTO.FullBreathTrendGraphSetting = configuration.FullBreathObject.GraphSettings.TrendGraphSetting
             Assert.Equal({False, True}, {CBool(trend.SamplingPeriod.Checked), CBool(trend.NoOfBreath.Checked)})
-            Assert.True(CInt(trend.NoOfBreath.Value) >= 1)
+            Assert.True(trend.NoOfBreath.Value >= 1)
 
             ' The template's expected results: a custom standard whose limits are still to be set.
             Dim expected As New ansurCore.MetronXmlFile

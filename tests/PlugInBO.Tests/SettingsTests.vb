@@ -32,7 +32,7 @@ Public Class SettingsTests
         service.LeakTestObject = service.LoadCustomControl(2000)
         service.PreferenceObject = service.LoadPreference()
         service.LoadSettings(saved)
-        Assert.Equal(5, CInt(service.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue))
+        Assert.Equal(5, service.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue)
         Assert.Equal(2, CInt(service.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue))
     End Sub
 

@@ -73,11 +73,11 @@ Public Class CustomSetupTests
         setup.LoadUserControl(test, service.LoadPreference())
         Assert.Equal(CStr(test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue), CStr(fake.Values("FBTestExecutionMinute")))
         Assert.Equal(CStr(test.GraphSettings.TrendGraphSetting.TrendPeriod.Minutes.Value), CStr(fake.Values("LTTrendMinutesValue")))
-        Assert.Equal(test.ParameterSetting.ParameterList.Count, CType(CType(fake.View.LTDataGrid.DataSource, BindingSource).List, IList).Count)
+        Assert.Equal(test.ParameterSetting.ParameterList.Count, CType(fake.View.LTDataGrid.DataSource, BindingSource).List.Count)
 
         fake.Values("FBTestExecutionMinute") = "7"
         setup.UpdateTestMinutes()
-        Assert.Equal(7, CInt(test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue))
+        Assert.Equal(7, test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue)
     End Sub
 
 End Class

@@ -32,7 +32,7 @@ Public Class GasCalculatorTests
         calculator.SendControlsToDataService()
         Dim reopened As New GasCalculatorPresenter(New FakeView(Of IGasCalculatorView)().View)
         reopened.LoadUserGases(Nothing)
-        Assert.Equal(79.0, CDbl(reopened.PreferenceEntity.GasCalculator.Calculator.N2.Inspiratory.Value.BG1))
+        Assert.Equal(79.0, reopened.PreferenceEntity.GasCalculator.Calculator.N2.Inspiratory.Value.BG1)
     End Sub
 
 End Class

@@ -50,10 +50,10 @@ Public Class EventHandlerTests
             Find(Of TextBox)(view, "txtFBTestExecutionMinutes").Text = "7"
             Find(Of TextBox)(view, "txtFBTestExecutionSeconds").Text = "30"
             With view.PresenterObject.FullBreathInterface.TestSettings.ExecutionTime.TestDuration
-                Assert.Equal(7, CInt(.Minutes.SetValue))
-                Assert.Equal(30, CInt(.Seconds.SetValue))
+                Assert.Equal(7, .Minutes.SetValue)
+                Assert.Equal(30, .Seconds.SetValue)
             End With
-            Assert.Equal(30, CInt(setup.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue))
+            Assert.Equal(30, setup.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue)
         End Using
     End Sub
 
