@@ -32,7 +32,7 @@ Partial Public Class DeviceCommunication
         ' The start field is the hex code of the start character. The end field is the numeric end
         ' command prefixed with "0", so a value below 16 gives two hex digits.
         st = Hex(Asc(CommandList.StartCommand.cmd).ToString)
-        et = "0" & Hex(CommandList.EndCommand.cmd).ToString
+        et = "0" & Hex(CommandList.EndCommand.cmd)
 
         ' The state is marked as performing a test on every call, including calls where no command
         ' is built.
@@ -139,11 +139,11 @@ Partial Public Class DeviceCommunication
                         ' three-digit branch is the usual one. The leading digit is padded to make
                         ' the high byte, and the last two digits form the low byte.
                         If AdvanceGasSettings.Length = 3 Then
-                            Temp1 = AdvanceGasSettings.Substring(0, 1).ToString         'getting the first element in the hexa value(high populated)
+                            Temp1 = AdvanceGasSettings.Substring(0, 1)         'getting the first element in the hexa value(high populated)
                             If Temp1.Length = 1 Then
                                 Temp1 = "0" & Temp1 ' if only one value then, add 0 to the first i.e 09
                             End If
-                            Temp2 = AdvanceGasSettings.Substring(1, 2).ToString              'getting the second element in the hexa value(low populated)
+                            Temp2 = AdvanceGasSettings.Substring(1, 2)              'getting the second element in the hexa value(low populated)
                         ElseIf AdvanceGasSettings.Length = 2 Then ' if two value then
                             Temp1 = "00" ' add 00 to the first 001d
                             Temp2 = AdvanceGasSettings
@@ -175,11 +175,11 @@ Partial Public Class DeviceCommunication
                         GasSettings = Hex(GasSettings)
                         expTemp = Hex(Asc(CommandList.SetGasTemperatureCmd.TempExp))
                         If GasSettings.Length = 3 Then
-                            Temp1 = GasSettings.Substring(0, 1).ToString         'getting the first element in the hexa value(high populated)
+                            Temp1 = GasSettings.Substring(0, 1)         'getting the first element in the hexa value(high populated)
                             If Temp1.Length = 1 Then
                                 Temp1 = "0" & Temp1 ' if only one value then, add 0 to the first i.e 09
                             End If
-                            Temp2 = GasSettings.Substring(1, 2).ToString             'getting the second element in the hexa value(low populated)
+                            Temp2 = GasSettings.Substring(1, 2)             'getting the second element in the hexa value(low populated)
                         ElseIf GasSettings.Length = 2 Then ' if two value then
                             Temp1 = "00" ' add 00 to the first 001d
                             Temp2 = GasSettings
@@ -211,11 +211,11 @@ Partial Public Class DeviceCommunication
                         ' adding 273 always gives at least three hex digits for a non-negative
                         ' setting.
                         If amTemp.Length = 3 Then
-                            Temp1 = amTemp.Substring(0, 1).ToString         'getting the first element in the hexa value(high populated)
+                            Temp1 = amTemp.Substring(0, 1)         'getting the first element in the hexa value(high populated)
                             If Temp1.Length = 1 Then
                                 Temp1 = "0" & Temp1 ' if only one value then, add 0 to the first i.e 09
                             End If
-                            Temp2 = amTemp.Substring(1, 2).ToString        'getting the second element in the hexa value(low populated)
+                            Temp2 = amTemp.Substring(1, 2)        'getting the second element in the hexa value(low populated)
                         ElseIf amTemp.Length = 2 Then ' if two value then
                             Temp1 = "00" ' add 00 to the first 001d
                             Temp2 = amTemp
@@ -312,11 +312,11 @@ Partial Public Class DeviceCommunication
 
 
                         If AdvanceGasSettingsInspRH.Length = 3 Then
-                            Temp1 = AdvanceGasSettingsInspRH.Substring(0, 1).ToString         'getting the first element in the hexa value(high populated)
+                            Temp1 = AdvanceGasSettingsInspRH.Substring(0, 1)         'getting the first element in the hexa value(high populated)
                             If Temp1.Length = 1 Then
                                 Temp1 = "0" & Temp1 ' if only one value then, add 0 to the first i.e 09
                             End If
-                            Temp2 = AdvanceGasSettingsInspRH.Substring(1, 2).ToString        'getting the second element in the hexa value(low populated)
+                            Temp2 = AdvanceGasSettingsInspRH.Substring(1, 2)        'getting the second element in the hexa value(low populated)
                         ElseIf AdvanceGasSettingsInspRH.Length = 2 Then ' if two value then
                             Temp1 = "00" ' add 00 to the first 001d
                             Temp2 = AdvanceGasSettingsInspRH
@@ -347,11 +347,11 @@ Partial Public Class DeviceCommunication
 
 
                         If AdvanceGasSettingsExpRH.Length = 3 Then
-                            Temp1 = AdvanceGasSettingsExpRH.Substring(0, 1).ToString         'getting the first element in the hexa value(high populated)
+                            Temp1 = AdvanceGasSettingsExpRH.Substring(0, 1)         'getting the first element in the hexa value(high populated)
                             If Temp1.Length = 1 Then
                                 Temp1 = "0" & Temp1 ' if only one value then, add 0 to the first i.e 09
                             End If
-                            Temp2 = AdvanceGasSettingsExpRH.Substring(1, 2).ToString               'getting the second element in the hexa value(low populated)
+                            Temp2 = AdvanceGasSettingsExpRH.Substring(1, 2)               'getting the second element in the hexa value(low populated)
                         ElseIf AdvanceGasSettingsExpRH.Length = 2 Then ' if two value then
                             Temp1 = "00" ' add 00 to the first 001d
                             Temp2 = AdvanceGasSettingsExpRH
@@ -402,11 +402,11 @@ Partial Public Class DeviceCommunication
 
 
                             If GasCorrectionRH.Length = 3 Then
-                                Temp1 = GasCorrectionRH.Substring(0, 1).ToString         'getting the first element in the hexa value(high populated)
+                                Temp1 = GasCorrectionRH.Substring(0, 1)         'getting the first element in the hexa value(high populated)
                                 If Temp1.Length = 1 Then
                                     Temp1 = "0" & Temp1 ' if only one value then, add 0 to the first i.e 09
                                 End If
-                                Temp2 = GasCorrectionRH.Substring(1, 2).ToString              'getting the second element in the hexa value(low populated)
+                                Temp2 = GasCorrectionRH.Substring(1, 2)              'getting the second element in the hexa value(low populated)
                             ElseIf GasCorrectionRH.Length = 2 Then ' if two value then
                                 Temp1 = "00" ' add 00 to the first 001d
                                 Temp2 = GasCorrectionRH

@@ -44,7 +44,7 @@ Partial Public Class DeviceCommunication
             Dim HexCommand As String = Hex(Asc(CommandList.StartCommand.cmd).ToString)
             ' The end value is prefixed with "0", so it must be below 16 to stay one byte. For
             ' example, 13 gives "0D".
-            Dim FinalCommand As String = "0" + Hex(CommandList.EndCommand.cmd).ToString
+            Dim FinalCommand As String = "0" + Hex(CommandList.EndCommand.cmd)
             ' The state is set on every call, before count is matched.
             mvtiState = VTIState.evtiPerformingTest
             Dim VTPlus As Boolean = VTMobile
@@ -249,11 +249,11 @@ Partial Public Class DeviceCommunication
                                 InspTemp = Hex(InspTemp)
                                 GasTempvalue = Hex(Asc(CommandList.SetGasTemperatureCmd.TempInsp))
                                 If InspTemp.Length = 3 Then
-                                    Temp1 = InspTemp.Substring(0, 1).ToString
+                                    Temp1 = InspTemp.Substring(0, 1)
                                     If Temp1.Length = 1 Then
                                         Temp1 = "0" + Temp1
                                     End If
-                                    Temp2 = InspTemp.Substring(1, 2).ToString
+                                    Temp2 = InspTemp.Substring(1, 2)
                                 ElseIf InspTemp.Length = 2 Then
                                     Temp1 = "00"
                                     Temp2 = InspTemp
@@ -291,11 +291,11 @@ Partial Public Class DeviceCommunication
                                 ExpTemp = Hex(ExpTemp)
                                 GasTempvalue = Hex(Asc(CommandList.SetGasTemperatureCmd.TempExp))
                                 If ExpTemp.Length = 3 Then
-                                    Temp1 = ExpTemp.Substring(0, 1).ToString
+                                    Temp1 = ExpTemp.Substring(0, 1)
                                     If Temp1.Length = 1 Then
                                         Temp1 = "0" + Temp1
                                     End If
-                                    Temp2 = ExpTemp.Substring(1, 2).ToString
+                                    Temp2 = ExpTemp.Substring(1, 2)
                                 ElseIf ExpTemp.Length = 2 Then
                                     Temp1 = "00"
                                     Temp2 = ExpTemp
@@ -328,11 +328,11 @@ Partial Public Class DeviceCommunication
                                 AmbientTemp = Hex(AmbientTemp)
                                 GasTempvalue = Hex(Asc(CommandList.SetGasTemperatureCmd.TempAmb))
                                 If AmbientTemp.Length = 3 Then
-                                    Temp1 = AmbientTemp.Substring(0, 1).ToString
+                                    Temp1 = AmbientTemp.Substring(0, 1)
                                     If Temp1.Length = 1 Then
                                         Temp1 = "0" + Temp1
                                     End If
-                                    Temp2 = AmbientTemp.Substring(1, 2).ToString
+                                    Temp2 = AmbientTemp.Substring(1, 2)
                                 ElseIf AmbientTemp.Length = 2 Then
                                     Temp1 = "00"
                                     Temp2 = AmbientTemp
@@ -429,7 +429,7 @@ Partial Public Class DeviceCommunication
                                             Temp1 = "00"
                                             Temp2 = "00"
                                         Else
-                                            Temp1 = "0" + InspVisc.Substring(0, 1).ToString
+                                            Temp1 = "0" + InspVisc.Substring(0, 1)
                                             Temp2 = InspVisc.Substring(1, 2)
                                         End If
                                     End If
@@ -454,7 +454,7 @@ Partial Public Class DeviceCommunication
                                     ' A three-digit hex result is split into a zero-padded high
                                     ' byte and a two-digit low byte.
                                     If (InspVisc.Length = 3) Then
-                                        Temp1 = "0" + InspVisc.Substring(0, 1).ToString
+                                        Temp1 = "0" + InspVisc.Substring(0, 1)
                                         Temp2 = InspVisc.Substring(1, 2)
                                     ElseIf (InspVisc.Length = 4) Then
                                         Temp1 = InspVisc.Substring(0, 2)
@@ -491,7 +491,7 @@ Partial Public Class DeviceCommunication
                                 GasTempvalue = Hex(Asc(CommandList.SetViscosityCmd.ViscExp))
                                 'Expiratory viscosity variable for the division of viscosity value
 
-                                Temp1 = Hex(ExpVisc.Substring(0, 1).ToString())
+                                Temp1 = Hex(ExpVisc.Substring(0, 1))
 
                                 If Not ExpVisc.Contains(".") Then
                                     ExpVisc = ExpVisc + ".00"
@@ -508,7 +508,7 @@ Partial Public Class DeviceCommunication
                                             Temp1 = "00"
                                             Temp2 = "00"
                                         Else
-                                            Temp1 = "0" + ExpVisc.Substring(0, 1).ToString
+                                            Temp1 = "0" + ExpVisc.Substring(0, 1)
                                             Temp2 = ExpVisc.Substring(1, 2)
                                         End If
                                     End If
@@ -529,7 +529,7 @@ Partial Public Class DeviceCommunication
                                     ExpVisc = Temp1 + Temp2
                                     ExpVisc = Hex(ExpVisc)
                                     If (ExpVisc.Length = 3) Then
-                                        Temp1 = "0" + ExpVisc.Substring(0, 1).ToString
+                                        Temp1 = "0" + ExpVisc.Substring(0, 1)
                                         Temp2 = ExpVisc.Substring(1, 2)
                                     ElseIf (ExpVisc.Length = 4) Then
                                         Temp1 = ExpVisc.Substring(0, 2)
@@ -623,7 +623,7 @@ Partial Public Class DeviceCommunication
                                             Temp1 = "00"
                                             Temp2 = "00"
                                         Else
-                                            Temp1 = "0" + InspMW.Substring(0, 1).ToString
+                                            Temp1 = "0" + InspMW.Substring(0, 1)
                                             Temp2 = InspMW.Substring(1, 2)
                                         End If
                                     End If
@@ -646,7 +646,7 @@ Partial Public Class DeviceCommunication
                                     InspMW = Temp1 + Temp2
                                     InspMW = Hex(InspMW)
                                     If (InspMW.Length = 3) Then
-                                        Temp1 = "0" + InspMW.Substring(0, 1).ToString
+                                        Temp1 = "0" + InspMW.Substring(0, 1)
                                         Temp2 = InspMW.Substring(1, 2)
                                     ElseIf (InspMW.Length = 4) Then
                                         Temp1 = InspMW.Substring(0, 2)
@@ -697,7 +697,7 @@ Partial Public Class DeviceCommunication
                                             Temp1 = "00"
                                             Temp2 = "00"
                                         Else
-                                            Temp1 = "0" + ExpMW.Substring(0, 1).ToString
+                                            Temp1 = "0" + ExpMW.Substring(0, 1)
                                             Temp2 = ExpMW.Substring(1, 2)
                                         End If
                                     End If
@@ -717,7 +717,7 @@ Partial Public Class DeviceCommunication
                                     ExpMW = Temp1 + Temp2
                                     ExpMW = Hex(ExpMW)
                                     If (ExpMW.Length = 3) Then
-                                        Temp1 = "0" + ExpMW.Substring(0, 1).ToString
+                                        Temp1 = "0" + ExpMW.Substring(0, 1)
                                         Temp2 = ExpMW.Substring(1, 2)
                                     ElseIf (ExpMW.Length = 4) Then
                                         Temp1 = ExpMW.Substring(0, 2)
@@ -834,11 +834,11 @@ Partial Public Class DeviceCommunication
                                 Temp2 = "0" + InspRelHumidity
                             End If
                             If InspRelHumidity.Length = 3 Then
-                                Temp1 = InspRelHumidity.Substring(0, 1).ToString
+                                Temp1 = InspRelHumidity.Substring(0, 1)
                                 If Temp1.Length = 1 Then
                                     Temp1 = "0" + Temp1
                                 End If
-                                Temp2 = InspRelHumidity.Substring(1, 2).ToString
+                                Temp2 = InspRelHumidity.Substring(1, 2)
                             ElseIf InspRelHumidity.Length = 2 Then
                                 Temp1 = "00"
                                 Temp2 = InspRelHumidity
@@ -866,11 +866,11 @@ Partial Public Class DeviceCommunication
                                 Temp2 = "0" + ExpRelHumidity
                             End If
                             If ExpRelHumidity.Length = 3 Then
-                                Temp1 = ExpRelHumidity.Substring(0, 1).ToString
+                                Temp1 = ExpRelHumidity.Substring(0, 1)
                                 If Temp1.Length = 1 Then
                                     Temp1 = "0" + Temp1
                                 End If
-                                Temp2 = ExpRelHumidity.Substring(1, 2).ToString
+                                Temp2 = ExpRelHumidity.Substring(1, 2)
                             ElseIf ExpRelHumidity.Length = 2 Then
                                 Temp1 = "00"
                                 Temp2 = ExpRelHumidity
@@ -912,11 +912,11 @@ Partial Public Class DeviceCommunication
                                 Temp2 = "0" + RelativeHumidity
                             End If
                             If RelativeHumidity.Length = 3 Then
-                                Temp1 = RelativeHumidity.Substring(0, 1).ToString
+                                Temp1 = RelativeHumidity.Substring(0, 1)
                                 If Temp1.Length = 1 Then
                                     Temp1 = "0" + Temp1
                                 End If
-                                Temp2 = RelativeHumidity.Substring(1, 2).ToString
+                                Temp2 = RelativeHumidity.Substring(1, 2)
                             ElseIf RelativeHumidity.Length = 2 Then
                                 Temp1 = "00"
                                 Temp2 = RelativeHumidity
@@ -1006,17 +1006,17 @@ Partial Public Class DeviceCommunication
                                         Temp1 = "00"
                                         Temp2 = BreathDetectThreshold
                                     ElseIf BreathDetectThreshold.Length = 3 Then
-                                        Temp1 = "0" + BreathDetectThreshold.Substring(0, 1).ToString
+                                        Temp1 = "0" + BreathDetectThreshold.Substring(0, 1)
                                         Temp2 = BreathDetectThreshold.Substring(1, 2)
                                     End If
 
                                 ElseIf BreathDetectThreshold.Length = 2 Then
                                     BreathDetectThreshold = Hex(BreathDetectThreshold + "00")
                                     If BreathDetectThreshold.Length = 3 Then
-                                        Temp1 = "0" + BreathDetectThreshold.Substring(0, 1).ToString
+                                        Temp1 = "0" + BreathDetectThreshold.Substring(0, 1)
                                         Temp2 = BreathDetectThreshold.Substring(1, 2)
                                     ElseIf BreathDetectThreshold.Length = 4 Then
-                                        Temp1 = BreathDetectThreshold.Substring(0, 2).ToString
+                                        Temp1 = BreathDetectThreshold.Substring(0, 2)
                                         Temp2 = BreathDetectThreshold.Substring(2, 2)
                                     End If
 
@@ -1028,7 +1028,7 @@ Partial Public Class DeviceCommunication
                                         Temp1 = "00"
                                         Temp2 = BreathDetectThreshold
                                     ElseIf BreathDetectThreshold.Length = 3 Then
-                                        Temp1 = "0" + BreathDetectThreshold.Substring(0, 1).ToString
+                                        Temp1 = "0" + BreathDetectThreshold.Substring(0, 1)
                                         Temp2 = BreathDetectThreshold.Substring(1, 2)
                                     End If
 
@@ -1045,7 +1045,7 @@ Partial Public Class DeviceCommunication
 
                                         BreathDetectThreshold = Hex(BreathDetectThreshold)
                                         If (BreathDetectThreshold.Length = 3) Then
-                                            Temp1 = "0" + BreathDetectThreshold.Substring(0, 1).ToString
+                                            Temp1 = "0" + BreathDetectThreshold.Substring(0, 1)
                                             Temp2 = BreathDetectThreshold.Substring(1, 2)
                                         End If
                                     Else
@@ -1054,7 +1054,7 @@ Partial Public Class DeviceCommunication
                                             Temp1 = "00"
                                             Temp2 = BreathDetectThreshold
                                         ElseIf BreathDetectThreshold.Length = 3 Then
-                                            Temp1 = "0" + BreathDetectThreshold.Substring(0, 1).ToString
+                                            Temp1 = "0" + BreathDetectThreshold.Substring(0, 1)
                                             Temp2 = BreathDetectThreshold.Substring(1, 2)
                                         End If
                                     End If

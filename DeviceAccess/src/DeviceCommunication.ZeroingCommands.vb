@@ -32,7 +32,7 @@ Partial Public Class DeviceCommunication
         Dim chcksm_cmd_string, cmd_hex As String
         cmd_hex = Hex(Asc(CommandList.StartCommand.cmd).ToString())
         ' The leading "0" gives end bytes below 0x10 two digits.
-        strHex = "0" + Hex(CType(CommandList.EndCommand.cmd, System.Int32)).ToString
+        strHex = "0" + Hex(CType(CommandList.EndCommand.cmd, System.Int32))
         mvtiState = VTIState.evtiPerformingTest
         ' Cleared on every call, so a step that builds nothing leaves no stale type for the reply
         ' handler.

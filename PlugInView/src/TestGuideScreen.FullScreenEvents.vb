@@ -31,7 +31,7 @@ Partial Public Class TestGuideScreen
                     UCFullScreen.AddRecordOPtion(resultObj.RecordOption.lastitem)
                     UCFullScreen.UpdateWaveformReferences(resultObj.WaveformData)
                 Else
-                    MsgBox("RecordOption is already created for this span of time.".ToString(), 0, commonClassObject.LanguageSet.Translate("20341::VT Gas Flow Analyzer", "20001::VTPlus"))
+                    MsgBox("RecordOption is already created for this span of time.", 0, commonClassObject.LanguageSet.Translate("20341::VT Gas Flow Analyzer", "20001::VTPlus"))
                 End If
             End If
             resultObj = Nothing

@@ -805,7 +805,7 @@ exitloop:
 
             For i = 0 To msg.Length - 1 Step +2
 
-                comBuffer(CType(i / 2, Integer)) = CType(Convert.ToByte(msg.Substring(i, 2), 16), Byte)
+                comBuffer(CType(i / 2, Integer)) = Convert.ToByte(msg.Substring(i, 2), 16)
 
             Next i
         Catch argException As ArgumentNullException
@@ -835,9 +835,9 @@ exitloop:
             Dim strCodeType As String
             Dim strCheckSun As String
 
-            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd)).ToString
+            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd))
             ' The leading "0" assumes the end value is below 16, so it fills one byte.
-            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd).ToString
+            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd)
             strIndexCode = Hex(Asc(CommandList.VTMobileFileCommands.FileListCommand.IndexCode))
             ' ListCmd is written in decimal with a leading "0" and later read as hex, so only
             ' values 0 to 9 give one correct byte.
@@ -893,8 +893,8 @@ exitloop:
             Dim strCheckSun As String
 
             strIndex1 = ""
-            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd)).ToString
-            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd).ToString
+            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd))
+            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd)
 
             'Check Index Values
             strIndex1 = Hex(Index)
@@ -991,8 +991,8 @@ exitloop:
             Dim strCheckSun As String
 
             strIndex1 = ""
-            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd)).ToString
-            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd).ToString
+            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd))
+            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd)
             'Check the Index Values
             strIndex1 = Hex(Index)
             If (strIndex1.Length = 1) Then
@@ -1050,8 +1050,8 @@ exitloop:
             Dim strCommand As String
             Dim strPingCommand As String
 
-            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd)).ToString
-            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd).ToString
+            strStartCommand = Hex(Asc(CommandList.StartCommand.cmd))
+            strEndCommand = "0" + Hex(CommandList.EndCommand.cmd)
             ' The frame is start, command, length, checksum and end, where the checksum is start +
             ' command + length. The result is also stored in Command.
             strTotalLength = Hex(CType(CommandList.PingCommand.Length, Integer))
@@ -1130,7 +1130,7 @@ exitloop:
                 Catch fnex As Exception
                     ' Any failure loading from the configured folder falls back to the application
                     ' base folder.
-                    xDocument = New XPathDocument(AppDomain.CurrentDomain.BaseDirectory.ToString + "VTPlusMaster.xml")
+                    xDocument = New XPathDocument(AppDomain.CurrentDomain.BaseDirectory + "VTPlusMaster.xml")
                 End Try
             End If
 
