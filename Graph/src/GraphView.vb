@@ -696,7 +696,7 @@ Public Sub InitGraph()
         'first make trend XAxis start at 0 before we leave!
         clearTrend()
         'setup channel 4(3), the average. (colors set in pipelines)
-        With .Channel(3)
+        With .Channel(Common.PlugInConstants.ChannelAvgIndex)
             ' Channel roles are 0 previous data, 1 max, 2 min, 3 average. Annotations and
             ' cursors find channels by name, so "Average" and "max" must keep these names or
             ' the bindings stop matching.
@@ -712,9 +712,9 @@ Public Sub InitGraph()
         End With
 
         'setup channel 2(1), the max
-        With .Channel(1)
+        With .Channel(Common.PlugInConstants.ChannelMaximumIndex)
             .Name = "max"
-            .Color = Convert.ToUInt32(&HC0)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.TrendMaximumColor)
             .TraceLineStyle = TxiPlotLineStyle.pldsDashed
             .Enabled = False
             .PopupEnabled = False
@@ -722,9 +722,9 @@ Public Sub InitGraph()
             .Visible = False
         End With
         'set up channel 3(1), the min
-        With .Channel(2)
+        With .Channel(Common.PlugInConstants.ChannelMinimumIndex)
             .Name = "min"
-            .Color = Convert.ToUInt32(&HFF0000)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.TrendMinimumColor)
             .TraceLineStyle = TxiPlotLineStyle.pldsDashedDotted
             .Enabled = False
             .PopupEnabled = False
@@ -734,9 +734,9 @@ Public Sub InitGraph()
         End With
 
         'set up channel 1 for previou data
-        With .Channel(0)
+        With .Channel(Common.PlugInConstants.ChannelPreviousIndex)
             .Name = "Previous Data"
-            .Color = Convert.ToUInt32(&H717D7D)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.PreviousColor)
             .TraceLineStyle = TxiPlotLineStyle.pldsSingle
             .Enabled = False
             .PopupEnabled = False
@@ -768,7 +768,7 @@ Public Sub InitGraph()
         'add the limts
         .AddLimit()
         With .Limit(0)
-            .Color = Convert.ToUInt32(&HFF00)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.LimitsColor)
             .LineStyle = TxPenStyle.cPenLongDash
             .LineWidth = 1
             .FillStyle = TxBrushStyle.cBrushHorizontalLine
@@ -806,7 +806,7 @@ Public Sub InitGraph()
         'add limit 2
         .AddLimit()
         With .Limit(1)
-            .Color = Convert.ToUInt32(&HFFFF00)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.DetectLevelColor)
             .LineStyle = TxPenStyle.cPenLongDash
             .LineWidth = 1
             .FillStyle = TxBrushStyle.cBrushHorizontalLine
@@ -886,7 +886,7 @@ Public Sub InitLimit()
         'add the limts
         .AddLimit()
         With .Limit(0)
-            .Color = Convert.ToUInt32(&HFF00)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.LimitsColor)
             .LineStyle = TxPenStyle.cPenLongDash
             .LineWidth = 1
             .FillStyle = TxBrushStyle.cBrushHorizontalLine
@@ -902,7 +902,7 @@ Public Sub InitLimit()
 
         .AddLimit()
         With .Limit(1)
-            .Color = Convert.ToUInt32(&HFFFF00)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.DetectLevelColor)
             .LineStyle = TxPenStyle.cPenLongDash
             .LineWidth = 1
             .FillStyle = TxBrushStyle.cBrushHorizontalLine
@@ -916,9 +916,9 @@ Public Sub InitLimit()
         End With
 
         'setup channel 3(1), the min
-        With .Channel(2)
+        With .Channel(Common.PlugInConstants.ChannelMinimumIndex)
             .Name = "min"
-            .Color = Convert.ToUInt32(&HFF0000)
+            .Color = Convert.ToUInt32(Common.PlugInConstants.TrendMinimumColor)
             .TraceLineStyle = TxiPlotLineStyle.pldsDashedDotted
             .Enabled = False
             .PopupEnabled = False
@@ -1337,7 +1337,7 @@ Private Sub xgsScaleX_ScaleAction(ByVal egsAction As ScaleXView.EGraphScaleActio
                 bWaveformEnable = False
                 ' Both tests must hold, so bWaveformEnable is True only when the view is
                 ' neither 30 wide nor starting at 0. It is read before the reset below.
-                If Not .Span = 30 And Not .Min = 0 Then
+                If Not .Span = Common.PlugInConstants.WaveformDefaultScale And Not .Min = 0 Then
                     bWaveformEnable = True
                 End If
 
@@ -1345,7 +1345,7 @@ Private Sub xgsScaleX_ScaleAction(ByVal egsAction As ScaleXView.EGraphScaleActio
                 ' is applied, so zoom and pan start from that window.
                 If xgsScaleX.AutoScale Then
                     .Min = 0
-                    .Span = 30
+                    .Span = Common.PlugInConstants.WaveformDefaultScale
                 End If
 
             End If

@@ -232,7 +232,7 @@ Public Class RecordOptionPipeline
                 ' xSpan stays 0 until SetXScale runs, and Double Mod 0 gives NaN, so a 30 second
                 ' window is assumed until then.
                 If xSpan = 0 Then
-                    xSpan = 30
+                    xSpan = PlugInConstants.WaveformDefaultScale
                 End If
                 ' Live drawing sweeps left to right over the window. For example, with xSpan 30 a
                 ' time of 47.5 is drawn at 17.5.
@@ -723,15 +723,15 @@ Public Class RecordOptionPipeline
                     ' The live window holds 30 seconds under auto scale. A manual span is kept
                     ' between 1 and 60, and it only steps by 1 when it is 5 or less. For example,
                     ' prevSpan 3 and span 3 give 2.
-                    span = 30
+                    span = PlugInConstants.WaveformDefaultScale
 
-                ElseIf (span < 1) Then
-                    span = 1
-                ElseIf (span > 60) Then
-                    span = 60
-                ElseIf (prevSpan = span) And (span <= 5) And (span > 0) And ScaleXView.IsScaleMax = False Then
+                ElseIf (span < PlugInConstants.WaveformMinimumScale) Then
+                    span = PlugInConstants.WaveformMinimumScale
+                ElseIf (span > PlugInConstants.WaveformMaximumScale) Then
+                    span = PlugInConstants.WaveformMaximumScale
+                ElseIf (prevSpan = span) And (span <= PlugInConstants.WaveformMinimumSpanScale) And (span > 0) And ScaleXView.IsScaleMax = False Then
                     span = span - 1
-                ElseIf (prevSpan = span) And (span <= 5) And (span > 0) And ScaleXView.IsScaleMax = True Then
+                ElseIf (prevSpan = span) And (span <= PlugInConstants.WaveformMinimumSpanScale) And (span > 0) And ScaleXView.IsScaleMax = True Then
                     span = span + 1
                 End If
             End If
@@ -893,7 +893,7 @@ Public Class RecordOptionPipeline
                 .Min = 0
                 If igsSettings.AutoScaleX Then
                     ' This matches the 30 second auto scale window used by SetXScale.
-                    .Span = 30
+                    .Span = PlugInConstants.WaveformDefaultScale
                     Me.ucGraphView.ScaleButtonX.AutoScale = True
                 Else
                     .Span = igsSettings.MaxX - igsSettings.MinX

@@ -188,7 +188,7 @@ Public Class WaveformPipeline
                     ' A zero span would make the Mod below return NaN for every point. 30 is used
                     ' until SetXScale or SetXSpan sets a span.
                     If xSpan = 0 Then
-                        xSpan = 30
+                        xSpan = PlugInConstants.WaveformDefaultScale
                     End If
                     ' Folds the running time into the current sweep: with xSpan 30, a time of 65
                     ' becomes 5. A result smaller than the previous point's X means the sweep has
@@ -760,14 +760,14 @@ Public Class WaveformPipeline
             ' Repeating the same span of 5 or less steps it by one, downward unless
             ' ScaleXView.IsScaleMax is set: span 3 twice in a row gives 2.
             If autoScale Then
-                span = 30
-            ElseIf span < 1 Then
-                span = 1
-            ElseIf span > 60 Then
-                span = 60
-            ElseIf prevSpan = span And span <= 5 And span > 0 And ScaleXView.IsScaleMax = False Then
+                span = PlugInConstants.WaveformDefaultScale
+            ElseIf span < PlugInConstants.WaveformMinimumScale Then
+                span = PlugInConstants.WaveformMinimumScale
+            ElseIf span > PlugInConstants.WaveformMaximumScale Then
+                span = PlugInConstants.WaveformMaximumScale
+            ElseIf prevSpan = span And span <= PlugInConstants.WaveformMinimumSpanScale And span > 0 And ScaleXView.IsScaleMax = False Then
                 span = span - 1
-            ElseIf prevSpan = span And span <= 5 And span > 0 And ScaleXView.IsScaleMax = True Then
+            ElseIf prevSpan = span And span <= PlugInConstants.WaveformMinimumSpanScale And span > 0 And ScaleXView.IsScaleMax = True Then
                 span = span + 1
             End If
             ' Stepping down from 1 gives 0, which is raised back to 1 here.
@@ -901,7 +901,7 @@ Public Class WaveformPipeline
                     .TrackingEnabled = True
                     ' Auto-scale shows a sweep 30 wide labelled every 1. Manual mode starts at
                     ' span 1, labelled every 50.
-                    .Span = 30
+                    .Span = PlugInConstants.WaveformDefaultScale
                     Me.ucGraphView.ScaleButtonX.AutoScale = True
                     .DesiredIncrement = 1
 
