@@ -17,8 +17,8 @@ Partial Public Class DeviceCommunication
         ' any selector and value bytes, checksum and end, all as hex text. It returns an empty
         ' list when the step does not apply, so callers must allow for that.
         Dim sTemp As String = String.Empty
-        Dim sTemp134 As String = String.Empty
-        Dim sTemp230 As String = String.Empty
+        Dim sTempAmb As String = String.Empty
+        Dim sTempExp As String = String.Empty
         Dim setGasCmdList As New List(Of String)
         Dim finalTemp As String
         Dim Temp1 As String = String.Empty
@@ -196,9 +196,9 @@ Partial Public Class DeviceCommunication
                         ElseIf finalTemp.Length > 2 Then
                             finalTemp = finalTemp.Substring(finalTemp.Length - 2, 2)
                         End If
-                        sTemp230 = st & gasCmd & lng & expTemp & Temp1 & Temp2 & finalTemp & et
-                        setGasCmdList.Add(sTemp230)
-                        LogClass.LogMessages(Me, sTemp230 & DateTime.Now.ToString & "\n ", EnumMessageType.Information)
+                        sTempExp = st & gasCmd & lng & expTemp & Temp1 & Temp2 & finalTemp & et
+                        setGasCmdList.Add(sTempExp)
+                        LogClass.LogMessages(Me, sTempExp & DateTime.Now.ToString & "\n ", EnumMessageType.Information)
                     End If
 
                     If amTemp <> deviceConfigurationObject.iAmbientTemp.ToString Then
@@ -228,9 +228,9 @@ Partial Public Class DeviceCommunication
                         ElseIf finalTemp.Length > 2 Then
                             finalTemp = finalTemp.Substring(finalTemp.Length - 2, 2)
                         End If
-                        sTemp134 = st & gasCmd & lng & expTemp & Temp1 & Temp2 & finalTemp & et
-                        setGasCmdList.Add(sTemp134)
-                        LogClass.LogMessages(Me, sTemp134 & DateTime.Now.ToString & "\n ", EnumMessageType.Information)
+                        sTempAmb = st & gasCmd & lng & expTemp & Temp1 & Temp2 & finalTemp & et
+                        setGasCmdList.Add(sTempAmb)
+                        LogClass.LogMessages(Me, sTempAmb & DateTime.Now.ToString & "\n ", EnumMessageType.Information)
                     End If
                     ' The delay is taken from the temperature command, whether one, two or three
                     ' frames were added.
@@ -366,9 +366,9 @@ Partial Public Class DeviceCommunication
                             finalTemp = finalTemp.Substring(finalTemp.Length - 2, 2)
                         End If
 
-                        sTemp134 = st & gasCmdRH & lng & insTemp & Temp1 & Temp2 & finalTemp & et
-                        setGasCmdList.Add(sTemp134)
-                        LogClass.LogMessages(Me, sTemp134 & DateTime.Now.ToString & "\n ", EnumMessageType.Information)
+                        sTempAmb = st & gasCmdRH & lng & insTemp & Temp1 & Temp2 & finalTemp & et
+                        setGasCmdList.Add(sTempAmb)
+                        LogClass.LogMessages(Me, sTempAmb & DateTime.Now.ToString & "\n ", EnumMessageType.Information)
                     End If
                     iWriteTimeOut = CommandList.setRelativeHumidityCmd.Commanddelay
                     CommandType = "RelativeHumidity"
