@@ -1878,8 +1878,7 @@ Public Class FullScreenView
 
     Private Sub UcGraphsMiddle_GraphAreaClicked() Handles UcGraphsMiddle.GraphAreaClicked
 
-        Dim sender As Object = Nothing
-        UcGraphsMiddle_GotFocus(sender, New System.EventArgs())
+        UcGraphsMiddle_GotFocus(Nothing, New System.EventArgs())
 
     End Sub
 

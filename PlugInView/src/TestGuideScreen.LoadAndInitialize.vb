@@ -336,11 +336,6 @@ Partial Public Class TestGuideScreen
             rectObj.iHeight = Me.Height
             RaiseEvent TestGuide_LoadDefaultConfigData()
 
-#Disable Warning BC42024
-            Dim standOpt As IStandardColl = IStandardCollObj
-#Enable Warning BC42024
-            standOpt = Nothing
-
             ApplyTestGuideSettings()
 
             ' The second argument is False, so the result view starts in non-trend mode.

@@ -232,12 +232,10 @@ Partial Public Class TestGuideScreen
                     AxXTgToolbar.ResetCalculationsToolStripMenuItem.Enabled = True
                     AxXTgToolbar.TBarBtnStop.Enabled = True
                     AxXTgToolbar.TBarBtnStop.Image = My.Resources._Stop
-                    Dim e1 As New System.EventArgs()
-                    Dim sender1 As New Object()
                     ' Runs the waveform tab handler directly with placeholder arguments. isRunning
                     ' is already True at this point, so the full-screen button and graph selector
                     ' are shown.
-                    TabWaveform_Click(sender1, e1)
+                    TabWaveform_Click(New Object(), New System.EventArgs())
                     ' Re-applies the disabled state for Start, Prev, NA and Skip while the test
                     ' runs. These buttons must stay unusable until the test is stopped or reset.
                     AxXTgToolbar.TBarBtnStart.Enabled = False

@@ -13,8 +13,7 @@ Public Class WaitScreen
         Dim resLoc As New DVP_Resources.GResourceLocatorClass
         ' The window icon is built from the handle of the program icon returned by the resource
         ' locator.
-        Dim programIcon = Drawing.Icon.FromHandle(resLoc.RES_LoadIcon(DVP_Resources.EIconResourceID__.DVP_RESOURCE_ID_PROGRAM_ICON).Handle)
-        Me.Icon = programIcon
+        Me.Icon = Drawing.Icon.FromHandle(resLoc.RES_LoadIcon(DVP_Resources.EIconResourceID__.DVP_RESOURCE_ID_PROGRAM_ICON).Handle)
         pbWait.Image = My.Resources.W1
     End Sub
 
