@@ -687,11 +687,12 @@ Partial Public Class LimitPresenter
 
 
                         If result.Length > 1 Then
+                            unit = ""
                             For i As Integer = 0 To result.Length - 1
                                 ' In a list of several ids, the airway-pressure id replaces the
                                 ' text built so far with the preferred pressure unit name and sets
                                 ' UnitSelectedID to 0. Any other id appends its translated text to
-                                ' unit.
+                                ' unit, which starts empty for each parameter.
                                 If result(i) = PreferenceObject.UnitSettingsField.AirwayPressureUnit.UnitID Then
                                     unit = GetUnitName(PreferenceObject.UnitSettingsField.AirwayPressureUnit)
                                     LeakTestObject.ParameterSetting.ParameterList.ParameterDetails(iCount).UnitSelectedID = 0

@@ -105,19 +105,20 @@ Partial Public Class TestElementPresenter
                     .Initialize(PlugInID, mtiId)
                 End With
 
-                For Each myMTI In theMTIColl
-                    ' An entry of the same model stored without a serial is replaced by the new
-                    ' object carrying the values now read. This path leaves the function before
-                    ' the Return, so the caller receives 0.
-                    If myMTI.SerialNo = "" And myMTI.MTIType = modelFromCQV Then
-                        testSetUpObj.TestInstruments.Remove(PlugInID, myMTI.MTIID)
+                If Not theMTIColl Is Nothing Then
+                    For Each myMTI In theMTIColl
+                        ' An entry of the same model stored without a serial is replaced by the new
+                        ' object carrying the values now read, and the caller receives its ID.
+                        If myMTI.SerialNo = "" And myMTI.MTIType = modelFromCQV Then
+                            testSetUpObj.TestInstruments.Remove(PlugInID, myMTI.MTIID)
 
-                        globalInstrumentDataObject.StoreMTIData(modelFromCQV, serialFromCQV, revisionFromCQV)
+                            globalInstrumentDataObject.StoreMTIData(modelFromCQV, serialFromCQV, revisionFromCQV)
 
-                        testSetUpObj.TestInstruments.Add(globalInstrumentDataObject)
-                        Exit Function
-                    End If
-                Next
+                            testSetUpObj.TestInstruments.Add(globalInstrumentDataObject)
+                            Return mtiId
+                        End If
+                    Next
+                End If
 
                 globalInstrumentDataObject.StoreMTIData(modelFromCQV, serialFromCQV, revisionFromCQV)
 
@@ -154,16 +155,18 @@ Partial Public Class TestElementPresenter
             End If
 
             'Add the instrument to the test setup when condition fails.
-            For Each myMTI In theMTIColl
-                ' Each pass overwrites addNewMTI, so only the last instrument in the collection
-                ' decides whether the block below runs. It also needs a reported firmware and a
-                ' non-empty serial.
-                If myMTI.FWVersion <> deviceFirmware And Not deviceFirmware Is Nothing And deviceSerialNo <> "" Then
-                    addNewMTI = True
-                Else
-                    addNewMTI = False
-                End If
-            Next
+            If Not theMTIColl Is Nothing Then
+                For Each myMTI In theMTIColl
+                    ' Each pass overwrites addNewMTI, so only the last instrument in the collection
+                    ' decides whether the block below runs. It also needs a reported firmware and a
+                    ' non-empty serial.
+                    If myMTI.FWVersion <> deviceFirmware And Not deviceFirmware Is Nothing And deviceSerialNo <> "" Then
+                        addNewMTI = True
+                    Else
+                        addNewMTI = False
+                    End If
+                Next
+            End If
 
             If addNewMTI Then
                 globalInstrumentDataObject.StoreMTIData(modelFromCQV, deviceSerialNo, deviceFirmware)

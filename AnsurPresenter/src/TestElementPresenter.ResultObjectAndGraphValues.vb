@@ -282,9 +282,13 @@ StoreLimitRows:
                         Dim lHighList As New List(Of String)()
                         Dim lLowList As New List(Of String)()
 
-                        ' Unlike the reset branch, this one reads high and low values from
-                        ' every stored entry without checking the key collection.
+                        ' Unlike the reset branch, this one does not check the key collection.
+                        ' Only rows stored under the checked standard, or else under the
+                        ' default key, are read; when neither is stored, every entry is read.
+                        Dim strLimitKey As String = If(LImitValuesList.Any(Function(entry) entry.Value = ToolbarView.str_prevchecked), ToolbarView.str_prevchecked, DefaultKeyName)
+                        Dim blnLimitKeyStored As Boolean = LImitValuesList.Any(Function(entry) entry.Value = strLimitKey)
                         For Each kvp As KeyValuePair(Of Object, String) In LImitValuesList
+                            If blnLimitKeyStored AndAlso kvp.Value <> strLimitKey Then Continue For
                             For Count As Integer = 0 To CInt(kvp.Key.count - 1)
                                 lHighList.Add(kvp.Key(Count).high.ToString())
                                 lLowList.Add(kvp.Key(Count).low.ToString())

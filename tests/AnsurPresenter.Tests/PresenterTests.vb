@@ -75,4 +75,16 @@ Public Class PresenterTests
         Next
     End Sub
 
+    ' A leak parameter whose unit lists several ids, none of them the airway pressure's, shows
+    ' its own ids' units only.
+    <Fact>
+    Public Sub ALeakUnitListShowsOnlyItsOwnUnits()
+        Dim test As ITestElement = NewTest(2000)
+        Dim configuration As ConfigPresenter = CType(test.Configuration, ConfigPresenter)
+        Dim parameters = configuration.LeakTestObject.ParameterSetting.ParameterList.ParameterDetails
+        parameters(2).UnitID = "ml;/s"
+        CType(test.Limits, LimitPresenter).LoadDefaultSetting(configuration)
+        Assert.Equal({"cmH2O/s", "ml/s"}, {parameters(1).UnitSelected, parameters(2).UnitSelected})
+    End Sub
+
 End Class

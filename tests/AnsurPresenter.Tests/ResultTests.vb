@@ -77,4 +77,71 @@ Public Class ResultTests
         Assert.Equal(10000000.0, CDbl(result.Calculations.Item("IE").CurrentValue))
     End Sub
 
+    ' The analyzer is recorded in the test setup's instruments, under the ID the result takes.
+    Private Shared Function StoreMtiData(ByVal element As TestElementPresenter, ByVal setup As ITestSetup) As Integer
+        Dim members As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(TestElementPresenter).GetField("testSetUpObj", members).SetValue(element, setup)
+        GetType(TestElementPresenter).GetField("deviceSerialNo", members).SetValue(element, "1234")
+        Return CInt(GetType(TestElementPresenter).GetMethod("StoreMtiData", members).Invoke(element, Nothing))
+    End Function
+
+    ' A test setup given without an instrument collection: each of its members answers Nothing.
+    Private Class SetupWithoutInstruments
+        Inherits Runtime.Remoting.Proxies.RealProxy
+        Public Sub New()
+            MyBase.New(GetType(ITestSetup))
+        End Sub
+        Public Overrides Function Invoke(ByVal message As Runtime.Remoting.Messaging.IMessage) As Runtime.Remoting.Messaging.IMessage
+            Return New Runtime.Remoting.Messaging.ReturnMessage(Nothing, Nothing, 0, Nothing, CType(message, Runtime.Remoting.Messaging.IMethodCallMessage))
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub ASetupWithoutAnInstrumentCollectionGivesTheFirstID()
+        Dim element As TestElementPresenter = CType(NewTest(1000), TestElementPresenter)
+        Assert.Equal(1, StoreMtiData(element, CType(New SetupWithoutInstruments().GetTransparentProxy(), ITestSetup)))
+    End Sub
+
+    <Fact>
+    Public Sub AnInstrumentStoredWithoutSerialGivesWayUnderTheIDReturned()
+        Dim element As TestElementPresenter = CType(NewTest(1000), TestElementPresenter)
+        Dim setup As ITestSetup = New CTestSetup()
+        Dim stored As IMTIData = New CMTIData()
+        stored.Initialize(element.PlugInID, 1)
+        stored.StoreMTIData("VTPlus", "", "1.0")
+        setup.TestInstruments.Add(stored)
+        Assert.Equal(2, StoreMtiData(element, setup))
+        Assert.Equal("1234", setup.TestInstruments.FindItem(element.PlugInID, 2).SerialNo)
+    End Sub
+
+    ' A finished result shown again takes the limits of the checked standard alone, not the rows
+    ' of every standard selected for the test.
+    <Fact>
+    Public Sub AFinishedResultTakesOnlyTheCheckedStandardsLimits()
+        Dim test As ITestElement = NewTest(1000)
+        Dim parameter As Object = CType(test.Configuration, ConfigPresenter).FullBreathObject.ParameterSetting.ParameterList(0)
+        parameter.Settings = "5"
+        Dim setup As ITestSetup = New CTestSetup()
+        For Each name As String In {"A", "B"}
+            setup.SelectedStandards.Add(test.Limits.CreateStandard(name, name))
+        Next
+        ' Only standard A limits the first parameter; B is the one checked.
+        For Each name As String In {"A", "B"}
+            For Each limit As ILimit In test.Limits.Standards.Item(0, name, name).Limits
+                If limit.Key = parameter.KeyName Then limit.Operand(ELimitValueType.eLimitValueTypeActual) = If(name = "A", "y", "")
+            Next
+        Next
+        PlugInView.ToolbarView.str_prevchecked = "B"
+        Dim result As ResultPresenter = NewResult(test)
+        result.Load(PassedResult(New MetronXmlFile()), Nothing)
+        Dim members As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(TestElementPresenter).GetField("ansurTestElementObject", members).GetValue(test).Result = result
+        GetType(TestElementPresenter).GetField("testSetUpObj", members).SetValue(test, setup)
+        GetType(TestElementPresenter).GetField("_frmTestGuide", members).SetValue(test, Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(PlugInView.TestGuideScreen)))
+        GetType(TestElementPresenter).GetMethod("CreateResultObject", members).Invoke(test, New Object() {False})
+        Dim rows As List(Of PlugInDTO.TestGuideResults) = CType(TestElementPresenter.LImitValuesList.Last().Key, List(Of PlugInDTO.TestGuideResults))
+        Assert.Equal("", rows.Find(Function(row) row.KeyName = parameter.KeyName).High)
+        PlugInView.ToolbarView.str_prevchecked = Nothing
+    End Sub
+
 End Class
