@@ -588,6 +588,8 @@ Partial Public Class DeviceConfiguration
                                                                         ' that a tidal volume has been read.
                                                                         If countBreathDetected >= i Then
                                                                             If Not String.IsNullOrEmpty(paramName) Then
+                                                                                ' The oldest volume held, which the new one overwrites.
+                                                                                Dim oldestStackedValue As Single = StackedValue(incrementStackedIndex)
                                                                                 If UCase(stackVolumeApplied) = "TVI" Then
                                                                                     ' incrementStackedIndex runs from 0 to i - 1 and
                                                                                     ' then wraps, so StackedValue works as a ring of the
@@ -600,9 +602,8 @@ Partial Public Class DeviceConfiguration
                                                                                 noofBreaths = noofBreaths + 1
                                                                                 ' The first time i volumes are held, the sum is
                                                                                 ' built from all the slots. After that it is updated
-                                                                                ' by adding the new volume and taking away the entry
-                                                                                ' at i - 1 - incrementStackedIndex instead of
-                                                                                ' summing again.
+                                                                                ' by adding the new volume and taking away the oldest
+                                                                                ' one it overwrote instead of summing again.
                                                                                 If noofBreaths = i Then
                                                                                     For m As Integer = 0 To i - 1
                                                                                         stackedValueCalculated = stackedValueCalculated + StackedValue(m)
@@ -613,7 +614,7 @@ Partial Public Class DeviceConfiguration
                                                                                     Else
                                                                                         stackedValueCalculated = stackedValueCalculated + dTVE
                                                                                     End If
-                                                                                    stackedValueCalculated = stackedValueCalculated - StackedValue(i - 1 - incrementStackedIndex)
+                                                                                    stackedValueCalculated = stackedValueCalculated - oldestStackedValue
                                                                                 End If
                                                                                 incrementStackedIndex = incrementStackedIndex + 1
                                                                                 ' noofBreaths goes back to 0 at Integer.MaxValue, so

@@ -18,6 +18,10 @@ Public Class DeviceCommunicationTests
     Private ReadOnly device As New VTPlusStandIn
     Private ReadOnly communication As New DeviceCommunication()
     Private config As DeviceConfiguration
+    ''' <summary>The master file's settings, which a test may change before StartTest.</summary>
+    Private ReadOnly setup As New VTPlusStandIn.Setup With {
+        .FullBreathObject = CType(XmlParser.ReadFromXml(PlugInConstants.FullBreathNodeName, New FullBreathParameterTest), FullBreathParameterTest),
+        .PreferenceObject = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/Preference", New Preference), Preference)}
     Private ReadOnly results As New List(Of TestGuideResults) From {New TestGuideResults With {.KeyName = "BP"}, New TestGuideResults With {.KeyName = "TVe"}}
 
     ''' <summary>The master file as the plug-in reads it after the licence check (a copy, as the plug-in writes to it).</summary>
@@ -31,11 +35,8 @@ Public Class DeviceCommunicationTests
         DeviceConfiguration.GraphValuesData = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/GraphValues", New GraphValues), GraphValues)
     End Sub
 
-    ''' <summary>Starts a full-breath test with the master file's settings; returns once streaming.</summary>
+    ''' <summary>Starts a full-breath test with <see cref="setup"/>; returns once streaming.</summary>
     Private Sub StartTest()
-        Dim setup As New VTPlusStandIn.Setup With {
-            .FullBreathObject = CType(XmlParser.ReadFromXml(PlugInConstants.FullBreathNodeName, New FullBreathParameterTest), FullBreathParameterTest),
-            .PreferenceObject = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/Preference", New Preference), Preference)}
         AddHandler communication.GetDeviceData, Sub(deviceConfig) config = deviceConfig
         VTPlusStandIn.Within(60, Sub() communication.StartRemote(setup, results, device.Link))
         Assert.True(communication.SelectComCheck)
@@ -135,6 +136,40 @@ Public Class DeviceCommunicationTests
             Assert.Equal({"< W 3A-57-08-49-00-1D-FF-0D > 06", "< W 3A-57-08-45-00-1D-FB-0D > 06"}, device.Trace.Where(Function(line) line.StartsWith("< W ")).ToArray())
             Assert.Equal({"< V 3A-56-08-49-00-12-F3-0D > 06", "< V 3A-56-08-45-00-12-EF-0D > 06"}, device.Trace.Where(Function(line) line.StartsWith("< V ")).ToArray())
         End SyncLock
+    End Sub
+
+    <Fact>
+    Public Sub AViscosityWithOneDecimalGoesOutInHundredths()
+        ' 1810 divided by 100 is 18.1, which goes out as 1810 hundredths (0x712).
+        Dim gas = CType(setup.PreferenceObject, Preference).AdvanceGasSettings
+        gas.InspiratoryGasSettings.InspiratoryViscosity.SetValue = "1810"
+        gas.ExpiratoryGasSettings.ExpiratoryViscosity.SetValue = "1810"
+        device.Start()
+        StartTest()
+        SyncLock device.Trace
+            Assert.Equal({"< V 3A-56-08-49-07-12-FA-0D > 06", "< V 3A-56-08-45-07-12-F6-0D > 06"}, device.Trace.Where(Function(line) line.StartsWith("< V ")).ToArray())
+        End SyncLock
+    End Sub
+
+    <Fact>
+    Public Sub TheStackedVolumeIsTheSumOfTheLastBreathsToStack()
+        ' Two breaths stacked on TVE: after 100, 200, 300 and 400 mL the sums are 300, 500 and 700.
+        setup.FullBreathObject.GraphSettings.StackedSetting.BreathToStack.Value = 2
+        setup.FullBreathObject.GraphSettings.StackedSetting.StackVolumeApply.StackVolumeApply(0).KeyName = "TVE"
+        device.Start()
+        StartTest()
+        DeviceConfiguration.totalParametersselected = results
+        DeviceConfiguration.noofBreaths = 0 : DeviceConfiguration.incrementStackedIndex = 0 : DeviceConfiguration.stackedValueCalculated = 0
+        DeviceConfiguration.countBreathDetected = 2 ' as the signal packets count them
+        Dim sums As New List(Of Double)
+        For Each tve As Integer In {1000, 2000, 3000, 4000} ' in 1/10 mL, at bytes 9-10 of a parameter packet
+            Dim packet(40) As Byte
+            packet(0) = &H3A : packet(1) = Asc("j"c) : packet(2) = 41 : packet(9) = CByte(tve >> 8) : packet(10) = CByte(tve And &HFF) : packet(40) = &HD
+            packet(39) = CByte(packet.Take(39).Sum(Function(b) CInt(b)) And &HFF)
+            config.ParameterValues(packet.ToList())
+            sums.Add(config.StackedVolumeValue)
+        Next
+        Assert.Equal({0.0, 300.0, 500.0, 700.0}, sums)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
