@@ -285,10 +285,10 @@ Public Class DeviceSettingsSerialPortSettings
     Private portSettingsField As DeviceSettingsSerialPortSettingsPortSettings
     
     ''' <summary>
-    ''' UShort holds 0 to 65535. A BaudRate attribute outside that range, or one that is not a plain
-    ''' decimal integer, makes deserialization of the whole file throw.
+    ''' UInteger holds rates above 65535 such as 115200. A BaudRate attribute that is negative, or
+    ''' not a plain decimal integer, makes deserialization of the whole file throw.
     ''' </summary>
-    Private baudRateField As UShort
+    Private baudRateField As UInteger
     
     ''' <summary>
     ''' DataBits, StopBits and Parity are plain bytes with no range check. They must each be a
@@ -320,7 +320,7 @@ Public Class DeviceSettingsSerialPortSettings
     ''' ...Specified member exists to mark it absent.
     ''' </summary>
     <System.Xml.Serialization.XmlAttributeAttribute()>  _
-    Public Property BaudRate() As UShort
+    Public Property BaudRate() As UInteger
         Get
             Return Me.baudRateField
         End Get

@@ -14,7 +14,7 @@ Public Class SerialPortSettings
 
     Private portSettingsField As SerialPortSettingsPortSettings
 
-    Private baudRateField As UInt16
+    Private baudRateField As UInt32
 
     Private dataBitsField As Byte
 
@@ -39,15 +39,15 @@ Public Class SerialPortSettings
     End Property
 
     ''' <summary>
-    ''' UInt16 limits the stored baud rate to 0..65535. An XML value outside that range makes
+    ''' UInt32 holds rates above 65535 such as 115200. A negative or non-numeric XML value makes
     ''' deserialization fail rather than wrap.
     ''' </summary>
     <System.Xml.Serialization.XmlAttributeAttribute()> _
-    Public Property BaudRate() As UInt16
+    Public Property BaudRate() As UInt32
         Get
             Return Me.baudRateField
         End Get
-        Set(ByVal value As UInt16)
+        Set(ByVal value As UInt32)
             Me.baudRateField = value
         End Set
     End Property

@@ -254,7 +254,7 @@ Public Class DeviceSettingsSerialPortSettings
     
     Private portSettingsField As DeviceSettingsSerialPortSettingsPortSettings
     
-    Private baudRateField As UShort
+    Private baudRateField As UInteger
     
     Private dataBitsField As Byte
     
@@ -274,12 +274,12 @@ Public Class DeviceSettingsSerialPortSettings
     End Property
     
     ''' <summary>
-    ''' BaudRate is a UShort, so it holds 0 to 65535. A file value of 9600 loads, while any
-    ''' value above 65535, a negative value or non-numeric text makes Deserialize throw
-    ''' InvalidOperationException. A missing attribute leaves 0.
+    ''' BaudRate is a UInteger, so rates above 65535 such as 115200 load. A negative value or
+    ''' non-numeric text makes Deserialize throw InvalidOperationException. A missing attribute
+    ''' leaves 0.
     ''' </summary>
     <System.Xml.Serialization.XmlAttributeAttribute()>  _
-    Public Property BaudRate() As UShort
+    Public Property BaudRate() As UInteger
         Get
             Return Me.baudRateField
         End Get

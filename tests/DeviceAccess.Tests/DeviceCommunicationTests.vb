@@ -30,6 +30,10 @@ Public Class DeviceCommunicationTests
         Using embedded = GetType(XmlParser).Assembly.GetManifestResourceStream("Common.GasFlowAnalyzerMaster.xml"), copy = File.Create(master)
             embedded.CopyTo(copy)
         End Using
+        Dim settings As New Xml.XmlDocument()
+        settings.Load(master)
+        CType(settings.SelectSingleNode("//SerialPortSettings"), Xml.XmlElement).SetAttribute("BaudRate", "115200") ' a common rate above 65535
+        settings.Save(master)
         XmlParser.XmlFile = master
         DeviceCommunication.IBEDeviceSettings = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/DeviceSettings", New DeviceSettings), DeviceSettings)
         DeviceConfiguration.GraphValuesData = CType(XmlParser.ReadFromXml("/DeviceCommunication/Devices/Device/GraphValues", New GraphValues), GraphValues)

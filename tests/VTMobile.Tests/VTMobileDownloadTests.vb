@@ -27,6 +27,7 @@ Public Class VTMobileDownloadTests
         Dim master As New XmlDocument()
         master.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VTPlusMaster.xml"))
         CType(master.SelectSingleNode("//PortSettings"), XmlElement).SetAttribute("DefaultPort", Link)
+        CType(master.SelectSingleNode("//SerialPortSettings"), XmlElement).SetAttribute("BaudRate", "115200")
         master.Save(Path.Combine(Folder, "VTPlusMaster.xml"))
         Registry.LocalMachine.CreateSubKey("Software\Fluke\ansur\VTPlus").SetValue("Configuration", Folder & "\VTPlusMaster.xml")
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "VTMobileDevice.exe") & """ " & Link & " " & String.Join(" ", options))
