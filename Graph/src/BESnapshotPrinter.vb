@@ -75,7 +75,7 @@ Public Class BESnapshotPrinter
                 miLength = Convert.ToInt32(iLength)
             Else
                 iLength = iLength + iStartTime
-                miLength = Convert.ToInt32(iLength + iStartTime)
+                miLength = Convert.ToInt32(iLength)
             End If
 
             marWaveForm = mcmtWaveform.GetAsVariantArray(True)

@@ -41,4 +41,24 @@ Public Class PrinterTests
             Next
         Next
     End Sub
+
+    ' A snapshot taken from second 1 to second 4 prints its start and, as its Length, where it ends.
+    <Fact>
+    Public Sub ASnapshotPrintsItsStartAndLength()
+        Dim parameters As BEParameterList = FullBreathParameters()
+        Dim live As New BEWaveformData
+        live.Initialize("S0", parameters)
+        For Each table As BEGraphData In {live.FlowTable, live.AirwayPressure, live.VolumeTable, live.LowPressure, live.HighPressure, live.OxygenTable}
+            For Each value As Double In {260, 280, 300, 290, 270}
+                table.StoreResult(New Double() {value, 500, 0.3, 257.07, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0}, table.Count, table.Count)
+            Next
+        Next
+        live.EndTime = 4
+        live.InitSnapshot(live.EndTime, 1, False)
+        Dim snapshots As New BESnapshotColl
+        snapshots.Add(live)
+        Dim report As New ExampleHost.HostReport
+        snapshots.PrintReport(report)
+        Assert.Contains(report.Texts, Function(text) text.Contains("00:00:01    Length: 00:00:04"))
+    End Sub
 End Class
