@@ -288,6 +288,7 @@ Partial Public Class CustomSetupPresenter
                             CustomSetupView.HelpText = Translate(ContinuousFlowTestInterface.ParameterSetting.HelpText)
                         End If
                         CustomSetupView.FBTestSettingVisible = False
+                        CustomSetupView.LTGraphSettingVisible = False
                         CustomSetupView.FBGraphSettingVisible = False
                         CustomSetupView.TestGuideVisible = False
                         CustomSetupView.GasSettingVisible = False

@@ -74,6 +74,11 @@ Public Class CustomSetupTests
         Assert.Equal(CStr(test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue), CStr(fake.Values("FBTestExecutionMinute")))
         Assert.Equal(CStr(test.GraphSettings.TrendGraphSetting.TrendPeriod.Minutes.Value), CStr(fake.Values("LTTrendMinutesValue")))
         Assert.Equal(test.ParameterSetting.ParameterList.Count, CType(fake.View.LTDataGrid.DataSource, BindingSource).List.Count)
+        For Each entry As Integer In {2, 1}
+            fake.Values("ListSelectedIndex") = entry
+            setup.ListSelectedIndexChange(3000)
+        Next
+        Assert.False(CBool(fake.Values("LTGraphSettingVisible")))
 
         fake.Values("FBTestExecutionMinute") = "7"
         setup.UpdateTestMinutes()
