@@ -827,7 +827,7 @@ Public Class AdvanceView
 
     Private Sub nudExpiratoryRelativeHumidity_Leave(sender As Object, e As EventArgs) Handles nudExpiratoryRelativeHumidity.Leave
         Try
-            If (Not initialized) Then
+            If (initialized) Then
                 validateControlsClassObject.UpDownControlLeave(nudExpiratoryRelativeHumidity, IPreferenceObject.AdvanceGasSettingsField.ExpiratoryGasSettings.ExpiratoryRelativeHumidity.NoofDecimals, _
                                                 IPreferenceObject.AdvanceGasSettingsField.ExpiratoryGasSettings.ExpiratoryRelativeHumidity.DefaultValue)
             End If

@@ -1620,7 +1620,7 @@ Public Class FullScreenView
         If (iItemBM <> i And iItemBM <> j And iItemBM <> k) Or overrideEqualityCheck = True Then
             UCxfvmMenu.AllowInfoBox = True
             UcxnonMessage.Hide()
-            If igdSelected.GraphType <> GraphType.Trend Or igdSelected.GraphType <> GraphType.Loop Then
+            If igdSelected.GraphType <> GraphType.Trend Then
                 SynchGraphs(igdSelected, xgActiveGraph, xgInActiveGraph)
             Else
                 Dim td As BETrendParameter = igdSelected

@@ -97,7 +97,7 @@ Partial Public Class FullScreenViewMenuView
                     loopFVBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
                     AddEntry(iIndex, waveformData.VolumeAirway.Title, True, 10, waveformData.VolumeAirway)
                     loopVAPBookmark = AxtliList.get_ItemBM(AxtliList.NewIndex)
-                    loopVAPBookmark = AxtliList.NewIndex
+                    loopVAPBookmark1 = AxtliList.NewIndex
                 End If
                 Dim trends As BETrendCollection = crvResult.Trends
                 If Not trends Is Nothing Then

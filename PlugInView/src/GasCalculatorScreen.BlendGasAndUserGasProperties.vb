@@ -212,7 +212,7 @@ Partial Public Class GasCalculatorScreen
     ''' </summary>
     Public Property SelectUserGas2Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas2Combo
         Get
-            Return CType(CboSelectGasUserGas2.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas2.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas2.DisplayMember = "Value"
@@ -254,7 +254,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas3Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas3Combo
         Get
-            Return CType(CboSelectGasUserGas3.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas3.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas3.DisplayMember = "Value"
@@ -296,7 +296,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas4Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas4Combo
         Get
-            Return CType(CboSelectGasUserGas4.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas4.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas4.DisplayMember = "Value"
@@ -338,7 +338,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas5Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas5Combo
         Get
-            Return CType(CboSelectGasUserGas5.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas5.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas5.DisplayMember = "Value"
@@ -380,7 +380,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas6Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas6Combo
         Get
-            Return CType(CboSelectGasUserGas6.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas6.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas6.DisplayMember = "Value"
@@ -422,7 +422,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas7Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas7Combo
         Get
-            Return CType(CboSelectGasUserGas7.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas7.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas7.DisplayMember = "Value"
@@ -464,7 +464,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas8Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas8Combo
         Get
-            Return CType(CboSelectGasUserGas8.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas8.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas8.DisplayMember = "Value"
@@ -506,7 +506,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas9Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas9Combo
         Get
-            Return CType(CboSelectGasUserGas9.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas9.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas9.DisplayMember = "Value"
@@ -548,7 +548,7 @@ Partial Public Class GasCalculatorScreen
     End Property
     Public Property SelectUserGas10Combo() As KeyValuePair(Of String, String) Implements IGasCalculatorView.SelectUserGas10Combo
         Get
-            Return CType(CboSelectGasUserGas10.DataSource, KeyValuePair(Of String, String))
+            Return CType(CboSelectGasUserGas10.SelectedItem, KeyValuePair(Of String, String))
         End Get
         Set(ByVal value As KeyValuePair(Of String, String))
             CboSelectGasUserGas10.DisplayMember = "Value"

@@ -139,4 +139,19 @@ Public Class EventHandlerTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ExpiratoryHumidityLeaveValidatesOnlyOnceInitialized()
+        Dim view As New PlugInView.AdvanceView()
+        Dim humidity As NumericUpDown = Find(Of NumericUpDown)(view, "nudExpiratoryRelativeHumidity")
+        Dim leave As Reflection.MethodInfo = GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        ' Focus leaving before the preferences are loaded is ignored.
+        leave.Invoke(humidity, {EventArgs.Empty})
+        view.PreferenceObject = service.LoadPreference()
+        view.Initialize = True
+        Dim decimals As Integer = view.PreferenceObject.AdvanceGasSettingsField.ExpiratoryGasSettings.ExpiratoryRelativeHumidity.NoofDecimals
+        humidity.DecimalPlaces = decimals + 1
+        leave.Invoke(humidity, {EventArgs.Empty})
+        Assert.Equal(decimals, humidity.DecimalPlaces)
+    End Sub
+
 End Class

@@ -57,7 +57,7 @@ Public Class FullScreenTests
 
     ' Performs the test, the driver's steps run every 100 ms on the guide once it shows. The failures: message
     ' boxes (but the guide's "Test completed."), exceptions of its events and paints, no end by the deadline.
-    Private Shared Function PerformDriven(ByVal test As ITestElement, ByVal seconds As Integer, ByVal steps As Action(Of TestGuideScreen)) As List(Of String)
+    Private Shared Function PerformDriven(ByVal test As ITestElement, ByVal seconds As Integer, ByVal steps As Action(Of TestGuideScreen), Optional ByVal setup As ansurCore.CTestSetup = Nothing) As List(Of String)
         Dim failures As New List(Of String)
         Dim screen As TestGuideScreen = Nothing
         Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
@@ -83,7 +83,7 @@ Public Class FullScreenTests
         AddHandler Application.ThreadException, onException
         driver.Start()
         Try
-            test.Perform(New ansurCore.CTestSetup())
+            test.Perform(If(setup, New ansurCore.CTestSetup()))
         Finally
             driver.Stop()
             RemoveHandler Application.ThreadException, onException
@@ -178,10 +178,12 @@ Public Class FullScreenTests
         End Using
     End Sub
 
-    ' A full-breath test of 6 s with a trend and a record started from the full-screen menu; once the test
-    ' stopped (which ends the menu's active trend), the trend's row selected in the menu: no exception.
+    ' A full-breath test of 6 s run under its standard, which holds a limit for each of the test's parameters,
+    ' with a trend and a record started from the full-screen menu: one of the trend's parameters selected there
+    ' takes its limit from the standard; once the test stopped (which ends the menu's active trend), the
+    ' trend's row selected in the menu: no exception.
     <Fact>
-    Public Sub TrendSelectedAfterTheTestStoppedRaisesNoError()
+    Public Sub TrendSelectedInTheMenuTakesTheStandardsLimitAndAfterTheTestStoppedRaisesNoError()
         Using device As New VTPlusStandIn
             device.Start()
             Dim test As ITestElement = NewTest(device, 1000)
@@ -189,8 +191,16 @@ Public Class FullScreenTests
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue = 0
             configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration.Seconds.SetValue = 6
             configuration.FullBreathObject.GraphSettings.TrendGraphSetting.TrendGraph.Enable = CStr(False)
+            For Each parameter As Object In service.LoadCustomControl(1000).ParameterSetting.ParameterList
+                Dim limit As ILimit = New ansurCore.CLimit()
+                limit.Initialize(CStr(parameter.KeyName), "", "", "")
+                test.Limits.Standards(1).AddLimit(limit)
+            Next
+            Dim setup As New ansurCore.CTestSetup()
+            setup.SelectedStandards.Add(test.Limits.Standards(1))
             Dim startedAt As DateTime = DateTime.MaxValue
             Dim stepDone As Integer
+            Dim selected As Graph.BETrendParameter = Nothing
             Dim steps As Action(Of TestGuideScreen) =
                 Sub(screen)
                     Dim menu As FullScreenViewMenuView = screen.UCFullScreen.UCxfvmMenu
@@ -204,19 +214,28 @@ Public Class FullScreenTests
                         Click(Find(menu, "btnTrendNew"))
                         Click(Find(Find(screen, "UcxstStartTrend"), "btnOk"))
                         Click(Find(menu, "btnRecordStart"))
-                    ElseIf stepDone = 2 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
+                    ElseIf stepDone = 2 Then
                         stepDone = 3
-                        Dim list As AxTListProLibCtl.AxTList = menu.AxtliList
-                        Dim trendRow As Integer = Enumerable.Range(0, list.ListCount).First(Function(i) TypeOf list.get_ItemCell(i).Tag Is Graph.BETrendData)
-                        menu.AxtliList_ItemClick(Nothing, New AxTListProLibCtl._DTList7Events_ItemClickEvent(trendRow, 1))
+                        Dim cell As TListProLibCtl.TListGridCell = menu.AxtliList.get_ItemGrid(TrendRow(menu)).Cells(1, 0)
+                        selected = CType(cell.CellDef.Tag, Graph.BETrendParameter)
+                        menu.AxtliList_GridCellClick(Nothing, New AxTListProLibCtl._DTList7Events_GridCellClickEvent(cell, 1))
+                    ElseIf stepDone = 3 AndAlso Not Find(screen, "TBarBtnStop").Enabled AndAlso Find(screen, "TBarBTnNext").Enabled Then
+                        stepDone = 4
+                        menu.AxtliList_ItemClick(Nothing, New AxTListProLibCtl._DTList7Events_ItemClickEvent(TrendRow(menu), 1))
                         Click(Find(screen, "TBarBTnNext"))
                     End If
                 End Sub
-            Dim failures As List(Of String) = PerformDriven(test, 60, steps)
+            Dim failures As List(Of String) = PerformDriven(test, 60, steps, setup)
             Assert.True(failures.Count = 0, String.Join(vbLf, failures))
-            Assert.Equal(3, stepDone)
+            Assert.Equal(4, stepDone)
+            Assert.NotNull(selected.LimitObject)
+            Assert.Equal(selected.Key, selected.LimitObject.Key)
         End Using
     End Sub
+
+    Private Shared Function TrendRow(ByVal menu As FullScreenViewMenuView) As Integer
+        Return Enumerable.Range(0, menu.AxtliList.ListCount).First(Function(i) TypeOf menu.AxtliList.get_ItemCell(i).Tag Is Graph.BETrendData)
+    End Function
 
     ' A continuous-flow test of 5 s: Start, 1 s into the run full screen, Next once it stopped. Its panes paint
     ' without errors (message boxes but the guide's "Test completed." and exceptions of events and paints fail);
