@@ -35,6 +35,21 @@ Friend Module GraphFixture
     End Function
 
     ''' <summary>
+    ''' The live waveform of a test, kept under key: five samples (260, 280, 300, 290, 270) in each of
+    ''' its six tables, with their readouts since the start of the test.
+    ''' </summary>
+    Friend Function LiveWaveform(ByVal key As String, ByVal parameters As BEParameterList) As BEWaveformData
+        Dim live As New BEWaveformData
+        live.Initialize(key, parameters)
+        For Each table As BEGraphData In {live.FlowTable, live.AirwayPressure, live.VolumeTable, live.LowPressure, live.HighPressure, live.OxygenTable}
+            For Each value As Double In {260, 280, 300, 290, 270}
+                table.StoreResult(New Double() {value, 500, 0.3, 257.07, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0}, table.Count, table.Count)
+            Next
+        Next
+        Return live
+    End Function
+
+    ''' <summary>
     ''' One packet: the sample, then max, min and average of the breath, the rest unused.
     ''' </summary>
     Friend Function Packet(ByVal value As Double) As Double()

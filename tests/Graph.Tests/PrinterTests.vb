@@ -46,13 +46,7 @@ Public Class PrinterTests
     <Fact>
     Public Sub ASnapshotPrintsItsStartAndLength()
         Dim parameters As BEParameterList = FullBreathParameters()
-        Dim live As New BEWaveformData
-        live.Initialize("S0", parameters)
-        For Each table As BEGraphData In {live.FlowTable, live.AirwayPressure, live.VolumeTable, live.LowPressure, live.HighPressure, live.OxygenTable}
-            For Each value As Double In {260, 280, 300, 290, 270}
-                table.StoreResult(New Double() {value, 500, 0.3, 257.07, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0}, table.Count, table.Count)
-            Next
-        Next
+        Dim live As BEWaveformData = LiveWaveform("S0", parameters)
         live.EndTime = 4
         live.InitSnapshot(live.EndTime, 1, False)
         Dim snapshots As New BESnapshotColl

@@ -46,13 +46,7 @@ Public Class SnapshotTests
     <InlineData("S0")> <InlineData("R0")>
     Public Sub ASnapshotOrRecordingShowsAndPrintsTheReadoutsOfItsOwnSamples(ByVal key As String)
         Dim parameters As BEParameterList = FullBreathParameters()
-        Dim live As New BEWaveformData
-        live.Initialize(key, parameters)
-        For Each table As BEGraphData In {live.FlowTable, live.AirwayPressure, live.VolumeTable, live.LowPressure, live.HighPressure, live.OxygenTable}
-            For Each value As Double In {260, 280, 300, 290, 270}
-                table.StoreResult(New Double() {value, 500, 0.3, 257.07, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0}, table.Count, table.Count)
-            Next
-        Next
+        Dim live As BEWaveformData = LiveWaveform(key, parameters)
         live.EndTime = 4
         Dim made, loaded As Object
         If key = "S0" Then
