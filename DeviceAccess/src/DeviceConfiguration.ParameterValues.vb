@@ -174,6 +174,7 @@ Partial Public Class DeviceConfiguration
                                         ' The results are rebuilt from nothing for each parameter
                                         ' packet.
                                         testGuideResultsListObj = New List(Of TestGuideResults)
+                                        Dim volumeStacked As Boolean = False
                                         If Me.deviceCommuncationObj.FullBreathObject IsNot Nothing Then
                                             ' ET, IT, TVI and TVE are read first for every entry,
                                             ' whether selected or not, because IE and the stacked
@@ -569,8 +570,9 @@ Partial Public Class DeviceConfiguration
 
                                                         ' Runs only when stacking is enabled in the graph
                                                         ' settings. This block sits inside the per-parameter
-                                                        ' loop, so it runs once for every selected parameter
-                                                        ' of the packet, not once per packet.
+                                                        ' loop, so it runs for every selected parameter of
+                                                        ' the packet; volumeStacked lets only the first of
+                                                        ' them add the packet's volume to the stack.
                                                         If CBool(Me.deviceCommuncationObj.FullBreathObject.GraphSettings.StackedSetting.BreathToStack.Enabled) = True Then
                                                             For x As Integer = 0 To Me.deviceCommuncationObj.FullBreathObject.GraphSettings.StackedSetting.StackVolumeApply.StackVolumeApply.Length - 1
                                                                 If Me.deviceCommuncationObj.FullBreathObject.GraphSettings.StackedSetting.StackVolumeApply.StackVolumeApply(x).ID = Me.deviceCommuncationObj.FullBreathObject.GraphSettings.StackedSetting.StackVolumeApply.Value Then
@@ -587,7 +589,7 @@ Partial Public Class DeviceConfiguration
                                                                         ' counted at least i breaths and paramName shows
                                                                         ' that a tidal volume has been read.
                                                                         If countBreathDetected >= i Then
-                                                                            If Not String.IsNullOrEmpty(paramName) Then
+                                                                            If Not String.IsNullOrEmpty(paramName) And Not volumeStacked Then
                                                                                 ' The oldest volume held, which the new one overwrites.
                                                                                 Dim oldestStackedValue As Single = StackedValue(incrementStackedIndex)
                                                                                 If UCase(stackVolumeApplied) = "TVI" Then
@@ -625,6 +627,7 @@ Partial Public Class DeviceConfiguration
                                                                                 If incrementStackedIndex = i Then
                                                                                     incrementStackedIndex = 0
                                                                                 End If
+                                                                                volumeStacked = True
                                                                             End If
                                                                         End If
                                                                     Else

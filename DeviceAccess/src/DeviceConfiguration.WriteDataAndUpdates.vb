@@ -27,6 +27,7 @@ Partial Public Class DeviceConfiguration
             Me.check = True
             Dim intFlag As Boolean = False
             Dim serialRetryCount As Integer = 0
+            Dim pingRetryCount As Integer = 0
             defaultTestGuideResultListObj = defaultresultobj
             bDeviceCheck = DeviceCheck
             Me.CommandTypeCheck = CommandType
@@ -188,15 +189,14 @@ SendCommand:
                                             bVT305 = False
                                             WriteSuccessfullDeviceSettingsToXML(commPortObj.PortName, "38400")
                                         ElseIf PlugInConstants.SetGasSettingsFlag = False Then
-                                            If retryCount <= PlugInConstants.MaxRetry Then
+                                            If pingRetryCount <= PlugInConstants.MaxRetry Then
                                                 setVTMobile = True
                                                 commPortObj.BaudRate = "38400"
                                                 Command = HexToByte("3A4D0658E50D")
                                                 commPortObj.Write(Command, 0, Command.Length)
                                                 Thread.Sleep(WriteTimeOut * 2)
-                                                retryCount = retryCount + 1
-                                                check = False
-                                                GoTo SendCommand
+                                                pingRetryCount = pingRetryCount + 1
+                                                GoTo WriteCommand
                                             ElseIf StopCheck = False Then
                                                 Command = HexToByte("3A4D0658E50D")
                                                 commPortObj.Write(Command, 0, Command.Length)

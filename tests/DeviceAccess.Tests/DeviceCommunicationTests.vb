@@ -157,12 +157,13 @@ Public Class DeviceCommunicationTests
 
     <Fact>
     Public Sub TheStackedVolumeIsTheSumOfTheLastBreathsToStack()
-        ' Two breaths stacked on TVE: after 100, 200, 300 and 400 mL the sums are 300, 500 and 700.
+        ' Two breaths stacked on TVE, with TVE and PIP shown: after 100, 200, 300 and 400 mL the sums
+        ' are 300, 500 and 700, each breath stacked once however many parameters are shown.
         setup.FullBreathObject.GraphSettings.StackedSetting.BreathToStack.Value = 2
         setup.FullBreathObject.GraphSettings.StackedSetting.StackVolumeApply.StackVolumeApply(0).KeyName = "TVE"
         device.Start()
         StartTest()
-        DeviceConfiguration.totalParametersselected = results
+        DeviceConfiguration.totalParametersselected = New List(Of TestGuideResults) From {New TestGuideResults With {.KeyName = "TVe"}, New TestGuideResults With {.KeyName = "PIP"}}
         DeviceConfiguration.noofBreaths = 0 : DeviceConfiguration.incrementStackedIndex = 0 : DeviceConfiguration.stackedValueCalculated = 0
         DeviceConfiguration.countBreathDetected = 2 ' as the signal packets count them
         Dim sums As New List(Of Double)
