@@ -20,7 +20,7 @@ Public Class BECalculationSet
         End Get
     End Property
 
-    Public Function NewEnum() As stdole.IEnumVARIANT
+    Public Function NewEnum() As System.Collections.IEnumerator
         ' Creates an empty collection so enumeration works before Initialize.
         If mncmeCalculations Is Nothing Then
             mncmeCalculations = New Collection

@@ -76,7 +76,7 @@ Public Class BEParameterList
         End Try
     End Sub
 
-    Public Function NewEnum() As stdole.IEnumVARIANT
+    Public Function NewEnum() As System.Collections.IEnumerator
         Return mncpdParamInfo.GetEnumerator()
     End Function
     Public Property TrendPreDefinedSettings() As BEPreDefinedTrendSettings

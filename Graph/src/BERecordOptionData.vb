@@ -78,8 +78,8 @@ Public Class BERecordOptionData
         RecordOption = New Collection()
     End Sub 'Clear
 
-    Public Function NewEnum() As stdole.IEnumVARIANT
-        Return CType(RecordOption.GetEnumerator, stdole.IEnumVARIANT)
+    Public Function NewEnum() As System.Collections.IEnumerator
+        Return CType(RecordOption.GetEnumerator, System.Collections.IEnumerator)
     End Function
 
     Public Function Save(ByVal ixdOwner As AnsurTypeLib.IXmlDocument) As AnsurTypeLib.IXmlElement

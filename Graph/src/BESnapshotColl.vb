@@ -138,8 +138,8 @@ Public Class BESnapshotColl
         snapShots = New Collection()
     End Sub 'Clear
 
-    Public Function NewEnum() As stdole.IEnumVARIANT
-        Return CType(snapShots.GetEnumerator, stdole.IEnumVARIANT)
+    Public Function NewEnum() As System.Collections.IEnumerator
+        Return CType(snapShots.GetEnumerator, System.Collections.IEnumerator)
     End Function
 
     'The snapshot notice will now not be saved into XML file.

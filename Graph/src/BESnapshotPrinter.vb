@@ -751,14 +751,14 @@ Public Class BESnapshotPrinter
                         pointLength = (eachPointRecordLength * RightPosition) + cpc.XAxis.Position.Left
                         ticksLength = eachPointRecordLength
                     Else
-                        RightPosition = cpc.XAxis.Position.Right
+                        pointLength = cpc.XAxis.Position.Right
                     End If
 
                     'add check condition
                     xPeriod = cpc.XAxis.Position.Left
 
                     For j As Integer = CInt(firstTick) To CInt(lastTick) Step iStep
-                        If (xPeriod <= RightPosition) Then
+                        If (xPeriod <= pointLength) Then
                             numberOfTicks += 1
                         End If
 
@@ -781,13 +781,13 @@ Public Class BESnapshotPrinter
                         pointLength = (eachPointRecordLength * RightPosition) + cpc.XAxis.Position.Left
                         ticksLength = eachPointRecordLength
                     Else
-                        RightPosition = cpc.XAxis.Position.Right
+                        pointLength = cpc.XAxis.Position.Right
                     End If
 
                     'add check condition
                     xPeriod = cpc.XAxis.Position.Left
                     For j As Integer = CInt(firstTick) To CInt(lastTick) Step iStep
-                        If (xPeriod <= RightPosition) Then
+                        If (xPeriod <= pointLength) Then
                             numberOfTicks += 1
                         End If
 

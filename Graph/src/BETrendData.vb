@@ -287,7 +287,7 @@ Public Class BETrendData
     End Sub
 
     ' Returns the BETrendParameters objects one by one according to the parameterCollection count
-    Function NewEnum() As stdole.IEnumVARIANT
+    Function NewEnum() As System.Collections.IEnumerator
 
         Try
             ' The collection is a public field, so it is recreated here if it was set to Nothing.

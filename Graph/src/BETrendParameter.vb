@@ -231,7 +231,7 @@ Public Class BETrendParameter
         For x = 0 To CountValue - 1
             If Not graphLimit Is Nothing Then
                 If graphLimit.Defined(ELimitValueType.LVT_Max) Then
-                    arrValues(x) = graphLimit.Argument(ELimitValueType.LVT_Min)
+                    arrValues(x) = graphLimit.Argument(ELimitValueType.LVT_Max)
                 Else
                     arrValues(x) = 0.0F
                 End If
@@ -259,8 +259,8 @@ Public Class BETrendParameter
         Dim x As Integer
         For x = 0 To CountValue - 1
             If Not graphLimit Is Nothing Then
-                If graphLimit.Defined(ELimitValueType.LVT_Max) Then
-                    arrValues(x) = graphLimit.Argument(ELimitValueType.LVT_Max)
+                If graphLimit.Defined(ELimitValueType.LVT_Min) Then
+                    arrValues(x) = graphLimit.Argument(ELimitValueType.LVT_Min)
                 Else
                     arrValues(x) = 0.0F
                 End If

@@ -502,7 +502,6 @@ Public Sub RefreshTitle()
             lblGraphTitle.Text = gphData.Title & title
         End If
     End If
-    lblGraphTitle.Text = gphData.Title
 
 
 End Sub

@@ -188,8 +188,8 @@ Public Class RecordOptionPipeline
             firstXAxisTime = xAxisTime
             If firstXAxisTime > RecordOptionPipeline.RecordStartTime Then
                 firstXAxisTime = xAxisTime - RecordOptionPipeline.RecordStartTime
-            ElseIf firstXAxisTime < RecordOptionPipeline.RecordStartTime Then
-                firstXAxisTime = RecordOptionPipeline.RecordStartTime - xAxisTime
+            Else
+                firstXAxisTime = xAxisTime - RecordOptionPipeline.RecordStartTime
             End If
 
         End If

@@ -1102,7 +1102,7 @@ Public Class TrendPrinter
             ansurReport2.TextBox(maxValue & vbCrLf & avgValue & vbCrLf & minValue, iXStart, iYStart, iX2, 20 * 28)
             If Not trendParameter.LimitObject Is Nothing Then
                 If trendParameter.LimitObject.Defined(AnsurTypeLib.ELimitValueType.ansulimitOn) Then
-                    ansurReport2.TextBox(maxValue & vbCrLf & avgValue & vbCrLf & minValue & vbCrLf & opposedValueString & vbCrLf & opposedRangeValueString, iXStart, iYStart, iX2, 120 * 7)
+                    ansurReport2.TextBox(maxValue & vbCrLf & avgValue & vbCrLf & minValue & vbCrLf & opposedRangeValueString & vbCrLf & opposedValueString, iXStart, iYStart, iX2, 120 * 7)
                 Else
                     ansurReport2.TextBox(maxValue & vbCrLf & avgValue & vbCrLf & minValue, iXStart, iYStart, iX2, 20 * 28)
                 End If

@@ -272,12 +272,12 @@ Public Class SnapshotPipeline
             firstXAxisTime = xAxisTime
             ' The offset is how far the first timestamp lies from the start time. For example,
             ' with start 5 and first xAxisTime 12, the offset is 7, so the first point is plotted
-            ' at x = 5. If the two are equal, the offset is the timestamp itself and the first
-            ' point lands at x = 0.
+            ' at x = 5. A first timestamp at or below the start gives an offset of zero or less, so
+            ' the first point lands at the start time too.
             If firstXAxisTime > snapshotStartTime Then
                 firstXAxisTime = xAxisTime - snapshotStartTime
-            ElseIf firstXAxisTime < snapshotStartTime Then
-                firstXAxisTime = snapshotStartTime - xAxisTime
+            Else
+                firstXAxisTime = xAxisTime - snapshotStartTime
             End If
         End If
         ' Samples whose value1 equals 10000000.0 are not plotted. PreviousXaxisTime and the sample

@@ -72,4 +72,43 @@ Public Class SnapshotTests
             Assert.Contains("270" & vbCrLf & "260" & vbCrLf & "300" & vbCrLf & "280", report.Texts)
         Next
     End Sub
+
+    ' A snapshot or recording whose first sample lies before its start (second 0 of a window from
+    ' second 1) or on it (second 2 of a window from second 2), as the result presenter opens it:
+    ' its trace begins at the start of its window.
+    <Theory>
+    <InlineData("S0", 0, 1)> <InlineData("S0", 2, 2)> <InlineData("R0", 0, 1)> <InlineData("R0", 2, 2)>
+    Public Sub ASnapshotOrRecordingTraceBeginsAtItsStart(ByVal key As String, ByVal first As Integer, ByVal start As Integer)
+        Dim live As New BEWaveformData
+        live.Initialize(key, FullBreathParameters())
+        For t As Integer = first To 6
+            live.FlowTable.StoreResult(Packet(260 + t), t, t)
+        Next
+        live.EndTime = 6
+        If key = "S0" Then live.InitSnapshot(live.EndTime, start, False) Else live.InitRecordOption(live.EndTime, start)
+        Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
+            Dim view As GraphView = CType(form.Controls(0), GraphView)
+            view.CreatePipeLine(live.FlowTable, 0)
+            ' The plot stand-in keeps each channel's x values in its xValues field.
+            Dim channel As Object = view.PlotObject.Channel(3)
+            Dim xs As List(Of Double) = channel.GetType().GetField("xValues", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(channel)
+            Assert.Equal(CDbl(start), xs(0))
+        End Using
+    End Sub
+
+    ' A graph's title refreshed (as on a change of language) before it shows anything, and once it
+    ' shows a snapshot: the snapshot's title keeps its [ Snapshot ] mark.
+    <Fact>
+    Public Sub ARefreshedTitleKeepsTheSnapshotMark()
+        Dim live As BEWaveformData = LiveWaveform("S0", FullBreathParameters())
+        live.EndTime = 4
+        live.InitSnapshot(live.EndTime, 0, False)
+        Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
+            Dim view As GraphView = CType(form.Controls(0), GraphView)
+            view.RefreshTitle()
+            view.CreatePipeLine(live.FlowTable, 0)
+            view.RefreshTitle()
+            Assert.EndsWith("[ Snapshot ]", view.Controls.Find("lblGraphTitle", True)(0).Text)
+        End Using
+    End Sub
 End Class

@@ -83,4 +83,31 @@ Public Class TrendTests
         Assert.True(paints(0) > 0, "the window did not paint")
         Assert.InRange(paints(1), 0, 2)
     End Sub
+
+    ' The parameter list, a trend, its calculation set, and the snapshots and recordings each hand
+    ' out an enumerator of what they hold.
+    <Fact>
+    Public Sub EachCollectionEnumeratesWhatItHolds()
+        Dim parameters As BEParameterList = FullBreathParameters()
+        Dim trend As New BETrendData
+        trend.Initialize("T0", parameters)
+        Dim results As New BECalculationSet
+        results.Initialize(parameters)
+        Dim snapshots As New BESnapshotColl
+        snapshots.Add(LiveWaveform("S0", parameters))
+        Dim recordings As New BERecordOptionData
+        recordings.Add(LiveWaveform("R0", parameters))
+        Dim counts As New List(Of Integer)
+        For Each holder As Object In {parameters, trend, results, snapshots, recordings}
+            Dim items As System.Collections.IEnumerator = holder.NewEnum()
+            counts.Add(0)
+            While items.MoveNext()
+                counts(counts.Count - 1) += 1
+            End While
+        Next
+        Assert.Equal({7, 1, 1, 1, 1}, counts)
+        Dim trendItems As System.Collections.IEnumerator = trend.NewEnum()
+        trendItems.MoveNext()
+        Assert.Same(trend("PIP"), trendItems.Current)
+    End Sub
 End Class
