@@ -1083,6 +1083,18 @@ Friend Class CustomSetupData
             xmlElement = inputXmlElement.FindFirst("BreathDetectThreshold")
             If Not xmlElement Is Nothing Then PreferenceObject.VentilatorTestSettingsField.VTPlus.BreathDetectThreshold.SetValue = Val(xmlElement.Text)
 
+            xmlElement = inputXmlElement.FindFirst("VT305ZeroingModeTag")
+            If Not xmlElement Is Nothing Then PreferenceObject.VentilatorTestSettingsField.VT305.ZeroingMode.SetValue = Val(xmlElement.Text)
+
+            xmlElement = inputXmlElement.FindFirst("VT305TidalVolumeTag")
+            If Not xmlElement Is Nothing Then PreferenceObject.VentilatorTestSettingsField.VT305.TidalVolume.SetValue = Val(xmlElement.Text)
+
+            xmlElement = inputXmlElement.FindFirst("VT305PressurePortTag")
+            If Not xmlElement Is Nothing Then PreferenceObject.VentilatorTestSettingsField.VT305.PressurePort.SetValue = Val(xmlElement.Text)
+
+            xmlElement = inputXmlElement.FindFirst("VT305FlowPortTag")
+            If Not xmlElement Is Nothing Then PreferenceObject.VentilatorTestSettingsField.VT305.FlowPort.SetValue = Val(xmlElement.Text)
+
         Catch gasFlowEx As Common.GasFlowAnalyzerException
             LogError("Exception when loading the user control.", gasFlowEx.StackTrace)
             Throw
@@ -1427,6 +1439,10 @@ Friend Class CustomSetupData
                 XmlElement = inputXmlElement.FindFirst("CorrectionMode")
 
                 If Not XmlElement Is Nothing Then PreferenceObject.GasSettingsField.VTPlusMobile.GasCorrection.CorrectionMode.SetValue = XmlElement.Text
+
+                XmlElement = inputXmlElement.FindFirst("VT305GasType")
+
+                If Not XmlElement Is Nothing Then PreferenceObject.GasSettingsField.VT305.GasType.SetValue = XmlElement.Text
 
                 XmlElement = inputXmlElement.FindFirst("InspiratoryGasSetting")
                 If Not XmlElement Is Nothing Then

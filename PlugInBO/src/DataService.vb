@@ -7,9 +7,7 @@ Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Facade over the licence, custom-setup and preference data objects. Each public member forwards
-''' to one of them and, on failure, logs the stack trace before passing the exception on. The
-''' Set...ControlToXML methods are the exception: there only GasFlowAnalyzerException and
-''' COMException reach the caller.
+''' to one of them and, on failure, logs the stack trace before passing the exception on.
 ''' </summary>
 Public Class DataService
 
@@ -296,10 +294,8 @@ Public Class DataService
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
             Throw
         Catch exp As Exception
-            ' Unlike the two clauses above, this one does not rethrow. Any other exception from
-            ' the save is logged and the call returns normally, so the caller cannot tell that the
-            ' XML write failed.
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
+            Throw
         End Try
     End Sub
 
@@ -319,9 +315,8 @@ Public Class DataService
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
             Throw
         Catch exp As Exception
-            ' As in SetGasSettingControlToXML, exceptions other than GasFlowAnalyzerException and
-            ' COMException are only logged, not passed on.
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
+            Throw
         End Try
     End Sub
 
@@ -341,9 +336,8 @@ Public Class DataService
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
             Throw
         Catch exp As Exception
-            ' As in SetGasSettingControlToXML, exceptions other than GasFlowAnalyzerException and
-            ' COMException are only logged, not passed on.
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
+            Throw
         End Try
     End Sub
 
@@ -363,9 +357,8 @@ Public Class DataService
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
             Throw
         Catch exp As Exception
-            ' As in SetGasSettingControlToXML, exceptions other than GasFlowAnalyzerException and
-            ' COMException are only logged, not passed on.
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
+            Throw
         End Try
     End Sub
 
@@ -385,9 +378,8 @@ Public Class DataService
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
             Throw
         Catch exp As Exception
-            ' As in SetGasSettingControlToXML, exceptions other than GasFlowAnalyzerException and
-            ' COMException are only logged, not passed on.
             LogError("Exception while setting the values to the controls/ XML.", exp.StackTrace)
+            Throw
         End Try
     End Sub
 

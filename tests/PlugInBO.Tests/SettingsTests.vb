@@ -19,6 +19,24 @@ Public Class SettingsTests
         Assert.Equal(CByte(3), CType(service.LoadPreference(), IPreference).UnitSettingsField.FlowUnit.SetValue)
     End Sub
 
+    ' A preference section that cannot be written (here the master file is gone) fails the save,
+    ' rather than letting the preference screen close as if it were stored.
+    <Fact>
+    Public Sub SettingsThatCannotBeWrittenFailTheSave()
+        Dim preference As IPreference = service.LoadPreference()
+        Const node As String = "/DeviceCommunication/Devices/Device/Preference/"
+        Dim saves() As Action = {
+            Sub() service.SetUnitSettingControlToXML(node & "UnitSettings", preference.UnitSettingsField),
+            Sub() service.SetVentillatorSettingControlToXML(node & "VentilatorTestSettings", preference.VentilatorTestSettingsField),
+            Sub() service.SetGasSettingControlToXML(node & "GasSettings", preference.GasSettingsField),
+            Sub() service.SetAdvanceControlToXML(node & "AdvanceGasSettings", preference.AdvanceGasSettingsField),
+            Sub() service.SetGasCalculatorControlToXML(node & "GasCalculator", preference.GasCalculator)}
+        System.IO.File.Delete(Common.XmlParser.XmlFile)
+        For Each save As Action In saves
+            Assert.ThrowsAny(Of System.IO.IOException)(save)
+        Next
+    End Sub
+
     <Fact>
     Public Sub SavedSetupLoadsBackItsDurationAndPreference()
         service.FullBreathObject = Nothing
@@ -34,6 +52,30 @@ Public Class SettingsTests
         service.LoadSettings(saved)
         Assert.Equal(5, service.LeakTestObject.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue)
         Assert.Equal(2, CInt(service.PreferenceObject.VentilatorTestSettingsField.VTPlus.PressurePort.SetValue))
+    End Sub
+
+    ' A continuous-flow template brings back the VT305 settings and gas type it saved.
+    <Fact>
+    Public Sub SavedContinuousFlowSetupLoadsBackItsVT305Settings()
+        service.FullBreathObject = Nothing
+        service.LeakTestObject = Nothing
+        service.ContinuousFlowObject = service.LoadCustomControl(3000)
+        service.PreferenceObject = service.LoadPreference()
+        With service.PreferenceObject.VentilatorTestSettingsField.VT305
+            .ZeroingMode.SetValue = 2
+            .TidalVolume.SetValue = 2
+            .PressurePort.SetValue = 2
+            .FlowPort.SetValue = 2
+        End With
+        service.PreferenceObject.GasSettingsField.VT305.GasType.SetValue = "2"
+        Dim saved As IXmlElement = service.SaveSettings(New GMetronXML().CreateMetronFile())
+
+        service.PreferenceObject = service.LoadPreference()
+        service.LoadSettings(saved)
+        With service.PreferenceObject.VentilatorTestSettingsField.VT305
+            Assert.Equal({2, 2, 2, 2}, {CInt(.ZeroingMode.SetValue), CInt(.TidalVolume.SetValue), CInt(.PressurePort.SetValue), CInt(.FlowPort.SetValue)})
+        End With
+        Assert.Equal("2", service.PreferenceObject.GasSettingsField.VT305.GasType.SetValue)
     End Sub
 
     ' A copied test element gets a copy of the preferences (TestElementPresenter.Clone): setting
