@@ -363,8 +363,8 @@ Public Class TestGuidePresenter
     ''' <remarks></remarks>
     Public Sub New()
         Try
-            ' commonClassObject must be set here, because LoadControls and both translate
-            ' methods call LanguageSet on it without a null check.
+            ' commonClassObject must be set here, because both translate methods call
+            ' LanguageSet on it without a null check.
             dataServiceObject = DataService.DataServiceObject
             commonClassObject = New PlugInConstants()
 
@@ -444,9 +444,11 @@ Public Class TestGuidePresenter
             End If
 
             ' preferenceMode is a field, so when no entry matches or PreferenceEntity is
-            ' Nothing, the mode found by an earlier call is translated again. It is "" only
-            ' before any match. Nothing is returned only when value itself is Nothing.
-            Return commonClassObject.LanguageSet.Translate("VTPlus", preferenceMode)
+            ' Nothing, the mode found by an earlier call is returned again. It is "" only
+            ' before any match. Nothing is returned only when value itself is Nothing. The
+            ' name is returned untranslated: the test guide compares it with "Manual" and
+            ' "Automatic".
+            Return preferenceMode
         Else
             Return Nothing
         End If

@@ -79,6 +79,10 @@ Public Class CustomSetupTests
             setup.ListSelectedIndexChange(3000)
         Next
         Assert.False(CBool(fake.Values("LTGraphSettingVisible")))
+        ' The test settings entry hides the parameter panel the entry before showed.
+        fake.Values("ListSelectedIndex") = 0
+        setup.ListSelectedIndexChange(3000)
+        Assert.False(CBool(fake.Values("LTParameterSettingVisible")))
 
         fake.Values("FBTestExecutionMinute") = "7"
         setup.UpdateTestMinutes()

@@ -43,6 +43,24 @@ Public Class TestGuideTests
         End SyncLock
     End Sub
 
+    ' A language other than English.
+    Private Class German
+        Implements AnsurLng.CLanguageSet
+        Public Sub Initialize(ByVal language As String) Implements AnsurLng.CLanguageSet.Initialize
+        End Sub
+        Public Function Translate(ByVal section As String, ByVal text As String) As String Implements AnsurLng.CLanguageSet.Translate
+            Return If(text = "Manual", "Manuell", text)
+        End Function
+    End Class
+
+    ' The guide compares the preferred zeroing mode with its English names, in any language.
+    <Fact>
+    Public Sub ZeroingModeComesUntranslated()
+        CType(GetType(TestGuidePresenter).GetField("commonClassObject", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(guide), PlugInConstants).LanguageSet = New German
+        Dim element = New With {.Configuration = New VTPlusStandIn.Setup With {.PreferenceObject = service.LoadPreference()}}
+        Assert.Equal("Manual", guide.LoadControls(element))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         device.Dispose()
     End Sub
