@@ -276,8 +276,9 @@ Partial Public Class CustomSetupView
                         cboFBPredefiendSettings.Enabled = Not controlLocked   ' groupboxParameterSetting 3 Tabs
 
                         ' These columns are made read-only on both lock and unlock, and only for
-                        ' test id 1000. Nothing here sets them back to editable.
-                        If (TestId <> 3000L) Then
+                        ' test id 1000. Nothing here sets them back to editable. The column check
+                        ' skips the grids while they have no columns yet.
+                        If (TestId <> 3000L) AndAlso dgvFBParameterView.Columns.Count > 0 AndAlso dgvFBStandardParameters.Columns.Count > 0 Then
                             dgvFBParameterView.Columns("Checked").ReadOnly = True
                             dgvFBParameterView.Columns("DisplayName").ReadOnly = True
                             dgvFBParameterView.Columns("Settings").ReadOnly = True

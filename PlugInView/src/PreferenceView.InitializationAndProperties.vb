@@ -116,6 +116,11 @@ Partial Public Class PreferenceView
     ''' </summary>
     Private Sub UCPreferenceScreen_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Dim helpWidth, topOffset, helpLeft, helpTop As Single
+        ' The help text sits right below the tab control and is as wide as it.
+        helpLeft = VB6.PixelsToTwipsX(tbctrlPreference.Left)
+        topOffset = VB6.PixelsToTwipsY(tbctrlPreference.Top)
+        helpTop = VB6.PixelsToTwipsY(tbctrlPreference.Height)
+        helpWidth = VB6.PixelsToTwipsX(tbctrlPreference.Width)
         ' The height is a fixed 975 twips, which is 65 pixels at 96 DPI (15 twips per pixel).
         AxXHelpText1.SetBounds(CInt(VB6.TwipsToPixelsX(helpLeft)), CInt(VB6.TwipsToPixelsY(helpTop + topOffset)), CInt(VB6.TwipsToPixelsX(helpWidth)), CInt(VB6.TwipsToPixelsY(975)))
     End Sub

@@ -188,16 +188,16 @@ Partial Public Class TestGuideScreen
                         pressurePortZeroMode = customValueObject.PreferenceObject.VentilatorTestSettings.Common.PressurePort.ListValue(i).DisplayName
                     End If
                 Next
-                ' The name is translated before it is compared with "High", "Low" and "Airway".
-                ' Any other result sends no zeroing command.
+                ' The name is translated, and compared with "High", "Low" and "Airway" translated
+                ' the same way. Any other result sends no zeroing command.
                 pressurePortZeroMode = commonClassObject.LanguageSet.Translate("VTPlus", pressurePortZeroMode)
                 If testGuidePresenterObject.DeviceConnected = "VTPlus" Then
                     If pressurePortZeroMode IsNot Nothing AndAlso ToolbarView.SelectedZeroMode IsNot Nothing Then
-                        If pressurePortZeroMode = "High" Then
+                        If pressurePortZeroMode = commonClassObject.LanguageSet.Translate("VTPlus", "High") Then
                             AxXTgToolbar_ZeroingMode("Manual", "H")
-                        ElseIf pressurePortZeroMode = "Low" Then
+                        ElseIf pressurePortZeroMode = commonClassObject.LanguageSet.Translate("VTPlus", "Low") Then
                             AxXTgToolbar_ZeroingMode("Manual", "L")
-                        ElseIf pressurePortZeroMode = "Airway" Then
+                        ElseIf pressurePortZeroMode = commonClassObject.LanguageSet.Translate("VTPlus", "Airway") Then
                             AxXTgToolbar_ZeroingMode("Manual", "F")
                         End If
                     ElseIf zeroMode.ToUpper = "Manual".ToUpper Then

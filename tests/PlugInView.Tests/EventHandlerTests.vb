@@ -136,6 +136,10 @@ Public Class EventHandlerTests
             Dim flowUnit As ComboBox = Find(Of ComboBox)(view, "cboFlowUnit")
             Assert.Equal(units.Length, flowUnit.Items.Count)
             Assert.Equal(Array.FindIndex(units, Function(u) u.UnitNameID = preference.UnitSettingsField.FlowUnit.SetValue), flowUnit.SelectedIndex)
+            ' Sized, the view shows its help text below the tabs, as wide as they are.
+            Dim tabs As TabControl = Find(Of TabControl)(view, "tbctrlPreference")
+            Dim help As Control = Find(Of Control)(view, "AxXHelpText1")
+            Assert.Equal({tabs.Left, tabs.Bottom, tabs.Width}, {help.Left, help.Top, help.Width})
         End Using
     End Sub
 
@@ -152,6 +156,19 @@ Public Class EventHandlerTests
         humidity.DecimalPlaces = decimals + 1
         leave.Invoke(humidity, {EventArgs.Empty})
         Assert.Equal(decimals, humidity.DecimalPlaces)
+    End Sub
+
+    ' Locked by the host before its grids have columns: every control follows the lock, and
+    ' unlocking gives them back.
+    <Fact>
+    Public Sub LockingTheSetupSwitchesEveryControl()
+        Using view As New PlugInView.CustomSetupView(1000)
+            Dim sampling As TextBox = Find(Of TextBox)(view, "txtFBSamplingSeconds")
+            view.Locked = True
+            Assert.False(sampling.Enabled)
+            view.Locked = False
+            Assert.True(sampling.Enabled)
+        End Using
     End Sub
 
 End Class
