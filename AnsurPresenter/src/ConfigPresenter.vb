@@ -504,12 +504,12 @@ Public Class ConfigPresenter
         ' On Error Resume Next lets execution continue past any failure in building or disposing
         ' the view, so the flag below is still set and CreateDialog stops waiting.
         On Error Resume Next
-        ' This runs on the background thread and writes the same customSetupObject field the other
-        ' methods use; it leaves the field Nothing when done.
-        customSetupObject = New CustomSetupView(testElementObject.TestID)
-        customSetupObject.Dispose()
+        ' This runs on the background thread, so it builds its view in a local and leaves the
+        ' customSetupObject field the other methods use untouched.
+        Dim warmUpView As CustomSetupView = New CustomSetupView(testElementObject.TestID)
+        warmUpView.Dispose()
 
-        customSetupObject = Nothing
+        warmUpView = Nothing
         IsCustomSetupInitializeFinished = True
         Return Nothing
     End Function

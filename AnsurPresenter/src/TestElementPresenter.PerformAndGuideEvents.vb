@@ -46,8 +46,8 @@ Partial Public Class TestElementPresenter
 
             'Check if this is a new MTI or an existing MTI.
             theMTIColl = testSetUpObj.TestInstruments
-            ' IDs start at 1 and the loop below only moves the candidate upward from entries of
-            ' this plug-in. With entries 1 and 2 for this plug-in and no match, the new instrument
+            ' IDs start at 1 and the loop below only moves the candidate upward, past the entries
+            ' it meets. With entries 1 and 2 for this plug-in and no match, the new instrument
             ' gets ID 3.
             mtiId = 1
             available = True
@@ -81,10 +81,11 @@ Partial Public Class TestElementPresenter
                                 End If
                             End If
                         Else
-                            ' An entry of another plug-in sets the candidate to one past its own
-                            ' ID, even when that is lower than the current value. The order of the
-                            ' collection therefore affects the result.
-                            mtiId = myMTI.MTIID + 1
+                            ' An entry of another plug-in raises the candidate to one past its own
+                            ' ID in the same way, and never lowers it.
+                            If mtiId <= myMTI.MTIID Then
+                                mtiId = myMTI.MTIID + 1
+                            End If
                         End If
 
 

@@ -200,7 +200,7 @@ RebuildResultRows:
                     End If
 StoreLimitRows:
                     ' The entry is replaced only for default limits or when the result has a standard.
-                    If Me.defaultFlag OrElse (Not Me.resultObj Is Nothing AndAlso Me.resultObj.limitDataObj.Standards.Count > 0) Then
+                    If Me.defaultFlag OrElse (Not Me.resultObj Is Nothing AndAlso Not Me.resultObj.limitDataObj.Standards Is Nothing AndAlso Me.resultObj.limitDataObj.Standards.Count > 0) Then
                     'If feasibility is off then High and Low values are coming as empty
                     Dim nIndex As Integer
                     For iIndex As Integer = 0 To LImitValuesList.Count - 1
@@ -340,7 +340,7 @@ StoreLimitRows:
                 End If
 
                 ' Limit entries are stored only when at least one standard is defined.
-                If Me.resultObj.limitDataObj.Standards.Count > 0 Then
+                If Not Me.resultObj.limitDataObj.Standards Is Nothing AndAlso Me.resultObj.limitDataObj.Standards.Count > 0 Then
 
                     Dim kvpHighandLow As KeyValuePair(Of Object, String)
                     If Not Me.defaultFlag Then

@@ -29,6 +29,22 @@ Public Class PresenterTests
         Next
     End Sub
 
+    ' The first default setting's thread builds and drops a setup view of its own: the view the
+    ' configuration already holds stays its own.
+    <Fact>
+    Public Sub TheFirstDefaultSettingKeepsTheConfigurationsView()
+        Dim configuration As ConfigPresenter = CType(NewTest(1000).Configuration, ConfigPresenter)
+        configuration.Save(New MetronXmlFile())
+        Dim view As PlugInView.CustomSetupView = configuration.CustomSetup
+        ConfigPresenter.IsCustomSetupInitializeFinished = False
+        configuration.LoadDefaultSetting(configuration.PreferenceObject, configuration.FullBreathObject)
+        Do Until ConfigPresenter.IsCustomSetupInitializeFinished
+            Threading.Thread.Sleep(5)
+        Loop
+        Assert.NotNull(view)
+        Assert.Same(view, configuration.CustomSetup)
+    End Sub
+
     Private Shared Function Duration(ByVal configuration As ConfigPresenter) As Object
         If configuration.FullBreathObject IsNot Nothing Then Return configuration.FullBreathObject.TestSettings.ExecutionTime.TestDuration
         If configuration.LeakTestObject IsNot Nothing Then Return configuration.LeakTestObject.TestSettings.ExecutionTime.TestDuration

@@ -114,6 +114,44 @@ Public Class ResultTests
         Assert.Equal("1234", setup.TestInstruments.FindItem(element.PlugInID, 2).SerialNo)
     End Sub
 
+    ' Another plug-in's instrument listed after this plug-in's two leaves the new analyzer the ID
+    ' above them, not the one of this plug-in's second.
+    <Fact>
+    Public Sub AnotherPlugInsInstrumentListedLastLeavesTheNextFreeID()
+        Dim element As TestElementPresenter = CType(NewTest(1000), TestElementPresenter)
+        Dim setup As ITestSetup = New CTestSetup()
+        For Each entry As String() In {New String() {element.PlugInID, "1", "VTPlus"}, New String() {element.PlugInID, "2", "VTPlus"}, New String() {"Other", "1", "Other"}}
+            Dim stored As IMTIData = New CMTIData()
+            stored.Initialize(entry(0), CInt(entry(1)))
+            stored.StoreMTIData(entry(2), "100" & entry(1), "1.0")
+            setup.TestInstruments.Add(stored)
+        Next
+        Assert.Equal(3, StoreMtiData(element, setup))
+        Assert.Equal("1234", setup.TestInstruments.FindItem(element.PlugInID, 3).SerialNo)
+    End Sub
+
+    ' A test whose expected results define no standard, in a setup with a standard selected for
+    ' another test: its finished result is shown again, reset or not.
+    <Fact>
+    Public Sub AFinishedResultOfATestWithoutStandardsIsShownAgain()
+        For Each reset As Boolean In {True, False}
+            Dim test As ITestElement = NewTest(1000)
+            Dim setup As ITestSetup = New CTestSetup()
+            Dim other As IStandard = New CStandard
+            other.Initialize("ISO", "ISO 80601", EStandardType.estStandardCustom)
+            setup.SelectedStandards.Add(other)
+            Dim result As ResultPresenter = NewResult(test)
+            result.Load(PassedResult(New MetronXmlFile()), Nothing)
+            Dim members As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+            Dim core As Object = GetType(TestElementPresenter).GetField("ansurTestElementObject", members).GetValue(test)
+            core.Result = result
+            GetType(TestElementPresenter).GetField("testSetUpObj", members).SetValue(test, setup)
+            GetType(TestElementPresenter).GetField("_frmTestGuide", members).SetValue(test, Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(PlugInView.TestGuideScreen)))
+            GetType(TestElementPresenter).GetMethod("CreateResultObject", members).Invoke(test, New Object() {reset})
+            Assert.Same(result, core.Result)
+        Next
+    End Sub
+
     ' A finished result shown again takes the limits of the checked standard alone, not the rows
     ' of every standard selected for the test.
     <Fact>
