@@ -79,7 +79,7 @@ Public Class BERecordOptionData
     End Sub 'Clear
 
     Public Function NewEnum() As System.Collections.IEnumerator
-        Return CType(RecordOption.GetEnumerator, System.Collections.IEnumerator)
+        Return RecordOption.GetEnumerator
     End Function
 
     Public Function Save(ByVal ixdOwner As AnsurTypeLib.IXmlDocument) As AnsurTypeLib.IXmlElement

@@ -139,7 +139,7 @@ Public Class BESnapshotColl
     End Sub 'Clear
 
     Public Function NewEnum() As System.Collections.IEnumerator
-        Return CType(snapShots.GetEnumerator, System.Collections.IEnumerator)
+        Return snapShots.GetEnumerator
     End Function
 
     'The snapshot notice will now not be saved into XML file.
