@@ -508,8 +508,6 @@ Public Class ConfigPresenter
         ' customSetupObject field the other methods use untouched.
         Dim warmUpView As CustomSetupView = New CustomSetupView(testElementObject.TestID)
         warmUpView.Dispose()
-
-        warmUpView = Nothing
         IsCustomSetupInitializeFinished = True
         Return Nothing
     End Function
