@@ -1035,12 +1035,12 @@ Public Class RecordOptionPipeline
                 'Keep the graph scale no larger than requested
                 If Me.hasScaleBounds Then
                     'If Requested scale is smaller than the POT scale
-                    If (Min > Me.scaleBoundMin And (Min + Span) < (CurrentYMaxValue + CurrentYMinValue)) Then
+                    If (Min > Me.scaleBoundMin And (Min + Span) < (Me.scaleBoundMin + Me.scaleBoundSpan)) Then
                         'Make the scale equal to the scale the user desired
-                        Min = CSng(CurrentYMinValue)
-                        Span = CSng(CurrentYMaxValue)
-                    ElseIf Span < CurrentYMaxValue Then
-                        Span = CSng(CurrentYMaxValue)
+                        Min = Me.scaleBoundMin
+                        Span = Me.scaleBoundSpan
+                    ElseIf Span < Me.scaleBoundSpan Then
+                        Span = Me.scaleBoundSpan
                         Min = CSng(Span - (CurrentYMaxValue - CurrentYMinValue))
                         Min = CSng(CurrentYMinValue - (Min / 2))
                     End If

@@ -1018,16 +1018,15 @@ Public Class WaveformPipeline
             span *= 1.2
             Dim min As Single = CurrentYMinValue - span * 0.1
 
-            ' With bounds set, the first matching rule sets the axis minimum to CurrentYMinValue
-            ' with a span equal to CurrentYMaxValue. The second rule raises the span to
-            ' CurrentYMaxValue and sets the minimum to half of CurrentYMinValue.
+            ' With bounds set, a range that fits inside them shows the bounds themselves. A
+            ' narrower span that does not fit is raised to the bounds' span, centred on the data.
             If Me.hasScaleBounds Then
 
-                If min > Me.scaleBoundMin And min + span < CurrentYMaxValue + CurrentYMinValue Then
-                    min = CurrentYMinValue
-                    span = CurrentYMaxValue
-                ElseIf span < CurrentYMaxValue Then
-                    span = CurrentYMaxValue
+                If min > Me.scaleBoundMin And min + span < Me.scaleBoundMin + Me.scaleBoundSpan Then
+                    min = Me.scaleBoundMin
+                    span = Me.scaleBoundSpan
+                ElseIf span < Me.scaleBoundSpan Then
+                    span = Me.scaleBoundSpan
 
                     min = span - (CurrentYMaxValue - CurrentYMinValue)
                     min = CurrentYMinValue - min / 2

@@ -20,6 +20,7 @@ Public Class SnapshotPipeline
     Private commonObject As New PlugInConstants
     Private valueDisplay As Boolean
     Private PreviousXaxisTime As Double
+    Private wrapXAxisOffset As Double
     Private isSnapshotStarted As Boolean
     Private previousSpan As Integer
     Private minSpan As Integer
@@ -285,10 +286,12 @@ Public Class SnapshotPipeline
         If value1 <> 10000000.0 Then
             xAxisTime = xAxisTime - firstXAxisTime
             ' This keeps x from going backwards when a timestamp is smaller than the previous one.
-            ' For example, previous 30 and new 2 gives 32.
-            If Me.PreviousXaxisTime > xAxisTime Then
-                xAxisTime = Me.PreviousXaxisTime + xAxisTime
+            ' For example, previous 30 and new 2 gives 32; the later samples keep that offset, so
+            ' 3 gives 33.
+            If Me.PreviousXaxisTime > xAxisTime + wrapXAxisOffset Then
+                wrapXAxisOffset = Me.PreviousXaxisTime
             End If
+            xAxisTime = xAxisTime + wrapXAxisOffset
             Me.ipcWaveform.AddXY(xAxisTime, value1)
         End If
         Me.PreviousXaxisTime = xAxisTime

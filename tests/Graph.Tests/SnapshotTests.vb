@@ -111,4 +111,25 @@ Public Class SnapshotTests
             Assert.EndsWith("[ Snapshot ]", view.Controls.Find("lblGraphTitle", True)(0).Text)
         End Using
     End Sub
+
+    ' A snapshot whose packet counter wraps after 4 and rises again (1 to 4, then 1 to 5), as the result
+    ' presenter opens it: after the wrap the trace goes on one step a sample.
+    <Fact>
+    Public Sub ASnapshotWhoseCounterWrapsGoesOnAtItsStep()
+        Dim live As New BEWaveformData
+        live.Initialize("S0", FullBreathParameters())
+        Dim counters() As Integer = {1, 2, 3, 4, 1, 2, 3, 4, 5}
+        For t As Integer = 0 To counters.Length - 1
+            live.FlowTable.StoreResult(Packet(260 + t), counters(t), t)
+        Next
+        live.EndTime = counters.Length - 1
+        live.InitSnapshot(live.EndTime, 0, False)
+        Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
+            Dim view As GraphView = CType(form.Controls(0), GraphView)
+            view.CreatePipeLine(live.FlowTable, 0)
+            Dim channel As Object = view.PlotObject.Channel(3)
+            Dim xs As List(Of Double) = channel.GetType().GetField("xValues", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(channel)
+            Assert.Equal(New Double() {0, 1, 2, 3, 3, 4, 5, 6, 7}, xs.ToArray())
+        End Using
+    End Sub
 End Class
