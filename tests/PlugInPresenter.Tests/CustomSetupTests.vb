@@ -74,11 +74,12 @@ Public Class CustomSetupTests
         Assert.Equal(CStr(test.TestSettings.ExecutionTime.TestDuration.Minutes.SetValue), CStr(fake.Values("FBTestExecutionMinute")))
         Assert.Equal(CStr(test.GraphSettings.TrendGraphSetting.TrendPeriod.Minutes.Value), CStr(fake.Values("LTTrendMinutesValue")))
         Assert.Equal(test.ParameterSetting.ParameterList.Count, CType(fake.View.LTDataGrid.DataSource, BindingSource).List.Count)
-        For Each entry As Integer In {2, 1}
+        ' The parameter and graph entries each hide the panel the other showed.
+        For Each entry As Integer In {2, 1, 2, 1}
             fake.Values("ListSelectedIndex") = entry
             setup.ListSelectedIndexChange(3000)
+            Assert.False(CBool(fake.Values(If(entry = 1, "LTGraphSettingVisible", "LTParameterSettingVisible"))))
         Next
-        Assert.False(CBool(fake.Values("LTGraphSettingVisible")))
         ' The test settings entry hides the parameter panel the entry before showed.
         fake.Values("ListSelectedIndex") = 0
         setup.ListSelectedIndexChange(3000)
