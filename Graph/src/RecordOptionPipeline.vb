@@ -1032,7 +1032,7 @@ Public Class RecordOptionPipeline
                 Span = CSng(Span * 1.2)
                 'Substract and add 10 percent from both min and max values
                 Min = CSng(CurrentYMinValue - Span * 0.1)
-                'Keep the graph scale no larger than requested
+                'Keep the graph scale no smaller than requested
                 If Me.hasScaleBounds Then
                     'If Requested scale is smaller than the POT scale
                     If (Min > Me.scaleBoundMin And (Min + Span) < (Me.scaleBoundMin + Me.scaleBoundSpan)) Then
