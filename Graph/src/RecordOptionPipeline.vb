@@ -185,12 +185,7 @@ Public Class RecordOptionPipeline
         'Store first x Value till iPlot refresh complete then graph redraws to center of the graph
         If Not RecordOptionPipeline.isStarted Then
             previousXAxisTime = 0.0
-            firstXAxisTime = xAxisTime
-            If firstXAxisTime > RecordOptionPipeline.RecordStartTime Then
-                firstXAxisTime = xAxisTime - RecordOptionPipeline.RecordStartTime
-            Else
-                firstXAxisTime = xAxisTime - RecordOptionPipeline.RecordStartTime
-            End If
+            firstXAxisTime = xAxisTime - RecordOptionPipeline.RecordStartTime
 
         End If
 

@@ -270,16 +270,11 @@ Public Class SnapshotPipeline
         ' to True. Because it is public, other code must clear it for a new snapshot to take a
         ' fresh offset.
         If isStarted = False Then
-            firstXAxisTime = xAxisTime
             ' The offset is how far the first timestamp lies from the start time. For example,
             ' with start 5 and first xAxisTime 12, the offset is 7, so the first point is plotted
             ' at x = 5. A first timestamp at or below the start gives an offset of zero or less, so
             ' the first point lands at the start time too.
-            If firstXAxisTime > snapshotStartTime Then
-                firstXAxisTime = xAxisTime - snapshotStartTime
-            Else
-                firstXAxisTime = xAxisTime - snapshotStartTime
-            End If
+            firstXAxisTime = xAxisTime - snapshotStartTime
         End If
         ' Samples whose value1 equals 10000000.0 are not plotted. PreviousXaxisTime and the sample
         ' counter are still updated for them.
