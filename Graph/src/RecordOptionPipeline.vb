@@ -185,6 +185,7 @@ Public Class RecordOptionPipeline
         'Store first x Value till iPlot refresh complete then graph redraws to center of the graph
         If Not RecordOptionPipeline.isStarted Then
             previousXAxisTime = 0.0
+            wrapXAxisOffset = 0.0
             firstXAxisTime = xAxisTime - RecordOptionPipeline.RecordStartTime
 
         End If
@@ -194,10 +195,12 @@ Public Class RecordOptionPipeline
             xAxisTime = xAxisTime - firstXAxisTime
 
             ' A shifted time smaller than the previous one is placed after it so x keeps rising.
-            ' For example, a previous time of 12 and a new time of 3 give 15.
-            If previousXAxisTime > xAxisTime Then
-                xAxisTime = previousXAxisTime + xAxisTime
+            ' For example, a previous time of 12 and a new time of 3 give 15; the later samples
+            ' keep that offset, so 4 gives 16.
+            If previousXAxisTime > xAxisTime + wrapXAxisOffset Then
+                wrapXAxisOffset = previousXAxisTime
             End If
+            xAxisTime = xAxisTime + wrapXAxisOffset
             ipcWaveform.AddXY(xAxisTime, value1)
 
         End If
@@ -1124,6 +1127,7 @@ Public Class RecordOptionPipeline
 
     Private xSpan As Integer
     Private previousXAxisTime As Double
+    Private wrapXAxisOffset As Double
     ''' <summary>
     ''' This is per instance while isStarted is shared; see the notes in DrawValueAfter.
     ''' </summary>

@@ -112,18 +112,19 @@ Public Class SnapshotTests
         End Using
     End Sub
 
-    ' A snapshot whose packet counter wraps after 4 and rises again (1 to 4, then 1 to 5), as the result
-    ' presenter opens it: after the wrap the trace goes on one step a sample.
-    <Fact>
-    Public Sub ASnapshotWhoseCounterWrapsGoesOnAtItsStep()
+    ' A snapshot or finished recording whose packet counter wraps after 4 and rises again (1 to 4, then
+    ' 1 to 5), as the result presenter opens it: after the wrap the trace goes on one step a sample.
+    <Theory>
+    <InlineData("S0")> <InlineData("R0")>
+    Public Sub ASnapshotOrRecordingWhoseCounterWrapsGoesOnAtItsStep(ByVal key As String)
         Dim live As New BEWaveformData
-        live.Initialize("S0", FullBreathParameters())
+        live.Initialize(key, FullBreathParameters())
         Dim counters() As Integer = {1, 2, 3, 4, 1, 2, 3, 4, 5}
         For t As Integer = 0 To counters.Length - 1
             live.FlowTable.StoreResult(Packet(260 + t), counters(t), t)
         Next
         live.EndTime = counters.Length - 1
-        live.InitSnapshot(live.EndTime, 0, False)
+        If key = "S0" Then live.InitSnapshot(live.EndTime, 0, False) Else live.InitRecordOption(live.EndTime, 0)
         Using form As System.Windows.Forms.Form = OpenGraphView().FindForm()
             Dim view As GraphView = CType(form.Controls(0), GraphView)
             view.CreatePipeLine(live.FlowTable, 0)
